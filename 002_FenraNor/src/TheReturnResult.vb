@@ -1,0 +1,5 @@
+Public Enum TheReturnResult
+    FolderOnly
+    FolderAndSubfolders
+    Cancel
+End Enum 'TheReturnResult

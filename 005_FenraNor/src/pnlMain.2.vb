@@ -1,0 +1,5 @@
+Partial Public Class pnlMain
+    Inherits System.Windows.Forms.UserControl
+
+
+End Class
