@@ -209,7 +209,7 @@ Partial Public Class frmGenerating
 
         xClassData = dtFunctions.GetSerializedClass(modOrganization.Collection, modOrganization.Collection.GetType())
 
-        xEncodedDataClass = dtFunctions.Encode(xClassData, "BACKUP_ENCODING_KEY_PLACEHOLDER")
+        xEncodedDataClass = dtFunctions.Encode(xClassData, "YOUR_ASSEMBLY_SECURITY_KEY")
 
         Dim xWriter As IO.TextWriter
 

@@ -710,12 +710,13 @@ Return1:        Return False
     Public Function Encode(ByVal strText As String, ByVal AssemblySecurityKey As String) As String
         Try
             ' Only the exact key literal enables the transform; any other key, or a failure,
-            ' returns Nothing. Each byte of the ASCII form is replaced by its bitwise complement.
+            ' returns Nothing. Each byte of the ASCII form is replaced by the complement of its
+            ' seven bits, so that encoding the result again gives the text back.
             If AssemblySecurityKey = "YOUR_ASSEMBLY_SECURITY_KEY" = True Then
                 Dim BytesArray() As Byte = System.Text.Encoding.ASCII.GetBytes(strText)
                 Dim x As Integer, Finally_Bytes(BytesArray.Length - 1) As Byte
                 For x = 0 To BytesArray.Length - 1
-                    Finally_Bytes(x) = Not BytesArray(x)
+                    Finally_Bytes(x) = (Not BytesArray(x)) And &H7F
                 Next
                 Return System.Text.Encoding.ASCII.GetString(Finally_Bytes)
             Else : Return Nothing

@@ -130,7 +130,7 @@ Public Class frmOfflineExtension
     Public Sub GetOfflineExtension()
         Try
             Dim TheReader As TextReader = New StreamReader(CurrentPath)
-            Dim TheString As String = Encode(TheReader.ReadToEnd, "YOUR_OFFLINE_FILE_KEY")
+            Dim TheString As String = Encode(TheReader.ReadToEnd, "YOUR_ASSEMBLY_SECURITY_KEY")
             TheReader.Close()
             Dim ext As OfflineExtension = CType(GetDeserializedClass(TheString, GetType(OfflineExtension)), OfflineExtension)
 
@@ -216,7 +216,7 @@ Public Class frmOfflineExtension
             Dim ext As New OfflineExtension
             ext.User = CurrentUser
             ext.WorkOrder = CurrentWorkOrder
-            TheWriter.Write(dtFunctions.Encode(GetSerializedClass(ext, ext.GetType), "YOUR_OFFLINE_FILE_KEY"))
+            TheWriter.Write(dtFunctions.Encode(GetSerializedClass(ext, ext.GetType), "YOUR_ASSEMBLY_SECURITY_KEY"))
             TheWriter.Close()
 
             Return True

@@ -735,7 +735,7 @@ Public Class frmOperations
                                 Dim thereader As TextReader = New StreamReader(Value)
                                 ' The whole file is read, passed through Encode with the key
                                 ' shown, and deserialized into an OfflineExtension.
-                                Dim TheOfflineExtension As OfflineExtension = CType(GetDeserializedClass(Encode(thereader.ReadToEnd, "OFFLINE_FILE_KEY_PLACEHOLDER"), GetType(OfflineExtension)), OfflineExtension)
+                                Dim TheOfflineExtension As OfflineExtension = CType(GetDeserializedClass(Encode(thereader.ReadToEnd, "YOUR_ASSEMBLY_SECURITY_KEY"), GetType(OfflineExtension)), OfflineExtension)
 
                                 lblStatus.Text = "Importing Work Order #" & TheOfflineExtension.WorkOrder.WoId & " (" & progMain.Value.ToString & " of " & progMain.Maximum.ToString & ")"
                                 ' Imports go through WorkOrder_Edit with the work order and user

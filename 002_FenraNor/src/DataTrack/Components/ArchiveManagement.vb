@@ -74,7 +74,7 @@ Public Class ArchiveManagement
             End If
             'there is something in the file, so 
             'decode it to another array:
-            Dim DecodedData As String = Encode(RawArchiveData, "ARCHIVE_ENCODING_KEY")
+            Dim DecodedData As String = Encode(RawArchiveData, "YOUR_ASSEMBLY_SECURITY_KEY")
             'deserialize it
             Dim mArchive As Archive
             mArchive = CType(GetDeserializedClass(DecodedData, GetType(Archive)), Archive)
@@ -102,7 +102,7 @@ Public Class ArchiveManagement
                 Return False
             End If
             'encode
-            Dim FSEncoded As String = Encode(FSClass, "ARCHIVE_ENCODING_KEY")
+            Dim FSEncoded As String = Encode(FSClass, "YOUR_ASSEMBLY_SECURITY_KEY")
 
             'get ready to save:
             Dim mStreamWriter As StreamWriter = New StreamWriter(Path, False, Encoding.UTF8)

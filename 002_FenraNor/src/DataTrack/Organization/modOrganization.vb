@@ -123,7 +123,7 @@ Friend Module modOrganization
                     ' Changing either makes existing files unreadable, and Load would then fall
                     ' back to a new default organization.
                     objStreamWriter.Write(Encode(GetSerializedClass(Collection, Collection.GetType), _
-                                                 "ENCODING_KEY_PLACEHOLDER"))
+                                                 "YOUR_ASSEMBLY_SECURITY_KEY"))
 
                     objStreamWriter.Close()
 
@@ -201,7 +201,7 @@ Friend Module modOrganization
             End Select
 
             Dim objOrganization As Components.Organization = CType(GetDeserializedClass(Encode(objStreamReader.ReadToEnd, _
-                             "ENCODING_KEY_PLACEHOLDER"), GetType(Components.Organization), True), Components.Organization)
+                             "YOUR_ASSEMBLY_SECURITY_KEY"), GetType(Components.Organization), True), Components.Organization)
 
             objStreamReader.Close()
 

@@ -776,7 +776,7 @@ Namespace DataTrack.Components
                     ' order with the user, passed through dtFunctions.Encode with this key string.
                     ' Whatever reads .dtw files back must use the same key and an OfflineExtension
                     ' with the same serialized shape.
-                    writer.Write(dtFunctions.Encode(dtFunctions.GetSerializedClass(offW, offW.GetType), "OFFLINE_FILE_KEY_PLACEHOLDER"))
+                    writer.Write(dtFunctions.Encode(dtFunctions.GetSerializedClass(offW, offW.GetType), "YOUR_ASSEMBLY_SECURITY_KEY"))
                     writer.Close()
                     Return True
                 Else

@@ -9,7 +9,7 @@ Imports System.Web.Services.Protocols
 
 Namespace Components.Communication.Reference
 	
-	<System.Web.Services.WebServiceBindingAttribute(Name:="CommunicationComponentBinding", [Namespace]:="http://schemas.microsoft.com/clr/nsassem/FenraNor.Communication/BravaRo%2C%20Versi"& _ 
+	<System.Web.Services.WebServiceBindingAttribute(Name:="CommunicationComponentBinding", [Namespace]:="http://schemas.microsoft.com/clr/nsassem/FenraNor.Communication/DraderelComponents%2C%20Versi"& _ 
 		"on%3D1.0.1292.2804%2C%20Culture%3Dneutral%2C%20PublicKeyToken%3Dnull"),  _
 	 System.Diagnostics.DebuggerStepThroughAttribute(),  _
 	 System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -18,13 +18,13 @@ Namespace Components.Communication.Reference
 		
 		Public Sub New()
 			MyBase.New
-			Me.Url = "http://localhost:4015/FenraNorComponents.soap"
+			Me.Url = "http://127.0.0.1:4015/FenraNorComponents/FenraNorComponents.soap"
 		End Sub
 		
 		<System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FenraNor.Communication.CommunicationComponen"& _ 
-			"t/BravaRo#SendMessage", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.Communication.CommunicationComponen"& _ 
-			"t/BravaRo", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.Communication.CommunicationComponen"& _ 
-			"t/BravaRo")>  _
+			"t/DraderelComponents#SendMessage", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.Communication.CommunicationComponen"& _ 
+			"t/DraderelComponents", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.Communication.CommunicationComponen"& _ 
+			"t/DraderelComponents")>  _
 		Public Sub SendMessage(ByVal Message As String)
 			Me.Invoke("SendMessage", New Object() {Message})
 		End Sub
