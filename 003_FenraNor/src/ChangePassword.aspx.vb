@@ -87,9 +87,9 @@ Public Class ChangePassword
                     ' against the service.
                     If (txtOld.Text = System.Web.HttpContext.Current.Session("CurrentUser").User_Password) Then
                         If (txtNew.Text = txtNew2.Text) Then
-                            Dim Result As TheRequestResponse = dtMain.CurrentService.User_ChangePassword(dtMain.CurrentUser.User_Name, txtNew.Text, "YOUR_SERVICE_KEY")
+                            Dim Result As TheRequestResponse = dtMain.CurrentService.User_ChangePassword(dtMain.CurrentUser.User_Name, txtNew.Text, dtMain.AssemblyKey)
                             Select Case Result
-                                Case TheRequestResponse.SUCCESSFUL
+                                Case TheRequestResponse.[True]
                                     ' Keeps the cached user's password in step with the service
                                     ' after a successful change.
                                     dtMain.CurrentUser.User_Password = txtNew.Text

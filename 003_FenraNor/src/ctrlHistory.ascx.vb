@@ -37,7 +37,7 @@ Public Class ctrlHistory
             If (HttpContext.Current.Session("CurrentUser") Is Nothing) Then
                 ' With no user in the session, it sends the browser to the message page with
                 ' UNSPECIFIED_ERROR and builds no grid.
-                Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.UNSPECIFIED_ERROR)
+                Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.UnknownError)
                 Exit Sub
             End If
 

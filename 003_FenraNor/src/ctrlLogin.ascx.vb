@@ -2,8 +2,6 @@ Imports System.ComponentModel
 Imports System.Web
 Imports FenraNor.DataTrack
 Imports FenraNor.DataTrack.Components
-Imports FenraNor.DataTrack.Services
-Imports FenraNor.DataTrack.Components.Base
 
 ''' <summary>
 ''' Raises OnAuthenticated with the User once the service accepts the credentials and web access is
@@ -75,17 +73,17 @@ Public Class ctrlLogin
                         RaiseEvent OnAuthenticated(CurrentUser)
                     Else
                         ' These RequestType codes are the ones ctrlRedirect turns into messages.
-                        Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.PERMISSION_DENIED)
+                        Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.NoPermission)
                     End If
                 Else
                     'The user couldn't be authenticated.
-                    Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.INCORRECT_USERNAME_PASSWORD)
+                    Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.WrongPassword)
                 End If
             Catch ex As Exception
 
             End Try
         Else
-            Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.PROBLEM_WITH_VARIABLES)
+            Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.FillOutAllFields)
         End If
     End Sub
 

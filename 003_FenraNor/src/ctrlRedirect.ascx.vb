@@ -37,25 +37,25 @@ Public Class ctrlRedirect
             Select Case RequestType
                 ' Each case must match a code the other controls send; an unmatched code leaves
                 ' the image and label as set in markup.
-                Case TheRequestType.WORKORDER_SUBMITTED
+                Case TheRequestType.OK
                     imgInformation.ImageUrl = "Images/imgInfo.gif"
                     lblMessage.Text = "You have successfully submitted this work order.  To continue, press OK."
-                Case TheRequestType.PROBLEM_WITH_VARIABLES
+                Case TheRequestType.FillOutAllFields
                     imgInformation.ImageUrl = "Images/imgError.gif"
                     lblMessage.Text = "You must specify all fields to continue.  Press OK to try again."
-                Case TheRequestType.PERMISSION_DENIED
+                Case TheRequestType.NoPermission
                     imgInformation.ImageUrl = "Images/imgRestriction.gif"
                     lblMessage.Text = "You do not have permission to access the selected feature.  Please contact your DataTrack administrator."
-                Case TheRequestType.INCORRECT_USERNAME_PASSWORD
+                Case TheRequestType.WrongPassword
                     imgInformation.ImageUrl = "Images/imgError.gif"
                     lblMessage.Text = "Incorrect username or password.  Please press OK to try again."
-                Case TheRequestType.UNSPECIFIED_ERROR
+                Case TheRequestType.UnknownError
                     imgInformation.ImageUrl = "Images/imgError.gif"
                     lblMessage.Text = "An unspecified error has occurred.  Please try again later."
-                Case TheRequestType.USERNAME_NOT_FOUND
+                Case TheRequestType.UserNotFound
                     imgInformation.ImageUrl = "Images/imgError.gif"
                     lblMessage.Text = "The username you specified could not be found.  Please try again."
-                Case TheRequestType.CHANGE_DETAILS
+                Case TheRequestType.SettingsSaved
                     imgInformation.ImageUrl = "Images/imgInfo.gif"
                     lblMessage.Text = "Your user settings were successfully saved."
             End Select

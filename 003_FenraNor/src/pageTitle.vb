@@ -20,7 +20,7 @@ Public Class PageTitle
     Protected WithEvents lblStatus As System.Web.UI.WebControls.Label
     Protected WithEvents Label7 As System.Web.UI.WebControls.Label
     Protected WithEvents lblLocation As System.Web.UI.WebControls.Label
-    Dim pageTitleElement As System.Web.UI.HtmlControls.HtmlGenericControl
+    Protected WithEvents pageTitleElement As System.Web.UI.HtmlControls.HtmlGenericControl
 
 #Region " Web Form Designer Generated Code "
 
