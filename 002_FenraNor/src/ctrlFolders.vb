@@ -30,20 +30,20 @@ Public Class ctrlFolders
 
 
     Private Sub lstFolders_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles lstFolders.AfterSelect
-        ' Each node's Tag must hold a Components.Folder. Temp folders may take subfolders but not
+        ' Each node's Tag must hold a DataTrack.Components.Folder. Temp folders may take subfolders but not
         ' be deleted. Recycle bin and archive allow only Properties. Any other type disables all
         ' three buttons.
         If lstFolders.SelectedNode IsNot Nothing Then
             btnFolderNew.Enabled = True
-            Dim tObj As Components.Folder = e.Node.Tag
+            Dim tObj As DataTrack.Components.Folder = e.Node.Tag
 
             Select Case tObj.FolderType
-                Case TheFolderType.User
+                Case TheFolderType.Folder
                     btnFolderNew.Enabled = True
                     btnFolderDelete.Enabled = True
                     btnProperties.Enabled = True
 
-                Case TheFolderType.Temp
+                Case TheFolderType.WorkOrders
                     btnFolderNew.Enabled = True
                     btnFolderDelete.Enabled = False
                     btnProperties.Enabled = True
@@ -53,7 +53,7 @@ Public Class ctrlFolders
                     btnFolderDelete.Enabled = False
                     btnProperties.Enabled = True
 
-                Case TheFolderType.JobArchive
+                Case TheFolderType.Archives
                     btnFolderNew.Enabled = False
                     btnFolderDelete.Enabled = False
                     btnProperties.Enabled = True
@@ -76,7 +76,7 @@ Public Class ctrlFolders
 
     Private Sub lstFolders_AfterLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.NodeLabelEditEventArgs) Handles lstFolders.AfterLabelEdit
         Try
-            Dim tFolder As Components.Folder = e.Node.Tag
+            Dim tFolder As DataTrack.Components.Folder = e.Node.Tag
 
             ' e.Label is Nothing when the edit ends with no change, and VB treats Nothing = "" as
             ' True, so unchanged edits also end here.
@@ -95,7 +95,7 @@ Public Class ctrlFolders
             End If
 
             ' Rename the instance held in Collection.Folders, not the object in the node's Tag.
-            Dim toEdit As Components.Folder = DataTrack.Components.FolderManagement.Locate(CType(e.Node.Tag, Components.Folder), Collection.Folders.Folders)
+            Dim toEdit As DataTrack.Components.Folder = DataTrack.Components.FolderManagement.Locate(CType(e.Node.Tag, DataTrack.Components.Folder), Collection.Folders.Folders)
 
             DataTrack.Components.FolderManagement.Rename(toEdit, e.Label, True)
 
@@ -150,9 +150,9 @@ Public Class ctrlFolders
                 ' in the refusal branch.
                 If Not IsSubNode(SourceNode, DestinationNode) Then
 
-                    If CType(DestinationNode.Tag, Components.Folder).FolderType = TheFolderType.JobArchive Or CType(DestinationNode.Tag, Components.Folder).FolderType = TheFolderType.RecycleBin Then
-                        Select Case CType(DestinationNode.Tag, Components.Folder).FolderType
-                            Case TheFolderType.JobArchive
+                    If CType(DestinationNode.Tag, DataTrack.Components.Folder).FolderType = TheFolderType.Archives Or CType(DestinationNode.Tag, DataTrack.Components.Folder).FolderType = TheFolderType.RecycleBin Then
+                        Select Case CType(DestinationNode.Tag, DataTrack.Components.Folder).FolderType
+                            Case TheFolderType.Archives
                                 MessageBox.Show("You may not place folders into the Archives folder.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
                             Case TheFolderType.RecycleBin
@@ -161,10 +161,10 @@ Public Class ctrlFolders
                         Exit Sub
                     End If
 
-                    Dim tObj As Components.Folder = DataTrack.Components.FolderManagement.Locate(CType(SourceNode.Tag, Components.Folder), Collection.Folders.Folders)
+                    Dim tObj As DataTrack.Components.Folder = DataTrack.Components.FolderManagement.Locate(CType(SourceNode.Tag, DataTrack.Components.Folder), Collection.Folders.Folders)
 
                     ' A False result from Move is treated as a name clash in the destination.
-                    Dim toReturn As Boolean = DataTrack.Components.FolderManagement.Move(tObj, CType(DestinationNode.Tag, Components.Folder))
+                    Dim toReturn As Boolean = DataTrack.Components.FolderManagement.Move(tObj, CType(DestinationNode.Tag, DataTrack.Components.Folder))
 
                     If toReturn Then
                         ' Clone carries the whole subtree. The clone is added before the source is
@@ -191,20 +191,20 @@ Public Class ctrlFolders
     ''' through and allow editing.
     ''' </summary>
     Private Sub lstFolders_BeforeLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.NodeLabelEditEventArgs) Handles lstFolders.BeforeLabelEdit
-        Dim tObj As Components.Folder = e.Node.Tag
+        Dim tObj As DataTrack.Components.Folder = e.Node.Tag
 
         Select Case tObj.FolderType
 
-            Case TheFolderType.JobArchive
+            Case TheFolderType.Archives
                 e.CancelEdit = True
 
             Case TheFolderType.RecycleBin
                 e.CancelEdit = True
 
-            Case TheFolderType.Temp
+            Case TheFolderType.WorkOrders
                 e.CancelEdit = True
 
-            Case TheFolderType.User
+            Case TheFolderType.Folder
         End Select
 
     End Sub
@@ -216,7 +216,7 @@ Public Class ctrlFolders
     ''' </summary>
     Private Function IsSubNode(ByVal SourceNode As TreeNode, ByVal DestinationNode As TreeNode) As Boolean
         Try
-            If CType(SourceNode.Tag, Components.Folder).FolderType <> TheFolderType.User Then
+            If CType(SourceNode.Tag, DataTrack.Components.Folder).FolderType <> TheFolderType.Folder Then
                 IsSubNode = True
                 Exit Function
 
@@ -257,13 +257,13 @@ Public Class ctrlFolders
 
             ' FullPath joins node texts with "\", so a child "Jobs" under "Work Orders" becomes
             ' "\Work Orders\Jobs", the same form GetFolderPath uses.
-            Dim theFolder As Components.Folder = DataTrack.Components.FolderManagement.Locate("\" & lstFolders.SelectedNode.FullPath, Collection.Folders.Folders)
+            Dim theFolder As DataTrack.Components.Folder = DataTrack.Components.FolderManagement.Locate("\" & lstFolders.SelectedNode.FullPath, Collection.Folders.Folders)
 
             If theFolder IsNot Nothing Then
                 Select Case theFolder.FolderType
                     ' Archive and recycle bin share one modal settings dialog instead of a
                     ' per-folder window.
-                    Case TheFolderType.JobArchive
+                    Case TheFolderType.Archives
                         Try
                             Dim tCG As New frmConfigOther()
                             tCG.ShowDialog()
@@ -307,7 +307,7 @@ Public Class ctrlFolders
     Public Sub NewFolder()
         Try
             If lstFolders.SelectedNode IsNot Nothing Then
-                Dim tFolder As Components.Folder = lstFolders.SelectedNode.Tag
+                Dim tFolder As DataTrack.Components.Folder = lstFolders.SelectedNode.Tag
                 Dim tNode As New TreeNode
 
                 Dim currentNum As Integer = 0
@@ -329,9 +329,9 @@ Hell:
                     End If
                 End If
 
-                Dim CurrentFolder As Components.Folder = DataTrack.Components.FolderManagement.Locate(CType(lstFolders.SelectedNode.Tag, Components.Folder), Collection.Folders.Folders)
+                Dim CurrentFolder As DataTrack.Components.Folder = DataTrack.Components.FolderManagement.Locate(CType(lstFolders.SelectedNode.Tag, DataTrack.Components.Folder), Collection.Folders.Folders)
                 If CurrentFolder IsNot Nothing Then
-                    Dim nFolder As Components.Folder = CurrentFolder.CreateNew(tNode.Text, TheFolderType.User)
+                    Dim nFolder As DataTrack.Components.Folder = CurrentFolder.CreateNew(tNode.Text, TheFolderType.Folder)
                     Select Case nFolder Is Nothing
                         Case True
                             tNode.Remove()
@@ -373,7 +373,7 @@ Nexxt:
 
         If lstFolders.SelectedNode IsNot Nothing Then
 
-            Dim theFolder As Components.Folder = DataTrack.Components.FolderManagement.Locate("\" & lstFolders.SelectedNode.FullPath, Collection.Folders.Folders)
+            Dim theFolder As DataTrack.Components.Folder = DataTrack.Components.FolderManagement.Locate("\" & lstFolders.SelectedNode.FullPath, Collection.Folders.Folders)
 
             If theFolder Is Nothing Then Exit Sub
 

@@ -20,7 +20,7 @@ Public Class ctrlLock
 
             ' Check Password
             If txtPassword.Text = Decrypted Then
-                frmMain.RenderLockPanel(False)
+                DataTrack.Forms.modForms.frmMain.RenderLockPanel(False)
             Else
                 MessageBox.Show("Incorrect password.  Please try again.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 txtPassword.Select()
@@ -30,7 +30,7 @@ Public Class ctrlLock
     End Sub
 
     Private Sub ctrlLock_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If frmMain IsNot Nothing Then frmMain.AcceptButton = btnOK
+        If DataTrack.Forms.modForms.frmMain IsNot Nothing Then DataTrack.Forms.modForms.frmMain.AcceptButton = btnOK
 
         ' Backcolor
         Me.BackColor = Color_SubColor

@@ -43,7 +43,7 @@ Partial Public Class frmBrowse
     ''' matches "\Work Orders\Completed Work Orders".
     ''' </summary>
     Private Sub frmFolderManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        lstFolders.ImageList = frmMain.pnlFolders.lstFolders.ImageList
+        lstFolders.ImageList = DataTrack.Forms.modForms.frmMain.pnlFolders.lstFolders.ImageList
         FolderManagement.PopulateList(lstFolders.Nodes, Collection.Folders, True, False)
 
         Dim I As Integer

@@ -121,14 +121,14 @@ Public Class frmConfigOther
     Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
         Try
 
-            frmMain.FolderBrowser.Description = "Archiving requires you to specify a folder on this computer into which new archives will be placed when they are created."
-            frmMain.FolderBrowser.SelectedPath = txtArchivePath.Text
-            Dim rct As Windows.Forms.DialogResult = frmMain.FolderBrowser.ShowDialog
+            DataTrack.Forms.modForms.frmMain.FolderBrowser.Description = "Archiving requires you to specify a folder on this computer into which new archives will be placed when they are created."
+            DataTrack.Forms.modForms.frmMain.FolderBrowser.SelectedPath = txtArchivePath.Text
+            Dim rct As Windows.Forms.DialogResult = DataTrack.Forms.modForms.frmMain.FolderBrowser.ShowDialog
             If rct = Windows.Forms.DialogResult.OK Then
                 ' A chosen folder that no longer exists falls back to My Archives without creating
                 ' it; OK creates it.
-                If Directory.Exists(frmMain.FolderBrowser.SelectedPath) = True Then
-                    txtArchivePath.Text = frmMain.FolderBrowser.SelectedPath
+                If Directory.Exists(DataTrack.Forms.modForms.frmMain.FolderBrowser.SelectedPath) = True Then
+                    txtArchivePath.Text = DataTrack.Forms.modForms.frmMain.FolderBrowser.SelectedPath
                 Else
                     txtArchivePath.Text = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) + "\My Archives"
 

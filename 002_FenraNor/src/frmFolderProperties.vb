@@ -39,7 +39,7 @@ Partial Public Class frmFolderProperties
             ' Only Work Orders folders lock the name; a type not listed here leaves the type box
             ' blank.
             Select Case CurrentFolder.FolderType
-                Case TheFolderType.Normal
+                Case TheFolderType.Folder
                     txtFolderType.Text = "File Folder"
                 Case TheFolderType.WorkOrders
                     txtFolderType.Text = "Work Orders"
@@ -383,7 +383,7 @@ Partial Public Class frmFolderProperties
     ''' Drops this window from the main form's list of open property windows.
     ''' </summary>
     Private Sub frmFolderProperties_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        frmMain.pnlFolders.WindowsList_Properties.Remove(Me)
+        DataTrack.Forms.modForms.frmMain.pnlFolders.WindowsList_Properties.Remove(Me)
     End Sub
 
     Private Sub frmFolderProperties_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing

@@ -29,7 +29,7 @@ Partial Public Class frmGenerating
     ''' <summary>
     ''' Defaults to PDF, so an unset type runs the HTML log report.
     ''' </summary>
-    Private xGenerationType As TheGenerationType = TheGenerationType.PDF
+    Private xGenerationType As TheGenerationType = TheGenerationType.ExportLog
     Public Property GenerationType As TheGenerationType
         Get
             Return xGenerationType
@@ -78,11 +78,11 @@ Partial Public Class frmGenerating
 
             ' The PDF job writes the HTML log report and keeps the designer's default title and
             ' status text.
-            Case TheGenerationType.PDF
+            Case TheGenerationType.ExportLog
                 xGenerationThread = New System.Threading.Thread(AddressOf GenerateReport)
                 xGenerationThread.Start()
 
-            Case TheGenerationType.Upload
+            Case TheGenerationType.UploadExceptions
                 Me.Text = "Upload Exception(s)"
                 lblStat.Text = "Uploading Exception(s)..."
 
@@ -108,7 +108,7 @@ Partial Public Class frmGenerating
 
 
     ''' <summary>
-    ''' Runs on the worker thread and reads frmMain.lstLog directly. The one-second sleep comes
+    ''' Runs on the worker thread and reads DataTrack.Forms.modForms.frmMain.lstLog directly. The one-second sleep comes
     ''' before any work, so every export takes at least that long.
     ''' </summary>
     Public Sub GenerateReport()
@@ -165,7 +165,7 @@ Partial Public Class frmGenerating
         ' 4 get the grey #edeeef background.
         Shaded = False
 
-        For Each lvItem In frmMain.lstLog.Items
+        For Each lvItem In DataTrack.Forms.modForms.frmMain.lstLog.Items
             Dim entry As LogEntry
             ' Every log item's Tag must hold a LogEntry and its Text must be numeric. Otherwise
             ' DirectCast or CInt throws on this worker thread.

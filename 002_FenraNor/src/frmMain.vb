@@ -35,7 +35,7 @@ Public Class frmMain
 
         pnlPath.Text = Application.ProductName & " Build " & GetMinorBuildNumber()
         Text = Application.ProductName
-        CurrentMode = TheMainFormCurrentMode.Folders
+        CurrentMode = TheMainFormCurrentMode.ConfigureFolders
         modMain.SetIcon(Me)
         SetFormLocation(Me)
         ' Starting in the tray hides the form and its taskbar button. Minimized keeps the tray
@@ -414,25 +414,25 @@ Public Class frmMain
             Cursor.Current = Cursors.WaitCursor
             Dim DefaultFont As New Font("Microsoft Sans Serif", 8.25)
             Select Case Value
-                Case TheMainFormCurrentMode.Folders
+                Case TheMainFormCurrentMode.ConfigureFolders
                     MainTabControl.SelectedTab = tbFolders
                     pnlMain.lblConfigFolders.Font = New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
                     pnlMain.lblConfigUsers.Font = DefaultFont
                     pnlMain.lblViewConnectedClients.Font = DefaultFont
                     pnlMain.lblViewServerLog.Font = DefaultFont
-                Case TheMainFormCurrentMode.Users
+                Case TheMainFormCurrentMode.ConfigureUsers
                     MainTabControl.SelectedTab = tbUsers
                     pnlMain.lblConfigFolders.Font = DefaultFont
                     pnlMain.lblConfigUsers.Font = New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
                     pnlMain.lblViewConnectedClients.Font = DefaultFont
                     pnlMain.lblViewServerLog.Font = DefaultFont
-                Case TheMainFormCurrentMode.Clients
+                Case TheMainFormCurrentMode.ViewConnectedClients
                     MainTabControl.SelectedTab = tbClients
                     pnlMain.lblConfigFolders.Font = DefaultFont
                     pnlMain.lblConfigUsers.Font = DefaultFont
                     pnlMain.lblViewConnectedClients.Font = New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
                     pnlMain.lblViewServerLog.Font = DefaultFont
-                Case TheMainFormCurrentMode.Log
+                Case TheMainFormCurrentMode.ViewServerLog
                     MainTabControl.SelectedTab = tbLog
                     pnlMain.lblConfigFolders.Font = DefaultFont
                     pnlMain.lblConfigUsers.Font = DefaultFont
@@ -779,7 +779,7 @@ Public Class frmMain
         modForms.frmGenerating.Text = "Compiling WOFS"
         modForms.frmGenerating.lblStat.Text = "Compiling Work Order File System"
         modForms.frmGenerating.btnCancel.Enabled = False
-        modForms.frmGenerating.GenerationType = TheGenerationType.GeneralStatus
+        modForms.frmGenerating.GenerationType = TheGenerationType.Other
         Dim Thread_Exit As New Thread(AddressOf ExitProc)
         Thread_Exit.Start()
         Application.DoEvents()

@@ -196,7 +196,7 @@ Public Class frmOptions
             Case Windows.Forms.DialogResult.OK
                 Dim frmGenerate As New frmGenerating
                 frmGenerate.GeneratePath = frmSaveFile.FileName
-                frmGenerate.GenerationType = TheGenerationType.TypeBackup
+                frmGenerate.GenerationType = TheGenerationType.Backup
                 frmGenerate.ShowDialog()
         End Select
         Cursor.Current = Cursors.Default

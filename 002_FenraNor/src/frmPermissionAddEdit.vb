@@ -16,11 +16,11 @@ Public Class frmPermissionAddEdit
 
         ' Presets for a new entry come from the last closed dialog; assigning
         ' FolderPermissionEntry afterwards overrides them.
-        chkDelete.Checked = Organization.Collection.Settings_LastDelete
-        chkModify.Checked = Organization.Collection.Settings_LastModify
-        chkRead.Checked = Organization.Collection.Settings_LastRead
-        chkWrite.Checked = Organization.Collection.Settings_LastWrite
-        chkListContents.Checked = Organization.Collection.Settings_LastListContents
+        chkDelete.Checked = DataTrack.Organization.modOrganization.Collection.Settings_LastDelete
+        chkModify.Checked = DataTrack.Organization.modOrganization.Collection.Settings_LastModify
+        chkRead.Checked = DataTrack.Organization.modOrganization.Collection.Settings_LastRead
+        chkWrite.Checked = DataTrack.Organization.modOrganization.Collection.Settings_LastWrite
+        chkListContents.Checked = DataTrack.Organization.modOrganization.Collection.Settings_LastListContents
 
         'Add any initialization after the InitializeComponent() call
 
@@ -106,11 +106,11 @@ Public Class frmPermissionAddEdit
     ''' </summary>
     Private Sub frmPermissionAddEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
-        Organization.Collection.Settings_LastDelete = chkDelete.Checked
-        Organization.Collection.Settings_LastModify = chkModify.Checked
-        Organization.Collection.Settings_LastRead = chkRead.Checked
-        Organization.Collection.Settings_LastWrite = chkWrite.Checked
-        Organization.Collection.Settings_LastListContents = chkListContents.Checked
+        DataTrack.Organization.modOrganization.Collection.Settings_LastDelete = chkDelete.Checked
+        DataTrack.Organization.modOrganization.Collection.Settings_LastModify = chkModify.Checked
+        DataTrack.Organization.modOrganization.Collection.Settings_LastRead = chkRead.Checked
+        DataTrack.Organization.modOrganization.Collection.Settings_LastWrite = chkWrite.Checked
+        DataTrack.Organization.modOrganization.Collection.Settings_LastListContents = chkListContents.Checked
 
         System.Windows.Forms.Application.DoEvents()
 

@@ -75,7 +75,7 @@ Public Class frmRestore
                     'Go restore backup
                     Dim theForm As New frmGenerating
                     theForm.GeneratePath = Me.txtBackupPath.Text
-                    theForm.GenerationType = TheGenerationType.Backup
+                    theForm.GenerationType = TheGenerationType.Restore
 
                     ' Both options start checked, so by default users, folders and work orders are
                     ' all restored.

@@ -72,7 +72,7 @@ Public Class frmUserAddEdit
                     Select Case CurrentUser.User_Type
                         Case TheUserType.Administrator
                             chkUserAdministrator.Checked = True
-                        Case TheUserType.Standard
+                        Case TheUserType.Staff
                             chkUserStandard.Checked = True
                         Case TheUserType.Technician
                             chkUserTechnician.Checked = True
@@ -162,7 +162,7 @@ Public Class frmUserAddEdit
             CurrentUser.User_Password = txtPass1.Text
 
             If chkUserStandard.Checked Then
-                CurrentUser.User_Type = TheUserType.Standard
+                CurrentUser.User_Type = TheUserType.Staff
             ElseIf chkUserAdministrator.Checked Then
                 CurrentUser.User_Type = TheUserType.Administrator
             ElseIf chkUserTechnician.Checked Then
@@ -175,7 +175,7 @@ Public Class frmUserAddEdit
                     MessageBox.Show("An error occurred while processing the request. Please try again.", _
                                     "DataCenter", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Case Else
-                    If Not (frmMain Is Nothing) Then frmMain.AddUserToListBox(CurrentUser)
+                    If Not (DataTrack.Forms.modForms.frmMain Is Nothing) Then DataTrack.Forms.modForms.frmMain.AddUserToListBox(CurrentUser)
                     Me.Close()
             End Select
         End If
@@ -192,14 +192,14 @@ Public Class frmUserAddEdit
             CurrentUser.User_Password = txtPass1.Text
 
             If chkUserStandard.Checked Then
-                CurrentUser.User_Type = TheUserType.Standard
+                CurrentUser.User_Type = TheUserType.Staff
             ElseIf chkUserAdministrator.Checked Then
                 CurrentUser.User_Type = TheUserType.Administrator
             ElseIf chkUserTechnician.Checked Then
                 CurrentUser.User_Type = TheUserType.Technician
             End If
 
-            If Not (frmMain Is Nothing) Then frmMain.EditUserToListBox(CurrentUser)
+            If Not (DataTrack.Forms.modForms.frmMain Is Nothing) Then DataTrack.Forms.modForms.frmMain.EditUserToListBox(CurrentUser)
 
             UserManagement.UpdateFileSystemForNewUserName(OldName, txtName.Text)
 

@@ -25,7 +25,7 @@ Module modMain
     Friend Const AssemblyRegistrationKeyExtension1Week As String = "X481288907"
     Friend Const AssemblyRegistrationKeyExtension2Week As String = "X481288914"
 
-    Friend Const AssemblyApplicationType As TheApplicationType = TheApplicationType.TheServer
+    Friend Const AssemblyApplicationType As TheApplicationType = TheApplicationType.DataTrackServer2003
 
     ''' <summary>
     ''' The tips are separated by '|', so no tip text may contain that character.

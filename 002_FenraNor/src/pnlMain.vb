@@ -42,11 +42,11 @@ Public Class pnlMain
 #Region "Navigation"
 
     Private Sub lblViewConnectedClients_LinkClicked(ByVal sender As Object) Handles lblViewConnectedClients.LinkClicked
-        frmMain.CurrentMode = TheMainFormCurrentMode.pnlConnectedClients
+        DataTrack.Forms.modForms.frmMain.CurrentMode = TheMainFormCurrentMode.ViewConnectedClients
     End Sub
 
     Private Sub lblViewServerLog_LinkClicked(ByVal sender As Object) Handles lblViewServerLog.LinkClicked
-        frmMain.CurrentMode = TheMainFormCurrentMode.pnlServerLog
+        DataTrack.Forms.modForms.frmMain.CurrentMode = TheMainFormCurrentMode.ViewServerLog
     End Sub
 
     Private Sub lblConfigSettings_LinkClicked(ByVal sender As Object) Handles lblConfigSettings.LinkClicked
@@ -58,11 +58,11 @@ Public Class pnlMain
     End Sub
 
     Private Sub lblConfigFolders_LinkClicked(ByVal sender As Object) Handles lblConfigFolders.LinkClicked
-        frmMain.CurrentMode = TheMainFormCurrentMode.pnlFolders
+        DataTrack.Forms.modForms.frmMain.CurrentMode = TheMainFormCurrentMode.ConfigureFolders
     End Sub
 
     Private Sub lblConfigUsers_LinkClicked(ByVal sender As Object) Handles lblConfigUsers.LinkClicked
-        frmMain.CurrentMode = TheMainFormCurrentMode.pnlUsers
+        DataTrack.Forms.modForms.frmMain.CurrentMode = TheMainFormCurrentMode.ConfigureUsers
     End Sub
 
     Private Sub lblStartServer_LinkClicked(ByVal sender As Object) Handles lblStartServer.LinkClicked
@@ -71,9 +71,9 @@ Public Class pnlMain
         ' server, and any other text, including a renamed label, calls Server_Stop.
         Select Case lblStartServer.LinkText
             Case "Start Server"
-                frmMain.Server_Start()
+                DataTrack.Forms.modForms.frmMain.Server_Start()
             Case Else
-                frmMain.Server_Stop()
+                DataTrack.Forms.modForms.frmMain.Server_Stop()
         End Select
         Cursor.Current = Cursors.Default
     End Sub
@@ -91,7 +91,7 @@ Public Class pnlMain
             Select Case Dialog.ShowDialog()
                 Case DialogResult.OK
                     If GetRegistered() = True Then
-                        frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "Your software is successfully registered.", "Product Registration", 8000)
+                        DataTrack.Forms.modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "Your software is successfully registered.", "Product Registration", 8000)
                     End If
             End Select
         Else

@@ -176,19 +176,19 @@ Public Class ArchiveManagement
         Dim TempArchive As Archive = Archive_Retrieve(Archive_Name)
         'kept in eidectic memory
         If TempArchive Is Nothing Then
-            Return TheRequestResponse.RequestError_ServerError
+            Return TheRequestResponse.Unknown
         Else
             'proceed to check work order in collection and archive
             Dim tempWo As WorkOrder = WorkOrderManagement.WorkOrder_Retrieve(Username, Password, WoID, modOrganization.Collection.Folders.Folders)
             If tempWo Is Nothing Then
-                Return TheRequestResponse.RequestError_WorkOrderNotFound
+                Return TheRequestResponse.WorkOrder_NotFound
             Else
                 'get the folder for checking permissions
                 Dim tempPfol As Folder = tempWo.WoParentFolder
                 'check perms 
                 Dim fperms As FolderPermissionEntry
                 Dim Resp As TheRequestResponse = UserManagement.UserAuthenticated(Username, Password, tempPfol, fperms)
-                If Resp = TheRequestResponse.RequestAuthenticated Then
+                If Resp = TheRequestResponse.[True] Then
                     'ok then
                     If fperms.Read = True And fperms.Modify = True Then
                         'erase the work order and add to archive
@@ -210,14 +210,14 @@ Public Class ArchiveManagement
                         TempArchive.Archive_DateModified = DateAndTime.Now
                         TempArchive.Archive_Data.Add(tempWo)
                         ChangeNotSaved()
-                        Return TheRequestResponse.RequestAuthenticated
+                        Return TheRequestResponse.[True]
                     ElseIf fperms.Modify = False Then
-                        Return TheRequestResponse.RequestError_WorkOrderNoModify
+                        Return TheRequestResponse.Permissions_ModifyRestriction
                     ElseIf fperms.Read = False Then
-                        Return TheRequestResponse.RequestError_WorkOrderNoRead
+                        Return TheRequestResponse.Permissions_ReadRestriction
                     End If
                 Else
-                    Return TheRequestResponse.RequestError_AccessDenied
+                    Return TheRequestResponse.[False]
                 End If
             End If
         End If
@@ -237,9 +237,9 @@ Public Class ArchiveManagement
                 Return Nothing 'archive not detected
             Else
                 Select Case TemArchive.Archive_Type
-                    Case TheArchiveType.Archive_ShadowCopies
+                    Case TheArchiveType.Archive_Backup
                         Return Nothing
-                    Case TheArchiveType.Archive_Workorders
+                    Case TheArchiveType.Archive_WorkOrder
                         Dim TemArray As New ArrayList
                         For Each tWo As WorkOrder In TemArchive.Archive_Data
                             Dim tempCollectionArray() As Object
@@ -296,7 +296,7 @@ Public Class ArchiveManagement
             If Not (TemArchive Is Nothing) Then
                 'sense work order type
                 Select Case TemArchive.Archive_Type
-                    Case TheArchiveType.Archive_Workorders
+                    Case TheArchiveType.Archive_WorkOrder
                         Try
                             For Each tWo As WorkOrder In TemArchive.Archive_Data
                                 Try
@@ -312,7 +312,7 @@ Public Class ArchiveManagement
                         Catch ex As Exception
                             Return Nothing
                         End Try
-                    Case TheArchiveType.Archive_ShadowCopies
+                    Case TheArchiveType.Archive_Backup
                         Return Nothing
                 End Select
             Else
@@ -344,7 +344,7 @@ Public Class ArchiveManagement
             Dim TempWo As WorkOrder = WorkOrderManagement.WorkOrder_Retrieve(UserName, Password, WoId, modOrganization.Collection.Folders.Folders)
             If TempWo Is Nothing Then
                 'check whether user is authenticated
-                If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.RequestAuthenticated Then
+                If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.[True] Then
                     Dim TempArchive As Archive = Archive_Retrieve(Archive_Name)
                     If Not (TempArchive Is Nothing) Then
                         'sense work order type
@@ -356,7 +356,7 @@ Public Class ArchiveManagement
                                 'check permissions of that folder
                                 Dim FolderPerms As FolderPermissionEntry
                                 Dim PermResp As TheRequestResponse = UserManagement.UserAuthenticated(UserName, Password, tempFolder, FolderPerms)
-                                If PermResp = TheRequestResponse.RequestAuthenticated Then
+                                If PermResp = TheRequestResponse.[True] Then
                                     If FolderPerms.Write = True Then
                                         'go ahead and commit
                                         'locate the specified work order in the archive and remove it
@@ -387,31 +387,31 @@ Public Class ArchiveManagement
                                         ChangeNotSaved()
                                         Return CType(TempWorkOrder.GenerateCollectionArray, Object())
                                     Else
-                                        Return TheRequestResponse.RequestError_WorkOrderNoWrite
+                                        Return TheRequestResponse.Permissions_WriteRestriction
                                     End If
                                 Else
-                                    Return TheRequestResponse.RequestError_AccessDenied 'no permission at all?
+                                    Return TheRequestResponse.[False] 'no permission at all?
                                 End If
                             Else
-                                Return TheRequestResponse.RequestError_FolderNotFound
+                                Return TheRequestResponse.Folder_NotFound
                             End If
                         Else
-                            Return TheRequestResponse.RequestError_WorkOrderNotFound
+                            Return TheRequestResponse.WorkOrder_NotFound
                             'ws not in archive, thus not found
                         End If
                     Else
                         'no archive 
-                        Return TheRequestResponse.RequestError_ArchiveNotFound
+                        Return TheRequestResponse.ArchiveExtractionError_ArchiveNotFound
                     End If
                 Else
-                    Return TheRequestResponse.RequestError_AccessDenied
+                    Return TheRequestResponse.[False]
                 End If
             Else
                 'workorder is still in system
-                Return TheRequestResponse.RequestError_WorkOrderStillUsed
+                Return TheRequestResponse.ArchiveExtractionError_WorkOrderExists
             End If
         Catch ex As Exception
-            Return TheRequestResponse.RequestError_ServerError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -433,7 +433,7 @@ Public Class ArchiveManagement
             Dim tempArchive As Archive = Archive_Retrieve(Archive_Name)
             If Not (tempArchive Is Nothing) Then
                 Try
-                    If tempArchive.Archive_Type = TheArchiveType.Archive_Workorders Then
+                    If tempArchive.Archive_Type = TheArchiveType.Archive_WorkOrder Then
                         For Each tempWorkOrder As WorkOrder In tempArchive.Archive_Data
                             Try
                                 If Not (tempWorkOrder Is Nothing) Then

@@ -32,7 +32,7 @@ Namespace DataTrack.Components
             End If
             DestinationFolder.Folders.Add(SourceFolder)
             ' Marks the organization as changed so the move is saved later.
-            Organization.ChangeNotSaved()
+            DataTrack.Organization.modOrganization.ChangeNotSaved()
             Return True
         End Function
 
@@ -56,7 +56,7 @@ Namespace DataTrack.Components
                     y.ParentFolder = Folder
                     xMove(y, y.Folders)
                 Next
-                Organization.ChangeNotSaved()
+                DataTrack.Organization.modOrganization.ChangeNotSaved()
             End If
         End Sub
 
@@ -92,7 +92,7 @@ Namespace DataTrack.Components
                     w.WoPath = SourceFolder.GetFolderPath
                 End If
             Next
-            Organization.ChangeNotSaved()
+            DataTrack.Organization.modOrganization.ChangeNotSaved()
             Return True
         End Function
 
@@ -122,7 +122,7 @@ Namespace DataTrack.Components
                 mNode.Text = mFolder.FolderName
                 mNode.Tag = mFolder
                 Select Case mFolder.FolderType
-                    Case TheFolderType.Organization
+                    Case TheFolderType.Archives
                         ' These image indexes differ from the ones Populate uses. They must match
                         ' the image list of the tree being filled.
                         mNode.SelectedImageIndex = 30
@@ -130,17 +130,17 @@ Namespace DataTrack.Components
                         ' With ShowAdvanced False, Organization, SpecialBin and Outstanding
                         ' folders are left out together with their whole subtree.
                         If (Not ShowAdvanced) Then Continue For
-                    Case TheFolderType.SpecialBin
+                    Case TheFolderType.RecycleBin
                         mNode.SelectedImageIndex = 32
                         mNode.ImageIndex = 32
                         If (Not ShowAdvanced) Then Continue For
-                    Case TheFolderType.Advanced
+                    Case TheFolderType.WorkOrders
                         mNode.SelectedImageIndex = 29
                         mNode.ImageIndex = 29
-                    Case TheFolderType.WorkingFolder
+                    Case TheFolderType.Folder
                         mNode.SelectedImageIndex = 0
                         mNode.ImageIndex = 0
-                    Case TheFolderType.Outstanding
+                    Case TheFolderType.Users
                         mNode.SelectedImageIndex = 31
                         mNode.ImageIndex = 31
                         If (Not ShowAdvanced) Then Continue For
@@ -165,32 +165,32 @@ Namespace DataTrack.Components
                                    Optional ByVal ExpandAll As Boolean = True, _
                                    Optional ByVal ShowAdvanced As Boolean = True)
             TreeView.Nodes.Clear()
-            For x As Integer = 0 To Organization.Collection.Folders.Folders.Count - 1
-                Dim mFolder As Folder = CType(Organization.Collection.Folders.Folders.Item(x), Folder)
+            For x As Integer = 0 To DataTrack.Organization.modOrganization.Collection.Folders.Folders.Count - 1
+                Dim mFolder As Folder = CType(DataTrack.Organization.modOrganization.Collection.Folders.Folders.Item(x), Folder)
                 Dim mNode As New TreeNode
                 mFolder.FolderPath.Clear()
                 mFolder.FolderPath.Add(mFolder.FolderName)
-                mFolder.ParentFolder = Organization.Collection.Folders
+                mFolder.ParentFolder = DataTrack.Organization.modOrganization.Collection.Folders
                 mNode.Text = mFolder.FolderName
                 mNode.Tag = mFolder
                 Select Case mFolder.FolderType
-                    Case TheFolderType.Organization
+                    Case TheFolderType.Archives
                         mNode.ImageIndex = 3
                         mNode.SelectedImageIndex = 3
                         ' ShowAdvanced filters only this first level. PopulateNode adds every
                         ' folder type below it.
                         If (Not ShowAdvanced) Then Continue For
-                    Case TheFolderType.SpecialBin
+                    Case TheFolderType.RecycleBin
                         mNode.ImageIndex = 2
                         mNode.SelectedImageIndex = 2
                         If (Not ShowAdvanced) Then Continue For
-                    Case TheFolderType.Advanced
+                    Case TheFolderType.WorkOrders
                         mNode.ImageIndex = 1
                         mNode.SelectedImageIndex = 1
-                    Case TheFolderType.WorkingFolder
+                    Case TheFolderType.Folder
                         mNode.ImageIndex = 0
                         mNode.SelectedImageIndex = 0
-                    Case TheFolderType.Outstanding
+                    Case TheFolderType.Users
                         mNode.ImageIndex = 4
                         mNode.SelectedImageIndex = 4
                         If (Not ShowAdvanced) Then Continue For
@@ -222,16 +222,16 @@ Namespace DataTrack.Components
                         mNode.Text = mFolder.FolderName
                         mNode.Tag = mFolder
                         Select Case mFolder.FolderType
-                            Case TheFolderType.Organization
+                            Case TheFolderType.Archives
                                 mNode.ImageIndex = 3
                                 mNode.SelectedImageIndex = 3
-                            Case TheFolderType.SpecialBin
+                            Case TheFolderType.RecycleBin
                                 mNode.ImageIndex = 2
                                 mNode.SelectedImageIndex = 2
-                            Case TheFolderType.Advanced
+                            Case TheFolderType.WorkOrders
                                 mNode.ImageIndex = 1
                                 mNode.SelectedImageIndex = 1
-                            Case TheFolderType.WorkingFolder
+                            Case TheFolderType.Folder
                                 mNode.ImageIndex = 0
                                 mNode.SelectedImageIndex = 0
                         End Select
@@ -302,7 +302,7 @@ Namespace DataTrack.Components
                 Dim nFolder As Folder
                 ' "", "\" and "/" always return the root folder, whatever Collection is passed.
                 If (Path = "") Or (Path = "\") Or (Path = "/") Then
-                    Return Organization.Collection.Folders
+                    Return DataTrack.Organization.modOrganization.Collection.Folders
                 End If
                 ' The raw Path is passed down and formatted again at each level. Matching is
                 ' case-insensitive against GetFolderPath, and the first depth-first hit wins.
@@ -419,7 +419,7 @@ Namespace DataTrack.Components
                                                    ByVal Folder As Folder, ByVal SpecialFolders As Boolean) As Object
 
             ' Returns Nothing when the credentials are rejected.
-            If (UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.Success) Then
+            If (UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.[True]) Then
                 ' Get Array Size
                 Dim Size As Integer = Folder.Folders.Count
                 ' There is one slot per child, filled at the child's own index. When
@@ -429,8 +429,8 @@ Namespace DataTrack.Components
                 Dim Collection(Size - 1) As Object
                 For Each mFolder As Folder In Folder.Folders
                     If (Not SpecialFolders) Then
-                        If (mFolder IsNot Nothing AndAlso ((mFolder.FolderType = TheFolderType.WorkingFolder) _
-                           Or (mFolder.FolderType = TheFolderType.Advanced))) Then
+                        If (mFolder IsNot Nothing AndAlso ((mFolder.FolderType = TheFolderType.Folder) _
+                           Or (mFolder.FolderType = TheFolderType.WorkOrders))) Then
                             ' Each entry is {name, path list, folder type as Integer, nested array
                             ' of that folder's children}. The nested call authenticates again at
                             ' every level.
@@ -453,14 +453,14 @@ Namespace DataTrack.Components
         Public Shared Function GetFolderCollectionMobile(ByVal UserName As String, ByVal Password As String, _
                                                          ByVal Folder As Folder, ByVal SpecialFolders As Boolean) As String
 
-            If (UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.Success) Then
+            If (UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.[True]) Then
                 ' This starts as Nothing, which VB treats as empty text when concatenated. A
                 ' folder with no included children returns Nothing.
                 Dim Collection As String
                 For Each mFolder As Folder In Folder.Folders
                     If (Not SpecialFolders) Then
-                        If (mFolder IsNot Nothing AndAlso ((mFolder.FolderType = TheFolderType.WorkingFolder) _
-                           Or (mFolder.FolderType = TheFolderType.Advanced))) Then
+                        If (mFolder IsNot Nothing AndAlso ((mFolder.FolderType = TheFolderType.Folder) _
+                           Or (mFolder.FolderType = TheFolderType.WorkOrders))) Then
                             ' Paths are listed in pre-order, each followed by "|" and then by its
                             ' descendants. Children A (holding B) and C give
                             ' path(A)|path(B)|path(C)|.
@@ -488,7 +488,7 @@ Namespace DataTrack.Components
 
             Dim FPE As FolderPermissionEntry
             Dim ret As New ArrayList
-            If (UserManagement.UserAuthenticated(UserName, Password, Folder, FPE) = TheRequestResponse.Success) Then
+            If (UserManagement.UserAuthenticated(UserName, Password, Folder, FPE) = TheRequestResponse.[True]) Then
                 ' Without ListContents the result is an empty array. Nothing is returned only when
                 ' authentication fails.
                 If (FPE.ListContents) Then
@@ -519,7 +519,7 @@ Namespace DataTrack.Components
                             If (Search.Search_DoDateSearch) Then
                                 ' Date Info
                                 Select Case (Search.Search_DateSearchType)
-                                    Case TheDateSearchType.DateApproved
+                                    Case TheDateSearchType.DateAssigned
                                         ' A work order with no assigned date is kept by an
                                         ' approval-date search. One with no completion date is
                                         ' dropped by a completion-date search.
@@ -618,7 +618,7 @@ AddWorkOrder2:
                 ' A Nothing search falls to the end of the function and returns Nothing.
                 If (SearchClass IsNot Nothing) Then
                     Dim mCollection As New ArrayList
-                    Dim mFolder As Folder = Locate(TheFolderType.SpecialBin, Organization.Collection.Folders.Folders)
+                    Dim mFolder As Folder = Locate(TheFolderType.RecycleBin, DataTrack.Organization.modOrganization.Collection.Folders.Folders)
                     If (mFolder IsNot Nothing) Then
                         ' Only the first SpecialBin folder found depth-first is searched; with
                         ' none, the result is an empty array. Blank criteria return every item,
@@ -652,14 +652,14 @@ AddWorkOrder2:
                 If (Search IsNot Nothing) Then
                     Dim mCollection As New ArrayList
 
-                    For Each User As User In Organization.Collection.Users
+                    For Each User As User In DataTrack.Organization.modOrganization.Collection.Users
                         Try
                             If (User IsNot Nothing) Then
                                 If (Search.Search_Criteria.Trim.Length = 0) Then
                                     ' Contact acts as a match-all type and takes every user. Any
                                     ' other type must equal User_Type.
                                     Select Case Search.Search_UserSearchType
-                                        Case TheUserType.Contact
+                                        Case TheUserType.AllUsers
                                             mCollection.Add(CType(User.GenerateCollectionData, Object()))
                                         Case Else
                                             If (User.User_Type = Search.Search_UserSearchType) Then
@@ -669,7 +669,7 @@ AddWorkOrder2:
                                 ElseIf (dtFunctions.IsCriteriaInString(Search.Search_Criteria, _
                                                                        User.GenerateCriteriaString)) Then
                                     Select Case Search.Search_UserSearchType
-                                        Case TheUserType.Contact
+                                        Case TheUserType.AllUsers
                                             mCollection.Add(CType(User.GenerateCollectionData, Object()))
                                         Case Else
                                             If (User.User_Type = Search.Search_UserSearchType) Then
@@ -697,7 +697,7 @@ AddWorkOrder2:
             Try
                 ArchiveManagement.GenerateArchiveFolder()
                 Dim mCollection As New ArrayList
-                Dim mDirectoryInfo As New System.IO.DirectoryInfo(Organization.Collection.Settings_ArchiveFolder)
+                Dim mDirectoryInfo As New System.IO.DirectoryInfo(DataTrack.Organization.modOrganization.Collection.Settings_ArchiveFolder)
                 If (mDirectoryInfo.Exists) Then
                     Dim mFiles() As System.IO.FileInfo = mDirectoryInfo.GetFiles("*.dta")
                     If (mFiles IsNot Nothing) Then
@@ -738,11 +738,11 @@ AddWorkOrder2:
         ''' </summary>
         Public Shared Function DateIsCriteria(ByVal DateTime As String, ByVal DateSearch As TheDateSearch, ByVal ObjectDate As Date) As Boolean
             Select Case DateSearch
-                Case TheDateSearch.Any : Return True
-                Case TheDateSearch.Past_Month : Return IsPastMonth(ObjectDate)
-                Case TheDateSearch.Past_Week : Return IsPastWeek(ObjectDate)
-                Case TheDateSearch.Past_Year : Return IsPastYear(ObjectDate)
-                Case TheDateSearch.Date_Search : Return IsDateCriteria(DateTime, ObjectDate)
+                Case TheDateSearch.DontRemember : Return True
+                Case TheDateSearch.PastMonth : Return IsPastMonth(ObjectDate)
+                Case TheDateSearch.PastWeek : Return IsPastWeek(ObjectDate)
+                Case TheDateSearch.PastYear : Return IsPastYear(ObjectDate)
+                Case TheDateSearch.Specify : Return IsDateCriteria(DateTime, ObjectDate)
             End Select
         End Function
 

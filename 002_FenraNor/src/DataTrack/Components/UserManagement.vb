@@ -10,13 +10,13 @@ Public Class UserManagement
             Dim User As User = GetUser(UserName)
             If Not User Is Nothing Then
                 If PasswordMatches(User.User_Password, Password) Then
-                    Return TheRequestResponse.Completed
-                Else : Return TheRequestResponse.Failed
+                    Return TheRequestResponse.[True]
+                Else : Return TheRequestResponse.[False]
                 End If
-            Else : Return TheRequestResponse.Failed
+            Else : Return TheRequestResponse.[False]
             End If
         Catch Ex As Exception
-            Return TheRequestResponse.Failed
+            Return TheRequestResponse.[False]
         End Try
     End Function
     Public Shared Function UserAuthenticated(ByVal UserName As String, _
@@ -28,13 +28,13 @@ Public Class UserManagement
             If Not User Is Nothing Then
                 If PasswordMatches(User.User_Password, Password) Then
                     UserSecurityRestrictions = User.User_SecurityRestrictions
-                    Return TheRequestResponse.Completed
-                Else : Return TheRequestResponse.Failed
+                    Return TheRequestResponse.[True]
+                Else : Return TheRequestResponse.[False]
                 End If
-            Else : Return TheRequestResponse.Failed
+            Else : Return TheRequestResponse.[False]
             End If
         Catch Ex As Exception
-            Return TheRequestResponse.Failed
+            Return TheRequestResponse.[False]
         End Try
     End Function
     Public Shared Function UserAuthenticated(ByVal UserName As String, _
@@ -47,31 +47,31 @@ Public Class UserManagement
                 If PasswordMatches(User.User_Password, Password) Then
                     If Not Folder Is Nothing Then
                         Select Case Folder.FolderType
-                            Case TheFolderType.Organization
+                            Case TheFolderType.Folder
                                 Select Case Folder.FolderIsRestricted
                                     Case False
-                                        Return TheRequestResponse.Completed
+                                        Return TheRequestResponse.[True]
                                     Case True
 
                                         For Each PermissionEntry As FolderPermissionEntry In Folder.FolderPermissionEntries
                                             If PermissionEntry.User.ToLower = UserName.ToLower Then
-                                                Return TheRequestResponse.Completed
+                                                Return TheRequestResponse.[True]
                                             End If
                                         Next
-                                        Return TheRequestResponse.Failed
+                                        Return TheRequestResponse.[False]
                                 End Select
                             Case Else
-                                Return TheRequestResponse.Completed
+                                Return TheRequestResponse.[True]
                         End Select
                     Else
-                        Return TheRequestResponse.Failed
+                        Return TheRequestResponse.[False]
                     End If
-                Else : Return TheRequestResponse.Failed
+                Else : Return TheRequestResponse.[False]
                 End If
-            Else : Return TheRequestResponse.Failed
+            Else : Return TheRequestResponse.[False]
             End If
         Catch Ex As Exception
-            Return TheRequestResponse.Failed
+            Return TheRequestResponse.[False]
         End Try
     End Function
     Public Shared Function UserAuthenticated(ByVal UserName As String, _
@@ -85,15 +85,15 @@ Public Class UserManagement
                 If PasswordMatches(User.User_Password, Password) Then
                     If Not Folder Is Nothing Then
                         Select Case Folder.FolderType
-                            Case TheFolderType.Organization
+                            Case TheFolderType.Folder
                                 Select Case Folder.FolderIsRestricted
                                     Case False
                                         PermissionEntry = New FolderPermissionEntry
-                                        Return TheRequestResponse.Completed
+                                        Return TheRequestResponse.[True]
                                     Case True
                                         For Each PermissionEntry In Folder.FolderPermissionEntries
                                             If PermissionEntry.User.ToLower = UserName.ToLower Then
-                                                Return TheRequestResponse.Completed
+                                                Return TheRequestResponse.[True]
                                             End If
                                         Next
                                         PermissionEntry = New FolderPermissionEntry
@@ -102,17 +102,17 @@ Public Class UserManagement
                                         PermissionEntry.Modify = False
                                         PermissionEntry.Delete = False
                                         PermissionEntry.ListContents = False
-                                        Return TheRequestResponse.Failed
+                                        Return TheRequestResponse.[False]
                                 End Select
-                            Case TheFolderType.ShadowCopy
+                            Case TheFolderType.WorkOrders
                                 Select Case Folder.FolderIsRestricted
                                     Case False
                                         PermissionEntry = New FolderPermissionEntry
-                                        Return TheRequestResponse.Completed
+                                        Return TheRequestResponse.[True]
                                     Case True
                                         For Each PermissionEntry In Folder.FolderPermissionEntries
                                             If PermissionEntry.User.ToLower = UserName.ToLower Then
-                                                Return TheRequestResponse.Completed
+                                                Return TheRequestResponse.[True]
                                             End If
                                         Next
                                         PermissionEntry = New FolderPermissionEntry
@@ -121,11 +121,11 @@ Public Class UserManagement
                                         PermissionEntry.Modify = False
                                         PermissionEntry.Delete = False
                                         PermissionEntry.ListContents = False
-                                        Return TheRequestResponse.Failed
+                                        Return TheRequestResponse.[False]
                                 End Select
                             Case Else
                                 PermissionEntry = New FolderPermissionEntry
-                                Return TheRequestResponse.Completed
+                                Return TheRequestResponse.[True]
                         End Select
                     Else
                         PermissionEntry = New FolderPermissionEntry
@@ -134,7 +134,7 @@ Public Class UserManagement
                         PermissionEntry.Modify = False
                         PermissionEntry.Delete = False
                         PermissionEntry.ListContents = False
-                        Return TheRequestResponse.Failed
+                        Return TheRequestResponse.[False]
                     End If
                 Else
                     PermissionEntry = New FolderPermissionEntry
@@ -143,7 +143,7 @@ Public Class UserManagement
                     PermissionEntry.Modify = False
                     PermissionEntry.Delete = False
                     PermissionEntry.ListContents = False
-                    Return TheRequestResponse.Failed
+                    Return TheRequestResponse.[False]
                 End If
             Else
                 PermissionEntry = New FolderPermissionEntry
@@ -152,7 +152,7 @@ Public Class UserManagement
                 PermissionEntry.Modify = False
                 PermissionEntry.Delete = False
                 PermissionEntry.ListContents = False
-                Return TheRequestResponse.Failed
+                Return TheRequestResponse.[False]
             End If
         Catch Ex As Exception
             PermissionEntry = New FolderPermissionEntry
@@ -161,7 +161,7 @@ Public Class UserManagement
             PermissionEntry.Modify = False
             PermissionEntry.Delete = False
             PermissionEntry.ListContents = False
-            Return TheRequestResponse.Failed
+            Return TheRequestResponse.[False]
         End Try
     End Function
     Private Shared Function PasswordMatches(ByVal Stored As String, ByVal Supplied As String) As Boolean
@@ -254,13 +254,13 @@ Public Class UserManagement
         For Each WorkOrder As WorkOrder In Folder.FolderItems
             If Not WorkOrder Is Nothing Then
                 Select Case User.User_Type
-                    Case TheUserType.SupportTechnician
+                    Case TheUserType.Technician
                         For Each Technician As String In WorkOrder.WoTechnician
                             If User.User_Name.ToLower = Technician.ToLower Then
                                 Collection.Add(WorkOrder.GenerateCollectionArray)
                             End If
                         Next
-                    Case TheUserType.UserAccount
+                    Case TheUserType.Staff
                         If WorkOrder.WoRequester.ToLower = User.User_Name.ToLower Then
                             Collection.Add(WorkOrder.GenerateCollectionArray)
                         End If
@@ -299,13 +299,13 @@ Public Class UserManagement
         For Each WorkOrder As WorkOrder In Folder.FolderItems
             If Not WorkOrder Is Nothing Then
                 Select Case User.User_Type
-                    Case TheUserType.SupportTechnician
+                    Case TheUserType.Technician
                         For Each Technician As String In WorkOrder.WoTechnician
                             If User.User_Name.ToLower = Technician.ToLower Then
                                 Collection.Add(WorkOrder.GenerateCollectionArray)
                             End If
                         Next
-                    Case TheUserType.UserAccount
+                    Case TheUserType.Staff
                         If WorkOrder.WoRequester.ToLower = User.User_Name.ToLower Then
                             Collection.Add(WorkOrder.GenerateCollectionArray)
                         End If
@@ -329,8 +329,8 @@ Public Class UserManagement
     End Function
     Public Shared Sub UpdateFileSystemForNewUserName(ByVal OldUserName As String, _
                                                      ByVal NewUserName As String)
-        Dim WorkOrdersFolder As Folder = FolderManagement.Locate(TheFolderType.Request, Collection.Folders.Folders)
-        Dim ShadowCopiesFolder As Folder = FolderManagement.Locate(TheFolderType.ShadowCopy, Collection.Folders.Folders)
+        Dim WorkOrdersFolder As Folder = FolderManagement.Locate(TheFolderType.WorkOrders, Collection.Folders.Folders)
+        Dim ShadowCopiesFolder As Folder = FolderManagement.Locate(TheFolderType.RecycleBin, Collection.Folders.Folders)
         UpdateWorkOrdersToNewUserName(OldUserName, NewUserName, WorkOrdersFolder)
         UpdateWorkOrdersToNewUserName(OldUserName, NewUserName, ShadowCopiesFolder)
         UpdateShadowCopiesToNewUserName(OldUserName, NewUserName)
@@ -395,9 +395,9 @@ Public Class UserManagement
                 Try
                     Select Case Type
                         Case User.User_Type
-                            frmMain.AddUserToListBox(User)
-                        Case TheUserType.Administrator
-                            frmMain.AddUserToListBox(User)
+                            DataTrack.Forms.modForms.frmMain.AddUserToListBox(User)
+                        Case TheUserType.AllUsers
+                            DataTrack.Forms.modForms.frmMain.AddUserToListBox(User)
                     End Select
                 Catch Ex As Exception
 

@@ -51,7 +51,7 @@ Public Class WorkOrderManagement
             Dim Folder As Folder = Locate(Path, Collection.Folders.Folders)
             If Not Folder Is Nothing Then
                 'Verify the user's permissions on the folder
-                If UserAuthenticated(UserName, Password, Folder, FolderPEntries) = TheRequestResponse.ActionSucessful Then
+                If UserAuthenticated(UserName, Password, Folder, FolderPEntries) = TheRequestResponse.[True] Then
 
                     If FolderPEntries.Write = True Then
                         WorkOrder.WoId = WorkOrder_GetNewID()
@@ -71,16 +71,16 @@ Public Class WorkOrderManagement
                         ChangeNotSaved()
                         Return WorkOrder.WoId
                     Else
-                        Return TheRequestResponse.WritePermissionDenied
+                        Return TheRequestResponse.Permissions_WriteRestriction
                     End If
                 Else
-                    Return TheRequestResponse.UserNotAuthorized
+                    Return TheRequestResponse.[False]
                 End If
             Else
-                Return TheRequestResponse.DestinationFolderDoesNotExist
+                Return TheRequestResponse.Folder_NotFound
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
 
     End Function
@@ -93,9 +93,9 @@ Public Class WorkOrderManagement
                 Dim _Folder As Folder = _WorkOrder.WoParentFolder
                 Dim FolderPEntries As FolderPermissionEntry
                 'Verify the user's permissions on the folder
-                If UserAuthenticated(UserName, Password, _Folder, FolderPEntries) = TheRequestResponse.ActionSucessful Then
+                If UserAuthenticated(UserName, Password, _Folder, FolderPEntries) = TheRequestResponse.[True] Then
                     If FolderPEntries.Modify = True Then
-                        Dim ReturnCode As TheRequestResponse = TheRequestResponse.ActionSucessful
+                        Dim ReturnCode As TheRequestResponse = TheRequestResponse.[True]
 
                         If WorkOrder.WoProperties.Wo_DateModified >= _WorkOrder.WoProperties.Wo_DateModified Then
                             'Localed by WoId, update other properties
@@ -103,7 +103,7 @@ Public Class WorkOrderManagement
                                 ReturnCode = WorkOrder_Move(UserName, Password, _WorkOrder.WoId, WorkOrder.WoPath)
                             End If
 
-                            If ReturnCode = TheRequestResponse.ActionSucessful Then
+                            If ReturnCode = TheRequestResponse.[True] Then
 
                                 If WorkOrder.WoProperties.Wo_EnableShadowCopy = True Then
                                     WorkOrder_CreateShadowCopy(UserName, _WorkOrder)
@@ -137,28 +137,28 @@ Public Class WorkOrderManagement
                                 _WorkOrder.WoProperties.Wo_DateModified = Now
 
                                 ChangeNotSaved()
-                                Return TheRequestResponse.ActionSucessful
+                                Return TheRequestResponse.[True]
 
                             Else
                                 Return ReturnCode
                             End If
 
                         Else
-                            Return TheRequestResponse.RequestedModificationIsOutOfDate
+                            Return TheRequestResponse.WorkOrder_Modified
                         End If
 
 
                     Else
-                        Return TheRequestResponse.ModifyPermissionDenied
+                        Return TheRequestResponse.Permissions_ModifyRestriction
                     End If
                 Else
-                    Return TheRequestResponse.UserNotAuthorized
+                    Return TheRequestResponse.[False]
                 End If
             Else
-                Return TheRequestResponse.WorkOrderNotFound
+                Return TheRequestResponse.WorkOrder_NotFound
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
 
     End Function
@@ -171,7 +171,7 @@ Public Class WorkOrderManagement
                 ChangeNotSaved()
                 'Verify the user's permissions on the folder
                 Dim _Folder As Folder = WorkOrder.WoParentFolder
-                If UserAuthenticated(UserName, Password, _Folder, FolderPEntries) = TheRequestResponse.ActionSucessful Then
+                If UserAuthenticated(UserName, Password, _Folder, FolderPEntries) = TheRequestResponse.[True] Then
                     If FolderPEntries.Delete = True Then
                         Select Case Collection.Settings_EnableRecycleBin
                             Case True
@@ -189,38 +189,38 @@ Public Class WorkOrderManagement
                                             WorkOrder.WoPath = RecycleBin.GetFolderPath
                                             RecycleBin.FolderItems.Add(WorkOrder)
                                             _Folder.FolderItems.Remove(WorkOrder)
-                                            Return TheRequestResponse.ActionSucessful
+                                            Return TheRequestResponse.[True]
 
                                         Else
-                                            Return TheRequestResponse.UnknownError
+                                            Return TheRequestResponse.Unknown
                                         End If
 
                                     End If
 
                                 Else
-                                    Return TheRequestResponse.UnknownError
+                                    Return TheRequestResponse.Unknown
                                 End If
                             Case False
                                 If Not _Folder Is Nothing Then
                                     _Folder.FolderItems.Remove(WorkOrder)
                                 Else
-                                    Return TheRequestResponse.UnknownError
+                                    Return TheRequestResponse.Unknown
                                 End If
                         End Select
 
                         WorkOrder.WoParentFolder.FolderItems.Remove(WorkOrder)
-                        Return TheRequestResponse.ActionSucessful
+                        Return TheRequestResponse.[True]
                     Else
-                        Return TheRequestResponse.DeletePermissionDenied
+                        Return TheRequestResponse.Permissions_DeleteRestriction
                     End If
                 Else
-                    Return TheRequestResponse.UserNotAuthorized
+                    Return TheRequestResponse.[False]
                 End If
             Else
-                Return TheRequestResponse.WorkOrderNotFound
+                Return TheRequestResponse.WorkOrder_NotFound
             End If
         Catch exp As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -230,7 +230,7 @@ Public Class WorkOrderManagement
             Dim FolderPEntries As FolderPermissionEntry
             If Not DestinationFolder Is Nothing Then
                 'Verify the user's permissions on the folder
-                If UserAuthenticated(UserName, Password, DestinationFolder, FolderPEntries) = TheRequestResponse.ActionSucessful Then
+                If UserAuthenticated(UserName, Password, DestinationFolder, FolderPEntries) = TheRequestResponse.[True] Then
                     'Locate the work order
                     If FolderPEntries.Write = True Then
                         Dim WorkOrder As WorkOrder = WorkOrder_Retrieve(UserName, Password, WoID, Collection.Folders.Folders)
@@ -241,7 +241,7 @@ Public Class WorkOrderManagement
                             If Not OriginalFolder Is Nothing Then
                                 Dim OriginalFolderPerms As FolderPermissionEntry
                                 'Verify user can read and modify the original folder
-                                If UserAuthenticated(UserName, Password, OriginalFolder, OriginalFolderPerms) = TheRequestResponse.ActionSucessful Then
+                                If UserAuthenticated(UserName, Password, OriginalFolder, OriginalFolderPerms) = TheRequestResponse.[True] Then
                                     If OriginalFolderPerms.Read = True And OriginalFolderPerms.Modify = True Then
                                         If OriginalFolder.FolderItems.IndexOf(WorkOrder) <> -1 Then
                                             'Change the deleted property based on the destination folder type
@@ -252,7 +252,7 @@ Public Class WorkOrderManagement
                                                         WorkOrder.WoProperties.Wo_Deleted = True
                                                         WorkOrder.WoProperties.Wo_DateDeleted = Now
                                                     Else
-                                                        Return TheRequestResponse.DeletePermissionDenied
+                                                        Return TheRequestResponse.Permissions_DeleteRestriction
                                                     End If
                                                 Case Else
                                                     WorkOrder.WoProperties.Wo_Deleted = False
@@ -263,38 +263,38 @@ Public Class WorkOrderManagement
                                             WorkOrder.WoPath = DestinationPath
                                             WorkOrder.WoParentFolder = DestinationFolder
                                             DestinationFolder.FolderItems.Add(WorkOrder)
-                                            Return TheRequestResponse.ActionSucessful
+                                            Return TheRequestResponse.[True]
                                         Else
-                                            Return TheRequestResponse.UnknownError
+                                            Return TheRequestResponse.Unknown
                                         End If
                                     Else
                                         If OriginalFolderPerms.Modify = False Then
-                                            Return TheRequestResponse.ModifyPermissionDenied
+                                            Return TheRequestResponse.Permissions_ModifyRestriction
                                         ElseIf OriginalFolderPerms.Read = False Then
-                                            Return TheRequestResponse.ReadPermissionDenied
+                                            Return TheRequestResponse.Permissions_ReadRestriction
                                         End If
                                     End If
 
                                 Else
-                                    Return TheRequestResponse.UserNotAuthorized
+                                    Return TheRequestResponse.[False]
                                 End If
                             Else
-                                Return TheRequestResponse.UnknownError
+                                Return TheRequestResponse.Unknown
                             End If
                         Else
-                            Return TheRequestResponse.WorkOrderNotFound
+                            Return TheRequestResponse.WorkOrder_NotFound
                         End If
                     Else
-                        Return TheRequestResponse.WritePermissionDenied
+                        Return TheRequestResponse.Permissions_WriteRestriction
                     End If
                 Else
-                    Return TheRequestResponse.UserNotAuthorized
+                    Return TheRequestResponse.[False]
                 End If
             Else
-                Return TheRequestResponse.DestinationFolderDoesNotExist
+                Return TheRequestResponse.Folder_NotFound
             End If
         Catch exp As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -304,7 +304,7 @@ Public Class WorkOrderManagement
             Dim FolderPEntries As FolderPermissionEntry
             If Not DestinationFolder Is Nothing Then
                 'Verify the user's permissions on the folder
-                If UserAuthenticated(UserName, Password, DestinationFolder, FolderPEntries) = TheRequestResponse.ActionSucessful Then
+                If UserAuthenticated(UserName, Password, DestinationFolder, FolderPEntries) = TheRequestResponse.[True] Then
                     'Locate the work order
                     If FolderPEntries.Write = True Then
                         Dim OldWorkOrder As WorkOrder = WorkOrder_Retrieve(UserName, Password, WoID, Collection.Folders.Folders)
@@ -314,7 +314,7 @@ Public Class WorkOrderManagement
 
                             If Not ParentFolder Is Nothing Then
                                 Dim FolderPerms As FolderPermissionEntry
-                                If UserAuthenticated(UserName, Password, ParentFolder, FolderPerms) = TheRequestResponse.ActionSucessful Then
+                                If UserAuthenticated(UserName, Password, ParentFolder, FolderPerms) = TheRequestResponse.[True] Then
                                     If FolderPerms.Read = True Then
 
                                         Dim NewWorkOrder As New WorkOrder
@@ -362,28 +362,28 @@ Public Class WorkOrderManagement
                                         ChangeNotSaved()
                                         Return NewWorkOrder.WoId
                                     Else
-                                        Return TheRequestResponse.ReadPermissionDenied
+                                        Return TheRequestResponse.Permissions_ReadRestriction
                                     End If
                                 Else
-                                    Return TheRequestResponse.UserNotAuthorized
+                                    Return TheRequestResponse.[False]
                                 End If
                             Else
-                                Return TheRequestResponse.UnknownError
+                                Return TheRequestResponse.Unknown
                             End If
                         Else
-                            Return TheRequestResponse.WorkOrderNotFound
+                            Return TheRequestResponse.WorkOrder_NotFound
                         End If
                     Else
-                        Return TheRequestResponse.WritePermissionDenied
+                        Return TheRequestResponse.Permissions_WriteRestriction
                     End If
                 Else
-                    Return TheRequestResponse.UserNotAuthorized
+                    Return TheRequestResponse.[False]
                 End If
             Else
-                Return TheRequestResponse.DestinationFolderDoesNotExist
+                Return TheRequestResponse.Folder_NotFound
             End If
         Catch exp As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -391,7 +391,7 @@ Public Class WorkOrderManagement
         Try
             Dim Folder As Folder = Locate(Path, Collection.Folders.Folders)
             If Not Folder Is Nothing Then
-                If UserAuthenticated(UserName, Password, Folder) = TheRequestResponse.ActionSucessful Then
+                If UserAuthenticated(UserName, Password, Folder) = TheRequestResponse.[True] Then
 
                     Return Folder.FolderItems
 
@@ -428,7 +428,7 @@ Public Class WorkOrderManagement
     End Sub
 
     Public Shared Function WorkOrder_Search(ByVal UserName As String, ByVal Password As String, ByVal Criteria() As Object, ByVal Folder As Folder, ByVal SearchSubFolders As Boolean)
-        If UserAuthenticated(UserName, Password, Folder) = TheRequestResponse.ActionSucessful Then
+        If UserAuthenticated(UserName, Password, Folder) = TheRequestResponse.[True] Then
             Dim FoundItems As New ArrayList
             If SearchSubFolders = True Then
                 For Each _folder As Folder In Folder.Folders
@@ -753,10 +753,10 @@ Public Class WorkOrderManagement
 
             Else
                 'Work order not found
-                Return TheRequestResponse.WorkOrderNotFound
+                Return TheRequestResponse.WorkOrder_NotFound
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
 
     End Function

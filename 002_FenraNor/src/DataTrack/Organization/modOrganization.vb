@@ -216,8 +216,8 @@ Friend Module modOrganization
 
             Dim objNewOrganization As New Components.Organization
             Dim objWorkOrderFolder_Root As New Components.Folder("Work Orders", TheFolderType.WorkOrders)
-            Dim objUsersFolder As New Components.Folder("Users", TheFolderType.UsersFolder)
-            Dim objArchivesFolder As New Components.Folder("Archives", TheFolderType.Archive)
+            Dim objUsersFolder As New Components.Folder("Users", TheFolderType.Users)
+            Dim objArchivesFolder As New Components.Folder("Archives", TheFolderType.Archives)
 
             Dim objRecycleBin As New Components.Folder("Recycle Bin", TheFolderType.RecycleBin)
 
@@ -225,8 +225,8 @@ Friend Module modOrganization
             Components.FolderManagement.NewFolder(objUsersFolder, objNewOrganization.Folders)
             Components.FolderManagement.NewFolder(objArchivesFolder, objNewOrganization.Folders)
             Components.FolderManagement.NewFolder(objRecycleBin, objNewOrganization.Folders)
-            objWorkOrderFolder_Root.CreateNew("Incoming Work Orders", TheFolderType.Generic)
-            objWorkOrderFolder_Root.CreateNew("Completed Work Orders", TheFolderType.Generic)
+            objWorkOrderFolder_Root.CreateNew("Incoming Work Orders", TheFolderType.Folder)
+            objWorkOrderFolder_Root.CreateNew("Completed Work Orders", TheFolderType.Folder)
             objNewOrganization.Settings_StartServerStartup = True
             objNewOrganization.Settings_ClientImportSettings = True
             ' This path must match the folder names created above.
@@ -260,21 +260,6 @@ Friend Module modOrganization
 
     End Sub
 
-    Public ReadOnly Property FolderManagement() As Components.FolderManagement
-        Get
-
-        End Get
-    End Property
-    Public ReadOnly Property WorkOrderManagement() As Components.WorkOrderManagement
-        Get
-
-        End Get
-    End Property
-    Public ReadOnly Property UserManagement() As Components.UserManagement
-        Get
-
-        End Get
-    End Property
 
     Private xRecycleBin As Components.Folder
 

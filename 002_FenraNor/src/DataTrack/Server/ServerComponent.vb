@@ -108,29 +108,29 @@ Public Class ServerComponent
 
 
             'Authenticate the secuirty permissions 
-            If UserManagement.UserAuthenticated(UserName, Password, objUserRestrictions) <> TheRequestResponse.FullAccess Then Return Nothing
+            If UserManagement.UserAuthenticated(UserName, Password, objUserRestrictions) <> TheRequestResponse.[True] Then Return Nothing
 
 
             'Check the mode
             Select Case objSearch.Search_Mode
-                Case TheSearchMode.Folders_DeepSearch
+                Case TheSearchMode.WorkOrders
                     objFolder = FolderManagement.Locate(objSearch.Search_Folder, Collection.Folders.Folders)
                     If objFolder Is Nothing Then Return Nothing
                     CreateLogEntry("Performing Search (" & objSearch.Search_Folder & ")", "\\LOCALHOST\" & UserName)
                     Return FolderManagement.SearchFolder(UserName, Password, objSearch, objFolder)
 
-                Case TheSearchMode.Archives_Search
+                Case TheSearchMode.Archives
                     CreateLogEntry("Performing Archives Search (" & objSearch.Search_Folder & ")", "\\LOCALHOST\" & UserName)
                     If objUserRestrictions.Allow_manageArchives = False Then Return Nothing
                     Return FolderManagement.SearchArchives(objSearch)
 
-                Case TheSearchMode.Users_Search
+                Case TheSearchMode.Users
                     CreateLogEntry("Performing Users Search (" & objSearch.Search_Folder & ")", "\\LOCALHOST\" & UserName)
                     If objUserRestrictions.Allow_usersListUsersContents = False Then Return Nothing
                     Return FolderManagement.SearchUsers(objSearch)
 
 
-                Case TheSearchMode.RecycleBin_Search
+                Case TheSearchMode.RecycleBin
                     CreateLogEntry("Performing Recycle Bin Search (" & objSearch.Search_Folder & ")", "\\LOCALHOST\" & UserName)
                     Return FolderManagement.SearchRecycleBin(objSearch)
             End Select
@@ -250,7 +250,7 @@ Public Class ServerComponent
 
             'Deserialize XML
             objWorkOrder = GetDeserializedClass(WorkOrderXML, GetType(WorkOrder))
-            If objWorkOrder Is Nothing Then Return TheRequestResponse.NoResponse
+            If objWorkOrder Is Nothing Then Return TheRequestResponse.Unknown
 
             'Add workorder
             intWoId = WorkOrderManagement.WorkOrder_Add(UserName, Password, objWorkOrder, Collection.Settings_DefaultIncomingWorkOrder)
@@ -262,7 +262,7 @@ Public Class ServerComponent
             Return intWoId
 
         Catch ex As Exception
-            Return TheRequestResponse.NoResponse
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -277,7 +277,7 @@ Public Class ServerComponent
 
             'Deserialize workorder information
             objWorkOrder = GetDeserializedClass(WorkOrderXML, GetType(WorkOrder))
-            If objWorkOrder Is Nothing Then Return TheRequestResponse.NoResponse
+            If objWorkOrder Is Nothing Then Return TheRequestResponse.Unknown
 
             'Add workorder
             intWoId = WorkOrderManagement.WorkOrder_Add(UserName, Password, objWorkOrder, Path)
@@ -292,7 +292,7 @@ Public Class ServerComponent
             Return intWoId
 
         Catch ex As Exception
-            Return TheRequestResponse.NoResponse
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -312,7 +312,7 @@ Public Class ServerComponent
 
             Select Case intResults
 
-                Case TheRequestResponse.FullAccess
+                Case TheRequestResponse.[True]
                     CollectionModifications.Add("Edit|" & objWorkOrder.WoId & "|" & ClientGUID)
                     CreateLogEntry("Edit Work Order #" & objWorkOrder.WoId, "\\LOCALHOST\" & UserName)
             End Select
@@ -343,7 +343,7 @@ Public Class ServerComponent
             intResults = WorkOrderManagement.WorkOrder_Delete(UserName, Password, WoID)
 
             Select Case intResults
-                Case TheRequestResponse.FullAccess
+                Case TheRequestResponse.[True]
                     CollectionModifications.Add("Delete|" & WoID & "|" & ClientGUID)
                     CreateLogEntry("Deleting Work Order #" & WoID, "\\LOCALHOST\" & UserName)
             End Select
@@ -407,14 +407,14 @@ Public Class ServerComponent
                     CreateLogEntry("Opened Work Order #" & WoId, "\\LOCALHOST\" & UserName)
                     Return GetSerializedClass(objWorkOrder, objWorkOrder.GetType)
                 Else
-                    Return CInt(TheRequestResponse.ReadOnlyAccess)
+                    Return CInt(TheRequestResponse.Permissions_ReadRestriction)
                 End If
             Else
-                Return CInt(TheRequestResponse.FileNotFound)
+                Return CInt(TheRequestResponse.WorkOrder_NotFound)
             End If
 
         Catch ex As Exception
-            Return CInt(TheRequestResponse.NoResponse)
+            Return CInt(TheRequestResponse.Unknown)
         End Try
     End Function
 
@@ -434,12 +434,12 @@ Public Class ServerComponent
                 CreateLogEntry("Opened Work Order #" & WoId, "\\LOCALHOST\" & UserName)
                 Return GetSerializedClass(objWorkOrder, objWorkOrder.GetType)
             Else
-                Return CInt(TheRequestResponse.FileNotFound)
+                Return CInt(TheRequestResponse.WorkOrder_NotFound)
             End If
 
 
         Catch ex As Exception
-            Return CInt(TheRequestResponse.NoResponse)
+            Return CInt(TheRequestResponse.Unknown)
         End Try
     End Function
 
@@ -515,31 +515,31 @@ Public Class ServerComponent
             objWorkOrder = objRetrievedValue
 
             'Check if its null
-            If objWorkOrder Is Nothing Then Return CInt(TheRequestResponse.FileNotFound)
+            If objWorkOrder Is Nothing Then Return CInt(TheRequestResponse.WorkOrder_NotFound)
 
             'Find its parent folder
             objFolder = objWorkOrder.WoParentFolder
 
-            If objFolder Is Nothing Then Return CInt(TheRequestResponse.DirectoryNotFound)
+            If objFolder Is Nothing Then Return CInt(TheRequestResponse.Folder_NotFound)
 
             'Check the user permissions
-            If UserManagement.UserAuthenticated(UserName, Password, objFolder, objFolderPermissionEntry) <> TheRequestResponse.FullAccess Then Return CInt(TheRequestResponse.InsufficientPermissions)
+            If UserManagement.UserAuthenticated(UserName, Password, objFolder, objFolderPermissionEntry) <> TheRequestResponse.[True] Then Return CInt(TheRequestResponse.[False])
 
             'Check if its read or full
-            If Not objFolderPermissionEntry.Read Then Return CInt(TheRequestResponse.ReadOnlyAccess)
+            If Not objFolderPermissionEntry.Read Then Return CInt(TheRequestResponse.Permissions_ReadRestriction)
 
 
             Return New Object() {"Work Order", FormatDataBaseText(objWorkOrder.WoLocation, False), FormatDataBaseText(objWorkOrder.WoDepartment, False), FormatDataBaseText(objWorkOrder.WoHours, False), FormatDataBaseText(objWorkOrder.WoDateAssigned, False), FormatDataBaseText(objWorkOrder.WoDateCompleted, False), FormatDataBaseText(objWorkOrder.WoProblemDescription, False), FormatDataBaseText(objWorkOrder.WoProblemResolution, False)}
 
 
         Catch ex As Exception
-            Return CInt(TheRequestResponse.DeserializationError)
+            Return CInt(TheRequestResponse.Unknown)
         End Try
     End Function
 
     'The WorkOrder_GetShadowCopyHistory function will return an array of the shadow copy history for a workorder
     Public Function WorkOrder_GetShadowCopyHistory(ByVal UserName As String, ByVal Password As String, ByVal WoID As Integer) As Object
-        If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.FullAccess Then
+        If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.[True] Then
             Return WorkOrderManagement.WorkOrder_GetShadowCopyHistory(WoID)
         Else
             Return Nothing
@@ -548,7 +548,7 @@ Public Class ServerComponent
 
     Public Function WorkOrder_GetShadowCopyRestore_WorkOrderId(ByVal Username As String, ByVal Password As String, ByVal WoID As Integer) As Object
         Try
-            If UserManagement.UserAuthenticated(Username, Password) = TheRequestResponse.FullAccess Then
+            If UserManagement.UserAuthenticated(Username, Password) = TheRequestResponse.[True] Then
                 Return WorkOrderManagement.WorkOrder_GetShadowCopyRestore_WorkOrderID(WoID)
             Else
                 Return Nothing
@@ -560,7 +560,7 @@ Public Class ServerComponent
 
     Public Function WorkOrder_GetShadowCopyRestore_Criteria(ByVal Username As String, ByVal Password As String, ByVal Criteria As String) As Object
         Try
-            If UserManagement.UserAuthenticated(Username, Password) = TheRequestResponse.FullAccess Then
+            If UserManagement.UserAuthenticated(Username, Password) = TheRequestResponse.[True] Then
                 Return WorkOrderManagement.WorkOrder_GetShadowCopyRestore_Criteria(Criteria)
             Else
                 Return Nothing
@@ -572,7 +572,7 @@ Public Class ServerComponent
 
     Public Function WorkOrder_GetShadowCopyWorkOrder(ByVal UserName As String, ByVal Password As String, ByVal ShadowCopyId As Integer) As String
         Try
-            If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.FullAccess Then
+            If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.[True] Then
                 Return WorkOrderManagement.WorkOrder_GetShadowCopyWorkOrder(ShadowCopyId)
             Else
                 Return Nothing
@@ -596,22 +596,22 @@ Public Class ServerComponent
 
 
                 'Authenticate the user and get the effective permissions
-                If UserManagement.UserAuthenticated(Username, Password, objWorkOrder.WoParentFolder, objFolderPermissionEntry) <> TheRequestResponse.FullAccess Then Return TheRequestResponse.InsufficientPermissions
+                If UserManagement.UserAuthenticated(Username, Password, objWorkOrder.WoParentFolder, objFolderPermissionEntry) <> TheRequestResponse.[True] Then Return TheRequestResponse.[False]
 
                 'Check the permissions
-                If objFolderPermissionEntry.Modify = False Then Return TheRequestResponse.AccessDenied
+                If objFolderPermissionEntry.Modify = False Then Return TheRequestResponse.[False]
 
                 'Set the enabled property
                 objWorkOrder.WoProperties.Wo_EnableShadowCopy = Enabled
 
                 'Return the result
-                Return CInt(TheRequestResponse.FullAccess)
+                Return CInt(TheRequestResponse.[True])
             Else
-                Return CInt(TheRequestResponse.FileNotFound)
+                Return CInt(TheRequestResponse.WorkOrder_NotFound)
             End If
 
         Catch ex As Exception
-            Return CInt(TheRequestResponse.NoResponse)
+            Return CInt(TheRequestResponse.Unknown)
         End Try
     End Function
 
@@ -619,7 +619,7 @@ Public Class ServerComponent
         Try
             Return WorkOrderManagement.WorkOrder_RecycleBinRestore(Username, Password, WoID)
         Catch ex As Exception
-            Return TheRequestResponse.NoResponse
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -691,31 +691,31 @@ Public Class ServerComponent
 
             'Ensure that the administrator is authenticated
             If User_IsAuthenticated(AdministratorUserName, AdministratorPassword) = False Then
-                Return CInt(TheRequestResponse.UserAccessDenied)
+                Return CInt(TheRequestResponse.User_ReadAccessDenied)
             End If
 
             'locate the administrator user
             objAdministratorUser = UserManagement.GetUser(AdministratorUserName)
-            If objAdministratorUser Is Nothing Then Return CInt(TheRequestResponse.UserNotFound)
+            If objAdministratorUser Is Nothing Then Return CInt(TheRequestResponse.User_NotFound)
 
             'Retrieve the restriction collection of the administrator user
             objUserSecurityRestrictions = objAdministratorUser.User_SecurityRestrictions
-            If objUserSecurityRestrictions Is Nothing Then Return CInt(TheRequestResponse.NoResponse)
+            If objUserSecurityRestrictions Is Nothing Then Return CInt(TheRequestResponse.Unknown)
 
             'Check the security restrictions of the administrator user
             If objUserSecurityRestrictions.Allow_usersAccessOtherAccounts = False Then
-                Return CInt(TheRequestResponse.UserAccessDenied)
+                Return CInt(TheRequestResponse.User_ReadAccessDenied)
             End If
 
             'Find the user to get
             objUser = UserManagement.GetUser(UserNameToGet)
-            If objUser Is Nothing Then Return CInt(TheRequestResponse.UserNotFound)
+            If objUser Is Nothing Then Return CInt(TheRequestResponse.User_NotFound)
 
             'Serialize the object and send it back
             Return GetSerializedClass(objUser, objUser.GetType)
 
         Catch ex As Exception
-            Return CInt(TheRequestResponse.NoResponse)
+            Return CInt(TheRequestResponse.Unknown)
         End Try
     End Function
 
@@ -746,7 +746,7 @@ Public Class ServerComponent
                         Case objUser.User_Type
                             objItemType1 = New Object() {objUser.User_ID, objUser.User_Name}
                             objArrayList.Add(objItemType1)
-                        Case TheUserType.BothTechnicianAdministrator
+                        Case TheUserType.AllUsers
                             objItemType2 = New Object() {objUser.User_ID, objUser.User_Name}
                             objArrayList.Add(objItemType2)
                     End Select
@@ -798,7 +798,7 @@ Public Class ServerComponent
                         Select Case Type
                             Case objUser.User_Type
                                 objArrayList.Add(objUser.GenerateCollectionData)
-                            Case TheUserType.BothTechnicianAdministrator
+                            Case TheUserType.AllUsers
                                 objArrayList.Add(objUser.GenerateCollectionData)
                         End Select
                     Catch ex As Exception
@@ -834,25 +834,25 @@ Public Class ServerComponent
 
             'Deserialize in the wob
             objModifiedUser = GetDeserializedClass(UserXML, GetType(User))
-            If objModifiedUser Is Nothing Then Return TheRequestResponse.DeserializationError
+            If objModifiedUser Is Nothing Then Return TheRequestResponse.Unknown
 
             'Check for bad characters
-            If StringContainsInvalidCharacters(objModifiedUser.User_Name, RestrictedCharacters) = True Then Return TheRequestResponse.InvalidName
+            If StringContainsInvalidCharacters(objModifiedUser.User_Name, RestrictedCharacters) = True Then Return TheRequestResponse.User_UsernameRestrictedCharacters
 
             'Ensure that the administrator is authenticated
-            If User_IsAuthenticated(AdministratorUsername, AdministratorPassword) = False Then Return TheRequestResponse.UserAccessDenied
+            If User_IsAuthenticated(AdministratorUsername, AdministratorPassword) = False Then Return TheRequestResponse.User_ReadAccessDenied
 
             'Locate the administrator user account
             objAdministratorUser = UserManagement.GetUser(AdministratorUsername)
-            If objAdministratorUser Is Nothing Then Return TheRequestResponse.NoResponse
+            If objAdministratorUser Is Nothing Then Return TheRequestResponse.Unknown
 
             'Retrieve the restriction collection of the administrator user
             objAdministratorSecurityRestrictions = objAdministratorUser.User_SecurityRestrictions
-            If objAdministratorSecurityRestrictions Is Nothing Then Return TheRequestResponse.InsufficientPermissions
+            If objAdministratorSecurityRestrictions Is Nothing Then Return TheRequestResponse.[False]
 
             'Check if the administrator can modify users
             If (objAdministratorSecurityRestrictions.Allow_usersModify Or (objAdministratorSecurityRestrictions.Allow_usersModifySelfAccount And AdministratorUsername.ToLower = OldUserName.ToLower)) = False Then
-                Return TheRequestResponse.UserModifyDenied
+                Return TheRequestResponse.User_ModifyAccessDenied
             End If
 
             'Attempt to find the user
@@ -882,13 +882,13 @@ Public Class ServerComponent
                     'Set the not saved property
                     ChangeNotSaved()
                     'Return 
-                    Return TheRequestResponse.FullAccess
+                    Return TheRequestResponse.[True]
                 Else
                     'Cannot edit UserName to something that exist
-                    Return TheRequestResponse.UserNameAlreadyExists
+                    Return TheRequestResponse.User_UsernameAlreadyUsed
                 End If
             ElseIf objOldUser Is Nothing = True Then
-                Return TheRequestResponse.UserNotFound
+                Return TheRequestResponse.User_NotFound
             ElseIf objNewUser Is Nothing = True Then
                 objOldUser.User_DefaultFolder = objModifiedUser.User_DefaultFolder
                 objOldUser.User_Department = objModifiedUser.User_Department
@@ -908,13 +908,13 @@ Public Class ServerComponent
                 'Set the not saved property
                 ChangeNotSaved()
                 'Return 
-                Return TheRequestResponse.FullAccess
+                Return TheRequestResponse.[True]
             Else
-                Return TheRequestResponse.DeserializationError
+                Return TheRequestResponse.Unknown
             End If
 
         Catch ex As Exception
-            Return TheRequestResponse.DeserializationError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -932,10 +932,10 @@ Public Class ServerComponent
 
                 'Deserialize in the wob
                 objModifiedUser = GetDeserializedClass(UserXML, GetType(User))
-                If objModifiedUser Is Nothing Then Return TheRequestResponse.UserNotFound
+                If objModifiedUser Is Nothing Then Return TheRequestResponse.User_NotFound
 
                 'Check for bad characters
-                If StringContainsInvalidCharacters(objModifiedUser.User_Name, RestrictedCharacters) = True Then Return TheRequestResponse.InvalidName
+                If StringContainsInvalidCharacters(objModifiedUser.User_Name, RestrictedCharacters) = True Then Return TheRequestResponse.User_UsernameRestrictedCharacters
 
                 'Attempt to find the user
                 objOldUser = UserManagement.GetUser(OldUserName)
@@ -964,13 +964,13 @@ Public Class ServerComponent
                         'Set the not saved property
                         ChangeNotSaved()
                         'Return 
-                        Return TheRequestResponse.FullAccess
+                        Return TheRequestResponse.[True]
                     Else
                         'Cannot edit UserName to something that exist
-                        Return TheRequestResponse.UserNameAlreadyExists
+                        Return TheRequestResponse.User_UsernameAlreadyUsed
                     End If
                 ElseIf objOldUser Is Nothing = True Then
-                    Return TheRequestResponse.UserNotFound
+                    Return TheRequestResponse.User_NotFound
                 ElseIf objNewUser Is Nothing = True Then
                     objOldUser.User_DefaultFolder = objModifiedUser.User_DefaultFolder
                     objOldUser.User_Department = objModifiedUser.User_Department
@@ -990,16 +990,16 @@ Public Class ServerComponent
                     'Set the not saved property
                     ChangeNotSaved()
                     'Return 
-                    Return TheRequestResponse.FullAccess
+                    Return TheRequestResponse.[True]
                 Else
-                    Return TheRequestResponse.DeserializationError
+                    Return TheRequestResponse.Unknown
                 End If
             Else
-                Return TheRequestResponse.InsufficientPermissions
+                Return TheRequestResponse.[False]
             End If
 
         Catch ex As Exception
-            Return TheRequestResponse.DeserializationError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -1013,14 +1013,14 @@ Public Class ServerComponent
 
             'Deserialize
             objNewUser = GetDeserializedClass(UserXML, GetType(User))
-            If objNewUser Is Nothing Then Return TheRequestResponse.DeserializationError
+            If objNewUser Is Nothing Then Return TheRequestResponse.Unknown
 
             'Check for bad characters
-            If StringContainsInvalidCharacters(objNewUser.User_Name, RestrictedCharacters) = True Then Return TheRequestResponse.InvalidName
+            If StringContainsInvalidCharacters(objNewUser.User_Name, RestrictedCharacters) = True Then Return TheRequestResponse.User_UsernameRestrictedCharacters
 
             'Try to locate the user
             If Not UserManagement.GetUser(objNewUser.User_Name) Is Nothing Then
-                Return TheRequestResponse.UserNameAlreadyExists
+                Return TheRequestResponse.User_UsernameAlreadyUsed
             End If
 
             intActionCode = UserManagement.AddUser(objNewUser)
@@ -1029,10 +1029,10 @@ Public Class ServerComponent
             modForms.frmMain.AddUserToListBox(objNewUser)
 
             'Return the action code
-            Return TheRequestResponse.FullAccess
+            Return TheRequestResponse.[True]
 
         Catch ex As Exception
-            Return TheRequestResponse.DeserializationError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -1097,18 +1097,18 @@ Public Class ServerComponent
         Try
 
             'Check if the administrator can modify users
-            If UserManagement.UserAuthenticated(AdministratorUsername, AdministratorPassword) <> TheRequestResponse.FullAccess Then
-                Return TheRequestResponse.NoResponse
+            If UserManagement.UserAuthenticated(AdministratorUsername, AdministratorPassword) <> TheRequestResponse.[True] Then
+                Return TheRequestResponse.Unknown
             End If
 
 
             'locate the administrator user
             Dim objAdministratorUser As User
             objAdministratorUser = UserManagement.GetUser(AdministratorUsername)
-            If objAdministratorUser Is Nothing Then Return TheRequestResponse.NoResponse
+            If objAdministratorUser Is Nothing Then Return TheRequestResponse.Unknown
 
             'Check if its the administrator has permission to modify users
-            If objAdministratorUser.User_SecurityRestrictions.Allow_usersModify = False Then Return TheRequestResponse.UserModifyDenied
+            If objAdministratorUser.User_SecurityRestrictions.Allow_usersModify = False Then Return TheRequestResponse.User_ModifyAccessDenied
 
 
             Dim objDestinationSecurityRestrictions As UserSecurityRestrictions
@@ -1119,16 +1119,16 @@ Public Class ServerComponent
 
             'Retrieve the user
             objDestinationUser = UserManagement.GetUser(Username)
-            If objDestinationUser Is Nothing Then Return TheRequestResponse.UserNotFound
+            If objDestinationUser Is Nothing Then Return TheRequestResponse.User_NotFound
 
             'Assign the security restrictions
             objDestinationUser.User_SecurityRestrictions.SetSecurityRestrictions(objDestinationSecurityRestrictions)
 
             'Return 
-            Return TheRequestResponse.FullAccess
+            Return TheRequestResponse.[True]
 
         Catch ex As Exception
-            Return TheRequestResponse.NoResponse
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -1141,12 +1141,12 @@ Public Class ServerComponent
             objUser = UserManagement.GetUser(UserName)
             If Not objUser Is Nothing Then
                 objUser.User_Password = NewPassword
-                Return TheRequestResponse.FullAccess
+                Return TheRequestResponse.[True]
             Else
-                Return TheRequestResponse.UserNotFound
+                Return TheRequestResponse.User_NotFound
             End If
         Else
-            Return TheRequestResponse.InsufficientPermissions
+            Return TheRequestResponse.[False]
         End If
     End Function
 
@@ -1213,7 +1213,7 @@ Public Class ServerComponent
             objClientProperties = GetDeserializedClass(ClientInformationXML, GetType(ClientProperties))
 
             'Check if null
-            If objClientProperties Is Nothing Then Return TheRequestResponse.NoResponse
+            If objClientProperties Is Nothing Then Return TheRequestResponse.Unknown
 
             'Add it to the collection
             With modForms.frmMain
@@ -1247,10 +1247,10 @@ Public Class ServerComponent
             End Try
 
             'Return 
-            Return TheRequestResponse.FullAccess
+            Return TheRequestResponse.[True]
 
         Catch ex As Exception
-            Return TheRequestResponse.NoResponse
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -1386,15 +1386,15 @@ Public Class ServerComponent
 
                 'Check for minimal compatiblity on both ends
                 If ClientVersion >= AssemblyClientCompatibility Then
-                    Return CInt(TheRequestResponse.FullAccess)
+                    Return CInt(TheRequestResponse.[True])
                 Else
-                    Return CInt(TheRequestResponse.ClientOutOfDate)
+                    Return CInt(TheRequestResponse.Server_ClientIncompatible)
                 End If
             Else
-                Return CInt(TheRequestResponse.ClientOutOfDate)
+                Return CInt(TheRequestResponse.Server_ClientIncompatible)
             End If
         Catch ex As Exception
-            Return CInt(TheRequestResponse.NoResponse)
+            Return CInt(TheRequestResponse.Unknown)
         End Try
     End Function
 
@@ -1429,7 +1429,7 @@ Public Class ServerComponent
                 objThread.Start()
 
                 'Return archive object
-                Return New Object() {"Archive", Archive_Name & ArchiveExtension(False), ArchiveManagement.GenerateArchiveFolder & "\" & Archive_Name & ArchiveExtension(False), objArchive.Archive_DateCreated, objArchive.Archive_DateModified, TheRequestResponse.FullAccess}
+                Return New Object() {"Archive", Archive_Name & ArchiveExtension(False), ArchiveManagement.GenerateArchiveFolder & "\" & Archive_Name & ArchiveExtension(False), objArchive.Archive_DateCreated, objArchive.Archive_DateModified, TheRequestResponse.[True]}
 
             Else
                 Return Nothing
@@ -1445,7 +1445,7 @@ Public Class ServerComponent
         Try
             Return ArchiveManagement.Archive_Archive(Username, Password, Archive_Name, WoID)
         Catch ex As Exception
-            Return TheRequestResponse.NoResponse
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
