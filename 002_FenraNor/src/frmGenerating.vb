@@ -226,6 +226,48 @@ Partial Public Class frmGenerating
 
     End Sub
 
+    ''' <summary>
+    ''' Reads the backup at GeneratePath (written by GenerateBackup) and puts its users and/or its
+    ''' folders with their work orders (and shadow copies) in place of the running organization's,
+    ''' as RestoreUsers and RestoreWorkOrders ask; then refreshes the main window's lists.
+    ''' </summary>
+    Public Sub GenerateRestore()
+        Dim xReader As New IO.StreamReader(GeneratePath, System.Text.Encoding.UTF8)
+        Dim xEncodedDataClass As String = xReader.ReadToEnd
+        xReader.Close()
+
+        Dim xBackup As Organization = DirectCast(dtFunctions.GetDeserializedClass( _
+            dtFunctions.Encode(xEncodedDataClass, "YOUR_ASSEMBLY_SECURITY_KEY"), GetType(Organization)), Organization)
+
+        If xBackup Is Nothing Then
+            Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {"The file is not a valid DataTrack backup."})
+        Else
+            If RestoreUsers Then
+                modOrganization.Collection.Users = xBackup.Users
+                modOrganization.Collection.UserIds = xBackup.UserIds
+            End If
+            If RestoreWorkOrders Then
+                modOrganization.Collection.Folders = xBackup.Folders
+                modOrganization.Collection.ShadowCopies = xBackup.ShadowCopies
+                modOrganization.Collection.WorkOrderIds = xBackup.WorkOrderIds
+            End If
+            modOrganization.ChangeNotSaved()
+            Me.Invoke(New del_InitializationProcedure(AddressOf RefreshMainLists))
+            Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {"Restore completed successfully!"})
+        End If
+
+        Me.Close()
+    End Sub
+
+    Private Sub RefreshMainLists()
+        If DataTrack.Forms.modForms.frmMain Is Nothing Then Exit Sub
+        With DataTrack.Forms.modForms.frmMain
+            .RetrieveFolders()
+            UserManagement.Populate(TheUserType.AllUsers, .lstDraderelUsers)
+            .pnlStatistics.Text = modOrganization.Collection.Folders.GetContentsCount & " Work Order(s)"
+        End With
+    End Sub
+
     Private Delegate Sub del_InitializationProcedure()
 
     Private Delegate Sub del_RenderMessage(ByVal Message As String)

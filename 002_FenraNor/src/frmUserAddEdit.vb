@@ -227,7 +227,7 @@ Public Class frmUserAddEdit
     Private Sub btnRestrictions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestrictions.Click
         Cursor.Current = Cursors.WaitCursor
 
-        Dim frmRestrict As New frmRestrictions(CurrentUser)
+        Dim frmRestrict As New frmRestrictions(CurrentUser, CurrentMode = TheCurrentMode.Add)
         Select Case frmRestrict.ShowDialog()
             Case DialogResult.OK
                 CurrentUser.User_SecurityRestrictions = frmRestrict.CurrentUser.User_SecurityRestrictions

@@ -67,8 +67,10 @@ Module modMain
     ''' once, just before the main window is built.
     ''' </summary>
     Function SaveMemory() As Integer
-        SaveMemory = SetProcessWorkingSetSize( _
+        ' kernel32 is not there off Windows (Mono): nothing to trim then.
+        Try : SaveMemory = SetProcessWorkingSetSize( _
         System.Diagnostics.Process.GetCurrentProcess.Handle, -1, -1)
+        Catch ex As Exception : End Try
     End Function
 
     Function SetIcon(ByVal Form As Form)

@@ -479,6 +479,62 @@ Namespace DataTrack.Components
             Return Nothing
         End Function
 
+        ''' <summary>
+        ''' The contents of the folder at Path, as Folders_RetrieveFolderItems(Mobile) sends them:
+        ''' element 0 is the FolderHeader (XML) with the caller's response and permissions; then,
+        ''' when the caller may list the folder, one block per subfolder ("File Folder") and work
+        ''' order ("Work Order"), the users in the Users folder ("User") and the archives in the
+        ''' Archives folder ("Archive"). Mobile gives the string forms of folders and work orders.
+        ''' </summary>
+        Public Shared Function RetrieveFolderItems(ByVal UserName As String, ByVal Password As String, _
+                                                   ByVal Path As String, ByVal Mobile As Boolean) As ArrayList
+            Dim Items As New ArrayList
+            Dim Header As New FolderHeader
+            Dim FPE As FolderPermissionEntry
+            Dim Folder As Folder = Locate(Path, DataTrack.Organization.modOrganization.Collection.Folders.Folders)
+            Header.Folder_Path = Path
+            If Folder Is Nothing Then
+                Header.Folder_RequestResponse = TheRequestResponse.Folder_NotFound
+                Items.Add(dtFunctions.GetSerializedClass(Header, GetType(FolderHeader)))
+                Return Items
+            End If
+            Header.Folder_Path = Folder.GetFolderPath
+            If Folder.ParentFolder IsNot Nothing Then Header.Folder_ParentPath = Folder.ParentFolder.GetFolderPath
+            Header.Folder_Type = Folder.FolderType
+            Header.Folder_RequestResponse = UserManagement.UserAuthenticated(UserName, Password, Folder, FPE)
+            If FPE IsNot Nothing Then
+                Header.Folder_Read = FPE.Read : Header.Folder_Write = FPE.Write : Header.Folder_Modify = FPE.Modify
+                Header.Folder_Delete = FPE.Delete : Header.Folder_ListContents = FPE.ListContents
+            End If
+            Items.Add(dtFunctions.GetSerializedClass(Header, GetType(FolderHeader)))
+            If Header.Folder_RequestResponse <> TheRequestResponse.[True] OrElse Not Header.Folder_ListContents Then Return Items
+
+            For Each mFolder As Folder In Folder.Folders
+                mFolder.ParentFolder = Folder
+                If Mobile Then Items.Add(mFolder.GenerateCollectionString) Else Items.Add(mFolder.GenerateCollectionData)
+            Next
+            For Each mWorkOrder As WorkOrder In Folder.FolderItems
+                If Mobile Then
+                    Items.Add(mWorkOrder.GenerateCollectionString)
+                ElseIf Folder.FolderType = TheFolderType.RecycleBin Then
+                    Items.Add(mWorkOrder.GenerateCollectionArray_RecycleBin)
+                Else
+                    Items.Add(mWorkOrder.GenerateCollectionArray)
+                End If
+            Next
+            If Not Mobile Then
+                Select Case Folder.FolderType
+                    Case TheFolderType.Users
+                        For Each mUser As User In DataTrack.Organization.modOrganization.Collection.Users
+                            Items.Add(mUser.GenerateCollectionData)
+                        Next
+                    Case TheFolderType.Archives
+                        ArchiveManagement.Archive_RetrieveArchives(Items)
+                End Select
+            End If
+            Return Items
+        End Function
+
 #End Region
 
 #Region " Search Folder Functionality "

@@ -174,9 +174,21 @@ Friend Module modOrganization
 
     End Sub
 
+    ''' <summary>
+    ''' Writes the Server Log list to Log.dtl, oldest entry first, as RetrieveLogEntries reads it
+    ''' back (it inserts each entry at the top).
+    ''' </summary>
     Public Sub SaveLogEntries()
 
         Try
+            Dim objLog As New Log
+            Dim lstLog As ListView = DataTrack.Forms.modForms.frmMain.lstLog
+            For i As Integer = lstLog.Items.Count - 1 To 0 Step -1
+                If TypeOf lstLog.Items(i).Tag Is LogEntry Then objLog.LogEntries.Add(lstLog.Items(i).Tag)
+            Next
+            Dim objWriter As New IO.StreamWriter(Application.StartupPath & "\Log.dtl")
+            objWriter.Write(GetSerializedClass(objLog, GetType(Log)))
+            objWriter.Close()
 
         Catch ex As Exception
 
@@ -264,13 +276,13 @@ Friend Module modOrganization
     Private xRecycleBin As Components.Folder
 
     ''' <summary>
-    ''' The lookup runs only while the cache is empty. After a different collection is loaded, the
-    ''' old folder is still returned.
+    ''' The lookup runs while the cache is empty or no longer in the collection's folders (after
+    ''' a load or a restore).
     ''' </summary>
     Public ReadOnly Property RecycleBin() As Components.Folder
         Get
 
-            Select Case xRecycleBin Is Nothing
+            Select Case xRecycleBin Is Nothing OrElse Not Collection.Folders.Folders.Contains(xRecycleBin)
                 Case True
                     xRecycleBin = FolderManagement.Locate(TheFolderType.RecycleBin, Collection.Folders.Folders)
                     Return xRecycleBin
