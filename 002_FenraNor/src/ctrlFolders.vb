@@ -381,6 +381,7 @@ Nexxt:
             If theFolder.GetFolderPath.ToLower = "\Work Orders".ToLower Then Exit Sub
 
             If theFolder.Delete(True) Then
+                DataTrack.Organization.modOrganization.ChangeNotSaved()
                 Dim tNode As TreeNode = lstFolders.SelectedNode.Parent
 
                 ' Close the properties window tied to this node before the node leaves the tree.

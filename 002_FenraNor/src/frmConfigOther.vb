@@ -63,6 +63,7 @@ Public Class frmConfigOther
         Collection.Settings_DefaultIncomingWorkOrder = txtDefaultIncomingFolder.Text
         Cursor.Current = Cursors.Default
         Me.Close()
+        modOrganization.ChangeNotSaved()
     End Sub
 
     Private Sub frmConfigOther_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

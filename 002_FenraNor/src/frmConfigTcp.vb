@@ -45,6 +45,7 @@ Public Class frmConfigTcp : Inherits System.Windows.Forms.Form
         If IsNumeric(Me.txtWebClient.Text) Then Collection.Settings_WebClientTCPipPort = CInt(Me.txtWebClient.Text)
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
+        ChangeNotSaved()
     End Sub
 
     Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click

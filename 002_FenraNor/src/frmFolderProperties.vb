@@ -203,6 +203,7 @@ Partial Public Class frmFolderProperties
                     Else
                         ChangeFolderPermissions(CurrentFolder)
                     End If
+                    DataTrack.Organization.modOrganization.ChangeNotSaved()
                 End If
 
                 DataTrack.Components.FolderManagement.Rename(CurrentFolder, txtFolderName.Text, True)

@@ -64,9 +64,9 @@ Public Class frmMain
     Public Shared WM_SystemIsEndingSession As Boolean = False
 
     ''' <summary>
-    ''' The first successful start also starts the TCP server and another background loop.
-    ''' LoadProcedure starts a loop of its own, and all loops share BackGroundThreadCount. A
-    ''' later start of a stopped server that was not released only restarts the remoting server.
+    ''' A successful start also starts the TCP server (Server_Stop stops it); the one background
+    ''' loop is LoadProcedure's. A later start of a stopped server that was not released only
+    ''' restarts the remoting server.
     ''' </summary>
     Public Sub Server_Start()
         Try
@@ -77,10 +77,6 @@ Public Class frmMain
                     TCPServer.Server_Start()
                     pnlConnection.Text = "Server Online"
                     pnlMain.lblStartServer.LinkText = "Stop Server"
-                    With New Thread(AddressOf BackGroundThread)
-                        .Priority = ThreadPriority.Lowest
-                        .Start()
-                    End With
                 Else
                     pnlMain.lblStartServer.LinkText = "Start Server"
                     pnlConnection.Text = "Server Offline"
@@ -112,6 +108,7 @@ Public Class frmMain
         Select Case Server_Main.ServerStarted
             Case False
                 Server_Main = Nothing
+                Try : TCPServer.Server_Stop() : Catch ex As Exception : End Try
                 pnlConnection.Text = "Server Offline"
                 pnlMain.lblStartServer.LinkText = "Start Server"
             Case True

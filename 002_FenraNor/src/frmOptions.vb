@@ -96,6 +96,9 @@ Public Class frmOptions
             Select Case frmNewPassword.ShowDialog
                 Case Windows.Forms.DialogResult.OK
                     chkStartupSecurity.Checked = True
+                    ' ctrlLock decrypts it with the same key.
+                    modOrganization.Collection.Organization_Password = DataTrack.Components.Encryption.Encrypt(frmNewPassword.Password, "<encryption-key>")
+                    btnApply.Enabled = True
                 Case Windows.Forms.DialogResult.Cancel
                     chkStartupSecurity.Checked = False
             End Select
@@ -115,6 +118,9 @@ Public Class frmOptions
             Select Case frmNewPassword.ShowDialog
                 Case Windows.Forms.DialogResult.OK
                     chkStartupSecurity.Checked = True
+                    ' ctrlLock decrypts it with the same key.
+                    modOrganization.Collection.Organization_Password = DataTrack.Components.Encryption.Encrypt(frmNewPassword.Password, "<encryption-key>")
+                    btnApply.Enabled = True
                 Case Windows.Forms.DialogResult.Cancel
                     chkStartupSecurity.Checked = False
             End Select

@@ -64,6 +64,7 @@ Public Class frmSetup
                     DataTrack.Organization.modOrganization.Collection.Organization_Name = txtCompanyName.Text
                     DataTrack.Organization.modOrganization.Collection.Organization_ServerName = txtComputerName.Text
                     DataTrack.Organization.modOrganization.Collection.Organization_Description = txtDescription.Text
+                    DataTrack.Organization.modOrganization.ChangeNotSaved()
                     DataTrack.Registration.Registration.SetFirstRun(False)
                     DataTrack.Registration.Registration.SetRegistrationDate()
                     ' An OK result closes the dialog and lets the Closing handler skip its exit

@@ -11,6 +11,7 @@ Public Class RemotingServer
     Private xServerStarted As Boolean
     Private httpChannel As HttpServerChannel
     Private httpWebServer As Components.WebServer.Server
+    Private Shared xServiceRegistered As Boolean
 
     'Properties
     Public ReadOnly Property ServerStarted() As Boolean
@@ -33,8 +34,10 @@ Public Class RemotingServer
             ChannelServices.RegisterChannel(httpChannel)
             If RemotingConfiguration.ApplicationName <> "FenraNor" Then RemotingConfiguration.ApplicationName = "FenraNor"
 
-            'Register this service type.
-            RemotingConfiguration.RegisterWellKnownServiceType(GetType(ServerComponent), "DataTrack.soap", WellKnownObjectMode.SingleCall)
+            'Register this service type (once: it stays registered after a stop, and a second
+            'registration of the URI throws).
+            If Not xServiceRegistered Then RemotingConfiguration.RegisterWellKnownServiceType(GetType(ServerComponent), "DataTrack.soap", WellKnownObjectMode.SingleCall)
+            xServiceRegistered = True
 
             'Attempt to host the web client from the local web server
             Try : httpWebServer = New Components.WebServer.Server(Collection.Settings_WebClientTCPipPort, "/", Application.StartupPath & "\Web Client") : httpWebServer.Start()
