@@ -87,7 +87,7 @@ Partial Class pnlMain
         Me.pnlServer.DockPadding.All = 1
         Me.pnlServer.Location = New System.Drawing.Point(8, 10)
         Me.pnlServer.MaximumSize = 296
-        Me.pnlServer.MinimizationMode = DraderelBar.TheMinimizationMode.Expandable
+        Me.pnlServer.MinimizationMode = FenraNor.TheMinimizationMode.Expandable
         Me.pnlServer.MinimumSize = 32
         Me.pnlServer.Name = "pnlServer"
         Me.pnlServer.Size = New System.Drawing.Size(185, 80)
@@ -142,7 +142,7 @@ Partial Class pnlMain
         Me.pnlConfig.DockPadding.All = 1
         Me.pnlConfig.Location = New System.Drawing.Point(8, 100)
         Me.pnlConfig.MaximumSize = 296
-        Me.pnlConfig.MinimizationMode = DraderelBar.TheMinimizationMode.Expandable
+        Me.pnlConfig.MinimizationMode = FenraNor.TheMinimizationMode.Expandable
         Me.pnlConfig.MinimumSize = 32
         Me.pnlConfig.Name = "pnlConfig"
         Me.pnlConfig.Size = New System.Drawing.Size(185, 147)
@@ -236,7 +236,7 @@ Partial Class pnlMain
         Me.pnlTasks.DockPadding.All = 1
         Me.pnlTasks.Location = New System.Drawing.Point(8, 257)
         Me.pnlTasks.MaximumSize = 296
-        Me.pnlTasks.MinimizationMode = DraderelBar.TheMinimizationMode.Expandable
+        Me.pnlTasks.MinimizationMode = FenraNor.TheMinimizationMode.Expandable
         Me.pnlTasks.MinimumSize = 32
         Me.pnlTasks.Name = "pnlTasks"
         Me.pnlTasks.Size = New System.Drawing.Size(185, 166)
@@ -320,7 +320,7 @@ Partial Class pnlMain
         Me.pnlHelp.DockPadding.All = 1
         Me.pnlHelp.Location = New System.Drawing.Point(8, 433)
         Me.pnlHelp.MaximumSize = 296
-        Me.pnlHelp.MinimizationMode = DraderelBar.TheMinimizationMode.Expandable
+        Me.pnlHelp.MinimizationMode = FenraNor.TheMinimizationMode.Expandable
         Me.pnlHelp.MinimumSize = 32
         Me.pnlHelp.Name = "pnlHelp"
         Me.pnlHelp.Size = New System.Drawing.Size(185, 80)

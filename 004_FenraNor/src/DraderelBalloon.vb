@@ -250,6 +250,9 @@ Public Class DraderelBalloon
                 Case BalloonAlignment.BottomRight
                     x = rect.left + rect.right
                     y = rect.top + rect.bottom
+                Case BalloonAlignment.MiddleCenter
+                    x = rect.left + (rect.right / 2)
+                    y = rect.top + (rect.bottom / 2)
             End Select
             Dim pnt As IntPtr = New IntPtr(MAKELONG(x, y))
             SendMessage(m_tool.Handle, TTM_TRACKPOSITION, 0, pnt)
@@ -362,10 +365,10 @@ Public Class DraderelBalloon
 
         Public Sub Show(ByVal Text As String, ByVal Title As String, ByVal Icon As BalloonTooltipIcon, ByVal ParentControl As Control, ByVal Alignment As BalloonAlignment, ByVal ShowAlternativeMessage As Boolean, ByVal UseCenterPosition As Boolean, Optional ByVal TimeOut As Integer = 10)
             Try
-                ' Balloons are used on OS major version 5 and later. Earlier versions get a
+                ' Balloons are used on Windows of OS major version 5 and later. Earlier versions get a
                 ' message box only when ShowAlternativeMessage is True; otherwise nothing is
-                ' shown.
-                If Environment.OSVersion.Version.Major >= 5 Then
+                ' shown. Mono (Unix) has no native tooltip window: it always gets the message box.
+                If Environment.OSVersion.Version.Major >= 5 AndAlso Environment.OSVersion.Platform <> PlatformID.Unix Then
                     'Unsubscribe
                     If Not Balloon.Parent Is Nothing Then
                         'Remove subscription to handle parent move
@@ -398,7 +401,7 @@ Public Class DraderelBalloon
                     ' so the timer has to be started after Balloon.Show and not before.
                     Timer.Enabled = True
                 Else
-                    If ShowAlternativeMessage = True Then
+                    If ShowAlternativeMessage = True OrElse Environment.OSVersion.Platform = PlatformID.Unix Then
                         Select Case Icon
                             Case BalloonTooltipIcon.Error
                                 MessageBox.Show(Text, Title, MessageBoxButtons.OK, MessageBoxIcon.Error)

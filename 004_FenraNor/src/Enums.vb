@@ -18,6 +18,7 @@ Public Enum BalloonAlignment
     BottomLeft
     BottomMiddle
     BottomRight
+    MiddleCenter
 End Enum
 Public Enum BalloonPosition
     Absolute
@@ -131,6 +132,13 @@ Public Enum TheMinimizationMode
     Minimized
     Maximized
     Hidden
+    ' How a DataTrackPanel collapses (Animate); Minimized is what it reads while collapsed.
+    Manipulated
+    SlideSize
+    Expandable
+    CompleteMinimize
+    HiddenVertically
+    MinimumSizeByContent
 End Enum
 
 ''' <summary>

@@ -53,7 +53,7 @@ Partial Class ctrlUser
     Friend WithEvents imgWarning As System.Windows.Forms.PictureBox
     Friend WithEvents lblStat As System.Windows.Forms.Label
     Friend WithEvents txtUserPassword As System.Windows.Forms.TextBox
-    Friend DraderelBalloon As Global.DraderelBalloon.DraderelBalloon
+    Friend DraderelBalloon As FenraNor.DraderelBalloon.BalloonManager
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(ctrlUser))
@@ -96,7 +96,7 @@ Partial Class ctrlUser
         Me.Panel3 = New System.Windows.Forms.Panel
         Me.imgWarning = New System.Windows.Forms.PictureBox
         Me.lblStat = New System.Windows.Forms.Label
-        Me.DraderelBalloon = New Global.DraderelBalloon.DraderelBalloon
+        Me.DraderelBalloon = New FenraNor.DraderelBalloon.BalloonManager
         Me.pnlSide.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.pnlTop.SuspendLayout()

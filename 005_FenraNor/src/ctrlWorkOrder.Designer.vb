@@ -55,7 +55,7 @@ Partial Class ctrlWorkOrder
         Me.imgWarning = New System.Windows.Forms.PictureBox()
         Me.lblStat = New System.Windows.Forms.Label()
         Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
-        Me.DraderelBalloon = New DraderelBalloon.DraderelBalloon()
+        Me.DraderelBalloon = New FenraNor.DraderelBalloon.BalloonManager()
         Me.pnlJobInformation.SuspendLayout()
         Me.pnlSide.SuspendLayout()
         Me.pnlMain.SuspendLayout()
@@ -500,7 +500,7 @@ Partial Class ctrlWorkOrder
     Friend WithEvents txtDate As System.Windows.Forms.TextBox
     Friend WithEvents btnBrowseDate As System.Windows.Forms.Button
     Friend WithEvents btnPrint As System.Windows.Forms.Button
-    Friend DraderelBalloon As DraderelBalloon.DraderelBalloon
+    Friend DraderelBalloon As FenraNor.DraderelBalloon.BalloonManager
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lstPriority As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label

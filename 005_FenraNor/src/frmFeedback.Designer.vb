@@ -35,7 +35,7 @@ Partial Class frmFeedback
     Friend WithEvents txtDescription As System.Windows.Forms.TextBox
     Friend WithEvents txtEmail As System.Windows.Forms.TextBox
     Friend WithEvents pnlSubmit As System.Windows.Forms.Panel
-    Friend DraderelBalloon As DraderelBalloon.DraderelBalloon
+    Friend DraderelBalloon As FenraNor.DraderelBalloon.BalloonManager
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -66,7 +66,7 @@ Partial Class frmFeedback
         Me.txtEmail = New System.Windows.Forms.TextBox
         Me.Label4 = New System.Windows.Forms.Label
         Me.pnlSubmit = New System.Windows.Forms.Panel
-        Me.DraderelBalloon = New DraderelBalloon.DraderelBalloon
+        Me.DraderelBalloon = New FenraNor.DraderelBalloon.BalloonManager
         Me.pnlSide.SuspendLayout()
         Me.pnlHeader.SuspendLayout()
         Me.pnlSubmit.SuspendLayout()

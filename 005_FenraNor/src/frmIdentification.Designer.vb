@@ -43,7 +43,7 @@ Partial Class frmIdentification
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents txtCompanyName As System.Windows.Forms.TextBox
-    Friend DraderelBalloon As Global.DraderelBalloon.DraderelBalloon
+    Friend DraderelBalloon As FenraNor.DraderelBalloon.BalloonManager
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -74,7 +74,7 @@ Partial Class frmIdentification
         Me.txtPhone1 = New System.Windows.Forms.TextBox
         Me.Label4 = New System.Windows.Forms.Label
         Me.btnCancel = New System.Windows.Forms.Button
-        Me.DraderelBalloon = New Global.DraderelBalloon.DraderelBalloon
+        Me.DraderelBalloon = New FenraNor.DraderelBalloon.BalloonManager
         Me.TabControl1.SuspendLayout()
         Me.tbServerDetails.SuspendLayout()
         Me.GroupBox1.SuspendLayout()

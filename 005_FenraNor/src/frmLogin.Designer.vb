@@ -62,7 +62,7 @@ Partial Class frmLogin
         Me.pnlHide = New System.Windows.Forms.Panel
         Me.lblStat = New System.Windows.Forms.Label
         Me.ctrlProgress = New FenraNor.DraderelProgress
-        Me.DraderelBalloon = New DraderelBalloon.DraderelBalloon
+        Me.DraderelBalloon = New FenraNor.DraderelBalloon.BalloonManager
         Me.pnlHeader.SuspendLayout()
         Me.pnlSide.SuspendLayout()
         Me.pnlLogin.SuspendLayout()
@@ -296,6 +296,6 @@ Partial Class frmLogin
 
     End Sub
 
-    Friend DraderelBalloon As DraderelBalloon.DraderelBalloon
+    Friend DraderelBalloon As FenraNor.DraderelBalloon.BalloonManager
 
 End Class

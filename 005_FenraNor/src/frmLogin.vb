@@ -178,13 +178,13 @@ Public Class frmLogin
                     Select Case ConnectionError
                         Case TheConnectionError.FailedToConnect 'Client timed-out.
                             DraderelBalloon.Show(ErrorMessage, Application.ProductName, BalloonTooltipIcon.Warning, _
-                                              btnConnectionSettings, BalloonAlignment.CenterRight, True, False, 15)
+                                              btnConnectionSettings, BalloonAlignment.RightMiddle, True, False, 15)
                         Case TheConnectionError.InvalidPassword 'Invalid password or username.
                             DraderelBalloon.Show(ErrorMessage, Application.ProductName, BalloonTooltipIcon.Warning, _
-                                              txtPassword, BalloonAlignment.CenterRight, True, False, 15)
+                                              txtPassword, BalloonAlignment.RightMiddle, True, False, 15)
                         Case TheConnectionError.Denied 'The user cancelled it.
                             DraderelBalloon.Show(ErrorMessage, Application.ProductName, BalloonTooltipIcon.Warning, _
-                                              txtPassword, BalloonAlignment.CenterRight, True, True, 15)
+                                              txtPassword, BalloonAlignment.RightMiddle, True, True, 15)
                     End Select
                 End If
             End If

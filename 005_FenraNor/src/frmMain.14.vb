@@ -218,7 +218,7 @@ Partial Public Class frmMain
 
                 ' The hint shows once: the flag is cleared right after the first display.
                 If ShowHelpBalloon_TabularInformation Then
-                    DraderelBalloon.Show("To switch back to the folder listing, click this tab.", "Switch Between Tabs", BalloonTooltipIcon.Services, tbMain.SelectedTab, BalloonAlignment.BottomLeft, False, False, 15)
+                    DraderelBalloon.Show("To switch back to the folder listing, click this tab.", "Switch Between Tabs", BalloonTooltipIcon.Info, tbMain.SelectedTab, BalloonAlignment.BottomLeft, False, False, 15)
                     ShowHelpBalloon_TabularInformation = False
                 End If
         End Select

@@ -18,7 +18,7 @@ Partial Public Class frmMain
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
 
-    Friend WithEvents DraderelBalloon As DraderelBalloon.DraderelBalloon
+    Friend WithEvents DraderelBalloon As FenraNor.DraderelBalloon.BalloonManager
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
@@ -100,7 +100,7 @@ Partial Public Class frmMain
         Me.btnRemove = New System.Windows.Forms.ToolBarButton
         Me.btnSep4 = New System.Windows.Forms.ToolBarButton
         Me.btnRefresh = New System.Windows.Forms.ToolBarButton
-        Me.DraderelBalloon = New DraderelBalloon.DraderelBalloon
+        Me.DraderelBalloon = New FenraNor.DraderelBalloon.BalloonManager
         Me.pnlSide.SuspendLayout()
         Me.pnlBack.SuspendLayout()
         Me.pnlMain.SuspendLayout()

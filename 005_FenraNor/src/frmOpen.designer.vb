@@ -19,7 +19,7 @@ Partial Class frmOpen
     Friend WithEvents pnlHeader As System.Windows.Forms.Panel
     Friend WithEvents CtrlSeparator_VeryLong1 As FenraNor.ctrlSeparator_VeryLong
     Friend WithEvents pnlSep As FenraNor.ctrlSeparator_Standard
-    Friend DraderelBalloon As DraderelBalloon.DraderelBalloon
+    Friend DraderelBalloon As FenraNor.DraderelBalloon.BalloonManager
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
@@ -37,7 +37,7 @@ Partial Class frmOpen
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.CtrlSeparator_VeryLong1 = New FenraNor.ctrlSeparator_VeryLong
-        Me.DraderelBalloon = New DraderelBalloon.DraderelBalloon
+        Me.DraderelBalloon = New FenraNor.DraderelBalloon.BalloonManager
         Me.pnlHeader.SuspendLayout()
         Me.SuspendLayout()
         '

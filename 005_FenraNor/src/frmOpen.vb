@@ -1,4 +1,4 @@
-Imports DraderelBalloon
+Imports FenraNor.DraderelBalloon
 Imports FenraNor.ColorScheme
 Imports FenraNor.DataTrack.Forms
 

@@ -25,7 +25,7 @@ Partial Class frmRegister
     Friend WithEvents pnlRegistration As System.Windows.Forms.Panel
     Friend WithEvents lblRegistrationInformation As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend DraderelBalloon As DraderelBalloon.DraderelBalloon
+    Friend DraderelBalloon As FenraNor.DraderelBalloon.BalloonManager
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -41,7 +41,7 @@ Partial Class frmRegister
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.btnPrivacyPolicy = New System.Windows.Forms.Button()
-        Me.DraderelBalloon = New DraderelBalloon.DraderelBalloon()
+        Me.DraderelBalloon = New FenraNor.DraderelBalloon.BalloonManager()
         Me.pnlRegistration = New System.Windows.Forms.Panel()
         Me.lblRegistrationInformation = New System.Windows.Forms.Label()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
