@@ -12,6 +12,8 @@ Public Class DraderelDescriptionCheck
 
     Public Sub New()
         MyBase.New()
+        ' Sized before the anchored parts are added, so their anchors keep these distances.
+        Me.Size = New Size(200, 48)
         chkMain.Location = New Point(0, 0)
         chkMain.Size = New Size(200, 18)
         chkMain.Font = New Font(Me.Font, FontStyle.Bold)
@@ -21,7 +23,6 @@ Public Class DraderelDescriptionCheck
         lblDescription.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Bottom
         Me.Controls.Add(chkMain)
         Me.Controls.Add(lblDescription)
-        Me.Size = New Size(200, 48)
     End Sub
 
     Public Property CheckText() As String

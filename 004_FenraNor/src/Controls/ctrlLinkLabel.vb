@@ -15,19 +15,20 @@ Imports FenraNor.ColorScheme.modColorScheme
 
     Public Sub New()
         MyBase.New()
+        ' Sized before the anchored parts are added, so their anchors keep these distances.
+        Me.Size = New Size(180, 16)
         picImage.Size = New Size(16, 16)
         picImage.Location = New Point(0, 0)
         picImage.SizeMode = PictureBoxSizeMode.CenterImage
         picImage.Cursor = Cursors.Hand
         lblLink.Location = New Point(20, 0)
+        lblLink.Size = New Size(160, 16)
         lblLink.AutoSize = False
         lblLink.TextAlign = ContentAlignment.MiddleLeft
         lblLink.LinkBehavior = LinkBehavior.HoverUnderline
         lblLink.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Bottom
         Me.Controls.Add(picImage)
         Me.Controls.Add(lblLink)
-        Me.Size = New Size(180, 16)
-        lblLink.Size = New Size(160, 16)
     End Sub
 
     Public Property LinkText() As String
