@@ -15,6 +15,10 @@ Public Class frmMain
         'This call is required by the Windows Form Designer.
         Me.Visible = False
         InitializeComponent()
+        ' The window is laid out in its designer font and sized to the screen below: no font
+        ' scaling on load (where Tahoma is missing, e.g. Mono, it widened the window and its tab
+        ' pages' contents off the screen).
+        Me.AutoScale = False
 
         ColorScheme.DetermineTheme()
         Try
@@ -494,7 +498,10 @@ Public Class frmMain
         Select Case Collection.Settings_TipOfTheDay
             Case True
                 Dim frmTipOfTheDay As New frmTipOfTheDay
+                frmTipOfTheDay.Tips = AssemblyTips
                 frmTipOfTheDay.ShowDialog()
+                ' Its check box is the tip-of-the-day setting.
+                If Not frmTipOfTheDay.ShowAtStartup Then Collection.Settings_TipOfTheDay = False : ChangeNotSaved()
         End Select
 
     End Sub
