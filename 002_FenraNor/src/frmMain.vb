@@ -465,9 +465,8 @@ Public Class frmMain
         End If
         mnuHideWhenMinimized.Checked = Collection.Settings_HideToTrayWhenMinimized
         RetrieveFolders()
-        With New Thread(AddressOf LoadProcedure)
-            .Start()
-        End With
+        ' On the window's own thread once it is shown: LoadProcedure fills controls and shows dialogs.
+        AddHandler Me.Shown, AddressOf LoadProcedure
     End Sub
 
     Public Sub LoadProcedure()
