@@ -184,13 +184,18 @@ Partial Public Class frmGenerating
         writer.Write(Body)
         writer.Close()
 
-        ' The dialog is hidden before the report is opened and closed afterward.
-        Me.Hide()
+        ' The dialog is hidden before the report is opened and closed afterward, on its own
+        ' thread (from this worker, Hide waits forever on Mono).
+        Me.Invoke(New MethodInvoker(AddressOf Hide))
 
         ' Opens the written file with whatever program the shell associates with its extension.
-        Process.Start(Me.GeneratePath)
+        ' Where there is none (Mono on Linux refuses), the written file stays: this worker must
+        ' not end the process.
+        Try : Process.Start(Me.GeneratePath)
+        Catch ex As Exception
+        End Try
 
-        Me.Close()
+        Me.Invoke(New MethodInvoker(AddressOf Close))
 
     End Sub
 
@@ -256,7 +261,7 @@ Partial Public Class frmGenerating
             Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {"Restore completed successfully!"})
         End If
 
-        Me.Close()
+        Me.Invoke(New MethodInvoker(AddressOf Close))
     End Sub
 
     Private Sub RefreshMainLists()
