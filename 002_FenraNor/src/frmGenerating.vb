@@ -184,9 +184,9 @@ Partial Public Class frmGenerating
         writer.Write(Body)
         writer.Close()
 
-        ' The dialog is hidden before the report is opened and closed afterward, on its own
-        ' thread (from this worker, Hide waits forever on Mono).
-        Me.Invoke(New MethodInvoker(AddressOf Hide))
+        ' The dialog is closed before the report is opened, on its own thread (from this worker,
+        ' Hide waits forever on Mono, and a Hide before Close left the main window disabled).
+        Me.Invoke(New MethodInvoker(AddressOf Close))
 
         ' Opens the written file with whatever program the shell associates with its extension.
         ' Where there is none (Mono on Linux refuses), the written file stays: this worker must
@@ -194,8 +194,6 @@ Partial Public Class frmGenerating
         Try : Process.Start(Me.GeneratePath)
         Catch ex As Exception
         End Try
-
-        Me.Invoke(New MethodInvoker(AddressOf Close))
 
     End Sub
 
