@@ -1,0 +1,129 @@
+Imports System.IO
+Imports FenraNor.DataTrack.Components
+Imports FenraNor.DataTrack.Organization
+Imports FenraNor.DataTrack.Server
+Imports Xunit
+
+''' <summary>The Server's jobs through its own code, as its window joins them.</summary>
+<Collection("Server")>
+Public Class ServerTests
+
+    Private Shared Function NewOrganization() As Organization
+        ' No file at the path: Load gives the new default organization, as on a first start.
+        modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
+        Return modOrganization.Collection
+    End Function
+
+    Private Shared Sub AddUser(ByVal Name As String)
+        Dim u As New User
+        u.User_Name = Name : u.User_Password = "pw-" & Name
+        UserManagement.AddUser(u)
+    End Sub
+
+    ''' <summary>Shows a dialog as the window does, answering its message boxes.</summary>
+    Private Shared Sub ShowAnswered(ByVal Dialog As Form)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                   If f IsNot Dialog AndAlso f.Modal Then f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Dialog.ShowDialog()
+        t.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Organization_IsSavedAndLoadedBack()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt")
+        NewOrganization().Organization_Name = "Acme Works"
+        AddUser("alice")
+        modOrganization.CollectionPath = file
+        modOrganization.Save()
+        Assert.True(modOrganization.CollectionSaved)
+
+        Dim back As Organization = modOrganization.Load(file)
+        Assert.Equal("Acme Works", back.Organization_Name)
+        Assert.Equal(4, back.Folders.Folders.Count)
+        Assert.Equal("alice", DirectCast(back.Users(0), User).User_Name)
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub User_AddedInItsWindowIsFound()
+        NewOrganization()
+        Using f As New frmUserAddEdit(0)
+            f.txtName.Text = "bob" : f.txtPass1.Text = "secret" : f.txtPass2.Text = "secret"
+            f.chkUserTechnician.Checked = True
+            f.User_Add()
+        End Using
+        Assert.Equal(TheRequestResponse.[True], UserManagement.UserAuthenticated("bob", "secret"))
+        Assert.Equal(TheUserType.Technician, UserManagement.GetUser("bob").User_Type)
+        Assert.NotEqual(TheRequestResponse.[True], UserManagement.UserAuthenticated("bob", "wrong"))
+    End Sub
+
+    <Fact>
+    Public Sub RestrictedFolder_RefusesAUserWithoutAnEntry()
+        NewOrganization()
+        AddUser("alice") : AddUser("bob")
+        Dim folder As Folder = FolderManagement.Locate("\Work Orders\Incoming Work Orders", modOrganization.Collection.Folders.Folders)
+        folder.FolderIsRestricted = True
+        Dim entry As New FolderPermissionEntry
+        entry.User = "alice"
+        folder.FolderPermissionEntries.Add(entry)
+
+        Dim server As New ServerComponent
+        Dim refused As Object() = server.Folders_RetrieveFolderItems("bob", "pw-bob", folder.GetFolderPath)
+        Dim header As FolderHeader = DirectCast(dtFunctions.GetDeserializedClass(refused(0), GetType(FolderHeader)), FolderHeader)
+        Assert.Equal(TheRequestResponse.[False], header.Folder_RequestResponse)
+        Assert.False(header.Folder_ListContents)
+        Assert.Single(refused)
+
+        Dim allowed As Object() = server.Folders_RetrieveFolderItems("alice", "pw-alice", "\Work Orders")
+        header = DirectCast(dtFunctions.GetDeserializedClass(allowed(0), GetType(FolderHeader)), FolderHeader)
+        Assert.Equal(TheRequestResponse.[True], header.Folder_RequestResponse)
+        Assert.Equal(3, allowed.Length) ' header and the two subfolders
+    End Sub
+
+    <Fact>
+    Public Sub Backup_IsRestored()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dtb")
+        NewOrganization()
+        AddUser("carol")
+        ShowAnswered(New frmGenerating With {.GeneratePath = file, .GenerationType = TheGenerationType.Backup})
+
+        modOrganization.Collection.Users.Clear()
+        AddUser("dave")
+        modOrganization.Collection.Folders.Folders.Clear()
+        ShowAnswered(New frmGenerating With {.GeneratePath = file, .GenerationType = TheGenerationType.Restore, .RestoreUsers = True, .RestoreWorkOrders = True})
+
+        Assert.NotNull(UserManagement.GetUser("carol"))
+        Assert.Null(UserManagement.GetUser("dave"))
+        Assert.Equal(4, modOrganization.Collection.Folders.Folders.Count)
+        Assert.NotNull(modOrganization.RecycleBin)
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub Log_IsKeptAcrossStarts()
+        Dim logFile As String = Path.Combine(Application.StartupPath, "Log.dtl")
+        IO.File.Delete(logFile)
+        NewOrganization()
+        DataTrack.Forms.modForms.frmMain = New frmMain
+        Dim server As New ServerComponent
+        server.xCreateLogEntry("Add User", "alice")
+        server.xCreateLogEntry("Add Work Order #51", "bob")
+        modOrganization.SaveLogEntries()
+
+        ' The next start reads the file into a new window.
+        DataTrack.Forms.modForms.frmMain = New frmMain
+        DataTrack.Forms.modForms.frmMain.RetrieveLogEntries()
+        Dim lstLog As ListView = DataTrack.Forms.modForms.frmMain.lstLog
+        Assert.Equal(2, lstLog.Items.Count)
+        Assert.Equal("Add Work Order #51", lstLog.Items(0).SubItems(1).Text)
+        Assert.Equal("alice", lstLog.Items(1).SubItems(2).Text)
+        DataTrack.Forms.modForms.frmMain = Nothing
+        IO.File.Delete(logFile)
+    End Sub
+
+End Class
