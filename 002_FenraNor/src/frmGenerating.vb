@@ -29,7 +29,7 @@ Partial Public Class frmGenerating
     ''' <summary>
     ''' Defaults to PDF, so an unset type runs the HTML log report.
     ''' </summary>
-    Private xGenerationType As TheGenerationType = TheGenerationType.PDF
+    Private xGenerationType As TheGenerationType = TheGenerationType.ExportLog
     Public Property GenerationType As TheGenerationType
         Get
             Return xGenerationType
@@ -78,11 +78,11 @@ Partial Public Class frmGenerating
 
             ' The PDF job writes the HTML log report and keeps the designer's default title and
             ' status text.
-            Case TheGenerationType.PDF
+            Case TheGenerationType.ExportLog
                 xGenerationThread = New System.Threading.Thread(AddressOf GenerateReport)
                 xGenerationThread.Start()
 
-            Case TheGenerationType.Upload
+            Case TheGenerationType.UploadExceptions
                 Me.Text = "Upload Exception(s)"
                 lblStat.Text = "Uploading Exception(s)..."
 
@@ -108,7 +108,7 @@ Partial Public Class frmGenerating
 
 
     ''' <summary>
-    ''' Runs on the worker thread and reads frmMain.lstLog directly. The one-second sleep comes
+    ''' Runs on the worker thread and reads DataTrack.Forms.modForms.frmMain.lstLog directly. The one-second sleep comes
     ''' before any work, so every export takes at least that long.
     ''' </summary>
     Public Sub GenerateReport()
@@ -165,7 +165,7 @@ Partial Public Class frmGenerating
         ' 4 get the grey #edeeef background.
         Shaded = False
 
-        For Each lvItem In frmMain.lstLog.Items
+        For Each lvItem In DataTrack.Forms.modForms.frmMain.lstLog.Items
             Dim entry As LogEntry
             ' Every log item's Tag must hold a LogEntry and its Text must be numeric. Otherwise
             ' DirectCast or CInt throws on this worker thread.
@@ -184,13 +184,16 @@ Partial Public Class frmGenerating
         writer.Write(Body)
         writer.Close()
 
-        ' The dialog is hidden before the report is opened and closed afterward.
-        Me.Hide()
+        ' The dialog is closed before the report is opened, on its own thread (from this worker,
+        ' Hide waits forever on Mono, and a Hide before Close left the main window disabled).
+        Me.Invoke(New MethodInvoker(AddressOf Close))
 
         ' Opens the written file with whatever program the shell associates with its extension.
-        Process.Start(Me.GeneratePath)
-
-        Me.Close()
+        ' Where there is none (Mono on Linux refuses), the written file stays: this worker must
+        ' not end the process.
+        Try : Process.Start(Me.GeneratePath)
+        Catch ex As Exception
+        End Try
 
     End Sub
 
@@ -224,6 +227,48 @@ Partial Public Class frmGenerating
 
         Me.Close()
 
+    End Sub
+
+    ''' <summary>
+    ''' Reads the backup at GeneratePath (written by GenerateBackup) and puts its users and/or its
+    ''' folders with their work orders (and shadow copies) in place of the running organization's,
+    ''' as RestoreUsers and RestoreWorkOrders ask; then refreshes the main window's lists.
+    ''' </summary>
+    Public Sub GenerateRestore()
+        Dim xReader As New IO.StreamReader(GeneratePath, System.Text.Encoding.UTF8)
+        Dim xEncodedDataClass As String = xReader.ReadToEnd
+        xReader.Close()
+
+        Dim xBackup As Organization = DirectCast(dtFunctions.GetDeserializedClass( _
+            dtFunctions.Encode(xEncodedDataClass, "YOUR_ASSEMBLY_SECURITY_KEY"), GetType(Organization)), Organization)
+
+        If xBackup Is Nothing Then
+            Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {"The file is not a valid DataTrack backup."})
+        Else
+            If RestoreUsers Then
+                modOrganization.Collection.Users = xBackup.Users
+                modOrganization.Collection.UserIds = xBackup.UserIds
+            End If
+            If RestoreWorkOrders Then
+                modOrganization.Collection.Folders = xBackup.Folders
+                modOrganization.Collection.ShadowCopies = xBackup.ShadowCopies
+                modOrganization.Collection.WorkOrderIds = xBackup.WorkOrderIds
+            End If
+            modOrganization.ChangeNotSaved()
+            Me.Invoke(New del_InitializationProcedure(AddressOf RefreshMainLists))
+            Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {"Restore completed successfully!"})
+        End If
+
+        Me.Invoke(New MethodInvoker(AddressOf Close))
+    End Sub
+
+    Private Sub RefreshMainLists()
+        If DataTrack.Forms.modForms.frmMain Is Nothing Then Exit Sub
+        With DataTrack.Forms.modForms.frmMain
+            .RetrieveFolders()
+            UserManagement.Populate(TheUserType.AllUsers, .lstDraderelUsers)
+            .pnlStatistics.Text = modOrganization.Collection.Folders.GetContentsCount & " Work Order(s)"
+        End With
     End Sub
 
     Private Delegate Sub del_InitializationProcedure()
