@@ -1,12 +1,14 @@
 Imports System.IO
 Imports System.Net
 Imports System.Text.RegularExpressions
+Imports FenraNor.DataTrack.Components
+Imports FenraNor.DataTrack.Organization
 Imports Xunit
 
 ''' <summary>The Web Client's pages as the Server's web host serves them from bin/Web Client.</summary>
 Public Class WebClientTests
 
-    Private Shared ReadOnly Site As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "bin", "Web Client"))
+    Friend Shared ReadOnly Site As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "bin", "Web Client"))
 
     Friend Shared Function FreePort() As Integer
         Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
@@ -88,6 +90,100 @@ Public Class WebClientTests
         Finally
             host.Stop()
         End Try
+    End Sub
+
+End Class
+
+''' <summary>The Web Client's jobs against the real ServerComponent on a loopback port.</summary>
+<Collection("Server")>
+Public Class WebClientServerTests
+    Implements IDisposable
+
+    ' Log-in calls User_GetUser, overloaded on the Server: Mono's remoting refuses it as ambiguous until issue 6 names the overloads apart.
+    Const WaitsForOverloads As String = "User_GetUser/User_Edit overloads (issue 6)"
+    Private Shared SoapPort As Integer
+    Private Shared SiteCopy As String
+    Private Host As FenraNor.DataTrack.Components.WebServer.Server
+    Private B As WebClientTests.Browser
+
+    Public Sub New()
+        If SoapPort = 0 Then
+            SoapPort = WebClientTests.FreePort()
+            Runtime.Remoting.Channels.ChannelServices.RegisterChannel(New Runtime.Remoting.Channels.Http.HttpServerChannel("WebClientTests", SoapPort), False)
+            Runtime.Remoting.RemotingConfiguration.RegisterWellKnownServiceType(GetType(FenraNor.DataTrack.Server.ServerComponent), "DataTrack.soap", Runtime.Remoting.WellKnownObjectMode.SingleCall)
+            ' The site's proxy points at port 1988; a page of the test's own, in a copy of the site, points it here.
+            SiteCopy = Path.Combine(Path.GetTempPath(), "webclient-" & Guid.NewGuid.ToString("N"))
+            For Each f As String In Directory.GetFiles(WebClientTests.Site, "*", SearchOption.AllDirectories)
+                Dim target As String = SiteCopy & f.Substring(WebClientTests.Site.Length)
+                Directory.CreateDirectory(Path.GetDirectoryName(target))
+                File.Copy(f, target)
+            Next
+            File.WriteAllText(Path.Combine(SiteCopy, "TestServer.aspx"), "<%@ Page Language=""C#"" %><% object s = typeof(FenraNor.Home).Assembly.GetType(""FenraNor.dtMain"").GetField(""CurrentService"", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Static).GetValue(null); s.GetType().GetProperty(""Url"").SetValue(s, Request.QueryString[""url""], null); %>set")
+        End If
+        modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
+        Dim u As New User
+        u.User_Name = "ann" : u.User_Password = "pw-ann"
+        UserManagement.AddUser(u)
+        ' The server logs each submitted work order in its window.
+        FenraNor.DataTrack.Forms.modForms.frmMain = New FenraNor.frmMain
+        Assert.NotEqual(IntPtr.Zero, FenraNor.DataTrack.Forms.modForms.frmMain.Handle)
+        Dim port As Integer = WebClientTests.FreePort()
+        Host = New FenraNor.DataTrack.Components.WebServer.Server(port, "/", SiteCopy)
+        Host.Start()
+        B = New WebClientTests.Browser(port)
+        B.Get("TestServer.aspx?url=" & Uri.EscapeDataString("http://127.0.0.1:" & SoapPort & "/DataTrack.soap"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Host.Stop()
+    End Sub
+
+    Private Function LogIn(ByVal Password As String) As String
+        B.Get("Home.aspx")
+        Return B.Post("Home.aspx", "txtUsername", "ann", "txtPassword", Password, "btnLogin", "Log In")
+    End Function
+
+    <Fact(Skip:=WaitsForOverloads)>
+    Public Sub LogIn_ShowsSubmit()
+        Dim page As String = LogIn("pw-ann")
+        Assert.Contains("Submit a Work Order</td>", page)
+        Assert.Contains("id=""lblSubmit"" class=""clsLinkBold""", page)
+    End Sub
+
+    <Fact(Skip:=WaitsForOverloads)>
+    Public Sub LogIn_WithAWrongPassword_ShowsTheMessage()
+        Assert.Contains("Incorrect username or password.", LogIn("nope"))
+    End Sub
+
+    <Fact(Skip:=WaitsForOverloads)>
+    Public Sub Submit_ShowsInHistoryAndOpens()
+        LogIn("pw-ann")
+        Dim page As String = B.Post("Home.aspx?CurrentPage=0", "txtSummary", "Printer jams", "txtDescription", "Tray 2 & 3", "btnSubmit", "Submit")
+        Assert.Contains("You have successfully submitted this work order.", page)
+        page = B.Get("Home.aspx?CurrentPage=1")
+        Assert.Contains("<td>Printer jams</td><td>51</td>", page)
+        Assert.Contains("itemSelect(51)", page)
+        page = B.Get("pageTitle.aspx?WoId=51")
+        Assert.Contains("<title id=""pageTitleElement"">Work Order #51</title>", page)
+        Assert.Contains("Tray 2 & 3", page)
+    End Sub
+
+    <Fact(Skip:=WaitsForOverloads)>
+    Public Sub ChangePassword_IsAcceptedByTheServer()
+        LogIn("pw-ann")
+        B.Get("ChangePassword.aspx")
+        Dim page As String = B.Post("ChangePassword.aspx", "txtOld", "pw-ann", "txtNew", "new-pw", "txtNew2", "new-pw", "btnOK", "OK")
+        Assert.Contains("The password was changed successfully!", page)
+        Assert.Equal("new-pw", UserManagement.GetUser("ann").User_Password)
+    End Sub
+
+    <Fact(Skip:=WaitsForOverloads)>
+    Public Sub Settings_SavesTheContactDetails()
+        LogIn("pw-ann")
+        B.Get("Home.aspx?CurrentPage=2")
+        Dim page As String = B.Post("Home.aspx?CurrentPage=2", "txtFirstName", "Ann", "txtPhone", "555 0101", "btnSave", "Save")
+        Assert.Contains("Your user settings were successfully saved.", page)
+        Assert.Equal("Ann", UserManagement.GetUser("ann").User_FirstName)
     End Sub
 
 End Class

@@ -126,7 +126,10 @@ Namespace DataTrack.Components.WebServer
 
         Public Function Process(ByVal req As RequestData) As ResponseData
             Dim wr As New WorkerRequest(req)
-            HttpRuntime.ProcessRequest(wr)
+            ' A thread of this domain's own: on a thread that came in from the listener's domain, Response.End
+            ' (Server.Transfer, Response.Redirect) sometimes failed to stop the page, which then rendered twice.
+            Dim t As New Thread(Sub() HttpRuntime.ProcessRequest(wr))
+            t.Start()
             wr.Done.WaitOne(120000)
             wr.Response.Body = wr.Output.ToArray()
             Return wr.Response
