@@ -73,6 +73,7 @@ Partial Class frmMain
     Friend WithEvents btnForward As FenraNor.DataTrackLinkLabel
     Friend WithEvents StatusBar1 As System.Windows.Forms.StatusBar
     Friend WithEvents btnRefresh As FenraNor.DataTrackLinkLabel
+    Friend WithEvents btnEditor As FenraNor.DataTrackLinkLabel
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
@@ -127,6 +128,7 @@ Partial Class frmMain
         Me.pnlTasks = New FenraNor.DataTrackPanel
         Me.pnlMidTasks = New System.Windows.Forms.Panel
         Me.btnRefresh = New FenraNor.DataTrackLinkLabel
+        Me.btnEditor = New FenraNor.DataTrackLinkLabel
         Me.btnForward = New FenraNor.DataTrackLinkLabel
         Me.btnBack = New FenraNor.DataTrackLinkLabel
         Me.CtrlSeparator_Standard2 = New FenraNor.ctrlSeparator_Standard
@@ -271,9 +273,9 @@ Partial Class frmMain
                     Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.Panel2.Controls.Add(Me.pnlSearch)
         Me.Panel2.Controls.Add(Me.pnlFolders)
-        Me.Panel2.Location = New System.Drawing.Point(0, 115)
+        Me.Panel2.Location = New System.Drawing.Point(0, 141)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(246, 355)
+        Me.Panel2.Size = New System.Drawing.Size(246, 329)
         Me.Panel2.TabIndex = 340
         '
         'pnlSearch
@@ -633,7 +635,7 @@ Partial Class frmMain
         Me.pnlTasks.MinimizationMode = FenraNor.TheMinimizationMode.Manipulated
         Me.pnlTasks.MinimumSize = 32
         Me.pnlTasks.Name = "pnlTasks"
-        Me.pnlTasks.Size = New System.Drawing.Size(230, 107)
+        Me.pnlTasks.Size = New System.Drawing.Size(230, 133)
         Me.pnlTasks.TabIndex = 339
         '
         'pnlMidTasks
@@ -643,13 +645,14 @@ Partial Class frmMain
                     Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.pnlMidTasks.BackColor = System.Drawing.Color.White
         Me.pnlMidTasks.Controls.Add(Me.btnRefresh)
+        Me.pnlMidTasks.Controls.Add(Me.btnEditor)
         Me.pnlMidTasks.Controls.Add(Me.btnForward)
         Me.pnlMidTasks.Controls.Add(Me.btnBack)
         Me.pnlMidTasks.Controls.Add(Me.CtrlSeparator_Standard2)
         Me.pnlMidTasks.Controls.Add(Me.lstHelpCenter)
         Me.pnlMidTasks.Location = New System.Drawing.Point(1, 32)
         Me.pnlMidTasks.Name = "pnlMidTasks"
-        Me.pnlMidTasks.Size = New System.Drawing.Size(228, 74)
+        Me.pnlMidTasks.Size = New System.Drawing.Size(228, 100)
         Me.pnlMidTasks.TabIndex = 0
         '
         'btnRefresh
@@ -669,6 +672,18 @@ Partial Class frmMain
         Me.btnRefresh.TabStop = True
         Me.btnRefresh.Text = "Refresh"
         Me.btnRefresh.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnEditor (opens the Help Creator)
+        '
+        Me.btnEditor.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnEditor.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
+        Me.btnEditor.LinkColor = System.Drawing.SystemColors.WindowText
+        Me.btnEditor.Location = New System.Drawing.Point(8, 71)
+        Me.btnEditor.Name = "btnEditor"
+        Me.btnEditor.Size = New System.Drawing.Size(150, 22)
+        Me.btnEditor.TabIndex = 7
+        Me.btnEditor.Text = "Help Creator"
+        Me.btnEditor.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnForward
         '

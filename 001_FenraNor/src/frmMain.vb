@@ -33,7 +33,7 @@ Public Class frmMain
 
 #Region "Variables"
 
-    Public xCurrentMode As TheCurrentManagementMode = TheCurrentManagementMode.FolderManagement
+    Public xCurrentMode As TheCurrentManagementMode = TheCurrentManagementMode.Mode_Folders
 
     Public HelpDirectoryRoot As String = _
     Application.StartupPath & "\Help Center"
@@ -52,9 +52,9 @@ Public Class frmMain
             ' Values other than QuickSearch and FolderManagement are stored but do not change the
             ' visible panel.
             Select Case Value
-                Case TheCurrentManagementMode.QuickSearch
+                Case TheCurrentManagementMode.Mode_Search
                     pnlMainSearch.BringToFront()
-                Case TheCurrentManagementMode.FolderManagement
+                Case TheCurrentManagementMode.Mode_Folders
                     pnlMainFolders.BringToFront()
             End Select
         End Set
@@ -278,7 +278,7 @@ Public Class frmMain
         End Select
     End Sub
 
-    Private Sub btnEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditor.LinkClicked
         Dim x As New frmHelpCreator
         x.Show()
     End Sub

@@ -1,0 +1,126 @@
+Imports System.Reflection
+Imports Xunit
+
+' The Help Center (001) as its exe runs it. The viewer reads its structure file and pages beside the
+' program (Application.StartupPath, the process's own folder), so each job runs in a process of its own
+' started from this test assembly (an exe beside the copied Help Center files); the test passes when the
+' job's checks pass there. Its forms are reached by name: other parts have a frmMain too.
+<Collection("GUI")>
+Public Class HelpCenterTests
+    <Fact>
+    Public Sub Viewer_ShowsContentsAndFollowsLinks()
+        InOwnProcess("ShowsContentsAndFollowsLinks")
+    End Sub
+
+    <Fact>
+    Public Sub Search_ListsTheMatchingPageOnly()
+        InOwnProcess("SearchListsTheMatchingPageOnly")
+    End Sub
+
+    <Fact>
+    Public Sub EditorSave_IsReadByTheViewer()
+        InOwnProcess("EditorSaveIsReadByTheViewer")
+    End Sub
+
+    Private Shared Sub InOwnProcess(ByVal Job As String)
+        ' The X server resets when its last client leaves and refuses clients meanwhile; this process
+        ' stays connected so that the jobs' processes find it up.
+        Dim Screen As Rectangle = System.Windows.Forms.Screen.PrimaryScreen.Bounds
+        Dim Start As New ProcessStartInfo("mono", """" & New Uri(GetType(HelpCenterTests).Assembly.CodeBase).LocalPath & """ " & Job)
+        Start.UseShellExecute = False
+        Start.RedirectStandardOutput = True
+        Start.RedirectStandardError = True
+        Dim p As Process = Process.Start(Start)
+        Dim Errors = p.StandardError.ReadToEndAsync
+        Dim Output As String = p.StandardOutput.ReadToEnd
+        Assert.True(p.WaitForExit(120000), "timed out")
+        Assert.True(p.ExitCode = 0, Output & Errors.Result)
+    End Sub
+
+    Public Shared Function Main(ByVal Args() As String) As Integer
+        Try
+            GetType(HelpCenterTests).GetMethod(Args(0), BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+            Return 0
+        Catch ex As TargetInvocationException
+            Console.WriteLine(ex.InnerException.ToString)
+            Return 1
+        End Try
+    End Function
+    Private Shared ReadOnly Exe As Assembly = Assembly.Load("FenraNor DataTrack Help Center")
+
+    Private Shared Function Open(ByVal Name As String) As Object
+        Return Activator.CreateInstance(Exe.GetType("FenraNor." & Name))
+    End Function
+
+    ' A control or private member of a form, by name.
+    Private Shared Function Part(ByVal Form As Object, ByVal Name As String) As Object
+        Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim p As PropertyInfo = Form.GetType.GetProperty(Name, Flags)
+        If p IsNot Nothing Then Return p.GetValue(Form, Nothing)
+        Return Form.GetType.GetField(Name, Flags).GetValue(Form)
+    End Function
+
+    Private Shared Function Viewer() As Object
+        Dim f As Object = Open("frmMain")
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Sub ShowsContentsAndFollowsLinks()
+        Dim f As Object = Viewer()
+        Try
+            Dim tree As TreeView = Part(f, "lstContents")
+            Assert.Equal("DataTrack Help", tree.Nodes(0).Text)
+            Assert.Equal("Welcome", tree.SelectedNode.Text)
+            Assert.Equal("Welcome", f.pnlBrowser.LocationName)
+            ' A link inside a page selects the linked page's node; Back returns to the first page.
+            f.pnlBrowser.Navigate2(f.HelpDirectoryRoot & "\Logging On.htm")
+            Assert.Equal("Logging On", tree.SelectedNode.Text)
+            f.pnlBrowser.GoBack()
+            Assert.Equal("Welcome", tree.SelectedNode.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    Private Shared Sub SearchListsTheMatchingPageOnly()
+        Dim f As Object = Viewer()
+        Try
+            CType(Part(f, "txtSearch"), TextBox).Text = "create work order"
+            f.DoSearch()
+            Dim Results As String = IO.File.ReadAllText(f.HelpDirectoryRoot & "\SearchResultsTemporary.htm")
+            Assert.Contains("Creating a Work Order.htm", Results)
+            Assert.DoesNotContain("Logging On", Results)
+            Assert.Equal("Search Results", f.pnlBrowser.LocationName)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    Private Shared Sub EditorSaveIsReadByTheViewer()
+        Dim StructureFile As String = Application.StartupPath & "\Help Center Structure.xml"
+        Dim Original As String = IO.File.ReadAllText(StructureFile)
+        Dim Editor As Object = Open("frmHelpCreator")
+        Try
+            Dim Tree As TreeView = Part(Editor, "lstContents")
+            Editor.CreateNode("Guide", 0, Tree.Nodes, Nothing, "", "")
+            Editor.CreateNode("Guide\Printing", 1, Tree.Nodes, Nothing, "How to print <reports>.", "print report")
+            Editor.GetType.GetField("CurrentPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Editor, StructureFile)
+            Editor.GetType.GetMethod("btnExport_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Editor, New Object() {Nothing, EventArgs.Empty})
+
+            Dim f As Object = Viewer()
+            Try
+                Dim tree2 As TreeView = Part(f, "lstContents")
+                Assert.Equal("Guide", tree2.Nodes(0).Text)
+                Assert.Equal("Printing", tree2.Nodes(0).Nodes(0).Text)
+                Assert.Equal("How to print <reports>.|print report", tree2.Nodes(0).Nodes(0).Tag)
+            Finally
+                f.Close()
+            End Try
+        Finally
+            IO.File.WriteAllText(StructureFile, Original)
+            Editor.Dispose()
+        End Try
+    End Sub
+End Class
