@@ -79,7 +79,7 @@ Namespace DataTrack.Components
         Public xprofiles_TechnicianProfile As New User
         Public xCurrentClientProperties As New ClientProperties
         Public xLogOnHistory As New ArrayList
-        Public xPanel_QuickFilterMinimizationMode As TheMinimizationMode = TheMinimizationMode.Normal
+        Public xPanel_QuickFilterMinimizationMode As TheMinimizationMode = TheMinimizationMode.Maximized
         Public xPanel_SecurityMinimizationMode As TheMinimizationMode = TheMinimizationMode.Minimized
         Public xSetupCompleted As Boolean = False
         Public xRegistration_FirstName As String
