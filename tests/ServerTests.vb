@@ -126,4 +126,16 @@ Public Class ServerTests
         IO.File.Delete(logFile)
     End Sub
 
+    <Fact>
+    Public Sub Restore_OfAFileThatIsNoBackupChangesNothing()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dtb")
+        IO.File.WriteAllText(file, "not a backup")
+        NewOrganization()
+        AddUser("erin")
+        ShowAnswered(New frmGenerating With {.GeneratePath = file, .GenerationType = TheGenerationType.Restore, .RestoreUsers = True, .RestoreWorkOrders = True})
+        Assert.NotNull(UserManagement.GetUser("erin"))
+        Assert.Equal(4, modOrganization.Collection.Folders.Folders.Count)
+        IO.File.Delete(file)
+    End Sub
+
 End Class
