@@ -15,6 +15,10 @@ Public Class frmMain
         'This call is required by the Windows Form Designer.
         Me.Visible = False
         InitializeComponent()
+        ' The window is laid out in its designer font and sized to the screen below: no font
+        ' scaling on load (where Tahoma is missing, e.g. Mono, it widened the window and its tab
+        ' pages' contents off the screen).
+        Me.AutoScale = False
 
         ColorScheme.DetermineTheme()
         Try
@@ -35,7 +39,7 @@ Public Class frmMain
 
         pnlPath.Text = Application.ProductName & " Build " & GetMinorBuildNumber()
         Text = Application.ProductName
-        CurrentMode = TheMainFormCurrentMode.Folders
+        CurrentMode = TheMainFormCurrentMode.ConfigureFolders
         modMain.SetIcon(Me)
         SetFormLocation(Me)
         ' Starting in the tray hides the form and its taskbar button. Minimized keeps the tray
@@ -64,9 +68,9 @@ Public Class frmMain
     Public Shared WM_SystemIsEndingSession As Boolean = False
 
     ''' <summary>
-    ''' The first successful start also starts the TCP server and another background loop.
-    ''' LoadProcedure starts a loop of its own, and all loops share BackGroundThreadCount. A
-    ''' later start of a stopped server that was not released only restarts the remoting server.
+    ''' A successful start also starts the TCP server (Server_Stop stops it); the one background
+    ''' loop is LoadProcedure's. A later start of a stopped server that was not released only
+    ''' restarts the remoting server.
     ''' </summary>
     Public Sub Server_Start()
         Try
@@ -77,10 +81,6 @@ Public Class frmMain
                     TCPServer.Server_Start()
                     pnlConnection.Text = "Server Online"
                     pnlMain.lblStartServer.LinkText = "Stop Server"
-                    With New Thread(AddressOf BackGroundThread)
-                        .Priority = ThreadPriority.Lowest
-                        .Start()
-                    End With
                 Else
                     pnlMain.lblStartServer.LinkText = "Start Server"
                     pnlConnection.Text = "Server Offline"
@@ -112,6 +112,7 @@ Public Class frmMain
         Select Case Server_Main.ServerStarted
             Case False
                 Server_Main = Nothing
+                Try : TCPServer.Server_Stop() : Catch ex As Exception : End Try
                 pnlConnection.Text = "Server Offline"
                 pnlMain.lblStartServer.LinkText = "Start Server"
             Case True
@@ -414,25 +415,25 @@ Public Class frmMain
             Cursor.Current = Cursors.WaitCursor
             Dim DefaultFont As New Font("Microsoft Sans Serif", 8.25)
             Select Case Value
-                Case TheMainFormCurrentMode.Folders
+                Case TheMainFormCurrentMode.ConfigureFolders
                     MainTabControl.SelectedTab = tbFolders
                     pnlMain.lblConfigFolders.Font = New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
                     pnlMain.lblConfigUsers.Font = DefaultFont
                     pnlMain.lblViewConnectedClients.Font = DefaultFont
                     pnlMain.lblViewServerLog.Font = DefaultFont
-                Case TheMainFormCurrentMode.Users
+                Case TheMainFormCurrentMode.ConfigureUsers
                     MainTabControl.SelectedTab = tbUsers
                     pnlMain.lblConfigFolders.Font = DefaultFont
                     pnlMain.lblConfigUsers.Font = New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
                     pnlMain.lblViewConnectedClients.Font = DefaultFont
                     pnlMain.lblViewServerLog.Font = DefaultFont
-                Case TheMainFormCurrentMode.Clients
+                Case TheMainFormCurrentMode.ViewConnectedClients
                     MainTabControl.SelectedTab = tbClients
                     pnlMain.lblConfigFolders.Font = DefaultFont
                     pnlMain.lblConfigUsers.Font = DefaultFont
                     pnlMain.lblViewConnectedClients.Font = New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
                     pnlMain.lblViewServerLog.Font = DefaultFont
-                Case TheMainFormCurrentMode.Log
+                Case TheMainFormCurrentMode.ViewServerLog
                     MainTabControl.SelectedTab = tbLog
                     pnlMain.lblConfigFolders.Font = DefaultFont
                     pnlMain.lblConfigUsers.Font = DefaultFont
@@ -464,9 +465,8 @@ Public Class frmMain
         End If
         mnuHideWhenMinimized.Checked = Collection.Settings_HideToTrayWhenMinimized
         RetrieveFolders()
-        With New Thread(AddressOf LoadProcedure)
-            .Start()
-        End With
+        ' On the window's own thread once it is shown: LoadProcedure fills controls and shows dialogs.
+        AddHandler Me.Shown, AddressOf LoadProcedure
     End Sub
 
     Public Sub LoadProcedure()
@@ -497,7 +497,10 @@ Public Class frmMain
         Select Case Collection.Settings_TipOfTheDay
             Case True
                 Dim frmTipOfTheDay As New frmTipOfTheDay
+                frmTipOfTheDay.Tips = AssemblyTips
                 frmTipOfTheDay.ShowDialog()
+                ' Its check box is the tip-of-the-day setting.
+                If Not frmTipOfTheDay.ShowAtStartup Then Collection.Settings_TipOfTheDay = False : ChangeNotSaved()
         End Select
 
     End Sub
@@ -779,7 +782,7 @@ Public Class frmMain
         modForms.frmGenerating.Text = "Compiling WOFS"
         modForms.frmGenerating.lblStat.Text = "Compiling Work Order File System"
         modForms.frmGenerating.btnCancel.Enabled = False
-        modForms.frmGenerating.GenerationType = TheGenerationType.GeneralStatus
+        modForms.frmGenerating.GenerationType = TheGenerationType.Other
         Dim Thread_Exit As New Thread(AddressOf ExitProc)
         Thread_Exit.Start()
         Application.DoEvents()

@@ -25,7 +25,7 @@ Module modMain
     Friend Const AssemblyRegistrationKeyExtension1Week As String = "X481288907"
     Friend Const AssemblyRegistrationKeyExtension2Week As String = "X481288914"
 
-    Friend Const AssemblyApplicationType As TheApplicationType = TheApplicationType.TheServer
+    Friend Const AssemblyApplicationType As TheApplicationType = TheApplicationType.DataTrackServer2003
 
     ''' <summary>
     ''' The tips are separated by '|', so no tip text may contain that character.
@@ -67,8 +67,10 @@ Module modMain
     ''' once, just before the main window is built.
     ''' </summary>
     Function SaveMemory() As Integer
-        SaveMemory = SetProcessWorkingSetSize( _
+        ' kernel32 is not there off Windows (Mono): nothing to trim then.
+        Try : SaveMemory = SetProcessWorkingSetSize( _
         System.Diagnostics.Process.GetCurrentProcess.Handle, -1, -1)
+        Catch ex As Exception : End Try
     End Function
 
     Function SetIcon(ByVal Form As Form)
