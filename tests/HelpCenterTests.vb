@@ -2,50 +2,25 @@ Imports System.Reflection
 Imports Xunit
 
 ' The Help Center (001) as its exe runs it. The viewer reads its structure file and pages beside the
-' program (Application.StartupPath, the process's own folder), so each job runs in a process of its own
-' started from this test assembly (an exe beside the copied Help Center files); the test passes when the
-' job's checks pass there. Its forms are reached by name: other parts have a frmMain too.
+' program (Application.StartupPath), so each job runs in a process of its own (OwnProcess). Its forms
+' are reached by name: other parts have a frmMain too.
 <Collection("GUI")>
 Public Class HelpCenterTests
     <Fact>
     Public Sub Viewer_ShowsContentsAndFollowsLinks()
-        InOwnProcess("ShowsContentsAndFollowsLinks")
+        OwnProcess.Run(GetType(HelpCenterTests), "ShowsContentsAndFollowsLinks")
     End Sub
 
     <Fact>
     Public Sub Search_ListsTheMatchingPageOnly()
-        InOwnProcess("SearchListsTheMatchingPageOnly")
+        OwnProcess.Run(GetType(HelpCenterTests), "SearchListsTheMatchingPageOnly")
     End Sub
 
     <Fact>
     Public Sub EditorSave_IsReadByTheViewer()
-        InOwnProcess("EditorSaveIsReadByTheViewer")
+        OwnProcess.Run(GetType(HelpCenterTests), "EditorSaveIsReadByTheViewer")
     End Sub
 
-    Private Shared Sub InOwnProcess(ByVal Job As String)
-        ' The X server resets when its last client leaves and refuses clients meanwhile; this process
-        ' stays connected so that the jobs' processes find it up.
-        Dim Screen As Rectangle = System.Windows.Forms.Screen.PrimaryScreen.Bounds
-        Dim Start As New ProcessStartInfo("mono", """" & New Uri(GetType(HelpCenterTests).Assembly.CodeBase).LocalPath & """ " & Job)
-        Start.UseShellExecute = False
-        Start.RedirectStandardOutput = True
-        Start.RedirectStandardError = True
-        Dim p As Process = Process.Start(Start)
-        Dim Errors = p.StandardError.ReadToEndAsync
-        Dim Output As String = p.StandardOutput.ReadToEnd
-        Assert.True(p.WaitForExit(120000), "timed out")
-        Assert.True(p.ExitCode = 0, Output & Errors.Result)
-    End Sub
-
-    Public Shared Function Main(ByVal Args() As String) As Integer
-        Try
-            GetType(HelpCenterTests).GetMethod(Args(0), BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
-            Return 0
-        Catch ex As TargetInvocationException
-            Console.WriteLine(ex.InnerException.ToString)
-            Return 1
-        End Try
-    End Function
     Private Shared ReadOnly Exe As Assembly = Assembly.Load("FenraNor DataTrack Help Center")
 
     Private Shared Function Open(ByVal Name As String) As Object

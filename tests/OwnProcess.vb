@@ -1,0 +1,33 @@
+Imports System.Reflection
+Imports Xunit
+
+' Runs one job of a test class in a process of its own: this test assembly is an exe beside the programs'
+' copied files, so a program's code that reads them from Application.StartupPath (the folder of the
+' process's exe) finds them as it does when installed. The job is a Private Shared Sub of the class; the
+' test passes when it returns without an exception.
+Public Module OwnProcess
+    Public Sub Run(ByVal TestClass As Type, ByVal Job As String)
+        ' The X server resets when its last client leaves and refuses clients meanwhile; this process
+        ' stays connected so that the jobs' processes find it up.
+        Dim Screen As Rectangle = System.Windows.Forms.Screen.PrimaryScreen.Bounds
+        Dim Start As New ProcessStartInfo("mono", """" & New Uri(TestClass.Assembly.CodeBase).LocalPath & """ " & TestClass.FullName & " " & Job)
+        Start.UseShellExecute = False
+        Start.RedirectStandardOutput = True
+        Start.RedirectStandardError = True
+        Dim p As Process = Process.Start(Start)
+        Dim Errors = p.StandardError.ReadToEndAsync
+        Dim Output As String = p.StandardOutput.ReadToEnd
+        Assert.True(p.WaitForExit(120000), "timed out")
+        Assert.True(p.ExitCode = 0, Output & Errors.Result)
+    End Sub
+
+    Public Function Main(ByVal Args() As String) As Integer
+        Try
+            Type.GetType(Args(0)).GetMethod(Args(1), BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, Nothing)
+            Return 0
+        Catch ex As TargetInvocationException
+            Console.WriteLine(ex.InnerException.ToString)
+            Return 1
+        End Try
+    End Function
+End Module
