@@ -203,7 +203,9 @@ Namespace Components
                     Select Case UseAlternative
                         Case True
                             If (Environment.OSVersion.Version.Major > 5) Or (Environment.OSVersion.Version.Major = 5 And Environment.OSVersion.Version.Minor >= 1) Then
-                                Win32.AddImageToImageListXP(ImageList, ItemImage)
+                                ' Through the wrapper: without the Windows DLLs (Mono) it falls back to the
+                                ' legacy copy instead of leaving the image out and shifting every index after it.
+                                Win32.AddImageToImageList(ImageList, ItemImage)
                             Else
                                 ImageList.Images.Add(ItemAlternativeImage)
                             End If
