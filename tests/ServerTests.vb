@@ -104,19 +104,24 @@ Public Class ServerTests
         IO.File.Delete(file)
     End Sub
 
+    ''' <summary>The Server's main window (the Help Center has a frmMain of its own).</summary>
+    Private Shared Function NewMainWindow() As Object
+        Return Activator.CreateInstance(GetType(ServerComponent).Assembly.GetType("FenraNor.frmMain"))
+    End Function
+
     <Fact>
     Public Sub Log_IsKeptAcrossStarts()
         Dim logFile As String = Path.Combine(Application.StartupPath, "Log.dtl")
         IO.File.Delete(logFile)
         NewOrganization()
-        DataTrack.Forms.modForms.frmMain = New frmMain
+        DataTrack.Forms.modForms.frmMain = NewMainWindow()
         Dim server As New ServerComponent
         server.xCreateLogEntry("Add User", "alice")
         server.xCreateLogEntry("Add Work Order #51", "bob")
         modOrganization.SaveLogEntries()
 
         ' The next start reads the file into a new window.
-        DataTrack.Forms.modForms.frmMain = New frmMain
+        DataTrack.Forms.modForms.frmMain = NewMainWindow()
         DataTrack.Forms.modForms.frmMain.RetrieveLogEntries()
         Dim lstLog As ListView = DataTrack.Forms.modForms.frmMain.lstLog
         Assert.Equal(2, lstLog.Items.Count)
