@@ -104,19 +104,24 @@ Public Class ServerTests
         IO.File.Delete(file)
     End Sub
 
+    ''' <summary>The Server's main window (the Help Center has a frmMain of its own).</summary>
+    Private Shared Function NewMainWindow() As Object
+        Return Activator.CreateInstance(GetType(ServerComponent).Assembly.GetType("FenraNor.frmMain"))
+    End Function
+
     <Fact>
     Public Sub Log_IsKeptAcrossStarts()
         Dim logFile As String = Path.Combine(Application.StartupPath, "Log.dtl")
         IO.File.Delete(logFile)
         NewOrganization()
-        DataTrack.Forms.modForms.frmMain = New frmMain
+        DataTrack.Forms.modForms.frmMain = NewMainWindow()
         Dim server As New ServerComponent
         server.xCreateLogEntry("Add User", "alice")
         server.xCreateLogEntry("Add Work Order #51", "bob")
         modOrganization.SaveLogEntries()
 
         ' The next start reads the file into a new window.
-        DataTrack.Forms.modForms.frmMain = New frmMain
+        DataTrack.Forms.modForms.frmMain = NewMainWindow()
         DataTrack.Forms.modForms.frmMain.RetrieveLogEntries()
         Dim lstLog As ListView = DataTrack.Forms.modForms.frmMain.lstLog
         Assert.Equal(2, lstLog.Items.Count)
@@ -124,6 +129,18 @@ Public Class ServerTests
         Assert.Equal("alice", lstLog.Items(1).SubItems(2).Text)
         DataTrack.Forms.modForms.frmMain = Nothing
         IO.File.Delete(logFile)
+    End Sub
+
+    <Fact>
+    Public Sub Restore_OfAFileThatIsNoBackupChangesNothing()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dtb")
+        IO.File.WriteAllText(file, "not a backup")
+        NewOrganization()
+        AddUser("erin")
+        ShowAnswered(New frmGenerating With {.GeneratePath = file, .GenerationType = TheGenerationType.Restore, .RestoreUsers = True, .RestoreWorkOrders = True})
+        Assert.NotNull(UserManagement.GetUser("erin"))
+        Assert.Equal(4, modOrganization.Collection.Folders.Folders.Count)
+        IO.File.Delete(file)
     End Sub
 
 End Class
