@@ -38,7 +38,7 @@ Partial Public Class ctrlMain
 
     Private xSummaryBarEnabled As Boolean = True
     Private xListViewCollectionMode As TheListViewCollectionMode = TheListViewCollectionMode.Management_WorkOrders
-    Private xSummaryMode As TheSummaryMode = TheSummaryMode.Management_None
+    Private xSummaryMode As TheSummaryMode = TheSummaryMode.NoSelection
     Private xInfoBarEnabled As Boolean = False
     ''' <summary>
     ''' Every mode except Excluded clears the summary fields. Excluded only hides pnlMain and leaves
@@ -51,19 +51,19 @@ Partial Public Class ctrlMain
         Set(ByVal Value As TheSummaryMode)
             xSummaryMode = Value
             Select Case Value
-                Case TheSummaryMode.Management_None
+                Case TheSummaryMode.NoSelection
                     Me.pnlMain.Visible = True
                     Me.imgMain.Dock = DockStyle.None
                     Me.lblInformation.Text = "Please make a valid selection from the list above."
                     Me.imgMain.Image = Nothing
                     ClearForm()
-                Case TheSummaryMode.Management_Waiting
+                Case TheSummaryMode.RetrievingInformation
                     Me.pnlMain.Visible = True
                     Me.imgMain.Dock = DockStyle.None
                     Me.lblInformation.Text = "Retrieving Information..."
                     Me.imgMain.Image = Nothing
                     ClearForm()
-                Case TheSummaryMode.Management_Error
+                Case TheSummaryMode.ErrorOccurred
                     Me.pnlMain.Visible = True
                     Me.imgMain.Dock = DockStyle.Left
                     ' imgError and imgLock stay hidden. They only hold the images copied into
@@ -71,15 +71,15 @@ Partial Public Class ctrlMain
                     Me.imgMain.Image = imgError.Image
                     Me.lblInformation.Text = "An error occurred while processing the request."
                     ClearForm()
-                Case TheSummaryMode.Management_Restricted
+                Case TheSummaryMode.Restricted
                     Me.pnlMain.Visible = True
                     Me.imgMain.Dock = DockStyle.Left
                     Me.imgMain.Image = imgLock.Image
                     Me.lblInformation.Text = "Work Order Restricted."
                     ClearForm()
-                Case TheSummaryMode.Management_Excluded
+                Case TheSummaryMode.Retrieved
                     Me.pnlMain.Visible = False
-                Case TheSummaryMode.Management_MultiSelect
+                Case TheSummaryMode.MultipleSelection
                     Me.pnlMain.Visible = True
                     Me.imgMain.Dock = DockStyle.None
                     Me.lblInformation.Text = "Multiple Work Orders selected..."
@@ -123,13 +123,13 @@ Partial Public Class ctrlMain
                     ' and the stored value ends up as the concrete mode. If the search mode
                     ' matches no case, the stored value stays Search.
                     Select Case frmMain.pnlFenraNor.CurrentSearchMode
-                        Case TheSearchMode.Management_Search_All
+                        Case TheSearchMode.WorkOrders
                             Me.ListViewCollectionMode = TheListViewCollectionMode.Management_WorkOrders
-                        Case TheSearchMode.Management_Search_Archive
+                        Case TheSearchMode.Archives
                             Me.ListViewCollectionMode = TheListViewCollectionMode.Management_Archive
-                        Case TheSearchMode.Management_Search_Users
+                        Case TheSearchMode.Users
                             Me.ListViewCollectionMode = TheListViewCollectionMode.Management_Users
-                        Case TheSearchMode.Management_Search_Recycle
+                        Case TheSearchMode.RecycleBin
                             Me.ListViewCollectionMode = TheListViewCollectionMode.Management_RecycleBin
                     End Select
                 Case TheListViewCollectionMode.Management_None
@@ -283,7 +283,7 @@ Partial Public Class ctrlMain
                     Dim lstInfo() As Object = CType(lstMain.SelectedItems(0).Tag, Object())
                     Select Case lstInfo(0)
                         Case "File Folder"
-                            frmMain.CurrentDirectoryCreatedFrom = TheCreatedFrom.FilesAndFolders
+                            frmMain.CurrentDirectoryCreatedFrom = TheCreatedFrom.ListView
                             Dim lstFolder() As Object = CType(lstMain.SelectedItems(0).Tag, Object())
                             ' For folders, element 2 of the tag array holds the folder path.
                             frmMain.SetCurrentDirectory(CType(lstFolder(2), String))

@@ -61,7 +61,7 @@ Public Class ctrlUser
                     ' form, in the order Requester, Administrator, Technician. If none is checked,
                     ' the user keeps its default restrictions and type.
                     Me.CurrentUser.User_SecurityRestrictions = DataTrack.Settings.ModSettings.Profiles_Requester.User_SecurityRestrictions
-                    Me.CurrentUser.User_Type = TheUserType.Requester
+                    Me.CurrentUser.User_Type = TheUserType.Staff
                 ElseIf frmMain.pnlFenraNor.chkUserAdministrator.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = DataTrack.Settings.ModSettings.Profiles_Administrator.User_SecurityRestrictions
                     Me.CurrentUser.User_Type = TheUserType.Administrator
@@ -321,7 +321,7 @@ Public Class ctrlUser
             ' User_Edit. The old name is set to the created name, because that is the name the
             ' server now holds.
             Select Case tmpRequestResponse
-                Case TheRequestResponse.Success
+                Case TheRequestResponse.[True]
 
                     ' User has been added.
 
@@ -433,7 +433,7 @@ Public Class ctrlUser
             ' Register the user and check the result
             Dim tmpRequestResponse As TheRequestResponse = DataTrack.RemoteAccess.Service.modService.User_Edit(Me.CurrentTemporaryUserName, Me.CurrentUser, CurrentUserSecurityRestrictions)
             Select Case tmpRequestResponse
-                Case TheRequestResponse.Success
+                Case TheRequestResponse.[True]
 
                     ' User has been edited.
 
@@ -655,7 +655,7 @@ Public Class ctrlUser
             Select Case Me.CurrentUser.User_Type
                 Case TheUserType.Administrator
                     frmMain.pnlFenraNor.chkUserAdministrator.Checked = True
-                Case TheUserType.Requester
+                Case TheUserType.Staff
                     frmMain.pnlFenraNor.chkUserRequester.Checked = True
                 Case TheUserType.Technician
                     frmMain.pnlFenraNor.chkUserTechnician.Checked = True

@@ -66,7 +66,7 @@ Public Class ctrlUserDetailedInformation
     ''' </summary>
     Public GetJobHistoryThread As Thread
     Private Sub xGetJobHistory()
-        Dim tmpSearch As New Components.Search
+        Dim tmpSearch As New DataTrack.Components.Search
         ' The cast relies on the combo items being in the same order as the TheDateSearchType
         ' values.
         tmpSearch.Search_DateSearchType = CType(Me.lstWoDate.SelectedIndex, TheDateSearchType)
@@ -236,7 +236,7 @@ Public Class ctrlUserDetailedInformation
             xUserInformationMode = Value
             If Not frmMain Is Nothing Then
                 Select Case Value
-                    Case TheUserInformationMode.History
+                    Case TheUserInformationMode.JobHistory
                         pnlWorkOrders.BringToFront()
                         ' The designer still gets the panel brought to front but never starts a
                         ' load.
@@ -539,7 +539,7 @@ Public Class ctrlUserDetailedInformation
     ''' while the checkbox is enabled.
     ''' </summary>
     Private Sub chkFilter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFilter.CheckedChanged
-        If Me.chkFilter.Enabled = True And UserInformationMode = TheUserInformationMode.History Then
+        If Me.chkFilter.Enabled = True And UserInformationMode = TheUserInformationMode.JobHistory Then
             Me.pnlFilter.Enabled = Me.chkFilter.Checked
             ModSettings.EnableUserDateFilter = Me.chkFilter.Checked
             DisableItems()
@@ -548,7 +548,7 @@ Public Class ctrlUserDetailedInformation
     End Sub
 
     Private Sub lstWoDate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstWoDate.SelectedIndexChanged
-        If Me.pnlFilter.Enabled = True And UserInformationMode = TheUserInformationMode.History Then
+        If Me.pnlFilter.Enabled = True And UserInformationMode = TheUserInformationMode.JobHistory Then
             ModSettings.UserDateFilterType = Me.lstWoDate.SelectedIndex
             DisableItems()
             GetJobHistory()
@@ -556,7 +556,7 @@ Public Class ctrlUserDetailedInformation
     End Sub
 
     Private Sub txtWoDates_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWoDates.TextChanged
-        If Me.pnlFilter.Enabled = True And UserInformationMode = TheUserInformationMode.History Then
+        If Me.pnlFilter.Enabled = True And UserInformationMode = TheUserInformationMode.JobHistory Then
             ModSettings.UserDateFilter = Me.txtWoDates.Text
             DisableItems()
             GetJobHistory()

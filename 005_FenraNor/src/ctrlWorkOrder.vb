@@ -343,7 +343,7 @@ Public Class ctrlWorkOrder
                 ' Orders in these three folders are reported as nonexistent rather than opened.
                 ' The match is an exact string comparison.
                 If Me.CurrentWorkOrder.WoPath = "\Recycle Bin" Or Me.CurrentWorkOrder.WoPath = "\Archives" Or Me.CurrentWorkOrder.WoPath = "\Users" Then
-                    Me.Invoke(New del_RenderError(AddressOf RenderError), New Object() {TheRequestResponse.ClientNonExistantDatabaseItem})
+                    Me.Invoke(New del_RenderError(AddressOf RenderError), New Object() {TheRequestResponse.WorkOrder_NotFound})
                 Else
                     Me.RenderWorkOrder()
                 End If
@@ -351,7 +351,7 @@ Public Class ctrlWorkOrder
 
         Catch Ex As Exception
             ' Any exception during retrieval is reported as a missing item.
-            RenderError(TheRequestResponse.ClientNonExistantDatabaseItem)
+            RenderError(TheRequestResponse.WorkOrder_NotFound)
         End Try
 
     End Sub
@@ -631,7 +631,7 @@ Public Class ctrlWorkOrder
                 ' Execute the work order
                 Dim RequestResponse As TheRequestResponse = WorkOrder_Edit(Me.CurrentWorkOrder, Me.CurrentUser)
                 Select Case RequestResponse
-                    Case TheRequestResponse.RequestCompleted
+                    Case TheRequestResponse.[True]
                         ' Update
                         Dim Array() As Object = Me.CurrentWorkOrder.GenerateCollectionArray()
                         ' The list view is reconciled with the saved order. If its folder is the
@@ -658,7 +658,7 @@ Public Class ctrlWorkOrder
                     ' modified date is restamped and the save is resubmitted through Edit with
                     ' messages shown. This call still returns ClientLastWriteInfoMismatch, and the
                     ' retry's result is not passed back.
-                    Case TheRequestResponse.ClientLastWriteInfoMismatch
+                    Case TheRequestResponse.WorkOrder_Modified
                         Dim frmDialogLastWriteInfo As New frmDialogLastWriteInfo
                         frmDialogLastWriteInfo.CurrentWorkOrderID = Me.CurrentWorkOrderID
                         Dim Result As DialogResult = frmDialogLastWriteInfo.ShowDialog()

@@ -65,13 +65,13 @@ Public Class frmArchiveAddEdit
             xCurrentStep = Value
 
             Select Case Value
-                Case TheCurrentStep.General
+                Case TheCurrentStep.First
                     Step1()
-                Case TheCurrentStep.ArchiveType
+                Case TheCurrentStep.Second
                     Step2()
-                Case TheCurrentStep.Finalization
+                Case TheCurrentStep.Third
                     Step3()
-                Case TheCurrentStep.Complete
+                Case TheCurrentStep.Fourth
                     If btnNext.Enabled = True Then Step4()
             End Select
         End Set
@@ -102,7 +102,7 @@ Public Class frmArchiveAddEdit
             If txtArchiveName.Text.IndexOf(i) > -1 Then
                 ' This list must match RestrictedCharacters.
                 MessageBox.Show("An archive name cannot contain any of the following characters:" & vbCrLf & vbCrLf & "\ / : * ? "" < > |", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
-                CurrentStep = TheCurrentStep.General
+                CurrentStep = TheCurrentStep.First
                 Return
             End If
         Next
@@ -119,7 +119,7 @@ Public Class frmArchiveAddEdit
 
     Public Sub Step3()
         ' If no type is chosen, the user is sent back to the type step.
-        If lstArchiveType.SelectedIndex = -1 Then CurrentStep = TheCurrentStep.ArchiveType : Return
+        If lstArchiveType.SelectedIndex = -1 Then CurrentStep = TheCurrentStep.Second : Return
         btnBack.Enabled = True
         btnNext.Enabled = True
 
@@ -203,7 +203,7 @@ Public Class frmArchiveAddEdit
                 Application.DoEvents()
             Case True
                 MessageBox.Show("An archive with the name you've specified already exists on the server.  Please use a different name.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
-                CurrentStep = TheCurrentStep.General
+                CurrentStep = TheCurrentStep.First
                 Return
         End Select
     End Sub
@@ -211,7 +211,7 @@ Public Class frmArchiveAddEdit
 
     Public Sub CheckFeatures()
         Select Case CurrentStep
-            Case TheCurrentStep.General
+            Case TheCurrentStep.First
                 If txtArchiveName.Text.Trim.Length > 0 Then
                     If chkPassword.Checked = True Then
                         ' Password is set whenever the box is checked, because a cancelled
@@ -228,7 +228,7 @@ Public Class frmArchiveAddEdit
                     btnNext.Enabled = False
                 End If
 
-            Case TheCurrentStep.ArchiveType
+            Case TheCurrentStep.Second
                 btnBack.Enabled = True
                 If lstArchiveType.SelectedIndex > -1 Then
                     btnNext.Enabled = True
@@ -236,9 +236,9 @@ Public Class frmArchiveAddEdit
                     btnNext.Enabled = False
                 End If
 
-            Case TheCurrentStep.Finalization
+            Case TheCurrentStep.Third
 
-            Case TheCurrentStep.Complete
+            Case TheCurrentStep.Fourth
 
         End Select
     End Sub
@@ -282,7 +282,7 @@ Public Class frmArchiveAddEdit
 
     Private Sub frmArchiveAddEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PaintForm()
-        CurrentStep = TheCurrentStep.General
+        CurrentStep = TheCurrentStep.First
 
         ' Setting this raises SelectedIndexChanged, which runs CheckFeatures for the General step.
         lstArchiveType.SelectedIndex = 0

@@ -172,9 +172,9 @@ Public Class frmArchiveDetails
 
         ' Any other type leaves the designer text "Archive".
         Select Case Archive.Archive_Type
-            Case TheArchiveType.Backup
+            Case TheArchiveType.Archive_Backup
                 txtArchiveType.Text = "Backup Archive"
-            Case TheArchiveType.WorkOrder
+            Case TheArchiveType.Archive_WorkOrder
                 txtArchiveType.Text = "Work Order Archive"
         End Select
 
@@ -352,7 +352,7 @@ Public Class frmArchiveDetails
                 ' Yes is the default button, so Enter confirms the delete.
                 x = System.Windows.Forms.MessageBox.Show("Are you sure you'd like to permanently delete the selected archived work order(s)?", System.Windows.Forms.Application.ProductName, System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1)
                 If x = System.Windows.Forms.DialogResult.Yes Then
-                    Dim xOperations As New frmOperations(Archive_Name, Me, TheOperationMode.RemoveWorkOrder)
+                    Dim xOperations As New frmOperations(Archive_Name, Me, TheOperationMode.DeleteArchiveWorkOrder)
                     xOperations.ShowDialog()
                 End If
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

@@ -59,7 +59,7 @@ Public Class frmArchiveSendTo
     Private Sub xGetArchives()
         Try
             ' This runs off the UI thread, so the list is only filled through Invoke.
-            Archive_Collection = CType(DataTrack.RemoteAccess.Service.modService.Folders_RetrieveSpecialFolderItems(DataTrack.Components.Services.Server.TheFolderType.Archives), Object())
+            Archive_Collection = CType(DataTrack.RemoteAccess.Service.modService.Folders_RetrieveSpecialFolderItems(DataTrack.Components.Services.TheFolderType.Archives), Object())
             System.Threading.Thread.Sleep(300)
             If Not Archive_Collection Is Nothing Then
                 Me.Invoke(New del_RenderArchives(AddressOf RenderArchives))
@@ -85,7 +85,7 @@ Public Class frmArchiveSendTo
             tmp_FolderHeader = dtFunctions.GetDeserializedClass(CStr(Archive_Collection(0)), GetType(DataTrack.Components.FolderHeader))
             If Not tmp_FolderHeader Is Nothing Then
                 Select Case tmp_FolderHeader.Folder_RequestResponse
-                    Case DataTrack.Components.Services.Server.TheRequestResponse.ProcessSuccessful
+                    Case TheRequestResponse.True
                         '--we expect an array of arrays filled with info
                         Dim qArchive_Collection(Archive_Collection.Length - 1) As Object
                         ' This shifts the rows down by one and leaves the last slot Nothing. For

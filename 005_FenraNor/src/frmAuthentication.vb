@@ -1,5 +1,5 @@
 Imports FenraNor.DataTrack.Components
-Imports FenraNor.DataTrack.Components.Services.Server
+Imports FenraNor.DataTrack.Components.Services
 Imports FenraNor.DataTrack.RemoteAccess.Service
 Imports FenraNor.DataTrack.Settings
 Imports FenraNor.ColorScheme

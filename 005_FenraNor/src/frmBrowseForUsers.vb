@@ -9,7 +9,7 @@ Public Class frmBrowseForUsers
         PaintForm()
 
         Select Case MainUserType
-            Case TheUserType.Requester
+            Case TheUserType.Staff
                 lstUsers.CheckBoxes = False
             Case TheUserType.Technician : lstUsers.CheckBoxes = True
         End Select
@@ -73,7 +73,7 @@ Public Class frmBrowseForUsers
         Select Case UserType
             ' The saved index is restored here, and because it raises SelectedIndexChanged, this
             ' is what starts the first load of users.
-            Case TheUserType.Requester : lstUserType.SelectedIndex = DataTrack.Settings.ModSettings.BrowseForRequestersUserType
+            Case TheUserType.Staff : lstUserType.SelectedIndex = DataTrack.Settings.ModSettings.BrowseForRequestersUserType
             Case TheUserType.Technician : lstUserType.SelectedIndex = DataTrack.Settings.ModSettings.BrowseForTechniciansUserType
         End Select
         txtUserName.Select()
@@ -124,7 +124,7 @@ Public Class frmBrowseForUsers
         End If
 
         Select Case MainUserType
-            Case TheUserType.Requester : DataTrack.Settings.ModSettings.BrowseForRequestersUserType = lstUserType.SelectedIndex
+            Case TheUserType.Staff : DataTrack.Settings.ModSettings.BrowseForRequestersUserType = lstUserType.SelectedIndex
             Case TheUserType.Technician : DataTrack.Settings.ModSettings.BrowseForTechniciansUserType = lstUserType.SelectedIndex
         End Select
     End Sub

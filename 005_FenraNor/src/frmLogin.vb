@@ -1,5 +1,5 @@
 Imports FenraNor.DataTrack.Components
-Imports FenraNor.DataTrack.Components.Services.Server
+Imports FenraNor.DataTrack.Components.Services
 Imports FenraNor.DataTrack.RemoteAccess.Service
 Imports FenraNor.DataTrack.Forms.modForms
 Imports FenraNor.DataTrack.Management.CurrentSession.modCurrentSession
@@ -60,12 +60,12 @@ Public Class frmLogin
             ModService.Service = New ServerComponentService()
             ModService.Service.Url = "http://" & dtFunctions.FormatHost(Host) & ":" & Port & "/DataTrack.soap"
             If Not ModService.Service.IsConnected Then
-                Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"The DataTrack was unable to connect to the remote server.  To rectify this, try changing your connection settings.", TheConnectionError.FailedToConnect})
+                Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"The DataTrack was unable to connect to the remote server.  To rectify this, try changing your connection settings.", TheConnectionError.ConnectionError})
                 Exit Sub
             End If
         Catch ex As Exception
             If Not threadConnection Is Nothing Then
-                Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"The DataTrack was unable to connect to the remote server.  To rectify this, try changing your connection settings.", TheConnectionError.FailedToConnect})
+                Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"The DataTrack was unable to connect to the remote server.  To rectify this, try changing your connection settings.", TheConnectionError.ConnectionError})
             End If
             Exit Sub
         End Try
@@ -74,19 +74,19 @@ Public Class frmLogin
             If Not threadConnection Is Nothing Then
                 Dim strResponse As TheRequestResponse = Server_CheckVersion()
                 Select Case strResponse
-                    Case TheRequestResponse.VersionCorrect
+                    Case TheRequestResponse.[True]
                         Dim objTestUser As User = User_GetUser(txtUserName.Text, txtPassword.Text)
                         If Not objTestUser Is Nothing Then
                             If objTestUser.User_SecurityRestrictions.Allow_clientInterface = True Then
                                 CurrentUser = objTestUser
                                 Try
-                                    CurrentClient = New Components.TCPConnection
+                                    CurrentClient = New DataTrack.Components.TCPConnection
                                     CurrentClient.Connect(Host, AuxPort)
                                     LogOnInformation = New LogOnInformation
                                     LogOnInformation.Log_TimeLoggedOn = Now()
                                     LogOnInformation.Log_User = Host.ToUpper() & "\" & objTestUser.User_Name
                                 Catch ex As Exception
-                                    Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"The DataTrack was unable to connect to the remote server.  To rectify this, try changing your connection settings.", TheConnectionError.FailedToConnect})
+                                    Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"The DataTrack was unable to connect to the remote server.  To rectify this, try changing your connection settings.", TheConnectionError.ConnectionError})
                                     Exit Sub
                                 End Try
                                 If Not threadConnection Is Nothing Then
@@ -94,13 +94,13 @@ Public Class frmLogin
                                     Me.Invoke(New del_RenderMainForm(AddressOf Me.RenderMainForm))
                                 End If
                             Else
-                                If Not threadConnection Is Nothing Then Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"You do not have permission to access the client interface.  Please use a different username and password.", TheConnectionError.InvalidPassword})
+                                If Not threadConnection Is Nothing Then Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"You do not have permission to access the client interface.  Please use a different username and password.", TheConnectionError.InvalidUserNamePassword})
                             End If
                         Else
-                            If Not threadConnection Is Nothing Then Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"Incorrect username or password.  Please try again.", TheConnectionError.InvalidPassword})
+                            If Not threadConnection Is Nothing Then Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"Incorrect username or password.  Please try again.", TheConnectionError.InvalidUserNamePassword})
                         End If
                     Case Else
-                        If Not threadConnection Is Nothing Then Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {dtFunctions.ErrorGenerator(strResponse), TheConnectionError.InvalidPassword})
+                        If Not threadConnection Is Nothing Then Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {dtFunctions.ErrorGenerator(strResponse), TheConnectionError.InvalidUserNamePassword})
                 End Select
             End If
         Catch ex As Exception
@@ -176,15 +176,15 @@ Public Class frmLogin
                     'ports were incorrect.  If they have given it enough time,
                     'then have them fix their incorrect connection settings.
                     Select Case ConnectionError
-                        Case TheConnectionError.FailedToConnect 'Client timed-out.
+                        Case TheConnectionError.ConnectionError 'Client timed-out.
                             DraderelBalloon.Show(ErrorMessage, Application.ProductName, BalloonTooltipIcon.Warning, _
-                                              btnConnectionSettings, BalloonAlignment.CenterRight, True, False, 15)
-                        Case TheConnectionError.InvalidPassword 'Invalid password or username.
+                                              btnConnectionSettings, BalloonAlignment.RightMiddle, True, False, 15)
+                        Case TheConnectionError.InvalidUserNamePassword 'Invalid password or username.
                             DraderelBalloon.Show(ErrorMessage, Application.ProductName, BalloonTooltipIcon.Warning, _
-                                              txtPassword, BalloonAlignment.CenterRight, True, False, 15)
-                        Case TheConnectionError.Denied 'The user cancelled it.
+                                              txtPassword, BalloonAlignment.RightMiddle, True, False, 15)
+                        Case TheConnectionError.None 'The user cancelled it.
                             DraderelBalloon.Show(ErrorMessage, Application.ProductName, BalloonTooltipIcon.Warning, _
-                                              txtPassword, BalloonAlignment.CenterRight, True, True, 15)
+                                              txtPassword, BalloonAlignment.RightMiddle, True, True, 15)
                     End Select
                 End If
             End If
@@ -210,7 +210,7 @@ Public Class frmLogin
         Select Case btnCancel.Text
             Case "&Cancel"
                 threadConnection = Nothing
-                Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {Nothing, TheConnectionError.Denied})
+                Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {Nothing, TheConnectionError.None})
             Case "&Close"
                 Me.Close()
                 Application.Exit()

@@ -127,7 +127,7 @@ Partial Public Class frmMain
         ' last logon.
         frmLogin.DialogResult = DialogResult.None
         frmLogin.Show()
-        frmLogin.RenderFrmLogin(Nothing, TheConnectionError.LostConnectivity)
+        frmLogin.RenderFrmLogin(Nothing, TheConnectionError.ConnectionError)
         Application.DoEvents()
 
 
@@ -175,7 +175,7 @@ Partial Public Class frmMain
                                                "This could have been caused by a lack of connectivity to the network or a manual disconnect by the DataTrack Server.", "Unexpected Disconnect", 25000)
 
         frmLogin.Show()
-        frmLogin.RenderFrmLogin(Nothing, TheConnectionError.LostConnectivity)
+        frmLogin.RenderFrmLogin(Nothing, TheConnectionError.ConnectionError)
         mnuCtxtShowHideDT.Enabled = False
         mnuCtxtExit.Enabled = False
 
@@ -409,19 +409,19 @@ Partial Public Class frmMain
 
                 ' Folder types not listed here keep the default image index.
                 Select Case CInt(CurrentListing(2))
-                    Case TheFolderType.Archive
+                    Case TheFolderType.Archives
                         TreeViewNode.SelectedImageIndex = 30
                         TreeViewNode.ImageIndex = 30
                     Case TheFolderType.RecycleBin
                         TreeViewNode.SelectedImageIndex = 32
                         TreeViewNode.ImageIndex = 32
-                    Case TheFolderType.System_LockedFolder
+                    Case TheFolderType.WorkOrders
                         TreeViewNode.SelectedImageIndex = 29
                         TreeViewNode.ImageIndex = 29
-                    Case TheFolderType.UserCreated
+                    Case TheFolderType.Folder
                         TreeViewNode.SelectedImageIndex = 0
                         TreeViewNode.ImageIndex = 0
-                    Case TheFolderType.UserVirtual
+                    Case TheFolderType.Users
                         TreeViewNode.SelectedImageIndex = 31
                         TreeViewNode.ImageIndex = 31
                 End Select

@@ -53,7 +53,7 @@ Partial Public Class frmMain
         'Render the recent folders menu
         RenderRecentFoldersMenu()
         dtFunctions.RefreshListView(Me.ctrlMain.lstMain)
-        CurrentDirectoryCreatedFrom = Enums.TheCreatedFrom.Rendered
+        CurrentDirectoryCreatedFrom = TheCreatedFrom.Rendered
         DetermineObjectCount()
         RenderDetails()
         CheckFeatures()
@@ -82,13 +82,13 @@ Partial Public Class frmMain
             Case "\Search Results"
                 tbWorkOrders.ImageIndex = 33
                 Select Case pnlFenraNor.CurrentSearchMode
-                    Case Enums.TheSearchMode.WorkOrder
+                    Case TheSearchMode.WorkOrders
                         pnlFenraNor.pnlSearchPanel.txtWoCriteria.Select()
-                    Case Enums.TheSearchMode.Archive
+                    Case TheSearchMode.Archives
                         pnlFenraNor.pnlSearchPanel.txtArchiveCriteria.Select()
-                    Case Enums.TheSearchMode.User
+                    Case TheSearchMode.Users
                         pnlFenraNor.pnlSearchPanel.txtUserCriteria.Select()
-                    Case Enums.TheSearchMode.RecycleBin
+                    Case TheSearchMode.RecycleBin
                         pnlFenraNor.pnlSearchPanel.txtRecycleBinCriteria.Select()
                 End Select
             Case Else
@@ -97,12 +97,12 @@ Partial Public Class frmMain
         tbWorkOrders.Text = GetDirectoryName(CurrentDirectory)
         ' The status panel is hidden only on OK. Any other response shows its error message
         ' instead.
-        If CurrentFolderHeader.Folder_RequestResponse = Enums.TheRequestResponse.OK Then
-            pnlStatus.PanelMode = Enums.TheStatusRenderMode.None
+        If CurrentFolderHeader.Folder_RequestResponse = TheRequestResponse.[True] Then
+            pnlStatus.PanelMode = TheStatusRenderMode.None
             pnlStatus.Hide()
         Else
             pnlStatus.PanelErrorMessage = dtFunctions.ErrorGenerator(CurrentFolderHeader.Folder_RequestResponse)
-            pnlStatus.PanelMode = Enums.TheStatusRenderMode.Error
+            pnlStatus.PanelMode = TheStatusRenderMode.Error
         End If
 
 
@@ -129,19 +129,19 @@ Partial Public Class frmMain
         Select Case Me.CurrentFolderType
             ' Search and System folders hide the warning panel. Every type not listed here shows
             ' it in Standard mode.
-            Case Enums.TheFolderType.Archive
+            Case TheFolderType.Archives
                 pnlFenraNor.pnlWarning.Visible = True
-                pnlFenraNor.pnlWarning.SecurityPanelMode = Enums.TheSecurityPanelMode.Archives
-            Case Enums.TheFolderType.User
+                pnlFenraNor.pnlWarning.SecurityPanelMode = TheSecurityPanelMode.Archives
+            Case TheFolderType.Users
                 pnlFenraNor.pnlWarning.Visible = True
-                pnlFenraNor.pnlWarning.SecurityPanelMode = Enums.TheSecurityPanelMode.Users
-            Case Enums.TheFolderType.Search
+                pnlFenraNor.pnlWarning.SecurityPanelMode = TheSecurityPanelMode.Users
+            Case TheFolderType.Search
                 pnlFenraNor.pnlWarning.Visible = False
-            Case Enums.TheFolderType.System
+            Case TheFolderType.WorkOrders
                 pnlFenraNor.pnlWarning.Visible = False
             Case Else
                 pnlFenraNor.pnlWarning.Visible = True
-                pnlFenraNor.pnlWarning.SecurityPanelMode = Enums.TheSecurityPanelMode.Standard
+                pnlFenraNor.pnlWarning.SecurityPanelMode = TheSecurityPanelMode.Standard
         End Select
 
 
@@ -199,7 +199,7 @@ Partial Public Class frmMain
                     Case Is > 0
                         ' Totals are only summed for SubFolder and Standard folders. Other folder
                         ' types show zero values under the same titles.
-                        If Me.CurrentFolderType = Enums.TheFolderType.SubFolder Or Me.CurrentFolderType = Enums.TheFolderType.Standard Then
+                        If Me.CurrentFolderType = TheFolderType.Folder Or Me.CurrentFolderType = TheFolderType.Folder Then
 
                             For Each Item As ListViewItem In DataTrack.Forms.modForms.frmMain.ctrlMain.lstMain.SelectedItems
                                 Try
@@ -222,7 +222,7 @@ Partial Public Class frmMain
 
                     ' With nothing selected, the totals cover every row in the view.
                     Case Is = 0
-                        If Me.CurrentFolderType = Enums.TheFolderType.SubFolder Or Me.CurrentFolderType = Enums.TheFolderType.Standard Then
+                        If Me.CurrentFolderType = TheFolderType.Folder Or Me.CurrentFolderType = TheFolderType.Folder Then
 
                             For Each Item As ListViewItem In DataTrack.Forms.modForms.frmMain.ctrlMain.lstMain.Items
                                 Try
@@ -272,7 +272,7 @@ Partial Public Class frmMain
             If ModSettings.EnableSummaryBar Then
 
                 modService.Service.Abort()
-                Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Loading
+                Me.ctrlMain.SummaryMode = TheSummaryMode.RetrievingInformation
                 Try
                     If GetWorkOrderInformationThread Is Nothing Then
                         GetWorkOrderInformationThread = New Thread(AddressOf xGetItemInformation)
@@ -283,7 +283,7 @@ Partial Public Class frmMain
                         GetItemInformation()
                     End If
                 Catch ex As Exception
-                    Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Error
+                    Me.ctrlMain.SummaryMode = TheSummaryMode.ErrorOccurred
                 End Try
             End If
         End If
@@ -294,13 +294,13 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub GetInitialSystem()
         Me.DisableFeaturesExtended(True, True)
-        pnlStatus.PanelMode = Enums.TheStatusRenderMode.Progress
+        pnlStatus.PanelMode = TheStatusRenderMode.Progress
 
         tbMain.SelectedIndex = 0
         Application.DoEvents()
         Directories_Back.Clear()
         Directories_Forward.Clear()
-        CurrentDirectoryCreatedFrom = Enums.TheCreatedFrom.None
+        CurrentDirectoryCreatedFrom = TheCreatedFrom.None
         Me.mnuRefresh.Enabled = False
         Application.DoEvents()
         Try
@@ -353,7 +353,7 @@ Partial Public Class frmMain
         Me.mnuRefresh.Enabled = False
         modService.Service.Abort()
 
-        CurrentDirectoryCreatedFrom = Enums.TheCreatedFrom.None
+        CurrentDirectoryCreatedFrom = TheCreatedFrom.None
 
         GetFolders()
         GetItems()
@@ -405,7 +405,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub GetUp()
         If CurrentDirectory <> "\Work Orders" Then
-            CurrentDirectoryCreatedFrom = Enums.TheCreatedFrom.None
+            CurrentDirectoryCreatedFrom = TheCreatedFrom.None
             SetCurrentDirectory(CurrentDirectoryParent)
         End If
     End Sub
@@ -479,9 +479,9 @@ Partial Public Class frmMain
                     End If
                 Next
 
-                Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Detail
+                Me.ctrlMain.SummaryMode = TheSummaryMode.Retrieved
             Case "Password Required"
-                Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Protected
+                Me.ctrlMain.SummaryMode = TheSummaryMode.Restricted
         End Select
     End Sub
     ''' <summary>
@@ -500,29 +500,29 @@ Partial Public Class frmMain
                         Try
                             BeginInvoke(New del_RenderSummaryBar(AddressOf RenderSummaryBar), New Object() {RequestObject})
                         Catch ex As Exception
-                            Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Error
+                            Me.ctrlMain.SummaryMode = TheSummaryMode.ErrorOccurred
                         End Try
                     Else
-                        Dim RequestResponse As Enums.TheRequestResponse = CType(RequestObject, Enums.TheRequestResponse)
+                        Dim RequestResponse As TheRequestResponse = CType(RequestObject, TheRequestResponse)
                         Select Case RequestResponse
-                            Case Enums.TheRequestResponse.Security_PermissionDenied
-                                Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Protected
-                            Case Enums.TheRequestResponse.WorkOrder_PasswordRequired
-                                Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Protected
+                            Case TheRequestResponse.Permissions_ReadRestriction
+                                Me.ctrlMain.SummaryMode = TheSummaryMode.Restricted
+                            Case TheRequestResponse.WorkOrder_PasswordRequired
+                                Me.ctrlMain.SummaryMode = TheSummaryMode.Restricted
                             Case Else
-                                Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Error
+                                Me.ctrlMain.SummaryMode = TheSummaryMode.ErrorOccurred
                         End Select
 
                     End If
 
                 Else
-                    Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.None
+                    Me.ctrlMain.SummaryMode = TheSummaryMode.NoSelection
                 End If
             Else
-                Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.None
+                Me.ctrlMain.SummaryMode = TheSummaryMode.NoSelection
             End If
         Catch ex As Exception
-            Me.ctrlMain.SummaryMode = Enums.TheSummaryMode.Error
+            Me.ctrlMain.SummaryMode = TheSummaryMode.ErrorOccurred
         End Try
         ' Clearing the field lets the next GetItemInformation start a thread directly, with no
         ' abort.

@@ -505,12 +505,12 @@ NextItem:
                     Open_UserItem()
                 Case TheFolderType.Archives
                     Open_ArchiveItem()
-                Case TheFolderType.SearchResults
+                Case TheFolderType.Search
                     Select Case pnlFenraNor.CurrentSearchMode
                         Case TheSearchMode.WorkOrders
                             Open_WorkOrderItem()
                         ' ClickJobs search results open nothing.
-                        Case TheSearchMode.ClickJobs
+                        Case TheSearchMode.Archives
                         Case TheSearchMode.Users
                             Open_UserItem()
                         Case TheSearchMode.RecycleBin
@@ -552,7 +552,7 @@ NextItem:
                     System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1)
                     If n = Windows.Forms.DialogResult.Yes Then
                         Dim frmOperations As New frmOperations()
-                        frmOperations.OperationMode = TheOperationMode.UserDelete
+                        frmOperations.OperationMode = TheOperationMode.DeleteUser
                         frmOperations.ShowDialog()
                     End If
                 Else
@@ -571,7 +571,7 @@ NextItem:
                     If n = Windows.Forms.DialogResult.Yes Then
                         Dim frmOperations As New frmOperations()
                         frmOperations.UndoRedoItems = True
-                        frmOperations.OperationMode = TheOperationMode.WorkOrdersDelete
+                        frmOperations.OperationMode = TheOperationMode.Delete
                         frmOperations.ShowDialog()
                     End If
                 Else
@@ -589,7 +589,7 @@ NextItem:
             System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1)
             If n = Windows.Forms.DialogResult.Yes Then
                 Dim frmOperations As New frmOperations()
-                frmOperations.OperationMode = TheOperationMode.WorkOrdersDelete
+                frmOperations.OperationMode = TheOperationMode.Delete
                 frmOperations.ShowDialog()
             End If
         Else
@@ -734,13 +734,13 @@ NextItem:
                 Case TheClipBoardType.Cut
                     Dim frmOperations As New frmOperations()
                     frmOperations.UndoRedoItems = UndoRedoItems
-                    frmOperations.OperationMode = TheOperationMode.WorkOrderMove
+                    frmOperations.OperationMode = TheOperationMode.Move
                     frmOperations.ShowDialog()
 
                 Case TheClipBoardType.Copy
                     Dim frmOperations As New frmOperations()
                     frmOperations.UndoRedoItems = UndoRedoItems
-                    frmOperations.OperationMode = TheOperationMode.WorkOrderDuplicate
+                    frmOperations.OperationMode = TheOperationMode.Copy
                     frmOperations.ShowDialog()
 
                 ' Any other clipboard type pastes nothing.
@@ -778,7 +778,7 @@ NextItem:
 
             If result = DialogResult.OK Then
                 Dim frmOperations As New frmOperations()
-                frmOperations.OperationMode = TheOperationMode.WorkOrdersImport
+                frmOperations.OperationMode = TheOperationMode.Import
                 ' With Multiselect set, FileNames holds every chosen path, not just the first.
                 frmOperations.ImportedWorkOrders = openfile.FileNames
                 frmOperations.ShowDialog()

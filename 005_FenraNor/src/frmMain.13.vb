@@ -28,12 +28,12 @@ Partial Public Class frmMain
             ' list.
             action = CurrentUndoRedoItems.UndoItems(0)
             Select Case action.UndoRedoOperationType
-                Case TheUndoRedoOperationType.CutPaste
+                Case TheUndoRedoOperationType.Move
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(action.UndoRedoSourceDirectory)
                     ' Built as a cut even when undoing a copy, so the paste moves the stored
                     ' objects instead of duplicating them.
-                    ClipBoard.ClipBoardType = TheClipBoardType.TheCut
+                    ClipBoard.ClipBoardType = TheClipBoardType.Cut
                     Dim workorderobjects As Object()
                     For Each workorderobjects In action.UndoRedoObjects
                         ClipBoard.WorkOrderItems.Add(workorderobjects)
@@ -44,10 +44,10 @@ Partial Public Class frmMain
                     ' Removed only after the paste returns, so an exception from WorkOrder_Paste
                     ' leaves the entry in the list.
                     CurrentUndoRedoItems.UndoItems.Remove(action)
-                Case TheUndoRedoOperationType.CopyPaste
+                Case TheUndoRedoOperationType.Copy
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(action.UndoRedoSourceDirectory)
-                    ClipBoard.ClipBoardType = TheClipBoardType.TheCut
+                    ClipBoard.ClipBoardType = TheClipBoardType.Cut
                     Dim workorderobjects As Object()
                     For Each workorderobjects In action.UndoRedoObjects
                         ClipBoard.WorkOrderItems.Add(workorderobjects)
@@ -57,7 +57,7 @@ Partial Public Class frmMain
                 Case TheUndoRedoOperationType.Rename
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(action.UndoRedoSourceDirectory)
-                    ClipBoard.ClipBoardType = TheClipBoardType.TheCut
+                    ClipBoard.ClipBoardType = TheClipBoardType.Cut
                     Dim workorderobjects As Object()
                     For Each workorderobjects In action.UndoRedoObjects
                         ClipBoard.WorkOrderItems.Add(workorderobjects)
@@ -79,23 +79,23 @@ Partial Public Class frmMain
             Dim action As FenraNor.DataTrack.Components.UndoRedoItem
             action = CurrentUndoRedoItems.RedoItems(0) 'Can't remember anytyhing after the first one.
             Select Case action.UndoRedoOperationType
-                Case TheUndoRedoOperationType.CutPaste
+                Case TheUndoRedoOperationType.Move
                     EmptyClipBoard()
                     ' Source and destination are swapped relative to undo: the clipboard starts at
                     ' the destination and pastes into the source directory, passing True where
                     ' undo passes False.
                     ClipBoard = New ClipBoard(action.UndoRedoDestinationDirectory)
-                    ClipBoard.ClipBoardType = TheClipBoardType.TheCut
+                    ClipBoard.ClipBoardType = TheClipBoardType.Cut
                     Dim workorderobjects As Object()
                     For Each workorderobjects In action.UndoRedoObjects
                         ClipBoard.WorkOrderItems.Add(workorderobjects)
                     Next
                     WorkOrder_Paste(action.UndoRedoSourceDirectory, True)
                     CurrentUndoRedoItems.RedoItems.Remove(action)
-                Case TheUndoRedoOperationType.CopyPaste
+                Case TheUndoRedoOperationType.Copy
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(action.UndoRedoDestinationDirectory)
-                    ClipBoard.ClipBoardType = TheClipBoardType.TheCut
+                    ClipBoard.ClipBoardType = TheClipBoardType.Cut
                     Dim workorderobjects As Object()
                     For Each workorderobjects In action.UndoRedoObjects
                         ClipBoard.WorkOrderItems.Add(workorderobjects)
@@ -105,7 +105,7 @@ Partial Public Class frmMain
                 Case TheUndoRedoOperationType.Rename
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(action.UndoRedoDestinationDirectory)
-                    ClipBoard.ClipBoardType = TheClipBoardType.TheCut
+                    ClipBoard.ClipBoardType = TheClipBoardType.Cut
                     Dim workorderobjects As Object()
                     For Each workorderobjects In action.UndoRedoObjects
                         ClipBoard.WorkOrderItems.Add(workorderobjects)
@@ -273,7 +273,7 @@ Partial Public Class frmMain
         ' Members with a leading dot act on the form held by modForms.frmMain; mnuSendTo below
         ' acts on this instance.
         With modForms.frmMain
-            .ctrlMain.SummaryMode = TheSummaryMode.LargeThumbMini
+            .ctrlMain.SummaryMode = TheSummaryMode.NoSelection
             .btnRemove.Enabled = False
             .btnCut.Enabled = False
             .btnCopy.Enabled = False
@@ -423,7 +423,7 @@ Partial Public Class frmMain
 
                     ' Several selected items use LargeImage; with none selected DisableFeatures
                     ' switches to LargeThumbMini.
-                    .ctrlMain.SummaryMode = TheSummaryMode.LargeImage
+                    .ctrlMain.SummaryMode = TheSummaryMode.MultipleSelection
                     ' Runs after the multi-selection settings and enables every item command
                     ' whatever kinds of items are selected.
                     Call EnableFeatures()
@@ -469,7 +469,7 @@ Partial Public Class frmMain
                             btnPaste.Enabled = False
                             mnuPaste.Enabled = False
                         ElseIf Not ClipBoard Is Nothing Then
-                            If ClipBoard.ClipBoardType = TheClipBoardType.TheCut Then
+                            If ClipBoard.ClipBoardType = TheClipBoardType.Cut Then
                                 If CurrentDirectory = ClipBoard.DestinationPath Then
                                     btnPaste.Enabled = False
                                     mnuPaste.Enabled = False
@@ -487,7 +487,7 @@ Partial Public Class frmMain
                         End If
                         ' Checked after the clipboard rules so search results always disable
                         ' paste.
-                        If CurrentDirectoryCreatedFrom = TheCreatedFrom.SearchResults Then
+                        If CurrentDirectoryCreatedFrom = TheCreatedFrom.Search Then
                             btnPaste.Enabled = False
                             mnuPaste.Enabled = False
                         End If
@@ -578,9 +578,9 @@ Partial Public Class frmMain
                         DisableRecycleBinMode()
                     Case TheFolderType.Users
                         DisableUsersMode()
-                    Case TheFolderType.SearchResults
+                    Case TheFolderType.Search
                         Select Case pnlFenraNor.CurrentSearchMode
-                            Case TheSearchMode.WorkOrder
+                            Case TheSearchMode.WorkOrders
                                 mnuPaste.Enabled = False
                                 btnPaste.Enabled = False
                             Case TheSearchMode.Archives
@@ -673,7 +673,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub CheckClipBoard()
         If Not ClipBoard Is Nothing Then
-            If ClipBoard.ClipBoardType = TheClipBoardType.TheCut Then
+            If ClipBoard.ClipBoardType = TheClipBoardType.Cut Then
                 If CurrentDirectory = ClipBoard.DestinationPath Then
                     btnPaste.Enabled = False
                     mnuPaste.Enabled = False

@@ -48,7 +48,7 @@ Partial Public Class frmMain
 
         ' Starts in BackStage, the same mode the Search and Folders toggles return to when they
         ' are released.
-        Me.CurrentManagementMode = Modes.TheCurrentManagementMode.BackStage
+        Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
         notificationIcon = New NotifyIcon(components)
         notificationIcon.Icon = Icon
         notificationIcon.Visible = True
@@ -195,11 +195,11 @@ Partial Public Class frmMain
                         ' Only the box for the user's type is checked; the other two are not
                         ' cleared here. Any other type leaves all three unchanged.
                         Select Case ctrlUser.CurrentUser.User_Type
-                            Case DomainUser.TheUserType.Requester
+                            Case TheUserType.Staff
                                 pnlFenraNor.chkUserRequester.Checked = True
-                            Case DomainUser.TheUserType.Administrator
+                            Case TheUserType.Administrator
                                 pnlFenraNor.chkUserAdministrator.Checked = True
-                            Case DomainUser.TheUserType.Technician
+                            Case TheUserType.Technician
                                 pnlFenraNor.chkUserTechnician.Checked = True
                         End Select
                         ' An unsaved user enables Save. Save As stays disabled in both cases.
@@ -218,7 +218,7 @@ Partial Public Class frmMain
 
                 ' The hint shows once: the flag is cleared right after the first display.
                 If ShowHelpBalloon_TabularInformation Then
-                    DraderelBalloon.Show("To switch back to the folder listing, click this tab.", "Switch Between Tabs", BalloonTooltipIcon.Services, tbMain.SelectedTab, BalloonAlignment.BottomLeft, False, False, 15)
+                    DraderelBalloon.Show("To switch back to the folder listing, click this tab.", "Switch Between Tabs", BalloonTooltipIcon.Info, tbMain.SelectedTab, BalloonAlignment.BottomLeft, False, False, 15)
                     ShowHelpBalloon_TabularInformation = False
                 End If
         End Select
@@ -260,9 +260,9 @@ Partial Public Class frmMain
                 Select Case e.Button.Pushed
                     Case False
                         mnuSearch.Checked = False
-                        Me.CurrentManagementMode = Modes.TheCurrentManagementMode.BackStage
+                        Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
                     Case True
-                        Me.CurrentManagementMode = Modes.TheCurrentManagementMode.Search
+                        Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Search
                         mnuSearch.Checked = True
                         btnFolders.Pushed = False
                         mnuFolders.Checked = False
@@ -271,18 +271,18 @@ Partial Public Class frmMain
             Case "Folders"
                 ' The source is None while the mode changes, and ToolbarFolderButton only
                 ' afterwards. It is set to ToolbarFolderButton even when the button is released.
-                Me.CurrentDirectoryCreatedFrom = modForms.TheCreatedFrom.None
+                Me.CurrentDirectoryCreatedFrom = TheCreatedFrom.None
                 Select Case e.Button.Pushed
                     Case False
                         mnuFolders.Checked = False
-                        Me.CurrentManagementMode = Modes.TheCurrentManagementMode.BackStage
+                        Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
                     Case True
-                        Me.CurrentManagementMode = Modes.TheCurrentManagementMode.Folders
+                        Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Folders
                         mnuFolders.Checked = True
                         btnSearch.Pushed = False
                         mnuSearch.Checked = False
                 End Select
-                Me.CurrentDirectoryCreatedFrom = modForms.TheCreatedFrom.ToolbarFolderButton
+                Me.CurrentDirectoryCreatedFrom = TheCreatedFrom.ToolbarFolderButton
                 Application.DoEvents()
             Case "Back"
                 GetBack()
@@ -493,7 +493,7 @@ Partial Public Class frmMain
                 ' In BackStage there is no search to save, so nothing happens. Search and Folders
                 ' modes both save the panel's current search.
                 Select Case Me.CurrentManagementMode
-                    Case TheCurrentManagementMode.BackStage
+                    Case TheCurrentManagementMode.Mode_Standard
                     Case Else
 
                         Try
@@ -718,11 +718,11 @@ Partial Public Class frmMain
             ' handler also sets the button's Pushed state.
             Select Case mnuSearch.Checked
                 Case True
-                    Me.CurrentManagementMode = Modes.TheCurrentManagementMode.BackStage
+                    Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
                     mnuSearch.Checked = False
                     btnSearch.Pushed = False
                 Case False
-                    Me.CurrentManagementMode = Modes.TheCurrentManagementMode.Search
+                    Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Search
                     mnuSearch.Checked = True
                     btnSearch.Pushed = True
                     btnFolders.Pushed = False
@@ -741,11 +741,11 @@ Partial Public Class frmMain
             ' unchanged.
             Select Case mnuFolders.Checked
                 Case True
-                    Me.CurrentManagementMode = Modes.TheCurrentManagementMode.BackStage
+                    Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
                     mnuFolders.Checked = False
                     btnFolders.Pushed = False
                 Case False
-                    Me.CurrentManagementMode = Modes.TheCurrentManagementMode.Folders
+                    Me.CurrentManagementMode = TheCurrentManagementMode.Mode_Folders
                     mnuFolders.Checked = True
                     btnFolders.Pushed = True
                     btnSearch.Pushed = False
@@ -824,14 +824,14 @@ Partial Public Class frmMain
                         ' Only tabs in Read mode are closed; work orders and users in any other
                         ' mode stay open.
                         Select Case MyWorkOrder.CurrentMode
-                            Case ctrlBase.TheCurrentMode.Read
+                            Case TheCurrentMode.Read
                                 MyWorkOrder.Close()
                         End Select
 
                     ElseIf TypeOf MyTabPage.Controls(0) Is ctrlUser Then
                         MyUser = MyTabPage.Controls(0)
                         Select Case MyUser.CurrentMode
-                            Case ctrlBase.TheCurrentMode.Read
+                            Case TheCurrentMode.Read
                                 MyUser.Close()
                         End Select
 

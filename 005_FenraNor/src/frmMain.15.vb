@@ -517,7 +517,7 @@ Partial Public Class frmMain
             mnuAddFavorite.Enabled = True
             mnuAddFavorite.Caption() = "Add Work Order to Favorites"
 
-        ElseIf CurrentManagementMode = TheCurrentManagementMode.Search Then ' Current Search
+        ElseIf CurrentManagementMode = TheCurrentManagementMode.Mode_Search Then ' Current Search
             mnuAddFavorite.Enabled = True
             mnuAddFavorite.Caption() = "Add Search to Favorites"
 

@@ -164,16 +164,16 @@ Partial Public Class frmMain
                 ' There is no Case Else. An operation type not listed here leaves the previous
                 ' Enabled state and caption in place.
                 Select Case UndoItem.UndoRedoOperationType
-                    Case TheUndoRedoOperationType.CopyOperation
+                    Case TheUndoRedoOperationType.Copy
                         mnuUndo.Enabled = True
                         ' The labelled captions share one length. "&Undo Copy" is 10
                         ' characters plus 9 spaces, making 19. "&Undo Delete" is 12 characters
                         ' plus 7 spaces, also 19.
                         mnuUndo.Caption = "&Undo Copy" & Space(9)
-                    Case TheUndoRedoOperationType.MoveOperation
+                    Case TheUndoRedoOperationType.Move
                         mnuUndo.Enabled = True
                         mnuUndo.Caption = "&Undo Move" & Space(9)
-                    Case TheUndoRedoOperationType.DeleteOperation
+                    Case TheUndoRedoOperationType.Delete
                         mnuUndo.Enabled = True
                         mnuUndo.Caption = "&Undo Delete" & Space(7)
                 End Select
@@ -189,13 +189,13 @@ Partial Public Class frmMain
                 ' Same rule as undo: an unlisted operation type keeps the previous redo state
                 ' and caption.
                 Select Case RedoItem.UndoRedoOperationType
-                    Case TheUndoRedoOperationType.CopyOperation
+                    Case TheUndoRedoOperationType.Copy
                         mnuRedo.Enabled = True
                         mnuRedo.Caption = "&Redo Copy" & Space(9)
-                    Case TheUndoRedoOperationType.MoveOperation
+                    Case TheUndoRedoOperationType.Move
                         mnuRedo.Enabled = True
                         mnuRedo.Caption = "&Redo Move" & Space(9)
-                    Case TheUndoRedoOperationType.DeleteOperation
+                    Case TheUndoRedoOperationType.Delete
                         mnuRedo.Enabled = True
                         mnuRedo.Caption = "&Redo Delete" & Space(7)
                 End Select

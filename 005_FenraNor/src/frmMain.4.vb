@@ -267,7 +267,7 @@ Partial Public Class frmMain
         Me.ctrlMain.Name = "ctrlMain"
         Me.ctrlMain.Size = New System.Drawing.Size(529, 535)
         Me.ctrlMain.SummaryBarEnabled = True
-        Me.ctrlMain.SummaryMode = FenraNor.TheSummaryMode.None
+        Me.ctrlMain.SummaryMode = FenraNor.TheSummaryMode.NoSelection
         Me.ctrlMain.TabIndex = 321
         '
         'CtrlPanelHeader1

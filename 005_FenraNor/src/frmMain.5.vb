@@ -216,7 +216,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Stays Unknown until the current folder records how it was created.
     ''' </summary>
-    Private xCurrentDirectoryCreatedFrom As TheCreatedFrom = TheCreatedFrom.Unknown
+    Private xCurrentDirectoryCreatedFrom As TheCreatedFrom = TheCreatedFrom.None
     Public xCurrentClosedWorkOrders As New ArrayList
     Public xCurrentBackOrForward As Boolean = False
     ''' <summary>

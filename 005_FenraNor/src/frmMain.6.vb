@@ -21,7 +21,7 @@ Partial Public Class frmMain
         Dim itmArrangeBy As DraderelBarItem
 
 
-        If FolderType = TheFolderType.fdBrowseWorkOrders Or FolderType = TheFolderType.fdBrowseArchives Then
+        If FolderType = TheFolderType.WorkOrders Or FolderType = TheFolderType.Archives Then
 
             ' The same item objects are added again on every call, so the list is cleared
             ' first to keep them from piling up.
@@ -112,7 +112,7 @@ Partial Public Class frmMain
 
             mnuFile.Items.Add(mnuExit)
 
-        ElseIf FolderType = TheFolderType.fdBrowseRecycleBin Then
+        ElseIf FolderType = TheFolderType.RecycleBin Then
 
             ' The recycle bin has no New item; Empty and Restore take that place.
             mnuFile.Items.Clear()
@@ -146,7 +146,7 @@ Partial Public Class frmMain
 
             mnuFile.Items.Add(mnuExit)
 
-        ElseIf FolderType = TheFolderType.fdBrowseUsers Then
+        ElseIf FolderType = TheFolderType.Users Then
 
             mnuFile.Items.Clear()
 
@@ -181,7 +181,7 @@ Partial Public Class frmMain
 
             mnuFile.Items.Add(mnuExit)
 
-        ElseIf FolderType = TheFolderType.fdSearchResults Then
+        ElseIf FolderType = TheFolderType.Search Then
 
             ' Search results have no File layout of their own, so the layout for the matching
             ' browse view is rendered instead. The nested call also rebuilds Arrange By, which
@@ -189,21 +189,21 @@ Partial Public Class frmMain
             ' leaves the File menu as it was.
             Select Case pnlFenraNor.CurrentSearchMode
 
-                Case TheSearchMode.smWorkOrders
+                Case TheSearchMode.WorkOrders
 
-                    xRenderMenu(TheFolderType.fdBrowseWorkOrders)
+                    xRenderMenu(TheFolderType.WorkOrders)
 
-                Case TheSearchMode.smArchives
+                Case TheSearchMode.Archives
 
                     xRenderMenu(TheFolderType.fdArchivesWhereFound)
 
-                Case TheSearchMode.smUsers
+                Case TheSearchMode.Users
 
-                    xRenderMenu(TheFolderType.fdBrowseUsers)
+                    xRenderMenu(TheFolderType.Users)
 
-                Case TheSearchMode.smRecycleBin
+                Case TheSearchMode.RecycleBin
 
-                    xRenderMenu(TheFolderType.fdBrowseRecycleBin)
+                    xRenderMenu(TheFolderType.RecycleBin)
 
             End Select
 
@@ -238,7 +238,7 @@ Partial Public Class frmMain
 
             .Items.Add(mnuFile)
             With mnuFile
-                RenderMenu(TheFolderType.fdBrowseWorkOrders)
+                RenderMenu(TheFolderType.WorkOrders)
             End With
 
             .Items.Add(mnuEdit)

@@ -17,8 +17,6 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 
-    Public WithEvents Directories_Back As DraderelArray
-    Public WithEvents Directories_Forward As DraderelArray
 
 
     ''' <summary>
@@ -82,15 +80,15 @@ Partial Public Class frmMain
                         ' all get the work orders panel.
                         Select Case Me.CurrentFolderType
 
-                            Case DataTrack.Components.FolderHeader.TheFolderType.ftArchive
+                            Case TheFolderType.Archives
 
                                 pnlFenraNor.RenderPanel(pnlFenraNor.pnlManagement_Archives)
 
-                            Case DataTrack.Components.FolderHeader.TheFolderType.ftRecycleBin
+                            Case TheFolderType.RecycleBin
 
                                 pnlFenraNor.RenderPanel(pnlFenraNor.pnlManagement_RecycleBin)
 
-                            Case DataTrack.Components.FolderHeader.TheFolderType.ftUsers
+                            Case TheFolderType.Users
 
                                 pnlFenraNor.RenderPanel(pnlFenraNor.pnlManagement_Users)
 
@@ -103,7 +101,7 @@ Partial Public Class frmMain
 
                     Me.RenderCollectionMode()
 
-                Case TheCurrentManagementMode.Search
+                Case TheCurrentManagementMode.Mode_Search
                     ' The directory box is filled before the search panel is shown, so it opens
                     ' with the current folder path.
                     pnlFenraNor.txtDirectory.Text = Me.CurrentDirectory
@@ -114,18 +112,18 @@ Partial Public Class frmMain
                     ' leaves focus where it is.
                     Select Case pnlFenraNor.CurrentSearchMode
 
-                        Case pnlFenraNor.TheSearchMode.msWorkOrder
+                        Case TheSearchMode.WorkOrders
                             pnlFenraNor.pnlSearchPanel.txtWoCriteria.Select()
-                        Case pnlFenraNor.TheSearchMode.msArchive
+                        Case TheSearchMode.Archives
                             pnlFenraNor.pnlSearchPanel.txtArchiveCriteria.Select()
-                        Case pnlFenraNor.TheSearchMode.msUsers
+                        Case TheSearchMode.Users
                             pnlFenraNor.pnlSearchPanel.txtUserCriteria.Select()
-                        Case pnlFenraNor.TheSearchMode.msRecycleBin
+                        Case TheSearchMode.RecycleBin
                             pnlFenraNor.pnlSearchPanel.txtRecycleBinCriteria.Select()
 
                     End Select
 
-                Case TheCurrentManagementMode.Folders
+                Case TheCurrentManagementMode.Mode_Folders
                     pnlFenraNor.RenderPanel(pnlFenraNor.pnlManagement_Folders)
                     Me.RenderCollectionMode()
 
@@ -138,7 +136,7 @@ Partial Public Class frmMain
             Return xCurrentManagementMode
         End Get
     End Property
-    Public Property CurrentDirectoryCreatedFrom() As ManagementConsole.TheCreatedFrom
+    Public Property CurrentDirectoryCreatedFrom() As TheCreatedFrom
         Set(ByVal TheCreatedFrom As TheCreatedFrom)
             xCurrentDirectoryCreatedFrom = TheCreatedFrom
         End Set
@@ -174,7 +172,7 @@ Partial Public Class frmMain
             Return Me.CurrentFolderHeader.Folder_Path
         End Get
     End Property
-    Public ReadOnly Property CurrentFolderType() As DataTrack.Components.FolderHeader.TheFolderType
+    Public ReadOnly Property CurrentFolderType() As TheFolderType
         Get
             Return Me.CurrentFolderHeader.Folder_Type
         End Get
@@ -215,22 +213,22 @@ Partial Public Class frmMain
 
         Select Case Me.CurrentFolderType
 
-            Case DataTrack.Components.FolderHeader.TheFolderType.ftArchive
-                ctrlMain.ListViewCollectionMode = ctrlListView.TheListViewCollectionMode.Management_Archive
+            Case TheFolderType.Archives
+                ctrlMain.ListViewCollectionMode = TheListViewCollectionMode.Management_Archive
 
-            Case DataTrack.Components.FolderHeader.TheFolderType.ftRecycleBin
-                ctrlMain.ListViewCollectionMode = ctrlListView.TheListViewCollectionMode.Management_RecycleBin
+            Case TheFolderType.RecycleBin
+                ctrlMain.ListViewCollectionMode = TheListViewCollectionMode.Management_RecycleBin
 
-            Case DataTrack.Components.FolderHeader.TheFolderType.ftWorkOrder
-                ctrlMain.ListViewCollectionMode = ctrlListView.TheListViewCollectionMode.Management_WorkOrders
+            Case TheFolderType.WorkOrders
+                ctrlMain.ListViewCollectionMode = TheListViewCollectionMode.Management_WorkOrders
 
-            Case DataTrack.Components.FolderHeader.TheFolderType.ftFolder
-                ctrlMain.ListViewCollectionMode = ctrlListView.TheListViewCollectionMode.Management_WorkOrders
+            Case TheFolderType.Folder
+                ctrlMain.ListViewCollectionMode = TheListViewCollectionMode.Management_WorkOrders
 
-            Case DataTrack.Components.FolderHeader.TheFolderType.ftUsers
-                ctrlMain.ListViewCollectionMode = ctrlListView.TheListViewCollectionMode.Management_Users
+            Case TheFolderType.Users
+                ctrlMain.ListViewCollectionMode = TheListViewCollectionMode.Management_Users
 
-            Case DataTrack.Components.FolderHeader.TheFolderType.None
+            Case TheFolderType.None
 
         End Select
         RenderMenu(Me.CurrentFolderType)

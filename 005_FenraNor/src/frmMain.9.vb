@@ -358,14 +358,14 @@ Partial Public Class frmMain
             Columns(Column) = ctrlMain.lstMain.Columns(Column).Width
         Next
         Select Case FolderType
-            Case TheFolderType.Standard
+            Case TheFolderType.Folder
                 DataTrack.Settings.ModSettings.ColumnWidths_Standard = Columns
             ' Outlook mode shares the standard widths. Other folder types save nothing.
             Case TheFolderType.OutlookMode
                 DataTrack.Settings.ModSettings.ColumnWidths_Standard = Columns
             Case TheFolderType.RecycleBin
                 DataTrack.Settings.ModSettings.ColumnWidths_RecycleBin = Columns
-            Case TheFolderType.Archive
+            Case TheFolderType.Archives
                 DataTrack.Settings.ModSettings.ColumnWidths_Archive = Columns
             Case TheFolderType.Users
                 DataTrack.Settings.ModSettings.ColumnWidths_Users = Columns
@@ -376,13 +376,13 @@ Partial Public Class frmMain
         ' Columns are cleared first because the Format methods append to what is already there.
         ctrlMain.lstMain.Columns.Clear()
         Select Case FolderType
-            Case TheFolderType.Standard
+            Case TheFolderType.Folder
                 ColumnWidths = DataTrack.Settings.ModSettings.ColumnWidths_Standard
                 FormatStandardColumns()
             Case TheFolderType.OutlookMode
                 ColumnWidths = DataTrack.Settings.ModSettings.ColumnWidths_Standard
                 FormatStandardColumns()
-            Case TheFolderType.Archive
+            Case TheFolderType.Archives
                 ColumnWidths = DataTrack.Settings.ModSettings.ColumnWidths_Archive
                 FormatArchiveColumns()
             Case TheFolderType.RecycleBin
@@ -396,10 +396,10 @@ Partial Public Class frmMain
             ' stay at their defaults.
             Case TheFolderType.Search
                 Select Case pnlFenraNor.CurrentSearchMode
-                    Case TheSearchMode.Standard
+                    Case TheSearchMode.WorkOrders
                         ColumnWidths = DataTrack.Settings.ModSettings.ColumnWidths_Standard
                         FormatStandardColumns()
-                    Case TheSearchMode.Archive
+                    Case TheSearchMode.Archives
                         ColumnWidths = DataTrack.Settings.ModSettings.ColumnWidths_Archive
                         FormatArchiveColumns()
                     Case TheSearchMode.Users

@@ -21,15 +21,15 @@ Partial Public Class frmOfflineExtension
     Friend WithEvents btnPrint As System.Windows.Forms.Button
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
-    Friend WithEvents pnlSep As FenraNor.ColorScheme.ctrlVerticalSeparator
-    Friend WithEvents CtrlSeparator_Standard1 As FenraNor.ColorScheme.ctrlSeparator_Standard
+    Friend WithEvents pnlSep As FenraNor.ctrlVerticalSeparator
+    Friend WithEvents CtrlSeparator_Standard1 As FenraNor.ctrlSeparator_Standard
     Friend WithEvents pnlMain As System.Windows.Forms.Panel
     Friend WithEvents pnlBottom As System.Windows.Forms.Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
-    Friend WithEvents ctrlWorkOrderInformation As FenraNor.DataTrack.Components.ctrlWorkOrderDetailedInformation
+    Friend WithEvents ctrlWorkOrderInformation As FenraNor.ctrlWorkOrderDetailedInformation
     Friend WithEvents lstDisplay As System.Windows.Forms.ComboBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents ctrlHeaderJobResolution As FenraNor.ColorScheme.ctrlPanelHeader
+    Friend WithEvents ctrlHeaderJobResolution As FenraNor.ctrlPanelHeader
     Friend WithEvents pnlTop As System.Windows.Forms.Panel
     Friend WithEvents pnlJobInformation As System.Windows.Forms.Panel
     Friend WithEvents txtDirectory As System.Windows.Forms.TextBox
@@ -45,32 +45,32 @@ Partial Public Class frmOfflineExtension
     Friend WithEvents lstStatus As System.Windows.Forms.ComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents txtSummary As System.Windows.Forms.TextBox
-    Friend WithEvents ctrlHeaderJobInformation As FenraNor.ColorScheme.ctrlPanelHeader
+    Friend WithEvents ctrlHeaderJobInformation As FenraNor.ctrlPanelHeader
     Friend WithEvents pnlManagement_WorkOrderInformation As System.Windows.Forms.Panel
-    Friend WithEvents DataTrackPanel3 As FenraNor.ColorScheme.DataTrackPanel
+    Friend WithEvents DataTrackPanel3 As FenraNor.DataTrackPanel
     Friend WithEvents pnlMidApproved As System.Windows.Forms.Panel
     Friend WithEvents chkApproved As System.Windows.Forms.CheckBox
-    Friend WithEvents CtrlTextSeparator1 As FenraNor.ColorScheme.ctrlTextSeparator
-    Friend WithEvents CtrlPanelHeader4 As FenraNor.ColorScheme.ctrlPanelHeader
-    Friend WithEvents pnlRequesterInformationBack As FenraNor.ColorScheme.DataTrackPanel
+    Friend WithEvents CtrlTextSeparator1 As FenraNor.ctrlTextSeparator
+    Friend WithEvents CtrlPanelHeader4 As FenraNor.ctrlPanelHeader
+    Friend WithEvents pnlRequesterInformationBack As FenraNor.DataTrackPanel
     Friend WithEvents pnlMidRequester As System.Windows.Forms.Panel
-    Friend WithEvents ctrlTextLocation As FenraNor.ColorScheme.ctrlTextSeparator
-    Friend WithEvents ctrlTextDept As FenraNor.ColorScheme.ctrlTextSeparator
-    Friend WithEvents ctrlTextRequester As FenraNor.ColorScheme.ctrlTextSeparator
+    Friend WithEvents ctrlTextLocation As FenraNor.ctrlTextSeparator
+    Friend WithEvents ctrlTextDept As FenraNor.ctrlTextSeparator
+    Friend WithEvents ctrlTextRequester As FenraNor.ctrlTextSeparator
     Friend WithEvents txtRequesterName As System.Windows.Forms.TextBox
     Friend WithEvents txtLocation As System.Windows.Forms.TextBox
-    Friend WithEvents CtrlPanelHeader5 As FenraNor.ColorScheme.ctrlPanelHeader
-    Friend WithEvents DataTrackPanel4 As FenraNor.ColorScheme.DataTrackPanel
+    Friend WithEvents CtrlPanelHeader5 As FenraNor.ctrlPanelHeader
+    Friend WithEvents DataTrackPanel4 As FenraNor.DataTrackPanel
     Friend WithEvents pnlMidTechnician As System.Windows.Forms.Panel
-    Friend WithEvents ctrlTextTechnician As FenraNor.ColorScheme.ctrlTextSeparator
+    Friend WithEvents ctrlTextTechnician As FenraNor.ctrlTextSeparator
     Friend WithEvents txtTechnicianName As System.Windows.Forms.TextBox
-    Friend WithEvents ctrlHeaderTechnician As FenraNor.ColorScheme.ctrlPanelHeader
+    Friend WithEvents ctrlHeaderTechnician As FenraNor.ctrlPanelHeader
     Friend WithEvents lblStatus_WorkOrder As System.Windows.Forms.Label
     Friend WithEvents imgWarning2 As System.Windows.Forms.PictureBox
-    Friend WithEvents CtrlPanelHeader1 As FenraNor.ColorScheme.ctrlPanelHeader
-    Friend WithEvents pnlSecurity As FenraNor.ColorScheme.DataTrackPanel
+    Friend WithEvents CtrlPanelHeader1 As FenraNor.ctrlPanelHeader
+    Friend WithEvents pnlSecurity As FenraNor.DataTrackPanel
     Friend WithEvents pnlMidSecurity As System.Windows.Forms.Panel
-    Friend WithEvents CtrlSeparator5 As FenraNor.ColorScheme.ctrlSeparator
+    Friend WithEvents CtrlSeparator5 As FenraNor.ctrlSeparator
     Friend WithEvents lblImportedRestrictions As System.Windows.Forms.Label
     Friend WithEvents txtDepartment As System.Windows.Forms.TextBox
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
@@ -79,15 +79,15 @@ Partial Public Class frmOfflineExtension
         Me.btnPrint = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnClose = New System.Windows.Forms.Button
-        Me.pnlSep = New FenraNor.ColorScheme.ctrlVerticalSeparator
-        Me.CtrlSeparator_Standard1 = New FenraNor.ColorScheme.ctrlSeparator_Standard
+        Me.pnlSep = New FenraNor.ctrlVerticalSeparator
+        Me.CtrlSeparator_Standard1 = New FenraNor.ctrlSeparator_Standard
         Me.pnlMain = New System.Windows.Forms.Panel
         Me.pnlBottom = New System.Windows.Forms.Panel
         Me.Panel2 = New System.Windows.Forms.Panel
-        Me.ctrlWorkOrderInformation = New FenraNor.DataTrack.Components.ctrlWorkOrderDetailedInformation
+        Me.ctrlWorkOrderInformation = New FenraNor.ctrlWorkOrderDetailedInformation
         Me.lstDisplay = New System.Windows.Forms.ComboBox
         Me.Label10 = New System.Windows.Forms.Label
-        Me.ctrlHeaderJobResolution = New FenraNor.ColorScheme.ctrlPanelHeader
+        Me.ctrlHeaderJobResolution = New FenraNor.ctrlPanelHeader
         Me.pnlTop = New System.Windows.Forms.Panel
         Me.pnlJobInformation = New System.Windows.Forms.Panel
         Me.txtDirectory = New System.Windows.Forms.TextBox
@@ -103,34 +103,34 @@ Partial Public Class frmOfflineExtension
         Me.lstStatus = New System.Windows.Forms.ComboBox
         Me.Label5 = New System.Windows.Forms.Label
         Me.txtSummary = New System.Windows.Forms.TextBox
-        Me.ctrlHeaderJobInformation = New FenraNor.ColorScheme.ctrlPanelHeader
+        Me.ctrlHeaderJobInformation = New FenraNor.ctrlPanelHeader
         Me.pnlManagement_WorkOrderInformation = New System.Windows.Forms.Panel
-        Me.DataTrackPanel3 = New FenraNor.ColorScheme.DataTrackPanel
+        Me.DataTrackPanel3 = New FenraNor.DataTrackPanel
         Me.pnlMidApproved = New System.Windows.Forms.Panel
         Me.chkApproved = New System.Windows.Forms.CheckBox
-        Me.CtrlTextSeparator1 = New FenraNor.ColorScheme.ctrlTextSeparator
-        Me.CtrlPanelHeader4 = New FenraNor.ColorScheme.ctrlPanelHeader
-        Me.pnlRequesterInformationBack = New FenraNor.ColorScheme.DataTrackPanel
+        Me.CtrlTextSeparator1 = New FenraNor.ctrlTextSeparator
+        Me.CtrlPanelHeader4 = New FenraNor.ctrlPanelHeader
+        Me.pnlRequesterInformationBack = New FenraNor.DataTrackPanel
         Me.pnlMidRequester = New System.Windows.Forms.Panel
         Me.txtDepartment = New System.Windows.Forms.TextBox
-        Me.ctrlTextLocation = New FenraNor.ColorScheme.ctrlTextSeparator
-        Me.ctrlTextDept = New FenraNor.ColorScheme.ctrlTextSeparator
-        Me.ctrlTextRequester = New FenraNor.ColorScheme.ctrlTextSeparator
+        Me.ctrlTextLocation = New FenraNor.ctrlTextSeparator
+        Me.ctrlTextDept = New FenraNor.ctrlTextSeparator
+        Me.ctrlTextRequester = New FenraNor.ctrlTextSeparator
         Me.txtRequesterName = New System.Windows.Forms.TextBox
         Me.txtLocation = New System.Windows.Forms.TextBox
-        Me.CtrlPanelHeader5 = New FenraNor.ColorScheme.ctrlPanelHeader
-        Me.DataTrackPanel4 = New FenraNor.ColorScheme.DataTrackPanel
+        Me.CtrlPanelHeader5 = New FenraNor.ctrlPanelHeader
+        Me.DataTrackPanel4 = New FenraNor.DataTrackPanel
         Me.pnlMidTechnician = New System.Windows.Forms.Panel
-        Me.ctrlTextTechnician = New FenraNor.ColorScheme.ctrlTextSeparator
+        Me.ctrlTextTechnician = New FenraNor.ctrlTextSeparator
         Me.txtTechnicianName = New System.Windows.Forms.TextBox
-        Me.ctrlHeaderTechnician = New FenraNor.ColorScheme.ctrlPanelHeader
-        Me.pnlSecurity = New FenraNor.ColorScheme.DataTrackPanel
+        Me.ctrlHeaderTechnician = New FenraNor.ctrlPanelHeader
+        Me.pnlSecurity = New FenraNor.DataTrackPanel
         Me.pnlMidSecurity = New System.Windows.Forms.Panel
         Me.lblImportedRestrictions = New System.Windows.Forms.Label
-        Me.CtrlSeparator5 = New FenraNor.ColorScheme.ctrlSeparator
+        Me.CtrlSeparator5 = New FenraNor.ctrlSeparator
         Me.lblStatus_WorkOrder = New System.Windows.Forms.Label
         Me.imgWarning2 = New System.Windows.Forms.PictureBox
-        Me.CtrlPanelHeader1 = New FenraNor.ColorScheme.ctrlPanelHeader
+        Me.CtrlPanelHeader1 = New FenraNor.ctrlPanelHeader
         Me.pnlSide.SuspendLayout()
         Me.pnlMain.SuspendLayout()
         Me.pnlBottom.SuspendLayout()
@@ -263,7 +263,7 @@ Partial Public Class frmOfflineExtension
         Me.ctrlWorkOrderInformation.Name = "ctrlWorkOrderInformation"
         Me.ctrlWorkOrderInformation.Size = New System.Drawing.Size(490, 212)
         Me.ctrlWorkOrderInformation.TabIndex = 108
-        Me.ctrlWorkOrderInformation.WorkOrderInformationMode = FenraNor.DataTrack.Core.TheWorkOrderInformationMode.Comments
+        Me.ctrlWorkOrderInformation.WorkOrderInformationMode = TheWorkOrderInformationMode.Comments
         Me.ctrlWorkOrderInformation.WorkOrderParent = Nothing
         '
         'lstDisplay
@@ -512,7 +512,7 @@ Partial Public Class frmOfflineExtension
         Me.DataTrackPanel3.DockPadding.All = 1
         Me.DataTrackPanel3.Location = New System.Drawing.Point(8, 330)
         Me.DataTrackPanel3.MaximumSize = 0
-        Me.DataTrackPanel3.MinimizationMode = FenraNor.ColorScheme.TheMinimizationMode.MinimumSizeByContent
+        Me.DataTrackPanel3.MinimizationMode = FenraNor.TheMinimizationMode.MinimumSizeByContent
         Me.DataTrackPanel3.MinimumSize = 32
         Me.DataTrackPanel3.Name = "DataTrackPanel3"
         Me.DataTrackPanel3.Size = New System.Drawing.Size(190, 100)
@@ -576,7 +576,7 @@ Partial Public Class frmOfflineExtension
         Me.pnlRequesterInformationBack.DockPadding.All = 1
         Me.pnlRequesterInformationBack.Location = New System.Drawing.Point(8, 120)
         Me.pnlRequesterInformationBack.MaximumSize = 0
-        Me.pnlRequesterInformationBack.MinimizationMode = FenraNor.ColorScheme.TheMinimizationMode.MinimumSizeByContent
+        Me.pnlRequesterInformationBack.MinimizationMode = FenraNor.TheMinimizationMode.MinimumSizeByContent
         Me.pnlRequesterInformationBack.MinimumSize = 32
         Me.pnlRequesterInformationBack.Name = "pnlRequesterInformationBack"
         Me.pnlRequesterInformationBack.Size = New System.Drawing.Size(190, 200)
@@ -683,7 +683,7 @@ Partial Public Class frmOfflineExtension
         Me.DataTrackPanel4.DockPadding.All = 1
         Me.DataTrackPanel4.Location = New System.Drawing.Point(8, 10)
         Me.DataTrackPanel4.MaximumSize = 0
-        Me.DataTrackPanel4.MinimizationMode = FenraNor.ColorScheme.TheMinimizationMode.MinimumSizeByContent
+        Me.DataTrackPanel4.MinimizationMode = FenraNor.TheMinimizationMode.MinimumSizeByContent
         Me.DataTrackPanel4.MinimumSize = 32
         Me.DataTrackPanel4.Name = "DataTrackPanel4"
         Me.DataTrackPanel4.Size = New System.Drawing.Size(190, 100)
@@ -748,7 +748,7 @@ Partial Public Class frmOfflineExtension
         Me.pnlSecurity.DockPadding.All = 1
         Me.pnlSecurity.Location = New System.Drawing.Point(8, 440)
         Me.pnlSecurity.MaximumSize = 130
-        Me.pnlSecurity.MinimizationMode = FenraNor.ColorScheme.TheMinimizationMode.MinimumSizeByContent
+        Me.pnlSecurity.MinimizationMode = FenraNor.TheMinimizationMode.MinimumSizeByContent
         Me.pnlSecurity.MinimumSize = 32
         Me.pnlSecurity.Name = "pnlSecurity"
         Me.pnlSecurity.Size = New System.Drawing.Size(190, 156)

@@ -33,7 +33,7 @@ Public Class frmOperations
         'Add any initialization after the InitializeComponent() call
         SetFormLocation(Me)
         xArchive_Name = Archive_Name
-        Me.OperationMode = TheOperationMode.ArchiveList_Add
+        Me.OperationMode = TheOperationMode.Archive
     End Sub
 
     ''' <summary>
@@ -52,7 +52,7 @@ Public Class frmOperations
         xArchive_WorkOrderPath = Path
         xArchive_frmArchiveDetails = frmArchiveDetails
         xArchive_ListView = xArchive_frmArchiveDetails.lstWorkOrders
-        Me.OperationMode = TheOperationMode.ArchiveList_Extract
+        Me.OperationMode = TheOperationMode.Extract
     End Sub
 
     ''' <summary>
@@ -85,7 +85,7 @@ Public Class frmOperations
         'Add any initialization after the InitializeComponent() call
         SetFormLocation(Me)
         xUser_SecurityRestrictions = User_SecurityRestrictions
-        Me.OperationMode = TheOperationMode.UserList_ChangeUserPermissions
+        Me.OperationMode = TheOperationMode.ChangeUserRestrictions
     End Sub
 
 #Region "Immutable Properties"
@@ -168,16 +168,16 @@ Public Class frmOperations
 
             ' Modes not listed here keep the designer's title and header text.
             Select Case Value
-                Case TheOperationMode.WorkOrderList_Delete : Me.Text = "Deleting..." : Me.lblheader.Text = "Deleting..."
-                Case TheOperationMode.WorkOrderList_Copy : Me.Text = "Copying..." : Me.lblheader.Text = "Copying..."
-                Case TheOperationMode.WorkOrderList_Move : Me.Text = "Moving..." : Me.lblheader.Text = "Moving..."
-                Case TheOperationMode.WorkOrderList_RecycleBin_Restore : Me.Text = "Restoring..." : Me.lblheader.Text = "Restoring..."
-                Case TheOperationMode.ArchiveList_Add : Me.Text = "Archiving..." : Me.lblheader.Text = "Archiving..."
-                Case TheOperationMode.ArchiveList_Extract : Me.Text = "Extracting..." : Me.lblheader.Text = "Extracting..."
-                Case TheOperationMode.ArchiveContents_Remove : Me.Text = "Deleting..." : Me.lblheader.Text = "Deleting..."
-                Case TheOperationMode.UserList_Delete : Me.Text = "Deleting..." : Me.lblheader.Text = "Deleting..."
-                Case TheOperationMode.WorkOrderList_Add : Me.Text = "Importing..." : Me.lblheader.Text = "Importing..."
-                Case TheOperationMode.UserList_ChangeUserPermissions : Me.Text = "Changing Restrictions..." : Me.lblheader.Text = "Changing Permissions..."
+                Case TheOperationMode.Delete : Me.Text = "Deleting..." : Me.lblheader.Text = "Deleting..."
+                Case TheOperationMode.Copy : Me.Text = "Copying..." : Me.lblheader.Text = "Copying..."
+                Case TheOperationMode.Move : Me.Text = "Moving..." : Me.lblheader.Text = "Moving..."
+                Case TheOperationMode.RecycleBinRestore : Me.Text = "Restoring..." : Me.lblheader.Text = "Restoring..."
+                Case TheOperationMode.Archive : Me.Text = "Archiving..." : Me.lblheader.Text = "Archiving..."
+                Case TheOperationMode.Extract : Me.Text = "Extracting..." : Me.lblheader.Text = "Extracting..."
+                Case TheOperationMode.DeleteArchiveWorkOrder : Me.Text = "Deleting..." : Me.lblheader.Text = "Deleting..."
+                Case TheOperationMode.DeleteUser : Me.Text = "Deleting..." : Me.lblheader.Text = "Deleting..."
+                Case TheOperationMode.Import : Me.Text = "Importing..." : Me.lblheader.Text = "Importing..."
+                Case TheOperationMode.ChangeUserRestrictions : Me.Text = "Changing Restrictions..." : Me.lblheader.Text = "Changing Permissions..."
             End Select
 
         End Set
@@ -203,34 +203,34 @@ Public Class frmOperations
         ' Load reads OperationMode to choose the job, so it must be set before the form is shown.
         ' A mode that matches no case starts no thread.
         Select Case Me.OperationMode
-            Case TheOperationMode.WorkOrderList_Delete
+            Case TheOperationMode.Delete
                 tempThread = New Thread(AddressOf xWorkOrder_Delete)
                 tempThread.Start()
-            Case TheOperationMode.WorkOrderList_Copy
+            Case TheOperationMode.Copy
                 tempThread = New Thread(AddressOf xWorkOrder_Copy)
                 tempThread.Start()
-            Case TheOperationMode.WorkOrderList_Move
+            Case TheOperationMode.Move
                 tempThread = New Thread(AddressOf xWorkOrder_Move)
                 tempThread.Start()
-            Case TheOperationMode.WorkOrderList_RecycleBin_Restore
+            Case TheOperationMode.RecycleBinRestore
                 tempThread = New Thread(AddressOf xWorkOrder_RecycleBinRestore)
                 tempThread.Start()
-            Case TheOperationMode.ArchiveList_Add
+            Case TheOperationMode.Archive
                 tempThread = New Thread(AddressOf xWorkOrder_Archive)
                 tempThread.Start()
-            Case TheOperationMode.ArchiveList_Extract
+            Case TheOperationMode.Extract
                 tempThread = New Thread(AddressOf xWorkOrder_Extract)
                 tempThread.Start()
-            Case TheOperationMode.ArchiveContents_Remove
+            Case TheOperationMode.DeleteArchiveWorkOrder
                 tempThread = New Thread(AddressOf xWorkOrder_DeleteArchiveWorkOrder)
                 tempThread.Start()
-            Case TheOperationMode.UserList_Delete
+            Case TheOperationMode.DeleteUser
                 tempThread = New Thread(AddressOf xWorkOrder_DeleteUser)
                 tempThread.Start()
-            Case TheOperationMode.WorkOrderList_Add
+            Case TheOperationMode.Import
                 tempThread = New Thread(AddressOf xWorkOrder_Import)
                 tempThread.Start()
-            Case TheOperationMode.UserList_ChangeUserPermissions
+            Case TheOperationMode.ChangeUserRestrictions
                 tempThread = New Thread(AddressOf xWorkOrder_ChangeUserPermissions)
                 tempThread.Start()
         End Select
@@ -782,7 +782,7 @@ Public Class frmOperations
                         ' VB reads this as (miscTemp = Complete) = False, so any response other
                         ' than Complete is recorded as an error. The other jobs test with IsError
                         ' instead.
-                        If miscTemp = TheRequestResponse.Complete = False Then
+                        If miscTemp = TheRequestResponse.[True] = False Then
                             ErrorEncounters.Add("User: " & Value.Text & "|Could not change restrictions: " & ErrorGenerator(miscTemp))
                         End If
                     End If
@@ -880,7 +880,7 @@ Public Class frmOperations
 
         ' Only copy, delete and move record undo/redo history. The item is pushed after the error
         ' dialog closes, even if some work orders failed or the job was cancelled.
-        If OperationMode = TheOperationMode.WorkOrderList_Copy Or OperationMode = TheOperationMode.WorkOrderList_Delete Or OperationMode = TheOperationMode.WorkOrderList_Move Then
+        If OperationMode = TheOperationMode.Copy Or OperationMode = TheOperationMode.Delete Or OperationMode = TheOperationMode.Move Then
             ' True puts the item at the front of the undo list and clears the redo list. False
             ' puts it at the front of the redo list. Index 0 always holds the newest entry.
             If Me.xUndoRedoItems = True Then

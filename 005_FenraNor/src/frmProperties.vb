@@ -230,9 +230,9 @@ Partial Public Class frmProperties
 
         ' By the time Click fires the box has already toggled, so Checked holds the newly
         ' requested state.
-        Dim l_Response As RemoteAccess.TheRequestResponse = Service.modService.WorkOrder_EnableDisableShadowCopy(Me.WorkOrderID, Me.chkEnableShadowCopy.Checked)
+        Dim l_Response As TheRequestResponse = Service.modService.WorkOrder_EnableDisableShadowCopy(Me.WorkOrderID, Me.chkEnableShadowCopy.Checked)
         Select Case l_Response
-            Case RemoteAccess.TheRequestResponse.Complete
+            Case TheRequestResponse.[True]
                 ' do nothing!
             Case Else
                 MessageBox.Show(ErrorGenerator(l_Response), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

@@ -46,7 +46,7 @@ Public Class frmRestrictions
         Select Case IsNewUser
             Case True
                 Select Case Me.CurrentUser.User_Type
-                    Case TheUserType.Requester
+                    Case TheUserType.Staff
                         Me.CurrentUser.User_SecurityRestrictions = DataTrack.Settings.ModSettings.Profiles_Requester.User_SecurityRestrictions
                     Case TheUserType.Administrator
                         Me.CurrentUser.User_SecurityRestrictions = DataTrack.Settings.ModSettings.Profiles_Administrator.User_SecurityRestrictions

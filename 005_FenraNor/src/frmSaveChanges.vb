@@ -78,7 +78,7 @@ Partial Public Class frmSaveChanges
                 Result = ctrlWorkOrder.Edit(False)
 
                 Select Case Result
-                    Case TheRequestResponse.Edit
+                    Case TheRequestResponse.[True]
                         ctrlWorkOrder.Close()
                     Case Else
                         ' Each error is stored as "item|message", and every entry must keep this
@@ -86,7 +86,7 @@ Partial Public Class frmSaveChanges
                         ErrorEncounters.Add("Work Order #" & ctrlWorkOrder.CurrentWorkOrderID & "|" & dtFunctions.ErrorGenerator(Result))
                 End Select
 
-            Case TheCurrentMode.Create
+            Case TheCurrentMode.Add
                 ' A new work order counts as complete only with a non-blank summary and
                 ' description and with a priority and a status chosen.
                 If Not (ctrlWorkOrder.txtSummary.Text.Trim.Length > 0 And _
@@ -117,9 +117,9 @@ Partial Public Class frmSaveChanges
                 Result = ctrlUser.Edit(False)
 
                 Select Case Result
-                    Case TheRequestResponse.Edit
+                    Case TheRequestResponse.[True]
                         ctrlUser.Close()
-                    Case TheRequestResponse.Invalid_Character
+                    Case TheRequestResponse.User_UsernameRestrictedCharacters
                         ErrorEncounters.Add("User: " & ctrlUser.CurrentUser.User_Name & "|The username you have specified contains invalid characters.")
                     Case Else
                         ErrorEncounters.Add("User: " & ctrlUser.CurrentUser.User_Name & "|" & dtFunctions.ErrorGenerator(Result))

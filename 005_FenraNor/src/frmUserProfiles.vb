@@ -26,16 +26,16 @@ Partial Public Class frmUserProfiles
                     ' the shared settings. It stays there even if the dialog is cancelled.
                     FenraNor.DataTrack.Settings.ModSettings.Profiles_Administrator = New FenraNor.DataTrack.Components.User
                     User = FenraNor.DataTrack.Settings.ModSettings.Profiles_Administrator
-                    User.User_Type = FenraNor.DataTrack.Components.TheUserType.Administrator
+                    User.User_Type = FenraNor.TheUserType.Administrator
                     User.User_SecurityRestrictions = New FenraNor.DataTrack.Components.UserSecurityRestrictions
                 End If
-            Case TheUserType.Requester
+            Case TheUserType.Staff
                 If Not FenraNor.DataTrack.Settings.ModSettings.Profiles_Requester Is Nothing Then
                     User = FenraNor.DataTrack.Settings.ModSettings.Profiles_Requester
                 Else
                     FenraNor.DataTrack.Settings.ModSettings.Profiles_Requester = New FenraNor.DataTrack.Components.User
                     User = FenraNor.DataTrack.Settings.ModSettings.Profiles_Requester
-                    User.User_Type = FenraNor.DataTrack.Components.TheUserType.Requester
+                    User.User_Type = FenraNor.TheUserType.Staff
                     User.User_SecurityRestrictions = New FenraNor.DataTrack.Components.UserSecurityRestrictions
                 End If
             Case TheUserType.Technician
@@ -44,7 +44,7 @@ Partial Public Class frmUserProfiles
                 Else
                     FenraNor.DataTrack.Settings.ModSettings.Profiles_Technician = New FenraNor.DataTrack.Components.User
                     User = FenraNor.DataTrack.Settings.ModSettings.Profiles_Technician
-                    User.User_Type = FenraNor.DataTrack.Components.TheUserType.Technician
+                    User.User_Type = FenraNor.TheUserType.Technician
                     User.User_SecurityRestrictions = New FenraNor.DataTrack.Components.UserSecurityRestrictions
                 End If
         End Select
@@ -54,7 +54,7 @@ Partial Public Class frmUserProfiles
         PaintForm()
         ' StartPosition is Manual in the designer, so this location is kept when the form is
         ' shown.
-        FenraNor.DataTrack.Functions.dtFunctions.SetFormLocation(CType(Me, System.Windows.Forms.Form))
+        FenraNor.dtFunctions.SetFormLocation(CType(Me, System.Windows.Forms.Form))
     End Sub
 
 #Region " Private Members "

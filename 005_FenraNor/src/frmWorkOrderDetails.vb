@@ -31,7 +31,7 @@ Public Class frmWorkOrderDetails
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        Me.WorkOrder_RetrievalType = TheRetrievalType.EnumArchive '4
+        Me.WorkOrder_RetrievalType = TheRetrievalType.Archived '4
         Me.WorkOrder_Archive_Name = Archive_Name
     End Sub
 
@@ -40,7 +40,7 @@ Public Class frmWorkOrderDetails
     Private xWorkOrderId As Integer
     Private xWorkOrder As FenraNor.DataTrack.Components.WorkOrder
     Private xWorkOrder_ShadowCopyDate As Date
-    Private xWorkOrder_RetrievalType As TheRetrievalType = TheRetrievalType.EnumShadowCopy
+    Private xWorkOrder_RetrievalType As TheRetrievalType = TheRetrievalType.ShadowCopy
     Private xWorkOrder_Archive_Name As String
     Public Property WorkOrder_RetrievalType() As TheRetrievalType
         Get
@@ -110,22 +110,22 @@ Public Class frmWorkOrderDetails
         Try
             Dim ResponseType As TheRequestResponse = 1
             Select Case Me.WorkOrder_RetrievalType
-                Case FenraNor.TheRetrievalType.EnumShadowCopy
+                Case FenraNor.TheRetrievalType.ShadowCopy
                     xWorkOrder = FenraNor.DataTrack.RemoteAccess.Service.modService.WorkOrder_GetShadowCopyWorkOrder(Me.WorkOrder_ShadowCopyID)
-                Case FenraNor.TheRetrievalType.EnumCurrentWorkOrder
+                Case FenraNor.TheRetrievalType.RecycleBin
                     xWorkOrder = FenraNor.DataTrack.RemoteAccess.Service.modService.WorkOrder_Retrieve(Me.WorkOrderID, ResponseType)
-                Case FenraNor.TheRetrievalType.EnumCache
+                Case FenraNor.TheRetrievalType.Standard
                     xWorkOrder = FenraNor.DataTrack.RemoteAccess.Service.modService.WorkOrder_Retrieve(Me.WorkOrderID, ResponseType)
-                Case FenraNor.TheRetrievalType.EnumCacheRecycleBin
+                Case FenraNor.TheRetrievalType.ShadowCopy_Restore
                     xWorkOrder = FenraNor.DataTrack.RemoteAccess.Service.modService.WorkOrder_GetShadowCopyWorkOrder(Me.WorkOrder_ShadowCopyID)
-                Case FenraNor.TheRetrievalType.EnumArchive
+                Case FenraNor.TheRetrievalType.Archived
                     xWorkOrder = FenraNor.DataTrack.RemoteAccess.Service.modService.Archive_RetrieveWorkOrder(Me.WorkOrder_Archive_Name, Me.WorkOrderID)
             End Select
             ' On any response other than EnumSuccess, the form is hidden and the pending messages
             ' are processed before the modal message appears. Filling still goes on if a work
             ' order came back.
             Select Case ResponseType
-                Case TheRequestResponse.EnumSuccess
+                Case TheRequestResponse.[True]
 
                 Case Else
                     Me.Hide()
@@ -209,20 +209,20 @@ Public Class frmWorkOrderDetails
     Private Sub frmShadowCopyDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call PaintForm()
         Select Case Me.WorkOrder_RetrievalType
-            Case FenraNor.TheRetrievalType.EnumShadowCopy
+            Case FenraNor.TheRetrievalType.ShadowCopy
                 Me.btnRevert.Text = "&Revert"
                 Me.Text = "Shadow Copy Details"
-            Case FenraNor.TheRetrievalType.EnumCurrentWorkOrder
+            Case FenraNor.TheRetrievalType.RecycleBin
                 Me.btnRevert.Visible = False
                 Me.btnRevert.Text = "&Restore"
                 Me.Text = "Recycle Bin Item Details"
-            Case FenraNor.TheRetrievalType.EnumCache
+            Case FenraNor.TheRetrievalType.Standard
                 Me.btnRevert.Visible = False
                 Me.Text = "Work Order Details"
-            Case FenraNor.TheRetrievalType.EnumCacheRecycleBin
+            Case FenraNor.TheRetrievalType.ShadowCopy_Restore
                 Me.btnRevert.Text = "&Restore"
                 Me.Text = "Cached Work Order Details"
-            Case FenraNor.TheRetrievalType.EnumArchive
+            Case FenraNor.TheRetrievalType.Archived
                 Me.btnRevert.Visible = False
                 Me.btnRevert.Text = "&Extract"
                 Me.Text = "Archived Work Order Details"
@@ -250,7 +250,7 @@ Public Class frmWorkOrderDetails
     ''' </summary>
     Private Sub btnRevert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRevert.Click
         Select Case Me.WorkOrder_RetrievalType
-            Case FenraNor.TheRetrievalType.EnumShadowCopy
+            Case FenraNor.TheRetrievalType.ShadowCopy
                 FenraNor.DataTrack.Forms.modForms.frmMain.Select()
                 FenraNor.DataTrack.Forms.modForms.frmMain.BringToFront()
                 Application.DoEvents()
@@ -262,15 +262,15 @@ Public Class frmWorkOrderDetails
                 Cursor.Current = Cursors.WaitCursor
                 ' The IDs and the date are still read from this form's fields after Close.
                 Dim RU As New frmRevertRestore
-                RU.ShadowCopy_RestoreRevertType = TheRevertOrRestore.EnumRevert
+                RU.ShadowCopy_RestoreRevertType = TheRevertOrRestore.Revert
                 RU.WorkOrder_Id = Me.WorkOrderID
                 RU.ShadowCopy_Id = Me.xWorkOrder_ShadowCopyID
                 RU.lblDate.Text = FormatDateTime(Me.WorkOrder_ShadowCopyDate, DateFormat.LongDate) & ", " & FormatDateTime(Me.WorkOrder_ShadowCopyDate, DateFormat.LongTime)
                 RU.ShowDialog()
                 Cursor.Current = Cursors.Default
-            Case FenraNor.TheRetrievalType.EnumCurrentWorkOrder
+            Case FenraNor.TheRetrievalType.RecycleBin
                 'Recycle Bin Restore
-            Case FenraNor.TheRetrievalType.EnumCacheRecycleBin
+            Case FenraNor.TheRetrievalType.ShadowCopy_Restore
                 FenraNor.DataTrack.Forms.modForms.frmMain.Select()
                 FenraNor.DataTrack.Forms.modForms.frmMain.BringToFront()
                 Application.DoEvents()
@@ -282,13 +282,13 @@ Public Class frmWorkOrderDetails
                 Cursor.Current = Cursors.WaitCursor
                 Dim RU As New frmRevertRestore
                 ' The only difference from the shadow-copy branch is EnumRestore.
-                RU.ShadowCopy_RestoreRevertType = TheRevertOrRestore.EnumRestore
+                RU.ShadowCopy_RestoreRevertType = TheRevertOrRestore.Restore
                 RU.WorkOrder_Id = Me.WorkOrderID
                 RU.ShadowCopy_Id = Me.xWorkOrder_ShadowCopyID
                 RU.lblDate.Text = FormatDateTime(Me.WorkOrder_ShadowCopyDate, DateFormat.LongDate) & ", " & FormatDateTime(Me.WorkOrder_ShadowCopyDate, DateFormat.LongTime)
                 RU.ShowDialog()
                 Cursor.Current = Cursors.Default
-            Case FenraNor.TheRetrievalType.EnumArchive
+            Case FenraNor.TheRetrievalType.Archived
         End Select
     End Sub
 

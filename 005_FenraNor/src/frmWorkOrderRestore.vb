@@ -32,11 +32,11 @@ Public Class frmWorkOrderRestore
             ' which reads CurrentStep.
             xCurrentStep = Value
             Select Case Value
-                Case TheCurrentStep.Step1
+                Case TheCurrentStep.First
                     Step1()
-                Case TheCurrentStep.Step2
+                Case TheCurrentStep.Second
                     Step2()
-                Case TheCurrentStep.Step3
+                Case TheCurrentStep.Third
                     Step3()
             End Select
         End Set
@@ -112,7 +112,7 @@ Public Class frmWorkOrderRestore
     End Sub
     Public Sub CheckFeatures()
         Select Case CurrentStep
-            Case TheCurrentStep.Step1
+            Case TheCurrentStep.First
                 Select Case chkByWoID.Checked
                     Case False
                         If txtSearch.Text.Trim.Length > 0 Then
@@ -129,7 +129,7 @@ Public Class frmWorkOrderRestore
                             btnNext.Enabled = False
                         End If
                 End Select
-            Case TheCurrentStep.Step2
+            Case TheCurrentStep.Second
                 btnBack.Enabled = True
                 btnNext.Enabled = False
         End Select
@@ -147,7 +147,7 @@ Public Class frmWorkOrderRestore
 
     Private Sub frmWorkOrderRestore_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PaintForm()
-        CurrentStep = TheCurrentStep.Step1
+        CurrentStep = TheCurrentStep.First
         txtWoID.Select()
     End Sub
 
@@ -224,7 +224,7 @@ Public Class frmWorkOrderRestore
                 Cursor.Current = Cursors.WaitCursor
                 xFirstValue = CType(lstMain.SelectedItems(0).Tag, Object())
                 If xFirstValue IsNot Nothing Then
-                    Dim dg As New frmWorkOrderDetails(TheRetrievalType.ShadowCopyRestore)
+                    Dim dg As New frmWorkOrderDetails(TheRetrievalType.ShadowCopy_Restore)
                     dg.WorkOrder_ShadowCopyDate = CType(xFirstValue(5), Date)
                     dg.WorkOrder_ShadowCopyID = CType(xFirstValue(3), Integer)
                     dg.ShowDialog()
@@ -241,7 +241,7 @@ Public Class frmWorkOrderRestore
                 Cursor.Current = Cursors.WaitCursor
                 xFirstValue = CType(lstMain.SelectedItems(0).Tag, Object())
                 If xFirstValue IsNot Nothing Then
-                    Dim dg As New frmWorkOrderDetails(TheRetrievalType.ShadowCopyRestore)
+                    Dim dg As New frmWorkOrderDetails(TheRetrievalType.ShadowCopy_Restore)
                     dg.WorkOrder_ShadowCopyDate = CType(xFirstValue(5), Date)
                     dg.WorkOrder_ShadowCopyID = CType(xFirstValue(3), Integer)
                     dg.ShowDialog()

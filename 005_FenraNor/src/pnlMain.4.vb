@@ -55,7 +55,7 @@ Partial Public Class pnlMain
                     Application.DoEvents()
 
                     Select Case .Search_Mode
-                        Case TheSearchMode.WorkOrder
+                        Case TheSearchMode.WorkOrders
                             With Me.pnlSearchPanel
                                 .txtWoCriteria.Text = Search.Search_Criteria
                                 Me.pnlSearchPanel.lstWoStatus.SelectedIndex = Search.Search_WorkOrderStatus
@@ -76,13 +76,13 @@ Partial Public Class pnlMain
                                 Me.pnlSearchPanel.lstWoDate.SelectedIndex = Search.Search_DateSearchType
 
                                 Select Case Search.Search_DateSearch
-                                    Case TheDateSearch.None_ : Me.pnlSearchPanel.chkDontRemember.Checked = True
+                                    Case TheDateSearch.DontRemember : Me.pnlSearchPanel.chkDontRemember.Checked = True
                                     Case TheDateSearch.PastWeek : Me.pnlSearchPanel.chkPastWeek.Checked = True
                                     Case TheDateSearch.PastMonth : Me.pnlSearchPanel.chkPastMonth.Checked = True
                                     Case TheDateSearch.PastYear : Me.pnlSearchPanel.chkPastYear.Checked = True
                                     ' Only a user-specified date search fills txtWoDates. The
                                     ' other choices tick a check box instead.
-                                    Case TheDateSearch.UserSpecified : Me.pnlSearchPanel.txtWoDates.Text = Search.Search_Date
+                                    Case TheDateSearch.Specify : Me.pnlSearchPanel.txtWoDates.Text = Search.Search_Date
                                 End Select
 
                                 ' The advanced and date sections are minimized when their search
@@ -94,7 +94,7 @@ Partial Public Class pnlMain
                         Case TheSearchMode.Archives
                             Me.pnlSearchPanel.txtArchiveCriteria.Text = .Search_Criteria
 
-                        Case TheSearchMode.User
+                        Case TheSearchMode.Users
                             Me.pnlSearchPanel.txtUserCriteria.Text = .Search_Criteria
                             Me.pnlSearchPanel.lstUserType.SelectedIndex = .Search_UserSearchType
 
@@ -318,7 +318,7 @@ Partial Public Class pnlMain
     Private Sub lblSecurityRestrictions_LinkClicked(ByVal sender As Object)
         Cursor.Current = Cursors.WaitCursor
 
-        Dim Frm As New Forms.frmRestrictions
+        Dim Frm As New frmRestrictions
         Frm.ShowDialog()
         Cursor.Current = Cursors.Default
     End Sub
@@ -336,8 +336,8 @@ Partial Public Class pnlMain
                 ' Folder selection is ignored while CurrentDirectoryCreatedFrom is NotCreated. The
                 ' origin is marked as LstFolders before SetCurrentDirectory so frmMain knows the
                 ' change came from the tree. Example: node path "Jobs\Open" gives "\Jobs\Open".
-                If .CurrentDirectoryCreatedFrom <> TheCreatedFrom.NotCreated Then
-                    .CurrentDirectoryCreatedFrom = TheCreatedFrom.LstFolders
+                If .CurrentDirectoryCreatedFrom <> TheCreatedFrom.None Then
+                    .CurrentDirectoryCreatedFrom = TheCreatedFrom.TreeView
                     .SetCurrentDirectory("\" & e.Node.FullPath)
                 End If
             End With
@@ -433,7 +433,7 @@ Partial Public Class pnlMain
                     If TypeOf (.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
                         With CType(.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
                             If .CurrentUser.User_SecurityRestrictions.Allow_editRequester = True Then
-                                Dim Frm As New frmBrowseForUsers(TheUserType.Requester)
+                                Dim Frm As New frmBrowseForUsers(TheUserType.Staff)
                                 Frm.ShowDialog()
                             End If
                         End With
@@ -537,7 +537,7 @@ Partial Public Class pnlMain
     Private Sub lblSecurityRestrictions_LinkClicked()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim Frm As New Forms.frmRestrictions
+        Dim Frm As New frmRestrictions
         Frm.ShowDialog()
 
         Cursor.Current = Cursors.Default
@@ -560,13 +560,13 @@ Partial Public Class pnlMain
 
         ' Each search runs on its own new thread. A mode not listed here starts no thread.
         Select Case Me.CurrentSearchMode
-            Case TheSearchMode.WorkOrder
+            Case TheSearchMode.WorkOrders
                 GetSearchThread = New Threading.Thread(AddressOf xGetWorkOrderSearch)
                 GetSearchThread.Start()
             Case TheSearchMode.Archives
                 GetSearchThread = New Threading.Thread(AddressOf xGetArchivesSearch)
                 GetSearchThread.Start()
-            Case TheSearchMode.User
+            Case TheSearchMode.Users
                 GetSearchThread = New Threading.Thread(AddressOf xGetUsersSearch)
                 GetSearchThread.Start()
             Case TheSearchMode.RecycleBin

@@ -12,16 +12,16 @@ Partial Public Class pnlMain
     ''' <summary>
     ''' This function generates a search object and returns it.
     ''' </summary>
-    Public Function GenerateSearch() As Components.Search
+    Public Function GenerateSearch() As DataTrack.Components.Search
         ' If CurrentSearchMode matches none of these cases, the function falls through and returns
         ' Nothing.
         Select Case Me.CurrentSearchMode
-            Case TheSearchMode.WorkOrder
-                Dim X As New Components.Search
+            Case TheSearchMode.WorkOrders
+                Dim X As New DataTrack.Components.Search
                 X.Search_Criteria = pnlSearchPanel.txtWoCriteria.Text
                 X.Search_Folder = CurrentSearchPath
                 X.Search_SubFolders = chkSearchSubFolders.Checked
-                X.Search_Mode = TheSearchMode.WorkOrder
+                X.Search_Mode = TheSearchMode.WorkOrders
                 '   Add date information
                 If pnlSearchPanel.pnlWoSearch3.Minimized = False Then
                     '   Job Dates are not minimized and are being used
@@ -83,7 +83,7 @@ Partial Public Class pnlMain
                 X.Search_Folder = txtDirectory.Text
                 Return X
             Case TheSearchMode.Archives
-                Dim X As New Components.Search
+                Dim X As New DataTrack.Components.Search
                 X.Search_Criteria = pnlSearchPanel.txtArchiveCriteria.Text
                 X.Search_Folder = txtDirectory.Text
                 ' Archive, user and recycle-bin searches all take the user type from lstUserType,
@@ -92,16 +92,16 @@ Partial Public Class pnlMain
                 X.Search_Mode = TheSearchMode.Archives
                 X.Search_Folder = txtDirectory.Text
                 Return X
-            Case TheSearchMode.User
-                Dim X As New Components.Search
+            Case TheSearchMode.Users
+                Dim X As New DataTrack.Components.Search
                 X.Search_Criteria = pnlSearchPanel.txtUserCriteria.Text
                 X.Search_Folder = txtDirectory.Text
                 X.Search_UserSearchType = CType(pnlSearchPanel.lstUserType.SelectedIndex, TheUserType)
-                X.Search_Mode = TheSearchMode.User
+                X.Search_Mode = TheSearchMode.Users
                 X.Search_Folder = txtDirectory.Text
                 Return X
             Case TheSearchMode.RecycleBin
-                Dim X As New Components.Search
+                Dim X As New DataTrack.Components.Search
                 X.Search_Criteria = pnlSearchPanel.txtRecycleBinCriteria.Text
                 X.Search_Folder = txtDirectory.Text
                 X.Search_UserSearchType = CType(pnlSearchPanel.lstUserType.SelectedIndex, TheUserType)
@@ -119,7 +119,7 @@ Partial Public Class pnlMain
             ' finished for lblSearch. If anything throws, the Catch swallows it and
             ' GetSearchThread stays set, so the next lblSearch click takes the abort branch
             ' instead of searching.
-            Dim Collection() As Object = RemoteAccess.Service.modService.Folders_Search(Me.CurrentSearch, TheSearchMode.WorkOrder)
+            Dim Collection() As Object = RemoteAccess.Service.modService.Folders_Search(Me.CurrentSearch, TheSearchMode.WorkOrders)
             RenderSearch(Collection)
             GetSearchThread = Nothing
         Catch ex As Exception
@@ -131,7 +131,7 @@ Partial Public Class pnlMain
         Try
             Me.CurrentSearch = Me.GenerateSearch
 
-            Dim Collection() As Object = RemoteAccess.Service.modService.Folders_Search(Me.CurrentSearch, TheSearchMode.User)
+            Dim Collection() As Object = RemoteAccess.Service.modService.Folders_Search(Me.CurrentSearch, TheSearchMode.Users)
             RenderSearch(Collection)
             GetSearchThread = Nothing
         Catch ex As Exception
@@ -213,12 +213,12 @@ Partial Public Class pnlMain
         Cursor.Current = Cursors.WaitCursor
 
         If Not Collection Is Nothing Then
-            Dim oFolderHeader As New Components.FolderHeader
+            Dim oFolderHeader As New DataTrack.Components.FolderHeader
             ' Results are listed under the same "\Search Results" path that
             ' txtDirectory_TextChanged maps back to CurrentSearchPath.
             oFolderHeader.Folder_Path = "\Search Results"
-            oFolderHeader.Folder_RequestResponse = TheRequestResponse.Response
-            oFolderHeader.Folder_Type = TheFolderType.SearchResults
+            oFolderHeader.Folder_RequestResponse = TheRequestResponse.[True]
+            oFolderHeader.Folder_Type = TheFolderType.Search
             Forms.frmMain.CurrentFolderHeader = oFolderHeader
 
             If Not Forms.frmMain.CurrentFolderHeader Is Nothing Then
@@ -229,11 +229,11 @@ Partial Public Class pnlMain
                                 ' Work orders are listed only in work-order and recycle-bin modes.
                                 ' Folder, archive and user rows are listed in every mode.
                                 Select Case Me.CurrentSearchMode
-                                    Case TheSearchMode.WorkOrder
+                                    Case TheSearchMode.WorkOrders
                                         Forms.frmMain.AddWorkOrderToListView(Item, TheFolderType.ReportManagement_WorkOrders)
                                     Case TheSearchMode.RecycleBin
                                         Forms.frmMain.AddWorkOrderToListView(Item, TheFolderType.RecycleBin)
-                                    Case TheSearchMode.User, TheSearchMode.Archives
+                                    Case TheSearchMode.Users, TheSearchMode.Archives
                                 End Select
                             Case "File Folder"
                                 Forms.frmMain.AddFolderToListView(Item)
@@ -307,7 +307,7 @@ Partial Public Class pnlMain
             Dim ctrlUser As ctrlUser = CType(oTabPage.Controls(0), ctrlUser)
             ' This is set on Click rather than CheckedChanged, so setting Checked from code does
             ' not change the user's type or mark it unsaved.
-            ctrlUser.CurrentUser.User_Type = TheUserType.Requester
+            ctrlUser.CurrentUser.User_Type = TheUserType.Staff
             ctrlUser.CurrentChangesSaved = False
         End If
     End Sub
@@ -420,7 +420,7 @@ Partial Public Class pnlMain
                 ' only in work-order mode.
                 chkSearchSubFolders.Enabled = False
             Case "\Users"
-                CurrentSearchMode = TheSearchMode.User
+                CurrentSearchMode = TheSearchMode.Users
                 chkSearchSubFolders.Enabled = False
             Case "\Recycle Bin"
                 CurrentSearchMode = TheSearchMode.RecycleBin
@@ -431,7 +431,7 @@ Partial Public Class pnlMain
                 ' and the mode comes from whichever case that path matches.
                 txtDirectory.Text = CurrentSearchPath
             Case Else
-                CurrentSearchMode = TheSearchMode.WorkOrder
+                CurrentSearchMode = TheSearchMode.WorkOrders
                 chkSearchSubFolders.Enabled = True
         End Select
     End Sub
@@ -460,19 +460,19 @@ Partial Public Class pnlMain
 
     Private Sub lblPrint1_LinkClicked(ByVal Sender As Object) Handles lblPrint1.LinkClicked
         ' All four print links print the current contents of lstMain for CurrentDirectory.
-        Components.PrintExport.print_DirectoryListing(Forms.frmMain.ctrlMain.lstMain, Forms.frmMain.CurrentDirectory)
+        DataTrack.Components.PrintExport.print_DirectoryListing(Forms.frmMain.ctrlMain.lstMain, Forms.frmMain.CurrentDirectory)
     End Sub
 
     Private Sub lblPrint2_LinkClicked(ByVal Sender As Object) Handles lblPrint2.LinkClicked
-        Components.PrintExport.print_DirectoryListing(Forms.frmMain.ctrlMain.lstMain, Forms.frmMain.CurrentDirectory)
+        DataTrack.Components.PrintExport.print_DirectoryListing(Forms.frmMain.ctrlMain.lstMain, Forms.frmMain.CurrentDirectory)
     End Sub
 
     Private Sub lblPrint3_LinkClicked(ByVal Sender As Object) Handles lblPrint3.LinkClicked
-        Components.PrintExport.print_DirectoryListing(Forms.frmMain.ctrlMain.lstMain, Forms.frmMain.CurrentDirectory)
+        DataTrack.Components.PrintExport.print_DirectoryListing(Forms.frmMain.ctrlMain.lstMain, Forms.frmMain.CurrentDirectory)
     End Sub
 
     Private Sub pnlPrint4_LinkClicked(ByVal Sender As Object) Handles pnlPrint4.LinkClicked
-        Components.PrintExport.print_DirectoryListing(Forms.frmMain.ctrlMain.lstMain, Forms.frmMain.CurrentDirectory)
+        DataTrack.Components.PrintExport.print_DirectoryListing(Forms.frmMain.ctrlMain.lstMain, Forms.frmMain.CurrentDirectory)
     End Sub
 
     Private Sub lblClear_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblClear.LinkClicked
@@ -545,29 +545,29 @@ Partial Public Class pnlMain
     ''' toggles. ctrlFolders_CloseBoxClicked does the same.
     ''' </summary>
     Private Sub ctrlSearch_CloseBoxClicked() Handles ctrlSearch.CloseBoxClicked
-        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
         Forms.frmMain.mnuSearch.Checked = False
         Forms.frmMain.btnSearch.Pushed = False
 
         '   Hide the folder management panel
-        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
         Forms.frmMain.mnuFolders.Checked = False
         Forms.frmMain.btnFolders.Pushed = False
 
-        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
     End Sub
 
     Private Sub ctrlFolders_CloseBoxClicked() Handles ctrlFolders.CloseBoxClicked
-        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
         Forms.frmMain.mnuSearch.Checked = False
         Forms.frmMain.btnSearch.Pushed = False
 
         '   Hide the folder management panel
-        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
         Forms.frmMain.mnuFolders.Checked = False
         Forms.frmMain.btnFolders.Pushed = False
 
-        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        Forms.frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Standard
     End Sub
 
 #Region "NAVIGATION"

@@ -1,5 +1,5 @@
 Imports System.Xml.Serialization
-Imports FenraNor.DataTrack.Components.Services.Server
+Imports FenraNor.DataTrack.Components.Services
 
 Namespace DataTrack.Components
     ''' <summary>
@@ -79,7 +79,7 @@ Namespace DataTrack.Components
         Public xprofiles_TechnicianProfile As New User
         Public xCurrentClientProperties As New ClientProperties
         Public xLogOnHistory As New ArrayList
-        Public xPanel_QuickFilterMinimizationMode As TheMinimizationMode = TheMinimizationMode.Normal
+        Public xPanel_QuickFilterMinimizationMode As TheMinimizationMode = TheMinimizationMode.Maximized
         Public xPanel_SecurityMinimizationMode As TheMinimizationMode = TheMinimizationMode.Minimized
         Public xSetupCompleted As Boolean = False
         Public xRegistration_FirstName As String
@@ -92,7 +92,7 @@ Namespace DataTrack.Components
         Public xBrowseForRequestersUserType As TheUserType = TheUserType.Staff
         Public xChangeWorkOrderStatusToCompleteDateCompleted As Boolean = True
         Public xEnableUserDateFilter As Boolean = False
-        Public xUserDateFilterType As TheDateSearchType = TheDateSearchType.Date_DateCreated
+        Public xUserDateFilterType As TheDateSearchType = TheDateSearchType.DateCreated
         ''' <summary>
         ''' Stored as text, so the date range is resolved from this word when the filter is applied.
         ''' </summary>

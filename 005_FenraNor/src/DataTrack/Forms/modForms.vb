@@ -103,7 +103,7 @@ Namespace DataTrack.Forms
                 If args(0).ToLower = "update" Then
                     FenraNor.DataTrack.Management.CurrentSession.modCurrentSession.CurrentModeIsUpdate = True
 
-                    Dim TheUpdateForm As New FenraNor.DataTrack.Forms.frmUpdate
+                    Dim TheUpdateForm As New FenraNor.frmUpdate
                     TheUpdateForm.ShowDialog()
                 Else
                     If IO.File.Exists(args(0)) Then
@@ -216,11 +216,11 @@ Namespace DataTrack.Forms
 
                 If Not frmMain Is Nothing Then
                     Select Case frmMain.CurrentManagementMode
-                        Case TheCurrentManagementMode.Normal
+                        Case TheCurrentManagementMode.Mode_Standard
                             frmMain.Text = Application.ProductName
-                        Case TheCurrentManagementMode.Search
+                        Case TheCurrentManagementMode.Mode_Search
                             frmMain.Text = Application.ProductName & " - " & "Search"
-                        Case TheCurrentManagementMode.Folders
+                        Case TheCurrentManagementMode.Mode_Folders
                             frmMain.Text = Application.ProductName & " - " & "Folders"
                     End Select
 

@@ -234,7 +234,7 @@ Module ModFavorites
                 ' Switches to search mode by selecting the first tab and syncing the menu checks
                 ' and toolbar buttons, then applies the saved search.
                 frmMain.tbMain.SelectedIndex = 0
-                frmMain.CurrentManagementMode = TheCurrentManagementMode.Search
+                frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Search
                 frmMain.mnuSearch.Checked = True
                 frmMain.btnSearch.Pushed = True
                 frmMain.btnFolders.Pushed = False

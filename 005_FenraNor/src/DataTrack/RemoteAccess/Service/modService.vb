@@ -1,7 +1,6 @@
 Imports System.Net
 Imports FenraNor.DataTrack.Management
 Imports FenraNor.DataTrack.Components.Services
-Imports FenraNor.DataTrack.Components.Services.Server
 Imports FenraNor.DataTrack.Components.Services.Central
 
 Namespace DataTrack.RemoteAccess.Service
@@ -17,17 +16,17 @@ Module modService
     '/////////////////////////////////////////////////////////////////////////////////
     'Remote service reference property
     '/////////////////////////////////////////////////////////////////////////////////
-    Private xService As Server.ServerComponentService
+    Private xService As DataTrack.Components.Services.ServerComponentService
     ''' <summary>
     ''' Some methods read xService and others read Service, but both refer to this one field. Until
     ''' it is assigned, every call throws NullReferenceException, and each method's Catch turns that
     ''' into its failure value.
     ''' </summary>
-    Public Property Service() As Server.ServerComponentService
+    Public Property Service() As DataTrack.Components.Services.ServerComponentService
         Get
             Return xService
         End Get
-        Set(ByVal Value As Server.ServerComponentService)
+        Set(ByVal Value As DataTrack.Components.Services.ServerComponentService)
             xService = Value
         End Set
     End Property
@@ -52,7 +51,7 @@ Module modService
                     ' The stored proxy user name and password are encrypted. They are decrypted
                     ' with the same key that Archive_CreateArchive uses to encrypt archive
                     ' passwords, and the domain is fixed.
-                    xProxyCredentials = New NetworkCredential(Components.Encryption.Decrypt(Settings.ModSettings.ProxySettings.Proxy_Username, "ENCRYPTION_KEY_PLACEHOLDER"), Components.Encryption.Decrypt(Settings.ModSettings.ProxySettings.Proxy_Password, "ENCRYPTION_KEY_PLACEHOLDER"), "MyDomain")
+                    xProxyCredentials = New NetworkCredential(Components.Encryption.Decrypt(Settings.ModSettings.ProxySettings.Proxy_Username, "YOUR_ENCRYPTION_KEY"), Components.Encryption.Decrypt(Settings.ModSettings.ProxySettings.Proxy_Password, "YOUR_ENCRYPTION_KEY"), "MyDomain")
                     xProxy = New WebProxy(Settings.ModSettings.ProxySettings.Proxy_Address, Settings.ModSettings.ProxySettings.Proxy_Port)
                     xProxy.Credentials = xProxyCredentials
 
@@ -130,7 +129,7 @@ Module modService
         End Try
 
     End Function
-    Public Function Folders_RetrieveSpecialFolderItems(ByVal FolderType As Server.TheFolderType) As Object
+    Public Function Folders_RetrieveSpecialFolderItems(ByVal FolderType As DataTrack.Components.Services.TheFolderType) As Object
 
         Try
 
@@ -144,7 +143,7 @@ Module modService
         End Try
 
     End Function
-    Public Function Folders_Search(ByVal Search As Components.Search, ByVal SearchMode As TheSearchMode) As Object
+    Public Function Folders_Search(ByVal Search As DataTrack.Components.Search, ByVal SearchMode As TheSearchMode) As Object
 
         Try
 
@@ -232,7 +231,7 @@ Module modService
 
                 Else
 
-                    RequestResponse = TheRequestResponse.SUCCESS
+                    RequestResponse = TheRequestResponse.[True]
 
                     Return DirectCast(GetDeserializedClass(xObject, GetType(Components.WorkOrder)), Components.WorkOrder)
 
@@ -265,7 +264,7 @@ Module modService
 
             Else
 
-                RequestResponse = TheRequestResponse.SUCCESS
+                RequestResponse = TheRequestResponse.[True]
 
                 Return DirectCast(GetDeserializedClass(xObject, GetType(Components.WorkOrder)), Components.WorkOrder)
 
@@ -275,7 +274,7 @@ Module modService
 
             ' Unlike the session overload, this path always sets RequestResponse, even when the
             ' call fails.
-            RequestResponse = TheRequestResponse.Service_Error
+            RequestResponse = TheRequestResponse.Disconnected
             Return Nothing
 
         End Try
@@ -297,7 +296,7 @@ Module modService
 
         Else
 
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
 
         End If
 
@@ -314,7 +313,7 @@ Module modService
 
         Catch ex As Exception
 
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
 
         End Try
 
@@ -330,11 +329,11 @@ Module modService
 
             Else
 
-                Return TheRequestResponse.Service_Error
+                Return TheRequestResponse.Disconnected
 
             End If
         Catch ex As Exception
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
         End Try
 
     End Function
@@ -349,10 +348,10 @@ Module modService
 
             Else
 
-                Return TheRequestResponse.Service_Error
+                Return TheRequestResponse.Disconnected
             End If
         Catch ex As Exception
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
         End Try
 
     End Function
@@ -367,11 +366,11 @@ Module modService
 
             Else
 
-                Return TheRequestResponse.Service_Error
+                Return TheRequestResponse.Disconnected
 
             End If
         Catch ex As Exception
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
         End Try
 
     End Function
@@ -453,7 +452,7 @@ Module modService
             Return xService.WorkOrder_EnableDisableShadowCopy(CurrentSession.modCurrentSession.CurrentUser.User_Name, CurrentSession.modCurrentSession.CurrentUser.User_Password, WoID, Enabled)
         Catch ex As Exception
             ' This returns FAILED, whereas most work-order wrappers return Service_Error.
-            Return TheRequestResponse.FAILED
+            Return TheRequestResponse.[False]
         End Try
 
     End Function
@@ -519,7 +518,7 @@ Module modService
         Try
             Return xService.WorkOrder_RecycleBinRestore(CurrentSession.modCurrentSession.CurrentUser.User_Name, CurrentSession.modCurrentSession.CurrentUser.User_Password, WoID)
         Catch ex As Exception
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
         End Try
 
     End Function
@@ -556,7 +555,7 @@ Module modService
 
             Else
 
-                RequestResponse = TheRequestResponse.SUCCESS
+                RequestResponse = TheRequestResponse.[True]
 
                 Return DirectCast(GetDeserializedClass(xObject, GetType(Components.User)), Components.User)
 
@@ -566,7 +565,7 @@ Module modService
 
             ' On an exception the code is FAILED, unlike the WorkOrder_Retrieve overload, which
             ' uses Service_Error.
-            RequestResponse = TheRequestResponse.FAILED
+            RequestResponse = TheRequestResponse.[False]
             Return Nothing
 
         End Try
@@ -606,7 +605,7 @@ Module modService
         Try
             Return xService.User_Add(GetSerializedClass(User, User.GetType))
         Catch ex As Exception
-            Return TheRequestResponse.FAILED
+            Return TheRequestResponse.[False]
         End Try
 
     End Function
@@ -629,7 +628,7 @@ Module modService
             ' by OldUserName.
             Return xService.User_Edit(CurrentSession.modCurrentSession.CurrentUser.User_Name, CurrentSession.modCurrentSession.CurrentUser.User_Password, GetSerializedClass(SessionSecurityRestrictions, GetType(Components.UserSecurityRestrictions)), OldUserName, GetSerializedClass(User, User.GetType))
         Catch ex As Exception
-            Return TheRequestResponse.FAILED
+            Return TheRequestResponse.[False]
         End Try
 
     End Function
@@ -647,7 +646,7 @@ Module modService
         Try
             Return xService.User_ChangeRestrictions(CurrentSession.modCurrentSession.CurrentUser.User_Name, CurrentSession.modCurrentSession.CurrentUser.User_Password, Username, GetSerializedClass(UserSecurityRestrictions, UserSecurityRestrictions.GetType))
         Catch ex As Exception
-            Return TheRequestResponse.FAILED
+            Return TheRequestResponse.[False]
         End Try
 
     End Function
@@ -660,7 +659,7 @@ Module modService
             ' The running client's version string is sent for the server to compare.
             Return xService.Server_CheckVersion(Application.ProductVersion.ToString, "LICENSE_CODE_PLACEHOLDER")
         Catch ex As Exception
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
         End Try
 
     End Function
@@ -679,7 +678,7 @@ Module modService
             Return xService.Server_CreateClient(FormatDataBaseText(CurrentSession.modCurrentSession.CurrentUser.User_Name, False), ClientProperties)
 
         Catch ex As Exception
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
         End Try
 
     End Function
@@ -768,7 +767,7 @@ Module modService
 
             ' The archive password is encrypted on the client before sending, with the same key
             ' used for the proxy credentials.
-            Dim xNewArchive As Object = xService.Archive_Create(Archive_Name, Archive_Description, Archive_Type, Components.Encryption.Encrypt(Archive_Password, "ENCRYPTION_KEY_PLACEHOLDER"))
+            Dim xNewArchive As Object = xService.Archive_Create(Archive_Name, Archive_Description, Archive_Type, Components.Encryption.Encrypt(Archive_Password, "YOUR_ENCRYPTION_KEY"))
             Return xNewArchive
 
         Catch ex As Exception
@@ -845,13 +844,13 @@ Module modService
 
             Else
 
-                Return TheRequestResponse.Service_Error
+                Return TheRequestResponse.Disconnected
 
             End If
 
         Catch ex As Exception
 
-            Return TheRequestResponse.Service_Error
+            Return TheRequestResponse.Disconnected
 
         End Try
 
