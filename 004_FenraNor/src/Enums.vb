@@ -33,12 +33,31 @@ Public Enum TheFolderType
     Archives
     Users
     Search
+    fdArchivesWhereFound
+    FilesAndFolders
+    UserWorkOrders
+    OutlookMode
+    ReportManagement_WorkOrders
+    ShortcutFolder
+    UserFolder
+    None
+    UserInbox
+    UserOutbox
+    UserArchives
+    UserRecycleBin
 End Enum
 
 
 Public Enum TheFolderRetrievalMode
     Simple
     Advanced
+    AllFolders
+    BrowseAllFolders
+    Directories
+    FoldersOnly
+    GoToFolder
+    NONE
+    RetrieveFolders
 End Enum
 
 Public Enum TheLicensesManagementMode
@@ -59,6 +78,9 @@ Public Enum TheCreatedFrom
     Back
     Forward
     None
+    FromOther
+    Rendered
+    ToolbarFolderButton
 End Enum
 
 
@@ -91,6 +113,7 @@ Public Enum TheRequestResponse
     User_UsernameRestrictedCharacters
     Server_ClientIncompatible
     Server_RecycleBinDisabled
+    WorkOrder_PasswordRequired
   
 End Enum
 
@@ -103,6 +126,7 @@ Public Enum TheUndoRedoOperationType
     Copy
     Move
     Delete
+    Rename
 End Enum
 
 Public Enum TheColorScheme
@@ -160,6 +184,7 @@ End Enum
 Public Enum TheManagementMode
     Home
     WorkOrders
+    OnScreenBased
 End Enum
 
 Public Enum TheMainFormCurrentMode
@@ -194,6 +219,7 @@ Public Enum TheSearchMode
     Users
     Archives
     RecycleBin
+    None
 End Enum
 
 Public Enum TheNotificationType
@@ -265,6 +291,7 @@ Public Enum TheCurrentManagementMode
     Mode_Standard
     Mode_Search
     Mode_Folders
+    Management
 End Enum
 
 Public Enum TheGenerationType
@@ -304,6 +331,10 @@ Public Enum TheCurrentMode
 
     Add
     Edit
+    Show
+    Read
+    Working
+    Saving
 
 End Enum
 

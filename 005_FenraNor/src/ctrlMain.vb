@@ -122,7 +122,7 @@ Partial Public Class ctrlMain
                     ' matching concrete mode, so captions and the summary bar follow that mode,
                     ' and the stored value ends up as the concrete mode. If the search mode
                     ' matches no case, the stored value stays Search.
-                    Select Case frmMain.pnlFenraNor.CurrentSearchMode
+                    Select Case DataTrack.Forms.modForms.frmMain.pnlFenraNor.CurrentSearchMode
                         Case TheSearchMode.WorkOrders
                             Me.ListViewCollectionMode = TheListViewCollectionMode.Management_WorkOrders
                         Case TheSearchMode.Archives
@@ -138,13 +138,13 @@ Partial Public Class ctrlMain
                     Me.pnlInformation.Height = 0
 
             End Select
-            If Not frmMain Is Nothing Then
+            If Not DataTrack.Forms.modForms.frmMain Is Nothing Then
                 ' The menu toggle is hidden for Archive and Users, since those modes force the
                 ' summary bar off.
                 If Value = TheListViewCollectionMode.Management_Archive Or Value = TheListViewCollectionMode.Management_Users Then
-                    frmMain.mnuEnableSummaryBar.Visible = False
+                    DataTrack.Forms.modForms.frmMain.mnuEnableSummaryBar.Visible = False
                 Else
-                    frmMain.mnuEnableSummaryBar.Visible = True
+                    DataTrack.Forms.modForms.frmMain.mnuEnableSummaryBar.Visible = True
                 End If
             End If
             Application.DoEvents()
@@ -165,13 +165,13 @@ Partial Public Class ctrlMain
                 Me.pnlSummary.Height = 160
                 ' Lets the resized panel lay out before item information is requested.
                 Application.DoEvents()
-                If Not frmMain Is Nothing Then
+                If Not DataTrack.Forms.modForms.frmMain Is Nothing Then
                     If xSummaryBarEnabled = False Then
-                        frmMain.GetItemInformation()
+                        DataTrack.Forms.modForms.frmMain.GetItemInformation()
                     End If
                 End If
             End If
-            If Not frmMain Is Nothing Then frmMain.mnuEnableSummaryBar.Checked = Value
+            If Not DataTrack.Forms.modForms.frmMain Is Nothing Then DataTrack.Forms.modForms.frmMain.mnuEnableSummaryBar.Checked = Value
             ' This must stay after the check above, or that check would always see the new value.
             xSummaryBarEnabled = Value
         End Set
@@ -267,7 +267,7 @@ Partial Public Class ctrlMain
     Private Sub lstMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstMain.SelectedIndexChanged
         ' Selection changes are ignored while frmMain is in an operation, so no retrieval threads
         ' start during it.
-        If frmMain.IsOperating = False Then RetrieveSelection()
+        If DataTrack.Forms.modForms.frmMain.IsOperating = False Then RetrieveSelection()
     End Sub
 
     Private Sub lstMain_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstMain.DoubleClick
@@ -276,24 +276,24 @@ Partial Public Class ctrlMain
             ' whose first element names the kind.
             If TypeOf lstMain.SelectedItems(0).Tag Is String Then
                 Cursor.Current = Cursors.WaitCursor
-                frmMain.Item_Open()
+                DataTrack.Forms.modForms.frmMain.Item_Open()
                 Cursor.Current = Cursors.Default
             ElseIf TypeOf lstMain.SelectedItems(0).Tag Is Object Then
                 Try
                     Dim lstInfo() As Object = CType(lstMain.SelectedItems(0).Tag, Object())
                     Select Case lstInfo(0)
                         Case "File Folder"
-                            frmMain.CurrentDirectoryCreatedFrom = TheCreatedFrom.ListView
+                            DataTrack.Forms.modForms.frmMain.CurrentDirectoryCreatedFrom = TheCreatedFrom.ListView
                             Dim lstFolder() As Object = CType(lstMain.SelectedItems(0).Tag, Object())
                             ' For folders, element 2 of the tag array holds the folder path.
-                            frmMain.SetCurrentDirectory(CType(lstFolder(2), String))
+                            DataTrack.Forms.modForms.frmMain.SetCurrentDirectory(CType(lstFolder(2), String))
                         Case "Archive"
                             Cursor.Current = Cursors.WaitCursor
-                            frmMain.Item_Open()
+                            DataTrack.Forms.modForms.frmMain.Item_Open()
                             Cursor.Current = Cursors.Default
                         Case "User"
                             Cursor.Current = Cursors.WaitCursor
-                            frmMain.Item_Open()
+                            DataTrack.Forms.modForms.frmMain.Item_Open()
                             Cursor.Current = Cursors.Default
                     End Select
                 Catch Ex As Exception
@@ -345,11 +345,11 @@ Partial Public Class ctrlMain
                                 ' For example, with CurrentDirectory "Server\System\Main" and a
                                 ' target named "Jobs", FormatPath receives
                                 ' "Server\System\Main\Jobs".
-                                Dim strDest As String = dtFunctions.FormatPath(frmMain.CurrentDirectory & "\" & objDestination.Text)
+                                Dim strDest As String = dtFunctions.FormatPath(DataTrack.Forms.modForms.frmMain.CurrentDirectory & "\" & objDestination.Text)
                                 ' The move is done as a cut followed by a paste into the target
                                 ' folder.
-                                frmMain.WorkOrder_Cut()
-                                frmMain.WorkOrder_Paste(strDest, True)
+                                DataTrack.Forms.modForms.frmMain.WorkOrder_Cut()
+                                DataTrack.Forms.modForms.frmMain.WorkOrder_Paste(strDest, True)
                                 Cursor.Current = Cursors.Default
                             Else
                                 Dim dlg As New frmSecurityDialog
@@ -368,13 +368,13 @@ Partial Public Class ctrlMain
     End Sub
 
     Private Sub lstMain_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstMain.ColumnClick
-        frmMain.SortColumn(e.Column)
+        DataTrack.Forms.modForms.frmMain.SortColumn(e.Column)
     End Sub
 
     Private Sub ctrlMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PaintForm()
         ' The frmMain check lets the control load while frmMain is Nothing.
-        If Not frmMain Is Nothing Then frmMain.RenderColumns(TheFolderType.FilesAndFolders)
+        If Not DataTrack.Forms.modForms.frmMain Is Nothing Then DataTrack.Forms.modForms.frmMain.RenderColumns(TheFolderType.FilesAndFolders)
     End Sub
 
     Private Sub ctrlMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
@@ -382,5 +382,11 @@ Partial Public Class ctrlMain
     End Sub
 
 #End Region
+
+    ''' <summary>Worker of RetrieveSelection: the main window fetches the summary of the selection on its own thread.</summary>
+    Private Sub xRetrieveSelection()
+        Dim Main As frmMain = DataTrack.Forms.modForms.frmMain
+        Main.BeginInvoke(New MethodInvoker(AddressOf Main.GetItemInformation))
+    End Sub
 
 End Class

@@ -56,16 +56,16 @@ Public Class ctrlUser
             Case TheCurrentMode.Add
 
                 ' Set the user type
-                If frmMain.pnlFenraNor.chkUserRequester.Checked Then
+                If modForms.frmMain.pnlFenraNor.chkUserRequester.Checked Then
                     ' The profile is taken from whichever user type box is checked on the main
                     ' form, in the order Requester, Administrator, Technician. If none is checked,
                     ' the user keeps its default restrictions and type.
                     Me.CurrentUser.User_SecurityRestrictions = DataTrack.Settings.ModSettings.Profiles_Requester.User_SecurityRestrictions
                     Me.CurrentUser.User_Type = TheUserType.Staff
-                ElseIf frmMain.pnlFenraNor.chkUserAdministrator.Checked Then
+                ElseIf modForms.frmMain.pnlFenraNor.chkUserAdministrator.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = DataTrack.Settings.ModSettings.Profiles_Administrator.User_SecurityRestrictions
                     Me.CurrentUser.User_Type = TheUserType.Administrator
-                ElseIf frmMain.pnlFenraNor.chkUserTechnician.Checked Then
+                ElseIf modForms.frmMain.pnlFenraNor.chkUserTechnician.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = DataTrack.Settings.ModSettings.Profiles_Technician.User_SecurityRestrictions
                     Me.CurrentUser.User_Type = TheUserType.Technician
                 End If
@@ -161,10 +161,10 @@ Public Class ctrlUser
             ' "saved" means there is nothing left to send.
             If Value = False Then
                 Me.btnOK.Enabled = True
-                frmMain.mnuSaveUser.Enabled = True
+                modForms.frmMain.mnuSaveUser.Enabled = True
             ElseIf Value = xIsChangesSaved Then
                 Me.btnOK.Enabled = False
-                frmMain.mnuSaveUser.Enabled = False
+                modForms.frmMain.mnuSaveUser.Enabled = False
             End If
         End Set
     End Property
@@ -227,8 +227,8 @@ Public Class ctrlUser
                 ' Enable everything
 
                 Me.pnlUserInformation.Enabled = True
-                frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = True
-                frmMain.pnlFenraNor.lblUserRestrictions.Enabled = True
+                modForms.frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = True
+                modForms.frmMain.pnlFenraNor.lblUserRestrictions.Enabled = True
                 Me.btnPassword.Enabled = True
                 Me.ctrlUserInfo.Enabled = True
 
@@ -242,16 +242,16 @@ Public Class ctrlUser
 
 
                     Me.pnlUserInformation.Enabled = True
-                    frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = True
-                    frmMain.pnlFenraNor.lblUserRestrictions.Enabled = True
+                    modForms.frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = True
+                    modForms.frmMain.pnlFenraNor.lblUserRestrictions.Enabled = True
                     Me.btnPassword.Enabled = True
                     Me.ctrlUserInfo.Enabled = True
 
                 Else
 
                     Me.pnlUserInformation.Enabled = False
-                    frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = False
-                    frmMain.pnlFenraNor.lblUserRestrictions.Enabled = False
+                    modForms.frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = False
+                    modForms.frmMain.pnlFenraNor.lblUserRestrictions.Enabled = False
                     Me.btnPassword.Enabled = False
                     Me.ctrlUserInfo.Enabled = False
 
@@ -261,8 +261,8 @@ Public Class ctrlUser
                 ' User can modify nothing
 
                 Me.pnlUserInformation.Enabled = False
-                frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = False
-                frmMain.pnlFenraNor.lblUserRestrictions.Enabled = False
+                modForms.frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = False
+                modForms.frmMain.pnlFenraNor.lblUserRestrictions.Enabled = False
                 Me.btnPassword.Enabled = False
                 Me.ctrlUserInfo.Enabled = False
 
@@ -357,13 +357,13 @@ Public Class ctrlUser
                     Me.CurrentUser.User_ID = DataTrack.RemoteAccess.Service.modService.User_GetUserIDByName(Me.CurrentUser.User_Name)
 
                     ' Check if we have to refresh the listview
-                    If dtFunctions.FormatPath(frmMain.CurrentDirectory) = "\Users" Then
+                    If dtFunctions.FormatPath(modForms.frmMain.CurrentDirectory) = "\Users" Then
 
                         ' Lets add the user to the listview
-                        frmMain.AddUserToListView(Me.CurrentUser.GenerateCollectionData, True)
+                        modForms.frmMain.AddUserToListView(Me.CurrentUser.GenerateCollectionData, True)
 
                         ' Update the listviews
-                        dtFunctions.RefreshListView(frmMain.ctrlMain.lstMain)
+                        dtFunctions.RefreshListView(modForms.frmMain.ctrlMain.lstMain)
 
                     End If
 
@@ -438,13 +438,13 @@ Public Class ctrlUser
                     ' User has been edited.
 
                     ' Check if we have to refresh the listview
-                    If dtFunctions.FormatPath(frmMain.CurrentDirectory) = "\Users" Then
+                    If dtFunctions.FormatPath(modForms.frmMain.CurrentDirectory) = "\Users" Then
 
                         ' Lets add the user to the listview
-                        frmMain.EditUserToListView(Me.CurrentTemporaryUserName, Me.CurrentUser.GenerateCollectionData)
+                        modForms.frmMain.EditUserToListView(Me.CurrentTemporaryUserName, Me.CurrentUser.GenerateCollectionData)
 
                         ' Update the listviews
-                        dtFunctions.RefreshListView(frmMain.ctrlMain.lstMain)
+                        dtFunctions.RefreshListView(modForms.frmMain.ctrlMain.lstMain)
 
                     End If
 
@@ -526,7 +526,7 @@ Public Class ctrlUser
                         Me.Dispose()
 
                         ' Remove the current user tab page
-                        frmMain.tbMain.TabPages.Remove(Me.CurrentUserTabPage)
+                        modForms.frmMain.tbMain.TabPages.Remove(Me.CurrentUserTabPage)
 
                     Case DialogResult.Cancel
 
@@ -543,7 +543,7 @@ Public Class ctrlUser
                 Me.Dispose()
 
                 ' Remove the current user tab page
-                frmMain.tbMain.TabPages.Remove(Me.CurrentUserTabPage)
+                modForms.frmMain.tbMain.TabPages.Remove(Me.CurrentUserTabPage)
 
         End Select
 
@@ -654,11 +654,11 @@ Public Class ctrlUser
             ' Set the user type
             Select Case Me.CurrentUser.User_Type
                 Case TheUserType.Administrator
-                    frmMain.pnlFenraNor.chkUserAdministrator.Checked = True
+                    modForms.frmMain.pnlFenraNor.chkUserAdministrator.Checked = True
                 Case TheUserType.Staff
-                    frmMain.pnlFenraNor.chkUserRequester.Checked = True
+                    modForms.frmMain.pnlFenraNor.chkUserRequester.Checked = True
                 Case TheUserType.Technician
-                    frmMain.pnlFenraNor.chkUserTechnician.Checked = True
+                    modForms.frmMain.pnlFenraNor.chkUserTechnician.Checked = True
             End Select
 
             ' Clear the control and add the items to the notes list box
@@ -704,8 +704,8 @@ Public Class ctrlUser
 
         ' Set up the error and display to the user
         Me.pnlUserInformation.Enabled = False
-        frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = False
-        frmMain.pnlFenraNor.lblUserRestrictions.Enabled = False
+        modForms.frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = False
+        modForms.frmMain.pnlFenraNor.lblUserRestrictions.Enabled = False
         Me.ctrlUserInfo.Enabled = False
 
         ' Display the error message and image to the user
@@ -785,11 +785,11 @@ Public Class ctrlUser
             Case TheUserInformationMode.JobHistory
                 ' The main form's label for the active display mode is shown in bold, and the
                 ' other label in regular type.
-                frmMain.pnlFenraNor.lblViewUserJobHistory.Font = New Font("Tahoma", 8.25F, FontStyle.Bold, GraphicsUnit.Point)
-                frmMain.pnlFenraNor.lblViewUserNotes.Font = New Font("Microsoft Sans Serif", 8.25F)
+                modForms.frmMain.pnlFenraNor.lblViewUserJobHistory.Font = New Font("Tahoma", 8.25F, FontStyle.Bold, GraphicsUnit.Point)
+                modForms.frmMain.pnlFenraNor.lblViewUserNotes.Font = New Font("Microsoft Sans Serif", 8.25F)
             Case TheUserInformationMode.Notes
-                frmMain.pnlFenraNor.lblViewUserNotes.Font = New Font("Tahoma", 8.25F, FontStyle.Bold, GraphicsUnit.Point)
-                frmMain.pnlFenraNor.lblViewUserJobHistory.Font = New Font("Microsoft Sans Serif", 8.25F)
+                modForms.frmMain.pnlFenraNor.lblViewUserNotes.Font = New Font("Tahoma", 8.25F, FontStyle.Bold, GraphicsUnit.Point)
+                modForms.frmMain.pnlFenraNor.lblViewUserJobHistory.Font = New Font("Microsoft Sans Serif", 8.25F)
         End Select
     End Sub
 
@@ -802,7 +802,7 @@ Public Class ctrlUser
         PaintForm()
 
         ' Set up the balloon tip
-        DraderelBalloon.TabControl = frmMain.tbMain
+        DraderelBalloon.TabControl = modForms.frmMain.tbMain
     End Sub
 
     Private Sub ctrlUser_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
@@ -900,7 +900,7 @@ Public Class ctrlUser
                     ' A blank password is accepted; the user only gets a balloon warning.
                     If Me.CurrentUser.User_Password.Length = 0 Then
                         ' Blank password, notify user
-                        DraderelBalloon.TabControl = frmMain.tbMain
+                        DraderelBalloon.TabControl = modForms.frmMain.tbMain
                         DraderelBalloon.Show("You have specified a blank password for this user.", "Blank Password", Me.txtUserPassword)
                     End If
             End Select
@@ -989,7 +989,7 @@ Public Class ctrlUser
     End Sub
 
     Private Sub ctrlUser_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        If frmMain.Height > 800 Then
+        If modForms.frmMain.Height > 800 Then
         End If
 
         ' The bottom panel takes a quarter of the height only when the working area is exactly 800

@@ -139,7 +139,7 @@ Public Class ctrlUserDetailedInformation
         Me.BeginInvoke(New del_ShowJobDetailsPanel(AddressOf ShowJobDetailsPanel))
     End Sub
     Public Sub ShowJobDetailsPanel()
-        frmMain.pnlFenraNor.pnlJobHistoryDetails.Visible = True
+        modForms.frmMain.pnlFenraNor.pnlJobHistoryDetails.Visible = True
     End Sub
     Public GetRenderDetailsThread As Thread
     ''' <summary>
@@ -207,10 +207,10 @@ Public Class ctrlUserDetailedInformation
                     sTitle = "Details for Current View"
                     sDetail = " Work Order(s)"
             End Select
-            frmMain.pnlFenraNor.lblJobHistoryCharge.Text = Format(dCharge, "currency")
-            frmMain.pnlFenraNor.lblJobHistoryHours.Text = CStr(dHours) & " Hr(s)"
-            frmMain.pnlFenraNor.lblJobHistoryDetails.Text = CStr(iCount) & sDetail
-            frmMain.pnlFenraNor.ctrlJobHistoryDetails.Title = sTitle
+            modForms.frmMain.pnlFenraNor.lblJobHistoryCharge.Text = Format(dCharge, "currency")
+            modForms.frmMain.pnlFenraNor.lblJobHistoryHours.Text = CStr(dHours) & " Hr(s)"
+            modForms.frmMain.pnlFenraNor.lblJobHistoryDetails.Text = CStr(iCount) & sDetail
+            modForms.frmMain.pnlFenraNor.ctrlJobHistoryDetails.Title = sTitle
         Catch ex As Exception
         End Try
         Application.DoEvents()
@@ -234,7 +234,7 @@ Public Class ctrlUserDetailedInformation
         End Get
         Set(ByVal Value As TheUserInformationMode)
             xUserInformationMode = Value
-            If Not frmMain Is Nothing Then
+            If Not modForms.frmMain Is Nothing Then
                 Select Case Value
                     Case TheUserInformationMode.JobHistory
                         pnlWorkOrders.BringToFront()
@@ -244,7 +244,7 @@ Public Class ctrlUserDetailedInformation
                         GetJobHistory()
                     Case TheUserInformationMode.Notes
                         pnlNotes.BringToFront()
-                        frmMain.pnlFenraNor.pnlJobHistoryDetails.Visible = False
+                        modForms.frmMain.pnlFenraNor.pnlJobHistoryDetails.Visible = False
                 End Select
             End If
         End Set
@@ -276,8 +276,8 @@ Public Class ctrlUserDetailedInformation
             Me.lstNotes.Items.Add(frmNoteAddEdit1.ReturnNote)
             ' Only a ctrlUser on the selected tab is marked unsaved. A note changed while another
             ' tab is selected marks nothing.
-            If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlUser Then
-                tmpUser = frmMain.tbMain.SelectedTab.Controls(0)
+            If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlUser Then
+                tmpUser = modForms.frmMain.tbMain.SelectedTab.Controls(0)
                 tmpUser.CurrentChangesSaved = False
             End If
         End If
@@ -303,8 +303,8 @@ Public Class ctrlUserDetailedInformation
                     Me.lstNotes.Items.RemoveAt(lItem)
                     Me.lstNotes.Items.Insert(lItem, frmNoteAddEdit1.ReturnNote)
                     Me.lstNotes.SelectedItem = .ReturnNote
-                    If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlUser Then
-                        Dim tmpUser As ctrlUser = frmMain.tbMain.SelectedTab.Controls(0)
+                    If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlUser Then
+                        Dim tmpUser As ctrlUser = modForms.frmMain.tbMain.SelectedTab.Controls(0)
                         tmpUser.CurrentChangesSaved = False
                     End If
                 End If
@@ -321,8 +321,8 @@ Public Class ctrlUserDetailedInformation
             Select Case MessageBox.Show("Are you sure you'd like to remove the selected note?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 Case Windows.Forms.DialogResult.Yes
                     Me.lstNotes.Items.Remove(Me.lstNotes.SelectedItem)
-                    If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlUser Then
-                        Dim tmpUser As ctrlUser = frmMain.tbMain.SelectedTab.Controls(0)
+                    If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlUser Then
+                        Dim tmpUser As ctrlUser = modForms.frmMain.tbMain.SelectedTab.Controls(0)
                         tmpUser.CurrentChangesSaved = False
                     End If
             End Select
@@ -379,7 +379,7 @@ Public Class ctrlUserDetailedInformation
         ' double-click path uses the same Open button state as its gate.
         If Me.btnWorkOrderOpen.Enabled = True Then
             If Me.lstWorkOrders.SelectedItems.Count > 0 Then
-                frmMain.Open_WorkOrderItem(Me.lstWorkOrders)
+                modForms.frmMain.Open_WorkOrderItem(Me.lstWorkOrders)
             End If
         End If
     End Sub
@@ -395,7 +395,7 @@ Public Class ctrlUserDetailedInformation
         If Me.btnWorkOrderProperties.Enabled = True Then
             If Me.lstWorkOrders.SelectedItems.Count > 0 Then
                 Cursor.Current = Cursors.WaitCursor
-                frmMain.ViewProperties(Me.lstWorkOrders)
+                modForms.frmMain.ViewProperties(Me.lstWorkOrders)
                 Cursor.Current = Cursors.Default
             End If
         End If
@@ -403,9 +403,9 @@ Public Class ctrlUserDetailedInformation
 
     Private Sub ctrlUserDetailedInformation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me.DesignMode = True Then Exit Sub
-        If Not frmMain Is Nothing Then
-            frmMain.RenderColumns(TheFolderType.UserWorkOrders, lstWorkOrders)
-            lstWorkOrders.SmallImageList = frmMain.lstImages16
+        If Not modForms.frmMain Is Nothing Then
+            DataTrack.Forms.modForms.frmMain.RenderColumns(TheFolderType.UserWorkOrders, lstWorkOrders)
+            lstWorkOrders.SmallImageList = modForms.frmMain.lstImages16
             ' pnlFilter starts disabled, so the date type and text set here do not start a reload.
             ' The checkbox handler also needs History mode before it reloads.
             chkFilter.Checked = ModSettings.EnableUserDateFilter
@@ -432,7 +432,7 @@ Public Class ctrlUserDetailedInformation
     Private Sub lstWorkOrders_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstWorkOrders.DoubleClick
         If Me.btnWorkOrderOpen.Enabled = True Then
             If Me.lstWorkOrders.SelectedItems.Count > 0 Then
-                frmMain.Open_WorkOrderItem(Me.lstWorkOrders)
+                modForms.frmMain.Open_WorkOrderItem(Me.lstWorkOrders)
             End If
         End If
     End Sub

@@ -49,7 +49,7 @@ Public Class ctrlWorkOrder
         ' The user inbox, outbox, archives and recycle bin are not used as targets for a new
         ' order, which starts in "\Work Orders" instead. Archives and the recycle bin are also
         ' rejected when an order is opened.
-        Select Case frmMain.CurrentFolderType
+        Select Case modForms.frmMain.CurrentFolderType
             Case TheFolderType.UserInbox
                 Me.txtDirectory.Text = "\Work Orders"
 
@@ -63,14 +63,14 @@ Public Class ctrlWorkOrder
                 Me.txtDirectory.Text = "\Work Orders"
 
             Case Else
-                Me.txtDirectory.Text = frmMain.CurrentDirectory
+                Me.txtDirectory.Text = DataTrack.Forms.modForms.frmMain.CurrentDirectory
 
         End Select
 
         ' A new order shows no loading overlay. The Edit constructors leave it visible until
         ' RenderWorkOrder or RenderError replaces it.
         Me.pnlStat.Visible = False
-        If Not frmMain.IsOperating() Then
+        If Not modForms.frmMain.IsOperating() Then
             Application.DoEvents()
         End If
 
@@ -92,7 +92,7 @@ Public Class ctrlWorkOrder
         Me.CurrentTabPage.ImageIndex = 26
         Me.CurrentUser = modCurrentSession.CurrentUser()
         Me.CurrentWorkOrderID = WorkOrderID
-        If Not frmMain.IsOperating() Then
+        If Not modForms.frmMain.IsOperating() Then
             Application.DoEvents()
         End If
 
@@ -118,7 +118,7 @@ Public Class ctrlWorkOrder
         Me.CurrentTabPage.ImageIndex = 26
         Me.CurrentUser = User
         Me.CurrentWorkOrderID = WorkOrderID
-        If Not frmMain.IsOperating() Then
+        If Not modForms.frmMain.IsOperating() Then
             Application.DoEvents()
         End If
 
@@ -163,13 +163,13 @@ Public Class ctrlWorkOrder
                 If (Me.txtSummary.Text.Trim.Length > 0 And Me.lstPriority.SelectedIndex > -1 And Me.lstStatus.SelectedIndex > -1) AndAlso Me.CurrentMode = TheCurrentMode.Edit Then
                     Select Case Value
                         Case True
-                            frmMain.mnuSave.Enabled = False
-                            frmMain.mnuSaveAs.Enabled = False
+                            modForms.frmMain.mnuSave.Enabled = False
+                            modForms.frmMain.mnuSaveAs.Enabled = False
                             Me.btnOK.Enabled = False
                         Case False
                             Me.btnOK.Enabled = True
-                            frmMain.mnuSave.Enabled = True
-                            frmMain.mnuSaveAs.Enabled = False
+                            modForms.frmMain.mnuSave.Enabled = True
+                            modForms.frmMain.mnuSaveAs.Enabled = False
 
                     End Select
                 End If
@@ -251,13 +251,13 @@ Public Class ctrlWorkOrder
 
                 ' The side panel in the main window is shared between tabs. It is filled only when
                 ' its Tag points at this control.
-                If Not frmMain.pnlFenraNor.txtTechnicianName.Tag Is Nothing Then
-                    If frmMain.pnlFenraNor.txtTechnicianName.Tag Is Me Then
-                        frmMain.pnlFenraNor.txtTechnicianName.Text = Me.CurrentWorkOrder.GenerateTechnicianString(True)
-                        frmMain.pnlFenraNor.txtRequesterName.Text = Me.CurrentWorkOrder.WoRequester
-                        frmMain.pnlFenraNor.txtDepartment.Text = Me.CurrentWorkOrder.WoDepartment
-                        frmMain.pnlFenraNor.txtLocation.Text = Me.CurrentWorkOrder.WoLocation
-                        frmMain.pnlFenraNor.chkApproved.Checked = Me.CurrentWorkOrder.WoApproved
+                If Not modForms.frmMain.pnlFenraNor.txtTechnicianName.Tag Is Nothing Then
+                    If modForms.frmMain.pnlFenraNor.txtTechnicianName.Tag Is Me Then
+                        modForms.frmMain.pnlFenraNor.txtTechnicianName.Text = Me.CurrentWorkOrder.GenerateTechnicianString(True)
+                        modForms.frmMain.pnlFenraNor.txtRequesterName.Text = Me.CurrentWorkOrder.WoRequester
+                        modForms.frmMain.pnlFenraNor.txtDepartment.Text = Me.CurrentWorkOrder.WoDepartment
+                        modForms.frmMain.pnlFenraNor.txtLocation.Text = Me.CurrentWorkOrder.WoLocation
+                        modForms.frmMain.pnlFenraNor.chkApproved.Checked = Me.CurrentWorkOrder.WoApproved
                     End If
                 End If
 
@@ -273,7 +273,7 @@ Public Class ctrlWorkOrder
                 FavoriteWorkOrder.WorkOrderCaption = CurrentWorkOrder.WoSummary
                 ModRecentItems.RecentItems_Add(FavoriteWorkOrder)
 
-                ModRecentItems.RecentItems_Populate(frmMain.mnuRecentWorkOrders)
+                ModRecentItems.RecentItems_Populate(modForms.frmMain.mnuRecentWorkOrders)
 
                 ' Loading must be cleared before the next line. Otherwise the setter ignores the
                 ' True and the order is not marked as saved.
@@ -307,10 +307,10 @@ Public Class ctrlWorkOrder
             Me.txtDate.ReadOnly = Not .Allow_editDateAssigned
             Me.ctrlWorkOrderInformation.txtDate2.ReadOnly = Not .Allow_editDateCompleted
 
-            frmMain.pnlFenraNor.txtRequesterName.Enabled = .Allow_editRequester
-            frmMain.pnlFenraNor.txtLocation.ReadOnly = Not .Allow_editLocation
-            frmMain.pnlFenraNor.txtDepartment.Enabled = .Allow_editDepartment
-            frmMain.pnlFenraNor.pnlMidApproved.Enabled = .Allow_approveWorkOrder
+            modForms.frmMain.pnlFenraNor.txtRequesterName.Enabled = .Allow_editRequester
+            modForms.frmMain.pnlFenraNor.txtLocation.ReadOnly = Not .Allow_editLocation
+            modForms.frmMain.pnlFenraNor.txtDepartment.Enabled = .Allow_editDepartment
+            modForms.frmMain.pnlFenraNor.pnlMidApproved.Enabled = .Allow_approveWorkOrder
 
             Me.btnBrowseDate.Enabled = .Allow_editDateAssigned
         End With
@@ -363,10 +363,10 @@ Public Class ctrlWorkOrder
     ''' the warning icon.
     ''' </summary>
     Public Sub RenderError(ByVal RequestResponse As TheRequestResponse)
-        frmMain.pnlFenraNor.txtTechnicianName.Text = ""
-        frmMain.pnlFenraNor.txtRequesterName.Text = ""
-        frmMain.pnlFenraNor.txtDepartment.Text = ""
-        frmMain.pnlFenraNor.txtLocation.Text = ""
+        modForms.frmMain.pnlFenraNor.txtTechnicianName.Text = ""
+        modForms.frmMain.pnlFenraNor.txtRequesterName.Text = ""
+        modForms.frmMain.pnlFenraNor.txtDepartment.Text = ""
+        modForms.frmMain.pnlFenraNor.txtLocation.Text = ""
         Me.CurrentWorkOrder = New WorkOrder
 
         Me.btnClose.Enabled = True
@@ -382,11 +382,11 @@ Public Class ctrlWorkOrder
     Public Sub RenderMode()
         Select Case Me.ctrlWorkOrderInformation.WorkOrderInformationMode
             Case TheWorkOrderInformationMode.Comments
-                frmMain.pnlFenraNor.lblViewJobResolution.Font = New Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, GraphicsUnit.Point)
-                frmMain.pnlFenraNor.lblViewItemizedTaskList.Font = New Font("Microsoft Sans Serif", 8.25!)
+                modForms.frmMain.pnlFenraNor.lblViewJobResolution.Font = New Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, GraphicsUnit.Point)
+                modForms.frmMain.pnlFenraNor.lblViewItemizedTaskList.Font = New Font("Microsoft Sans Serif", 8.25!)
             Case TheWorkOrderInformationMode.Items
-                frmMain.pnlFenraNor.lblViewItemizedTaskList.Font = New Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, GraphicsUnit.Point)
-                frmMain.pnlFenraNor.lblViewJobResolution.Font = New Font("Microsoft Sans Serif", 8.25!)
+                modForms.frmMain.pnlFenraNor.lblViewItemizedTaskList.Font = New Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, GraphicsUnit.Point)
+                modForms.frmMain.pnlFenraNor.lblViewJobResolution.Font = New Font("Microsoft Sans Serif", 8.25!)
         End Select
     End Sub
 
@@ -400,7 +400,7 @@ Public Class ctrlWorkOrder
                 Select Case Me.CurrentChangesSaved 'Check to see if the work order has been saved
                     Case True
                         Me.Dispose()
-                        frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
+                        modForms.frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
                         Application.DoEvents()
                     Case False
                         Select Case MessageBox.Show("Would you like to save changes made to work order #" & Me.CurrentWorkOrderID & "?", Application.ProductName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
@@ -408,30 +408,30 @@ Public Class ctrlWorkOrder
                                 ' Edit reports its own errors; the tab closes once it returns.
                                 Me.Edit()
                                 Me.Dispose()
-                                frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
+                                modForms.frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
                                 Application.DoEvents()
                             Case DialogResult.No
                                 CurrentChangesSaved = True
                                 Me.Dispose()
-                                frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
+                                modForms.frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
                                 Application.DoEvents()
                         End Select
                 End Select
             Else
                 Me.Dispose()
-                frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
+                modForms.frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
                 Application.DoEvents()
             End If
         Else
             Me.Dispose()
-            frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
+            modForms.frmMain.tbMain.TabPages.Remove(Me.xCurrentTabPage)
             Application.DoEvents()
         End If
 
         ' Update
-        frmMain.RenderDetails()
+        modForms.frmMain.RenderDetails()
         ' Add the current work order's ID to the list
-        frmMain.CurrentClosedWorkOrders.Add(Me.CurrentWorkOrderID)
+        modForms.frmMain.CurrentClosedWorkOrders.Add(Me.CurrentWorkOrderID)
 
     End Sub
 
@@ -519,13 +519,13 @@ Public Class ctrlWorkOrder
                 Me.CurrentWorkOrder.WoId = RequestResponse
 
                 ' Update
-                If FormatPath(frmMain.CurrentDirectory) = FormatPath(Me.CurrentWorkOrder.WoPath) Then
+                If FormatPath(modForms.frmMain.CurrentDirectory) = FormatPath(Me.CurrentWorkOrder.WoPath) Then
                     Dim SelectedItem As System.Windows.Forms.ListViewItem
-                    For Each SelectedItem In frmMain.ctrlMain.lstMain.SelectedItems
+                    For Each SelectedItem In modForms.frmMain.ctrlMain.lstMain.SelectedItems
                         SelectedItem.Selected = False
                     Next
 
-                    frmMain.AddWorkOrderToListView(Me.CurrentWorkOrder.GenerateCollectionArray(), True, True, True)
+                    modForms.frmMain.AddWorkOrderToListView(Me.CurrentWorkOrder.GenerateCollectionArray(), True, True, True)
                 End If
 
                 ' After the first successful add the control behaves as an editor: the button
@@ -537,7 +537,7 @@ Public Class ctrlWorkOrder
                 Me.btnPrint.Enabled = True
 
                 'Update
-                frmMain.RenderDetails()
+                modForms.frmMain.RenderDetails()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End Try
@@ -593,7 +593,7 @@ Public Class ctrlWorkOrder
 
                 ' Approval is copied only on edit. Add never sets WoApproved.
                 If Me.CurrentUser.User_SecurityRestrictions.Allow_approveWorkOrder Then
-                    .WoApproved = frmMain.pnlFenraNor.chkApproved.Checked
+                    .WoApproved = modForms.frmMain.pnlFenraNor.chkApproved.Checked
                 End If
 
                 If Me.CurrentUser.User_SecurityRestrictions.Allow_editCharge Then
@@ -638,19 +638,19 @@ Public Class ctrlWorkOrder
                         ' one on display, the row is updated, or inserted when
                         ' EditWorkOrderToListView finds none. Otherwise the row is removed because
                         ' the order now lives elsewhere.
-                        If FormatPath(frmMain.CurrentDirectory) = FormatPath(.WoPath) Then
-                            Dim Result As Boolean = frmMain.EditWorkOrderToListView(Array)
+                        If FormatPath(modForms.frmMain.CurrentDirectory) = FormatPath(.WoPath) Then
+                            Dim Result As Boolean = modForms.frmMain.EditWorkOrderToListView(Array)
                             If Result = False Then
-                                frmMain.AddWorkOrderToListView(Array, True, True, True)
+                                modForms.frmMain.AddWorkOrderToListView(Array, True, True, True)
                             ElseIf Result = True Then
                                 ' Do nothing
                             End If
                         Else
-                            frmMain.DeleteWorkOrderToListView(Array)
+                            modForms.frmMain.DeleteWorkOrderToListView(Array)
                         End If
 
                         'Update
-                        frmMain.RenderDetails()
+                        modForms.frmMain.RenderDetails()
 
                         Me.CurrentChangesSaved = True
                         Me.CurrentWorkOrder.WoProperties.Wo_DateModified = Now
@@ -687,7 +687,7 @@ Public Class ctrlWorkOrder
     ''' added again.
     ''' </summary>
     Public Sub AddDepartmentFieldToHistory()
-        Dim Department As String = frmMain.pnlFenraNor.txtDepartment.Text
+        Dim Department As String = modForms.frmMain.pnlFenraNor.txtDepartment.Text
         If Department.Trim.Length > 0 Then
             If DepartmentHistory.IndexOf(Department) = -1 Then DepartmentHistory.Add(Department)
         End If
@@ -734,8 +734,8 @@ Public Class ctrlWorkOrder
                             DisableFeatures()
                         Case False
                             Me.btnOK.Enabled = True
-                            frmMain.mnuSave.Enabled = True
-                            frmMain.mnuSaveAs.Enabled = False
+                            modForms.frmMain.mnuSave.Enabled = True
+                            modForms.frmMain.mnuSaveAs.Enabled = False
                     End Select
                 Else
                     Me.btnOK.Enabled = True
@@ -758,8 +758,8 @@ Public Class ctrlWorkOrder
     ''' Save As is always disabled by this control.
     ''' </summary>
     Public Sub DisableFeatures()
-        frmMain.mnuSave.Enabled = False
-        frmMain.mnuSaveAs.Enabled = False
+        modForms.frmMain.mnuSave.Enabled = False
+        modForms.frmMain.mnuSaveAs.Enabled = False
         Me.btnOK.Enabled = False
     End Sub
 
@@ -919,7 +919,7 @@ Public Class ctrlWorkOrder
                 Me.pnlMain.Enabled = True
         End Select
 
-        Me.DraderelBalloon.TabControl = frmMain.tbMain
+        Me.DraderelBalloon.TabControl = modForms.frmMain.tbMain
 
         Me.txtSummary.Focus()
     End Sub

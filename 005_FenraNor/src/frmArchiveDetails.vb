@@ -187,7 +187,7 @@ Public Class frmArchiveDetails
     Public Sub RenderArchiveWorkOrders(ByVal objCollection() As Object)
 
         'Do rendering
-        lstWorkOrders.SmallImageList = frmMain.ctrlMain.lstMain.SmallImageList
+        lstWorkOrders.SmallImageList = modForms.frmMain.ctrlMain.lstMain.SmallImageList
         lstWorkOrders.Items.Clear()
         lstWorkOrders.BeginUpdate()
 
@@ -266,7 +266,7 @@ Public Class frmArchiveDetails
     Private Sub frmArchiveDetails_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Try
             ' Errors are ignored so that closing is never blocked.
-            frmMain.WindowList_ArchiveDetails.Remove(Me)
+            modForms.frmMain.WindowList_ArchiveDetails.Remove(Me)
         Catch ex As Exception
         End Try
     End Sub

@@ -83,10 +83,10 @@ Public Class frmConnectionSettings
 		Me.txtAuxPort.Text = AuxPort
 
 		Me.chkProxy.Checked = EnableProxy
-		Me.txtProxyAddress.Text = ProxySettings.Proxy_Address
-		Me.txtProxyPassword.Text = Encryption.Decrypt(ProxySettings.Proxy_Password, "YOUR_ENCRYPTION_KEY")
-		Me.txtProxyPort.Text = ProxySettings.Proxy_Port
-		Me.txtProxyUsername.Text = Encryption.Decrypt(ProxySettings.Proxy_Username, "YOUR_ENCRYPTION_KEY")
+		Me.txtProxyAddress.Text = ModSettings.ProxySettings.Proxy_Address
+		Me.txtProxyPassword.Text = Encryption.Decrypt(ModSettings.ProxySettings.Proxy_Password, "YOUR_ENCRYPTION_KEY")
+		Me.txtProxyPort.Text = ModSettings.ProxySettings.Proxy_Port
+		Me.txtProxyUsername.Text = Encryption.Decrypt(ModSettings.ProxySettings.Proxy_Username, "YOUR_ENCRYPTION_KEY")
 
 	End Sub
 

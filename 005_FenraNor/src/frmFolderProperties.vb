@@ -78,7 +78,7 @@ Partial Public Class frmFolderProperties
                     txtFolderPath.Text = "\Search Results"
                     ' The count is read from the main list once, when the dialog is built. It does
                     ' not follow later changes to that list.
-                    txtFolderContains.Text = frmMain.ctrlMain.lstMain.Items.Count & " Item(s)"
+                    txtFolderContains.Text = DataTrack.Forms.modForms.frmMain.ctrlMain.lstMain.Items.Count & " Item(s)"
                     txtFolderDate.Text = FormatDateTime(Now, DateFormat.LongDate)
             End Select
 

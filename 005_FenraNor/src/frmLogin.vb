@@ -82,9 +82,9 @@ Public Class frmLogin
                                 Try
                                     CurrentClient = New DataTrack.Components.TCPConnection
                                     CurrentClient.Connect(Host, AuxPort)
-                                    LogOnInformation = New LogOnInformation
-                                    LogOnInformation.Log_TimeLoggedOn = Now()
-                                    LogOnInformation.Log_User = Host.ToUpper() & "\" & objTestUser.User_Name
+                                    DataTrack.Management.CurrentSession.modCurrentSession.LogOnInformation = New DataTrack.Components.LogOnInformation
+                                    DataTrack.Management.CurrentSession.modCurrentSession.LogOnInformation.Log_TimeLoggedOn = Now()
+                                    DataTrack.Management.CurrentSession.modCurrentSession.LogOnInformation.Log_User = Host.ToUpper() & "\" & objTestUser.User_Name
                                 Catch ex As Exception
                                     Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"The DataTrack was unable to connect to the remote server.  To rectify this, try changing your connection settings.", TheConnectionError.ConnectionError})
                                     Exit Sub
@@ -119,8 +119,8 @@ Public Class frmLogin
     Protected Overrides Sub WndProc(ByRef m As Message)
         If m.Msg = WM_ENDSESSION Then
             Try
-                If Not frmMain Is Nothing Then
-                    frmMain.Close()
+                If Not DataTrack.Forms.modForms.frmMain Is Nothing Then
+                    DataTrack.Forms.modForms.frmMain.Close()
                 Else
                     Application.Exit()
                     End
@@ -136,7 +136,7 @@ Public Class frmLogin
     Public Sub RenderMainForm()
         If Not threadConnection Is Nothing Then
             If btnCancel.Text = "&Cancel" Then
-                With frmMain
+                With DataTrack.Forms.modForms.frmMain
                     .pnlUser.Text = CurrentUser.User_Name
                     .mnuLogOff.Caption = "Log Off " & CurrentUser.User_Name
                     .Location = New Point(0, 0)
@@ -151,13 +151,13 @@ Public Class frmLogin
                 ctrlProgress.Animated = False
                 btnCancel.Text = "&Close"
                 btnConnectionSettings.Enabled = True
-                frmMain.DisableFeaturesExtended(True, True)
+                DataTrack.Forms.modForms.frmMain.DisableFeaturesExtended(True, True)
                 'This is for the initial system load. Obviously, you cannot syncronize when you aren't connected,
                 'nor can you request a mirror package.  This loads those elements of the interface that request
                 'client packages will do nothing until you syncronize.
-                frmMain.Show()
+                DataTrack.Forms.modForms.frmMain.Show()
                 Application.DoEvents()
-                frmMain.GetInitialSystem()
+                DataTrack.Forms.modForms.frmMain.GetInitialSystem()
 
             End If
         End If
@@ -294,10 +294,10 @@ Public Class frmLogin
             Case Else
                 Try
                     Me.Hide()
-                    If Not frmMain.notificationIcon Is Nothing Then
+                    If Not DataTrack.Forms.modForms.frmMain.notificationIcon Is Nothing Then
                         'Delete the Notification Icon
-                        frmMain.notificationIcon.Visible = False
-                        frmMain.notificationIcon.Dispose()
+                        DataTrack.Forms.modForms.frmMain.notificationIcon.Visible = False
+                        DataTrack.Forms.modForms.frmMain.notificationIcon.Dispose()
                     End If
                     'Saves the Connection Settings
                     SaveSettings()

@@ -125,9 +125,9 @@ Partial Public Class frmMain
 
         ' The previous result is cleared so the login form does not start with one left from the
         ' last logon.
-        frmLogin.DialogResult = DialogResult.None
-        frmLogin.Show()
-        frmLogin.RenderFrmLogin(Nothing, TheConnectionError.ConnectionError)
+        DataTrack.Forms.modForms.frmLogin.DialogResult = DialogResult.None
+        DataTrack.Forms.modForms.frmLogin.Show()
+        DataTrack.Forms.modForms.frmLogin.RenderFrmLogin(Nothing, TheConnectionError.ConnectionError)
         Application.DoEvents()
 
 
@@ -144,13 +144,13 @@ Partial Public Class frmMain
 
 
         ' The ended session is stamped and archived, and a new record starts for the next logon.
-        LogOnInformation.Log_TimeLoggedOff = Now
-        LogOnHistory.Add(LogOnInformation)
-        LogOnInformation = New LogOnInformation
+        modCurrentSession.LogOnInformation.Log_TimeLoggedOff = Now
+        LogOnHistory.Add(modCurrentSession.LogOnInformation)
+        modCurrentSession.LogOnInformation = New DataTrack.Components.LogOnInformation
 
         If Not CurrentClient Is Nothing Then
             If CurrentClient.State = 1 Then
-                Server_DisconnectClient(ClientProperties.Client_GUID)
+                Server_DisconnectClient(DataTrack.Settings.ModSettings.ClientProperties.Client_GUID)
             End If
         End If
 
@@ -168,14 +168,14 @@ Partial Public Class frmMain
 
         Me.Hide()
 
-        ClientProperties.Client_GUID = Nothing
+        DataTrack.Settings.ModSettings.ClientProperties.Client_GUID = Nothing
 
         ' The message goes through the tray icon because the main window was hidden just above.
         notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Error, "You have been unexpectedly disconnected from the server and have been logged off." & vbNewLine & vbNewLine & _
                                                "This could have been caused by a lack of connectivity to the network or a manual disconnect by the DataTrack Server.", "Unexpected Disconnect", 25000)
 
-        frmLogin.Show()
-        frmLogin.RenderFrmLogin(Nothing, TheConnectionError.ConnectionError)
+        DataTrack.Forms.modForms.frmLogin.Show()
+        DataTrack.Forms.modForms.frmLogin.RenderFrmLogin(Nothing, TheConnectionError.ConnectionError)
         mnuCtxtShowHideDT.Enabled = False
         mnuCtxtExit.Enabled = False
 
@@ -187,13 +187,13 @@ Partial Public Class frmMain
         End If
 
 
-        LogOnInformation.Log_TimeLoggedOff = Now
-        LogOnHistory.Add(LogOnInformation)
-        LogOnInformation = New LogOnInformation
+        modCurrentSession.LogOnInformation.Log_TimeLoggedOff = Now
+        LogOnHistory.Add(modCurrentSession.LogOnInformation)
+        modCurrentSession.LogOnInformation = New DataTrack.Components.LogOnInformation
 
         If Not CurrentClient Is Nothing Then
             If CurrentClient.State = 1 Then
-                Server_DisconnectClient(ClientProperties.Client_GUID)
+                Server_DisconnectClient(DataTrack.Settings.ModSettings.ClientProperties.Client_GUID)
             End If
         End If
 
@@ -251,8 +251,8 @@ Partial Public Class frmMain
 
 
         ' No new record is started here, since the process ends below.
-        LogOnInformation.Log_TimeLoggedOff = Now
-        LogOnHistory.Add(LogOnInformation)
+        modCurrentSession.LogOnInformation.Log_TimeLoggedOff = Now
+        LogOnHistory.Add(modCurrentSession.LogOnInformation)
 
         notificationIcon.Visible = False
         If SystemBar.Bands.IndexOf(tlbar) <> -1 Then SystemBar.Bands.Remove(tlbar)
@@ -441,7 +441,7 @@ Partial Public Class frmMain
     End Sub
 
     Sub RenderSendToMenu()
-        If EnableSendTo Then
+        If DataTrack.Settings.ModSettings.EnableSendTo Then
             mnuSendTo.Items.Clear()
 
             Dim CurrentPath As Object, TmpDirectory As DraderelBarItem

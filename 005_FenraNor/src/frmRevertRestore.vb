@@ -113,14 +113,14 @@ Public Class frmRevertRestore
             Application.DoEvents()
 
             'Update the work order in the main form, if its visible
-            frmMain.EditWorkOrderToListView(ShadowCopy_WorkOrder.GenerateCollectionArray)
+            DataTrack.Forms.modForms.frmMain.EditWorkOrderToListView(ShadowCopy_WorkOrder.GenerateCollectionArray)
 
             'Close any work order editors
             Dim aTabPage As TabPage
             Dim aWorkOrderControl As ctrlWorkOrder
             ' Only the first control on each tab is checked for a work order editor. Editors are
             ' matched by WorkOrder_Id, not by the copy's WoId.
-            For Each aTabPage In frmMain.tbMain.TabPages
+            For Each aTabPage In DataTrack.Forms.modForms.frmMain.tbMain.TabPages
                 If aTabPage.Controls.Count > 0 Then
                     If TypeOf aTabPage.Controls.Item(0) Is ctrlWorkOrder Then
                         aWorkOrderControl = aTabPage.Controls.Item(0)
@@ -238,12 +238,12 @@ Public Class frmRevertRestore
             Application.DoEvents()
 
             'Update the work order in the main form, if its visible
-            If FormatPath(frmMain.CurrentDirectory) = FormatPath(ShadowCopy_RestorePath) Then
+            If FormatPath(DataTrack.Forms.modForms.frmMain.CurrentDirectory) = FormatPath(ShadowCopy_RestorePath) Then
                 ' The restored copy gets the id returned by WorkOrder_Add. It is listed only when
                 ' the main window is showing the same folder, with both paths normalised by
                 ' FormatPath first.
                 ShadowCopy_WorkOrder.WoId = aNumber
-                frmMain.AddWorkOrderToListView(ShadowCopy_WorkOrder.GenerateCollectionArray, False, True, True)
+                DataTrack.Forms.modForms.frmMain.AddWorkOrderToListView(ShadowCopy_WorkOrder.GenerateCollectionArray, False, True, True)
             End If
 
             'Done!
@@ -334,13 +334,13 @@ Public Class frmRevertRestore
     Private Sub frmRevert_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If Reverted = True Then
             'Close any properties windows open for this file
-            For Each aProperties As frmProperties In frmMain.WindowList_Properties
+            For Each aProperties As frmProperties In DataTrack.Forms.modForms.frmMain.WindowList_Properties
                 ' Entries in WindowList_Properties may be Nothing and are skipped.
                 If Not aProperties Is Nothing Then
                     If aProperties.WorkOrderID = WorkOrder_Id Then
                         'close the window:
-                        frmMain.Select()
-                        frmMain.BringToFront()
+                        DataTrack.Forms.modForms.frmMain.Select()
+                        DataTrack.Forms.modForms.frmMain.BringToFront()
                         aProperties.Close()
                         ' Only the first properties window that matches is closed.
                         Exit For
@@ -349,8 +349,8 @@ Public Class frmRevertRestore
             Next
             ' Setting TopMost on and then off raises the main window above other windows without
             ' leaving it pinned on top.
-            frmMain.TopMost = True
-            frmMain.TopMost = False
+            DataTrack.Forms.modForms.frmMain.TopMost = True
+            DataTrack.Forms.modForms.frmMain.TopMost = False
         End If
     End Sub
 

@@ -138,11 +138,11 @@ Public Class frmUpdate
         'Check to see if we've got an active copy of the frmMain loaded.. this will be the case if we're loading the frmUpdate using "Check for Updates" in this session
         'By hiding here we prevent the user from interacting with the frmMain window whilst it is still running
         'If no instance of the frmMain is present, we know that we're currently in the autoUpdate session, so just exit the application
-        If frmMain Is Nothing Then
+        If modForms.frmMain Is Nothing Then
             Application.Exit()
             End
         Else
-            frmMain.Close()
+            modForms.frmMain.Close()
         End If
 
     End Sub
@@ -152,8 +152,8 @@ Public Class frmUpdate
     End Sub
 
     Private Sub frmUpdate_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        If Not (frmMain Is Nothing) Then
-            frmMain.mnuCheckForUpdates.Enabled = True
+        If Not (modForms.frmMain Is Nothing) Then
+            modForms.frmMain.mnuCheckForUpdates.Enabled = True
         End If
 
         ' If we are in automated update mode, Application.Run(frmUpdate) will not exit after formclosing event by default
@@ -167,4 +167,14 @@ Public Class frmUpdate
     Private Sub btnInformation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInformation.Click
 
     End Sub
+    ''' <summary>Downloads the update found into the temporary folder on a thread of its own; OnDownload/OnComplete/OnError show the progress.</summary>
+    Private Sub btnDownload_Click(ByVal sender As Object, ByVal e As EventArgs)
+        pnlDownload.Location = pnlScan.Location
+        pnlDownload.BringToFront()
+        Me.AcceptButton = Nothing
+        Download = New FenraNor.DataTrack.Components.Download(DownloadURL, System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetFileName(New Uri(DownloadURL).LocalPath)))
+        tempThread = New Threading.Thread(AddressOf Download.DownLoadFile)
+        tempThread.Start()
+    End Sub
+
 End Class

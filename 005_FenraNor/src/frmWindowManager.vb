@@ -40,7 +40,7 @@ Partial Public Class frmWindowManager
         For Each lstMainItem In lstMain.SelectedItems
             tbPage = CType(lstMainItem.Tag, TabPage)
             ' The work orders list tab is skipped, so only work order and user tabs are closed.
-            If Not tbPage Is frmMain.tbWorkOrders Then
+            If Not tbPage Is DataTrack.Forms.modForms.frmMain.tbWorkOrders Then
                 'This is a work order
                 If TypeOf tbPage.Controls.Item(0) Is ctrlWorkOrder Then
                     'The tabpage contains a ctrlWorkOrder object
@@ -53,7 +53,7 @@ Partial Public Class frmWindowManager
                         ctrlWorkOrder.Close()
                         ' Close may leave the tab open, so the list item is removed only once the
                         ' page is really gone from tbMain.
-                        If frmMain.tbMain.TabPages.IndexOf(tbPage) = -1 Then
+                        If DataTrack.Forms.modForms.frmMain.tbMain.TabPages.IndexOf(tbPage) = -1 Then
                             'The work order has been closed
                             lstMainItem.Remove()            'so remove the corresponding
                             'item from this form too
@@ -64,7 +64,7 @@ Partial Public Class frmWindowManager
                     ctrlUser = CType(tbPage.Controls.Item(0), ctrlUser)
                     If ctrlUser.CurrentMode = TheCurrentMode.Show Then
                         ctrlUser.Close()
-                        If frmMain.tbMain.TabPages.IndexOf(tbPage) = -1 Then
+                        If DataTrack.Forms.modForms.frmMain.tbMain.TabPages.IndexOf(tbPage) = -1 Then
                             'The USER has been closed
                             lstMainItem.Remove()            'so remove the corresponding item
                         End If
@@ -80,7 +80,7 @@ Partial Public Class frmWindowManager
         tbTabs.BackColor = Color_TabBackColor
         ' Items copy their ImageIndex from the tab pages and are drawn from this shared image
         ' list.
-        lstMain.SmallImageList = frmMain.ctrlMain.lstMain.SmallImageList
+        lstMain.SmallImageList = DataTrack.Forms.modForms.frmMain.ctrlMain.lstMain.SmallImageList
         ' BeginInvoke queues LoadItems to run after Load returns, so the list is filled once the
         ' form's message loop picks it up.
         BeginInvoke(New del_LoadItems(AddressOf LoadItems))
@@ -95,7 +95,7 @@ Partial Public Class frmWindowManager
                 btnActivate.Enabled = False
                 btnCloseTabs.Enabled = False
             Case 1
-                If lstMain.SelectedItems(0).Tag Is frmMain.tbWorkOrders Then
+                If lstMain.SelectedItems(0).Tag Is DataTrack.Forms.modForms.frmMain.tbWorkOrders Then
                     btnSave.Enabled = False
                     btnActivate.Enabled = True
                     btnCloseTabs.Enabled = False
@@ -114,7 +114,7 @@ Partial Public Class frmWindowManager
     Private Sub btnActivate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnActivate.Click
         If lstMain.SelectedItems.Count = 1 Then
             ' The dialog closes once the chosen tab is selected in tbMain.
-            frmMain.tbMain.SelectedTab = CType(lstMain.SelectedItems(0).Tag, TabPage)
+            DataTrack.Forms.modForms.frmMain.tbMain.SelectedTab = CType(lstMain.SelectedItems(0).Tag, TabPage)
             Me.Close()
         End If
     End Sub
@@ -142,7 +142,7 @@ Partial Public Class frmWindowManager
 
         For Each lstMainItem In lstMain.SelectedItems
             tbPage = CType(lstMainItem.Tag, TabPage)
-            If Not tbPage Is frmMain.tbWorkOrders Then
+            If Not tbPage Is DataTrack.Forms.modForms.frmMain.tbWorkOrders Then
                 If TypeOf tbPage.Controls.Item(0) Is ctrlWorkOrder Then
                     ctrlWorkOrder = CType(tbPage.Controls.Item(0), ctrlWorkOrder)
                     WorkOrderMode = ctrlWorkOrder.CurrentMode
@@ -178,7 +178,7 @@ Partial Public Class frmWindowManager
 
             lstMain.BeginUpdate()
 
-            For Each tbMainPage In frmMain.WindowList_Menu
+            For Each tbMainPage In DataTrack.Forms.modForms.frmMain.WindowList_Menu
                 ' A page holding exactly one control is listed only if that control is a work
                 ' order or user. Other pages are listed only when their TabIndex is 0.
                 If tbMainPage.Controls.Count = 1 Then
@@ -229,7 +229,7 @@ Partial Public Class frmWindowManager
 
     Private Sub lstMain_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstMain.DoubleClick
         If lstMain.SelectedItems.Count = 1 Then
-            frmMain.tbMain.SelectedTab = CType(lstMain.SelectedItems(0).Tag, TabPage)
+            DataTrack.Forms.modForms.frmMain.tbMain.SelectedTab = CType(lstMain.SelectedItems(0).Tag, TabPage)
             Me.Close()
         End If
     End Sub

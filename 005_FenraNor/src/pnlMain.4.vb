@@ -245,7 +245,7 @@ Partial Public Class pnlMain
 
 #Region " DataTrackPanels "
     Private Sub lblLogOff_Click()
-        With frmMain
+        With modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
 
             'Do logoff
@@ -256,7 +256,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblNewWorkOrder_Click(ByVal sender As Object) Handles lblNewWorkOrder.LinkClicked
-        With frmMain
+        With modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
 
             .WorkOrder_Add()
@@ -266,17 +266,17 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblOpenWorkOrder_Click(ByVal sender As Object) Handles lblOpenWorkOrder.LinkClicked
-        With frmMain
+        With modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
 
-            frmMain.Item_Open()
+            modForms.frmMain.Item_Open()
 
             Cursor.Current = Cursors.Default
         End With
     End Sub
 
     Private Sub lblDeleteWorkOrder_Click(ByVal sender As Object) Handles lblDeleteWorkOrder.LinkClicked
-        With frmMain
+        With modForms.frmMain
             ' Deletes only when at least one item is selected in the main list.
             If .ctrlMain.lstMain.SelectedItems.Count > 0 Then
                 .Item_Delete()
@@ -285,7 +285,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblWorkOrderProperties_Click(ByVal sender As Object) Handles lblWorkOrderProperties.LinkClicked
-        frmMain.ViewProperties(Nothing)
+        modForms.frmMain.ViewProperties(Nothing)
     End Sub
 
     Private Sub pnlMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -332,7 +332,7 @@ Partial Public Class pnlMain
 
     Private Sub lstFolders_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles lstFolders.AfterSelect
         Try
-            With frmMain
+            With modForms.frmMain
                 ' Folder selection is ignored while CurrentDirectoryCreatedFrom is NotCreated. The
                 ' origin is marked as LstFolders before SetCurrentDirectory so frmMain knows the
                 ' change came from the tree. Example: node path "Jobs\Open" gives "\Jobs\Open".
@@ -351,11 +351,11 @@ Partial Public Class pnlMain
                 Dim p As New System.Drawing.Point(e.X, e.Y)
                 ' e.X and e.Y are screen coordinates. They must be converted to the tree's client
                 ' coordinates before GetNodeAt can find the node under the drop point.
-                Dim p2 As Point = frmMain.pnlFenraNor.lstFolders.PointToClient(p)
+                Dim p2 As Point = modForms.frmMain.pnlFenraNor.lstFolders.PointToClient(p)
 
                 ' GetNodeAt returns Nothing when the drop is on empty space. The resulting
                 ' exception is swallowed, so nothing is moved.
-                Dim SourceNode As TreeNode = frmMain.pnlFenraNor.lstFolders.GetNodeAt(p2.X, p2.Y)
+                Dim SourceNode As TreeNode = modForms.frmMain.pnlFenraNor.lstFolders.GetNodeAt(p2.X, p2.Y)
                 Dim itm As ListViewItem
                 itm = CType(e.Data.GetData(GetType(ListViewItem)), ListViewItem)
 
@@ -368,11 +368,11 @@ Partial Public Class pnlMain
                         ' A drop onto the folder already shown is ignored. Both paths go through
                         ' FormatPath so that differently written forms of the same folder compare
                         ' equal.
-                        If FormatPath(Path) <> FormatPath(frmMain.CurrentDirectory) Then
+                        If FormatPath(Path) <> FormatPath(modForms.frmMain.CurrentDirectory) Then
                             ' Cut then Paste moves the current selection into the target folder.
                             ' Paste needs the Cut before it.
-                            frmMain.WorkOrder_Cut()
-                            frmMain.WorkOrder_Paste(Path, True)
+                            modForms.frmMain.WorkOrder_Cut()
+                            modForms.frmMain.WorkOrder_Paste(Path, True)
                         End If
 
                         Cursor.Current = Cursors.Default
@@ -401,7 +401,7 @@ Partial Public Class pnlMain
     Private Sub btnGetTechnicians_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetTechnicians.Click
         Cursor.Current = Cursors.WaitCursor
         Try
-            With frmMain
+            With modForms.frmMain
                 ' Acts only when the selected tab's first control is a ctrlWorkOrder whose user
                 ' may edit technicians. The work order's current technicians are pre-checked in
                 ' the dialog.
@@ -426,7 +426,7 @@ Partial Public Class pnlMain
     Private Sub btnGetRequester_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetRequester.Click
         Cursor.Current = Cursors.WaitCursor
         Try
-            With frmMain
+            With modForms.frmMain
                 ' Same checks as for technicians, but with the requester permission and no
                 ' pre-checked users.
                 If .tbMain.SelectedTab.Controls.Count > 0 Then
@@ -472,7 +472,7 @@ Partial Public Class pnlMain
             Try
                 ' The implicit cast throws if the tab does not hold a ctrlWorkOrder, and that
                 ' exception is swallowed. Enter then leaves the focus where it is.
-                Dim WorkOrderPanel As ctrlWorkOrder = frmMain.tbMain.SelectedTab.Controls(0)
+                Dim WorkOrderPanel As ctrlWorkOrder = modForms.frmMain.tbMain.SelectedTab.Controls(0)
                 WorkOrderPanel.txtSummary.Select()
             Catch Err As Exception
             End Try
@@ -481,12 +481,12 @@ Partial Public Class pnlMain
 
     Private Sub txtLocation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLocation.TextChanged
         Try
-            If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
-                With CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
+            If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
+                With CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
                     ' The Tag must be the very ctrlWorkOrder in the selected tab. Text set while
                     ' the box was bound to another work order, or not bound at all, is then not
                     ' written into the wrong work order.
-                    If txtLocation.Tag Is CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
+                    If txtLocation.Tag Is CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
                         ' Without the permission the value is not stored. The work order is still
                         ' rechecked and marked unsaved.
                         If .CurrentUser.User_SecurityRestrictions.Allow_editLocation = True Then .CurrentWorkOrder.WoLocation = txtLocation.Text
@@ -502,9 +502,9 @@ Partial Public Class pnlMain
 
     Private Sub txtRequesterName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRequesterName.TextChanged
         Try
-            If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
-                With CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
-                    If txtRequesterName.Tag Is CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
+            If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
+                With CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
+                    If txtRequesterName.Tag Is CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
                         If .CurrentUser.User_SecurityRestrictions.Allow_editRequester = True Then .CurrentWorkOrder.WoRequester = txtRequesterName.Text
                         .CheckIfFilled()
 
@@ -518,9 +518,9 @@ Partial Public Class pnlMain
 
     Private Sub chkApproved_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkApproved.CheckedChanged
         Try
-            If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
-                With CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
-                    If chkApproved.Tag Is CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
+            If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
+                With CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
+                    If chkApproved.Tag Is CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
                         ' Approval is stored only with Allow_approveWorkOrder. The check box can
                         ' still change visually without it.
                         If .CurrentUser.User_SecurityRestrictions.Allow_approveWorkOrder = True Then .CurrentWorkOrder.WoApproved = chkApproved.Checked
@@ -552,9 +552,9 @@ Partial Public Class pnlMain
 
         ' The UI is switched into search mode before the worker thread starts. DoEvents lets the
         ' cleared list and the Cancel link paint first.
-        frmMain.pnlStatus.PanelMode = TheStatusRenderMode.Search
-        frmMain.DisableFeaturesExtended(True, False)
-        frmMain.ctrlMain.lstMain.Items.Clear()
+        modForms.frmMain.pnlStatus.PanelMode = TheStatusRenderMode.Search
+        modForms.frmMain.DisableFeaturesExtended(True, False)
+        modForms.frmMain.ctrlMain.lstMain.Items.Clear()
 
         Application.DoEvents()
 

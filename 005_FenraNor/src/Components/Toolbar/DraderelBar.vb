@@ -25,7 +25,15 @@ Namespace Components.Toolbar
         Public Event DropDown(ByVal sender As Object, ByVal e As EventArgs)
 
         Private xItems As New DraderelBarItemCollection
-        Public Caption As String = ""
+        Private xCaption As String = ""
+        Public Property Caption() As String
+            Get
+                Return xCaption
+            End Get
+            Set(ByVal Value As String)
+                xCaption = Value
+            End Set
+        End Property
         Public Image As System.Drawing.Image
         Public Enabled As Boolean = True
         Public Checked As Boolean

@@ -126,7 +126,7 @@ Namespace DataTrack.Components
 								"<TD align='right'>" & FormatDateTime(Now) & "</TD>" & _
 							"</TR>" & _
 							"<TR>" & _
-								"<TD>" & WebUtility.HtmlEncode(Settings.ModSettings.ClientProperties.Client_CompanyName) & "</TD>" & _
+								"<TD>" & WebUtility.HtmlEncode(DataTrack.Settings.ModSettings.ClientProperties.Client_CompanyName) & "</TD>" & _
 								"<TD></TD>" & _
 							"</TR>" & _
 						"</TABLE>" & _
@@ -266,7 +266,7 @@ Namespace DataTrack.Components
                 "													<TD align=""right""><FONT face=""Tahoma"">" & FormatDateTime(Now, DateFormat.LongDate) & "</FONT></TD>" & _
                 "												</TR>" & _
                 "												<TR>" & _
-                "													<TD><FONT face=""Tahoma"">" & WebUtility.HtmlEncode(Settings.ModSettings.ClientProperties.Client_CompanyName) & "</FONT></TD>" & _
+                "													<TD><FONT face=""Tahoma"">" & WebUtility.HtmlEncode(DataTrack.Settings.ModSettings.ClientProperties.Client_CompanyName) & "</FONT></TD>" & _
                 "													<TD><FONT face=""Tahoma""></FONT></TD>" & _
                 "												</TR>" & _
                 "											</TABLE>" & _
@@ -414,7 +414,7 @@ Namespace DataTrack.Components
 						"						<td align=""right"">" & FormatDateTime(Now, DateFormat.LongDate) & "</td>" & _
 					"					</tr>" & _
 					"					<tr>" & _
-						"						<td colspan=""2"">" & WebUtility.HtmlEncode(Settings.ModSettings.ClientProperties.Client_CompanyName) & "</td>" & _
+						"						<td colspan=""2"">" & WebUtility.HtmlEncode(DataTrack.Settings.ModSettings.ClientProperties.Client_CompanyName) & "</td>" & _
 					"					</tr>" & _
 					"					<tr>" & _
 						"						<td style=""height: 1px"" colspan=""4"">" & _

@@ -241,6 +241,13 @@ Namespace DataTrack.Forms
             Loop
         End Sub
 
+        ''' <summary>Repaints every open window (after a change of the colour scheme), each on the thread that owns it.</summary>
+        Public Sub RefreshForms()
+            For Each OpenForm As Form In Application.OpenForms
+                If OpenForm.IsHandleCreated Then OpenForm.BeginInvoke(New MethodInvoker(AddressOf OpenForm.Refresh))
+            Next
+        End Sub
+
         Public Sub OnThreadException(ByVal sender As System.Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
         End Sub
 

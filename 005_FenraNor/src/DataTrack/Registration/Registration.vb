@@ -21,10 +21,10 @@ Namespace DataTrack.Registration
                 Dim d As Date = GetRegistrationDate()
                 Dim RemainingDays As Integer = d.Subtract(Now).Days
                 If RemainingDays <= 0 Then
-                    If frmRegister Is Nothing Then
+                    If DataTrack.Forms.modForms.frmRegister Is Nothing Then
                         If New frmRegister().ShowDialog() <> DialogResult.OK Then
                             Try
-                                frmMain.Close()
+                                DataTrack.Forms.modForms.frmMain.Close()
                                 Application.Exit()
                                 End
                             Catch ex As Exception
@@ -34,8 +34,8 @@ Namespace DataTrack.Registration
                         End If
                     End If
                 Else
-                    If Not frmMain Is Nothing Then
-                        frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "You have approximately " & _
+                    If Not DataTrack.Forms.modForms.frmMain Is Nothing Then
+                        DataTrack.Forms.modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "You have approximately " & _
                             CStr(RemainingDays) & " day(s) until you will be required to register the " & _
                             Application.ProductName & _
                             "." & vbCrLf & vbCrLf & "To register now, select Register Product from the Help menu.", "Software Registration", 15000)

@@ -150,31 +150,31 @@ Module modCurrentSession
                 If Tokens.Length >= 6 Then
                     ' Wire order is Message|SenderGUID|ReceiverGUID|Body|From|To, reordered here
                     ' into ShowMessage's From, To, SenderGUID, ReceiverGUID, Message.
-                    frmMain.Invoke(var_ShowMessage, New Object() {Tokens(4), Tokens(5), Tokens(1), Tokens(2), Tokens(3)})
+                    modForms.frmMain.Invoke(var_ShowMessage, New Object() {Tokens(4), Tokens(5), Tokens(1), Tokens(2), Tokens(3)})
                 End If
             Case "Notification"
                 If ModSettings.ClientProperties.Client_EnableClientNotification = True AndAlso Tokens.Length >= 3 Then
                     ' The whole token array is kept. Tokens(1) is the user who logged on and
                     ' Tokens(2) the sender.
                     xCurrentNotification = Tokens
-                    frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "From: " & Tokens(2), Tokens(1) & " has just logged on.", 6000)
+                    modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "From: " & Tokens(2), Tokens(1) & " has just logged on.", 6000)
                 End If
             Case "Disconnect"
-                frmMain.Disconnect()
+                modForms.frmMain.Disconnect()
             Case "Update"
                 ' No length check is needed here because the balloon text is fixed. The tokens are
                 ' only stored.
                 xCurrentNotification = Tokens
-                frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "To download this update, click this balloon.", "New Updates Found", 10000)
+                modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "To download this update, click this balloon.", "New Updates Found", 10000)
             Case "Add" 'Add|WorkOrder_ID|Client_GUID|Folder_Path
                 Try
                     ' Changes made by this client are ignored. The new work order is listed only
                     ' when its folder matches the folder on screen and no row already has the same
                     ' ID.
                     If Tokens(2) <> ModSettings.ClientProperties.Client_GUID Then
-                        If dtFunctions.FormatPath(Tokens(3)) = dtFunctions.FormatPath(frmMain.CurrentFolderHeader.Folder_Path) Then
+                        If dtFunctions.FormatPath(Tokens(3)) = dtFunctions.FormatPath(modForms.frmMain.CurrentFolderHeader.Folder_Path) Then
 
-                            With frmMain.ctrlMain.lstMain
+                            With modForms.frmMain.ctrlMain.lstMain
                                 For Each item As ListViewItem In .Items
                                     If TypeOf item.Tag Is String Then
                                         Dim ItemWorkOrder_ID As String = item.SubItems(1).Text
@@ -189,7 +189,7 @@ Module modCurrentSession
                             ' drops the message silently.
                             Dim WorkOrder As Object() = CType(modService.Service.WorkOrder_GetWorkOrderCollectionItem(CurrentUser.User_Name, CurrentUser.User_Password, CInt(Tokens(1))), Object())
 
-                            frmMain.AddWorkOrderToListView(WorkOrder, True, False, True)
+                            modForms.frmMain.AddWorkOrderToListView(WorkOrder, True, False, True)
 
                         End If
                     End If
@@ -200,16 +200,16 @@ Module modCurrentSession
                     ' Every row whose ID matches is refreshed from the service, and the view is
                     ' refreshed once after the loop.
                     If Tokens(2) <> ModSettings.ClientProperties.Client_GUID Then
-                        For Each item As ListViewItem In frmMain.ctrlMain.lstMain.Items
+                        For Each item As ListViewItem In modForms.frmMain.ctrlMain.lstMain.Items
                             If TypeOf item.Tag Is String Then
                                 Dim ItemWorkOrder_ID As String = item.SubItems(1).Text
                                 If ItemWorkOrder_ID = Tokens(1) Then
                                     Dim WorkOrder As Object() = CType(modService.Service.WorkOrder_GetWorkOrderCollectionItem(CurrentUser.User_Name, CurrentUser.User_Password, CInt(Tokens(1))), Object())
-                                    frmMain.EditWorkOrderToListView(WorkOrder)
+                                    modForms.frmMain.EditWorkOrderToListView(WorkOrder)
                                 End If
                             End If
                         Next
-                        dtFunctions.RefreshListView(frmMain.ctrlMain.lstMain)
+                        dtFunctions.RefreshListView(modForms.frmMain.ctrlMain.lstMain)
                     End If
                 Catch
                 End Try
@@ -217,7 +217,7 @@ Module modCurrentSession
                 Try
                     ' Own deletions are ignored because this client already updated its list.
                     If Tokens(2) <> ModSettings.ClientProperties.Client_GUID Then
-                        For Each item As ListViewItem In frmMain.ctrlMain.lstMain.Items
+                        For Each item As ListViewItem In modForms.frmMain.ctrlMain.lstMain.Items
                             If TypeOf item.Tag Is String Then
                                 Dim ItemWorkOrder_ID As String = item.SubItems(1).Text
                                 If ItemWorkOrder_ID = Tokens(1) Then
@@ -225,7 +225,7 @@ Module modCurrentSession
                                 End If
                             End If
                         Next
-                        dtFunctions.RefreshListView(frmMain.ctrlMain.lstMain)
+                        dtFunctions.RefreshListView(modForms.frmMain.ctrlMain.lstMain)
                     End If
                 Catch
                 End Try
@@ -246,7 +246,7 @@ Module modCurrentSession
     ''' A dropped connection gets the same handling as a server Disconnect command.
     ''' </summary>
     Private Sub xCurrentClient_Disconnected(ByVal sender As FenraNor.DataTrack.Components.TCPConnection) Handles xCurrentClient.Disconnected
-        frmMain.Disconnect()
+        modForms.frmMain.Disconnect()
     End Sub
 
     Function SecurityRestrictions(ByVal UserSecurityRestrictions As UserSecurityRestrictions) As Boolean

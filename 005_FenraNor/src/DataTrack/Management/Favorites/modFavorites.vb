@@ -84,9 +84,9 @@ Module ModFavorites
     ''' </summary>
     Sub Favorites_Populate(ByVal Menu As DraderelBarItem)
         Menu.Items.Clear()
-        Menu.Items.Add(frmMain.mnuAddFavorite)
-        Menu.Items.Add(frmMain.mnuOrganizeFavorites)
-        Menu.Items.Add(frmMain.mnuSep)
+        Menu.Items.Add(DataTrack.Forms.modForms.frmMain.mnuAddFavorite)
+        Menu.Items.Add(DataTrack.Forms.modForms.frmMain.mnuOrganizeFavorites)
+        Menu.Items.Add(DataTrack.Forms.modForms.frmMain.mnuSep)
         PopulateMenuItem(Menu, ModSettings.FavoritesFolder)
     End Sub
 
@@ -94,7 +94,7 @@ Module ModFavorites
         For Each Nested As FavoritesFolder In Folder.Folders
             ' Folder entries get no Click handler and only open as submenus.
             Dim MenuItem As New DraderelBarItem(Nested.FolderName)
-            MenuItem.Image = frmMain.ImagingComponent.img16Folder.ItemImage
+            MenuItem.Image = DataTrack.Forms.modForms.frmMain.ImagingComponent.img16Folder.ItemImage
             MenuItem.Tag = Nested
             PopulateMenuItem(MenuItem, Nested)
             Menu.Items.Add(MenuItem)
@@ -106,14 +106,14 @@ Module ModFavorites
                 If TypeOf Item Is WorkOrderFavorite Then
                     Dim Favorite As WorkOrderFavorite = CType(Item, WorkOrderFavorite)
                     Dim MenuItem As New DraderelBarItem("Work Order #" & Favorite.WorkOrderID & ": " & Favorite.WorkOrderCaption)
-                    MenuItem.Image = frmMain.ImagingComponent.img16WorkOrder.ItemImage
+                    MenuItem.Image = DataTrack.Forms.modForms.frmMain.ImagingComponent.img16WorkOrder.ItemImage
                     MenuItem.Tag = Favorite
                     AddHandler MenuItem.Click, AddressOf mnu_OpenFavorite
                     Menu.Items.Add(MenuItem)
                 ElseIf TypeOf Item Is SearchFavorite Then
                     Dim Favorite As SearchFavorite = CType(Item, SearchFavorite)
                     Dim MenuItem As New DraderelBarItem("Search: " & Favorite.SearchName)
-                    MenuItem.Image = frmMain.ImagingComponent.img16SearchResults.ItemImage
+                    MenuItem.Image = DataTrack.Forms.modForms.frmMain.ImagingComponent.img16SearchResults.ItemImage
                     MenuItem.Tag = Favorite
                     AddHandler MenuItem.Click, AddressOf mnu_OpenFavorite
                     Menu.Items.Add(MenuItem)
@@ -229,18 +229,18 @@ Module ModFavorites
         If mnu.Enabled Then
             If TypeOf mnu.Tag Is WorkOrderFavorite Then
                 Dim Favorite As WorkOrderFavorite = CType(mnu.Tag, WorkOrderFavorite)
-                frmMain.Open_WorkOrderItem(Favorite.WorkOrderID, True)
+                DataTrack.Forms.modForms.frmMain.Open_WorkOrderItem(Favorite.WorkOrderID, True)
             ElseIf TypeOf mnu.Tag Is SearchFavorite Then
                 ' Switches to search mode by selecting the first tab and syncing the menu checks
                 ' and toolbar buttons, then applies the saved search.
-                frmMain.tbMain.SelectedIndex = 0
-                frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Search
-                frmMain.mnuSearch.Checked = True
-                frmMain.btnSearch.Pushed = True
-                frmMain.btnFolders.Pushed = False
-                frmMain.mnuFolders.Checked = False
+                DataTrack.Forms.modForms.frmMain.tbMain.SelectedIndex = 0
+                DataTrack.Forms.modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.Mode_Search
+                DataTrack.Forms.modForms.frmMain.mnuSearch.Checked = True
+                DataTrack.Forms.modForms.frmMain.btnSearch.Pushed = True
+                DataTrack.Forms.modForms.frmMain.btnFolders.Pushed = False
+                DataTrack.Forms.modForms.frmMain.mnuFolders.Checked = False
                 Dim Favorite As SearchFavorite = CType(mnu.Tag, SearchFavorite)
-                frmMain.pnlFenraNor.SetCurrentSearch(Favorite.Search)
+                DataTrack.Forms.modForms.frmMain.pnlFenraNor.SetCurrentSearch(Favorite.Search)
             End If
         End If
         Cursor.Current = Cursors.Default

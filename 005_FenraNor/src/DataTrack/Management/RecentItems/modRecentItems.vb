@@ -47,7 +47,7 @@ Module ModRecentItems
                 ' The access key is the one-based position, so the first entry is "&1".
                 Dim mnuItem As New DraderelBarItem("&" & ModSettings.RecentMenuItems.IndexOf(Favorite) + 1 & _
                                                 "  Work Order #" & Favorite.WorkOrderID & ": " & Favorite.WorkOrderCaption)
-                mnuItem.Image = frmMain.ImagingComponent.img16WorkOrder.ItemImage
+                mnuItem.Image = DataTrack.Forms.modForms.frmMain.ImagingComponent.img16WorkOrder.ItemImage
                 mnuItem.Tag = Favorite
                 AddHandler mnuItem.Click, AddressOf mnu_OpenRecentItem
                 Menu.Items.Add(mnuItem)
@@ -62,7 +62,7 @@ Module ModRecentItems
         Cursor.Current = Cursors.WaitCursor
         Dim RecentItem As DraderelBarItem = Sender
         Dim Favorite As WorkOrderFavorite = CType(RecentItem.Tag, WorkOrderFavorite)
-        frmMain.Open_WorkOrderItem(Favorite.WorkOrderID, True)
+        DataTrack.Forms.modForms.frmMain.Open_WorkOrderItem(Favorite.WorkOrderID, True)
         Cursor.Current = Cursors.Default
     End Sub
 
