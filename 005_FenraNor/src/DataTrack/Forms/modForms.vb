@@ -125,12 +125,13 @@ Namespace DataTrack.Forms
 
                 xFrmSplash.Hide()
 
-                ' Setup runs its own message loop first. Login then appears as a modal dialog once
-                ' setup closes.
+                ' Setup runs its own message loop first. Once it is completed, login runs the
+                ' message loop that the main window goes on using; a cancelled setup ends the program.
                 If FenraNor.DataTrack.Settings.ModSettings.SetupCompleted = False Then
                     Dim TheSetupForm As New frmSetup
                     Application.Run(TheSetupForm)
-                    xFrmLogin.ShowDialog()
+                    If FenraNor.DataTrack.Settings.ModSettings.SetupCompleted = False Then End
+                    Application.Run(xFrmLogin)
                 Else
                     Application.Run(xFrmLogin)
                 End If
