@@ -46,7 +46,8 @@ Partial Public Class frmMain
     ''' e is untyped and read late-bound, so whatever is passed must expose a Column property.
     ''' </summary>
     Sub SortListView(ByVal e)
-        Dim ListViewItemSorter As New ListViewColumnSorter
+        Dim ListViewItemSorter As ListViewColumnSorter = TryCast(ctrlMain.lstMain.ListViewItemSorter, ListViewColumnSorter)
+        If ListViewItemSorter Is Nothing Then ListViewItemSorter = New ListViewColumnSorter
 
         If e.Column = ListViewItemSorter.SortColumn Then
             If ListViewItemSorter.Order = SortOrder.Ascending Then
@@ -54,8 +55,12 @@ Partial Public Class frmMain
             Else
                 ListViewItemSorter.Order = SortOrder.Ascending
             End If
+        Else
+            ListViewItemSorter.SortColumn = e.Column
+            ListViewItemSorter.Order = SortOrder.Ascending
         End If
 
+        ctrlMain.lstMain.ListViewItemSorter = ListViewItemSorter
         ctrlMain.lstMain.Sort()
     End Sub
 
@@ -261,10 +266,10 @@ Partial Public Class frmMain
 
 
         BackgroundProcess.Abort()
-        SaveSettings()
         ' End follows and stops the process at once, so every save and abort must happen before
-        ' it.
+        ' it; the column widths go into the settings before they are saved.
         SaveColumns(CurrentFolderType)
+        SaveSettings()
 
 
         End

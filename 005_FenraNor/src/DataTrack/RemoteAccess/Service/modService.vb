@@ -656,8 +656,8 @@ Module modService
     Public Function Server_CheckVersion() As TheRequestResponse
 
         Try
-            ' The running client's version string is sent for the server to compare.
-            Return xService.Server_CheckVersion(Application.ProductVersion.ToString, "LICENSE_CODE_PLACEHOLDER")
+            ' The running client's version string and program GUID are sent for the server to compare.
+            Return xService.Server_CheckVersion(Application.ProductVersion.ToString, DataTrack.Forms.modForms.AssemblyGUID)
         Catch ex As Exception
             Return TheRequestResponse.Disconnected
         End Try
