@@ -9,7 +9,7 @@ Public Class frmRestrictions
     ''' Load reads this account's User_SecurityRestrictions and OK replaces them, so it must be set
     ''' before the form loads.
     ''' </summary>
-    Dim CurrentUser As DataTrack.Components.User
+    Friend CurrentUser As DataTrack.Components.User
     Sub New()
         MyBase.New()
 

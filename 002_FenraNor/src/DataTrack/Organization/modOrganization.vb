@@ -174,9 +174,21 @@ Friend Module modOrganization
 
     End Sub
 
+    ''' <summary>
+    ''' Writes the Server Log list to Log.dtl, oldest entry first, as RetrieveLogEntries reads it
+    ''' back (it inserts each entry at the top).
+    ''' </summary>
     Public Sub SaveLogEntries()
 
         Try
+            Dim objLog As New Log
+            Dim lstLog As ListView = DataTrack.Forms.modForms.frmMain.lstLog
+            For i As Integer = lstLog.Items.Count - 1 To 0 Step -1
+                If TypeOf lstLog.Items(i).Tag Is LogEntry Then objLog.LogEntries.Add(lstLog.Items(i).Tag)
+            Next
+            Dim objWriter As New IO.StreamWriter(Application.StartupPath & "\Log.dtl")
+            objWriter.Write(GetSerializedClass(objLog, GetType(Log)))
+            objWriter.Close()
 
         Catch ex As Exception
 
@@ -216,8 +228,8 @@ Friend Module modOrganization
 
             Dim objNewOrganization As New Components.Organization
             Dim objWorkOrderFolder_Root As New Components.Folder("Work Orders", TheFolderType.WorkOrders)
-            Dim objUsersFolder As New Components.Folder("Users", TheFolderType.UsersFolder)
-            Dim objArchivesFolder As New Components.Folder("Archives", TheFolderType.Archive)
+            Dim objUsersFolder As New Components.Folder("Users", TheFolderType.Users)
+            Dim objArchivesFolder As New Components.Folder("Archives", TheFolderType.Archives)
 
             Dim objRecycleBin As New Components.Folder("Recycle Bin", TheFolderType.RecycleBin)
 
@@ -225,8 +237,8 @@ Friend Module modOrganization
             Components.FolderManagement.NewFolder(objUsersFolder, objNewOrganization.Folders)
             Components.FolderManagement.NewFolder(objArchivesFolder, objNewOrganization.Folders)
             Components.FolderManagement.NewFolder(objRecycleBin, objNewOrganization.Folders)
-            objWorkOrderFolder_Root.CreateNew("Incoming Work Orders", TheFolderType.Generic)
-            objWorkOrderFolder_Root.CreateNew("Completed Work Orders", TheFolderType.Generic)
+            objWorkOrderFolder_Root.CreateNew("Incoming Work Orders", TheFolderType.Folder)
+            objWorkOrderFolder_Root.CreateNew("Completed Work Orders", TheFolderType.Folder)
             objNewOrganization.Settings_StartServerStartup = True
             objNewOrganization.Settings_ClientImportSettings = True
             ' This path must match the folder names created above.
@@ -260,32 +272,17 @@ Friend Module modOrganization
 
     End Sub
 
-    Public ReadOnly Property FolderManagement() As Components.FolderManagement
-        Get
-
-        End Get
-    End Property
-    Public ReadOnly Property WorkOrderManagement() As Components.WorkOrderManagement
-        Get
-
-        End Get
-    End Property
-    Public ReadOnly Property UserManagement() As Components.UserManagement
-        Get
-
-        End Get
-    End Property
 
     Private xRecycleBin As Components.Folder
 
     ''' <summary>
-    ''' The lookup runs only while the cache is empty. After a different collection is loaded, the
-    ''' old folder is still returned.
+    ''' The lookup runs while the cache is empty or no longer in the collection's folders (after
+    ''' a load or a restore).
     ''' </summary>
     Public ReadOnly Property RecycleBin() As Components.Folder
         Get
 
-            Select Case xRecycleBin Is Nothing
+            Select Case xRecycleBin Is Nothing OrElse Not Collection.Folders.Folders.Contains(xRecycleBin)
                 Case True
                     xRecycleBin = FolderManagement.Locate(TheFolderType.RecycleBin, Collection.Folders.Folders)
                     Return xRecycleBin
