@@ -46,7 +46,8 @@ Partial Public Class frmMain
     ''' e is untyped and read late-bound, so whatever is passed must expose a Column property.
     ''' </summary>
     Sub SortListView(ByVal e)
-        Dim ListViewItemSorter As New ListViewColumnSorter
+        Dim ListViewItemSorter As ListViewColumnSorter = TryCast(ctrlMain.lstMain.ListViewItemSorter, ListViewColumnSorter)
+        If ListViewItemSorter Is Nothing Then ListViewItemSorter = New ListViewColumnSorter
 
         If e.Column = ListViewItemSorter.SortColumn Then
             If ListViewItemSorter.Order = SortOrder.Ascending Then
@@ -54,8 +55,12 @@ Partial Public Class frmMain
             Else
                 ListViewItemSorter.Order = SortOrder.Ascending
             End If
+        Else
+            ListViewItemSorter.SortColumn = e.Column
+            ListViewItemSorter.Order = SortOrder.Ascending
         End If
 
+        ctrlMain.lstMain.ListViewItemSorter = ListViewItemSorter
         ctrlMain.lstMain.Sort()
     End Sub
 
@@ -125,9 +130,9 @@ Partial Public Class frmMain
 
         ' The previous result is cleared so the login form does not start with one left from the
         ' last logon.
-        frmLogin.DialogResult = DialogResult.None
-        frmLogin.Show()
-        frmLogin.RenderFrmLogin(Nothing, TheConnectionError.LostConnectivity)
+        DataTrack.Forms.modForms.frmLogin.DialogResult = DialogResult.None
+        DataTrack.Forms.modForms.frmLogin.Show()
+        DataTrack.Forms.modForms.frmLogin.RenderFrmLogin(Nothing, TheConnectionError.ConnectionError)
         Application.DoEvents()
 
 
@@ -144,13 +149,13 @@ Partial Public Class frmMain
 
 
         ' The ended session is stamped and archived, and a new record starts for the next logon.
-        LogOnInformation.Log_TimeLoggedOff = Now
-        LogOnHistory.Add(LogOnInformation)
-        LogOnInformation = New LogOnInformation
+        modCurrentSession.LogOnInformation.Log_TimeLoggedOff = Now
+        LogOnHistory.Add(modCurrentSession.LogOnInformation)
+        modCurrentSession.LogOnInformation = New DataTrack.Components.LogOnInformation
 
         If Not CurrentClient Is Nothing Then
             If CurrentClient.State = 1 Then
-                Server_DisconnectClient(ClientProperties.Client_GUID)
+                Server_DisconnectClient(DataTrack.Settings.ModSettings.ClientProperties.Client_GUID)
             End If
         End If
 
@@ -168,14 +173,14 @@ Partial Public Class frmMain
 
         Me.Hide()
 
-        ClientProperties.Client_GUID = Nothing
+        DataTrack.Settings.ModSettings.ClientProperties.Client_GUID = Nothing
 
         ' The message goes through the tray icon because the main window was hidden just above.
         notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Error, "You have been unexpectedly disconnected from the server and have been logged off." & vbNewLine & vbNewLine & _
                                                "This could have been caused by a lack of connectivity to the network or a manual disconnect by the DataTrack Server.", "Unexpected Disconnect", 25000)
 
-        frmLogin.Show()
-        frmLogin.RenderFrmLogin(Nothing, TheConnectionError.LostConnectivity)
+        DataTrack.Forms.modForms.frmLogin.Show()
+        DataTrack.Forms.modForms.frmLogin.RenderFrmLogin(Nothing, TheConnectionError.ConnectionError)
         mnuCtxtShowHideDT.Enabled = False
         mnuCtxtExit.Enabled = False
 
@@ -187,13 +192,13 @@ Partial Public Class frmMain
         End If
 
 
-        LogOnInformation.Log_TimeLoggedOff = Now
-        LogOnHistory.Add(LogOnInformation)
-        LogOnInformation = New LogOnInformation
+        modCurrentSession.LogOnInformation.Log_TimeLoggedOff = Now
+        LogOnHistory.Add(modCurrentSession.LogOnInformation)
+        modCurrentSession.LogOnInformation = New DataTrack.Components.LogOnInformation
 
         If Not CurrentClient Is Nothing Then
             If CurrentClient.State = 1 Then
-                Server_DisconnectClient(ClientProperties.Client_GUID)
+                Server_DisconnectClient(DataTrack.Settings.ModSettings.ClientProperties.Client_GUID)
             End If
         End If
 
@@ -251,8 +256,8 @@ Partial Public Class frmMain
 
 
         ' No new record is started here, since the process ends below.
-        LogOnInformation.Log_TimeLoggedOff = Now
-        LogOnHistory.Add(LogOnInformation)
+        modCurrentSession.LogOnInformation.Log_TimeLoggedOff = Now
+        LogOnHistory.Add(modCurrentSession.LogOnInformation)
 
         notificationIcon.Visible = False
         If SystemBar.Bands.IndexOf(tlbar) <> -1 Then SystemBar.Bands.Remove(tlbar)
@@ -261,10 +266,10 @@ Partial Public Class frmMain
 
 
         BackgroundProcess.Abort()
-        SaveSettings()
         ' End follows and stops the process at once, so every save and abort must happen before
-        ' it.
+        ' it; the column widths go into the settings before they are saved.
         SaveColumns(CurrentFolderType)
+        SaveSettings()
 
 
         End
@@ -409,19 +414,19 @@ Partial Public Class frmMain
 
                 ' Folder types not listed here keep the default image index.
                 Select Case CInt(CurrentListing(2))
-                    Case TheFolderType.Archive
+                    Case TheFolderType.Archives
                         TreeViewNode.SelectedImageIndex = 30
                         TreeViewNode.ImageIndex = 30
                     Case TheFolderType.RecycleBin
                         TreeViewNode.SelectedImageIndex = 32
                         TreeViewNode.ImageIndex = 32
-                    Case TheFolderType.System_LockedFolder
+                    Case TheFolderType.WorkOrders
                         TreeViewNode.SelectedImageIndex = 29
                         TreeViewNode.ImageIndex = 29
-                    Case TheFolderType.UserCreated
+                    Case TheFolderType.Folder
                         TreeViewNode.SelectedImageIndex = 0
                         TreeViewNode.ImageIndex = 0
-                    Case TheFolderType.UserVirtual
+                    Case TheFolderType.Users
                         TreeViewNode.SelectedImageIndex = 31
                         TreeViewNode.ImageIndex = 31
                 End Select
@@ -441,7 +446,7 @@ Partial Public Class frmMain
     End Sub
 
     Sub RenderSendToMenu()
-        If EnableSendTo Then
+        If DataTrack.Settings.ModSettings.EnableSendTo Then
             mnuSendTo.Items.Clear()
 
             Dim CurrentPath As Object, TmpDirectory As DraderelBarItem

@@ -26,7 +26,7 @@ Partial Public Class frmOfflineExtension
     Friend WithEvents pnlMain As System.Windows.Forms.Panel
     Friend WithEvents pnlBottom As System.Windows.Forms.Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
-    Friend WithEvents ctrlWorkOrderInformation As FenraNor.DataTrack.Components.ctrlWorkOrderDetailedInformation
+    Friend WithEvents ctrlWorkOrderInformation As FenraNor.ctrlWorkOrderDetailedInformation
     Friend WithEvents lstDisplay As System.Windows.Forms.ComboBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents ctrlHeaderJobResolution As FenraNor.ctrlPanelHeader
@@ -84,7 +84,7 @@ Partial Public Class frmOfflineExtension
         Me.pnlMain = New System.Windows.Forms.Panel
         Me.pnlBottom = New System.Windows.Forms.Panel
         Me.Panel2 = New System.Windows.Forms.Panel
-        Me.ctrlWorkOrderInformation = New FenraNor.DataTrack.Components.ctrlWorkOrderDetailedInformation
+        Me.ctrlWorkOrderInformation = New FenraNor.ctrlWorkOrderDetailedInformation
         Me.lstDisplay = New System.Windows.Forms.ComboBox
         Me.Label10 = New System.Windows.Forms.Label
         Me.ctrlHeaderJobResolution = New FenraNor.ctrlPanelHeader
@@ -263,7 +263,7 @@ Partial Public Class frmOfflineExtension
         Me.ctrlWorkOrderInformation.Name = "ctrlWorkOrderInformation"
         Me.ctrlWorkOrderInformation.Size = New System.Drawing.Size(490, 212)
         Me.ctrlWorkOrderInformation.TabIndex = 108
-        Me.ctrlWorkOrderInformation.WorkOrderInformationMode = FenraNor.DataTrack.Core.TheWorkOrderInformationMode.Comments
+        Me.ctrlWorkOrderInformation.WorkOrderInformationMode = TheWorkOrderInformationMode.Comments
         Me.ctrlWorkOrderInformation.WorkOrderParent = Nothing
         '
         'lstDisplay

@@ -55,7 +55,7 @@ Partial Public Class pnlMain
                     Application.DoEvents()
 
                     Select Case .Search_Mode
-                        Case TheSearchMode.WorkOrder
+                        Case TheSearchMode.WorkOrders
                             With Me.pnlSearchPanel
                                 .txtWoCriteria.Text = Search.Search_Criteria
                                 Me.pnlSearchPanel.lstWoStatus.SelectedIndex = Search.Search_WorkOrderStatus
@@ -76,13 +76,13 @@ Partial Public Class pnlMain
                                 Me.pnlSearchPanel.lstWoDate.SelectedIndex = Search.Search_DateSearchType
 
                                 Select Case Search.Search_DateSearch
-                                    Case TheDateSearch.None_ : Me.pnlSearchPanel.chkDontRemember.Checked = True
+                                    Case TheDateSearch.DontRemember : Me.pnlSearchPanel.chkDontRemember.Checked = True
                                     Case TheDateSearch.PastWeek : Me.pnlSearchPanel.chkPastWeek.Checked = True
                                     Case TheDateSearch.PastMonth : Me.pnlSearchPanel.chkPastMonth.Checked = True
                                     Case TheDateSearch.PastYear : Me.pnlSearchPanel.chkPastYear.Checked = True
                                     ' Only a user-specified date search fills txtWoDates. The
                                     ' other choices tick a check box instead.
-                                    Case TheDateSearch.UserSpecified : Me.pnlSearchPanel.txtWoDates.Text = Search.Search_Date
+                                    Case TheDateSearch.Specify : Me.pnlSearchPanel.txtWoDates.Text = Search.Search_Date
                                 End Select
 
                                 ' The advanced and date sections are minimized when their search
@@ -94,7 +94,7 @@ Partial Public Class pnlMain
                         Case TheSearchMode.Archives
                             Me.pnlSearchPanel.txtArchiveCriteria.Text = .Search_Criteria
 
-                        Case TheSearchMode.User
+                        Case TheSearchMode.Users
                             Me.pnlSearchPanel.txtUserCriteria.Text = .Search_Criteria
                             Me.pnlSearchPanel.lstUserType.SelectedIndex = .Search_UserSearchType
 
@@ -245,7 +245,7 @@ Partial Public Class pnlMain
 
 #Region " DataTrackPanels "
     Private Sub lblLogOff_Click()
-        With frmMain
+        With modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
 
             'Do logoff
@@ -256,7 +256,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblNewWorkOrder_Click(ByVal sender As Object) Handles lblNewWorkOrder.LinkClicked
-        With frmMain
+        With modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
 
             .WorkOrder_Add()
@@ -266,17 +266,17 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblOpenWorkOrder_Click(ByVal sender As Object) Handles lblOpenWorkOrder.LinkClicked
-        With frmMain
+        With modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
 
-            frmMain.Item_Open()
+            modForms.frmMain.Item_Open()
 
             Cursor.Current = Cursors.Default
         End With
     End Sub
 
     Private Sub lblDeleteWorkOrder_Click(ByVal sender As Object) Handles lblDeleteWorkOrder.LinkClicked
-        With frmMain
+        With modForms.frmMain
             ' Deletes only when at least one item is selected in the main list.
             If .ctrlMain.lstMain.SelectedItems.Count > 0 Then
                 .Item_Delete()
@@ -285,7 +285,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblWorkOrderProperties_Click(ByVal sender As Object) Handles lblWorkOrderProperties.LinkClicked
-        frmMain.ViewProperties(Nothing)
+        modForms.frmMain.ViewProperties(Nothing)
     End Sub
 
     Private Sub pnlMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -318,7 +318,7 @@ Partial Public Class pnlMain
     Private Sub lblSecurityRestrictions_LinkClicked(ByVal sender As Object)
         Cursor.Current = Cursors.WaitCursor
 
-        Dim Frm As New Forms.frmRestrictions
+        Dim Frm As New frmRestrictions
         Frm.ShowDialog()
         Cursor.Current = Cursors.Default
     End Sub
@@ -332,12 +332,12 @@ Partial Public Class pnlMain
 
     Private Sub lstFolders_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles lstFolders.AfterSelect
         Try
-            With frmMain
+            With modForms.frmMain
                 ' Folder selection is ignored while CurrentDirectoryCreatedFrom is NotCreated. The
                 ' origin is marked as LstFolders before SetCurrentDirectory so frmMain knows the
                 ' change came from the tree. Example: node path "Jobs\Open" gives "\Jobs\Open".
-                If .CurrentDirectoryCreatedFrom <> TheCreatedFrom.NotCreated Then
-                    .CurrentDirectoryCreatedFrom = TheCreatedFrom.LstFolders
+                If .CurrentDirectoryCreatedFrom <> TheCreatedFrom.None Then
+                    .CurrentDirectoryCreatedFrom = TheCreatedFrom.TreeView
                     .SetCurrentDirectory("\" & e.Node.FullPath)
                 End If
             End With
@@ -351,11 +351,11 @@ Partial Public Class pnlMain
                 Dim p As New System.Drawing.Point(e.X, e.Y)
                 ' e.X and e.Y are screen coordinates. They must be converted to the tree's client
                 ' coordinates before GetNodeAt can find the node under the drop point.
-                Dim p2 As Point = frmMain.pnlFenraNor.lstFolders.PointToClient(p)
+                Dim p2 As Point = modForms.frmMain.pnlFenraNor.lstFolders.PointToClient(p)
 
                 ' GetNodeAt returns Nothing when the drop is on empty space. The resulting
                 ' exception is swallowed, so nothing is moved.
-                Dim SourceNode As TreeNode = frmMain.pnlFenraNor.lstFolders.GetNodeAt(p2.X, p2.Y)
+                Dim SourceNode As TreeNode = modForms.frmMain.pnlFenraNor.lstFolders.GetNodeAt(p2.X, p2.Y)
                 Dim itm As ListViewItem
                 itm = CType(e.Data.GetData(GetType(ListViewItem)), ListViewItem)
 
@@ -368,11 +368,11 @@ Partial Public Class pnlMain
                         ' A drop onto the folder already shown is ignored. Both paths go through
                         ' FormatPath so that differently written forms of the same folder compare
                         ' equal.
-                        If FormatPath(Path) <> FormatPath(frmMain.CurrentDirectory) Then
+                        If FormatPath(Path) <> FormatPath(modForms.frmMain.CurrentDirectory) Then
                             ' Cut then Paste moves the current selection into the target folder.
                             ' Paste needs the Cut before it.
-                            frmMain.WorkOrder_Cut()
-                            frmMain.WorkOrder_Paste(Path, True)
+                            modForms.frmMain.WorkOrder_Cut()
+                            modForms.frmMain.WorkOrder_Paste(Path, True)
                         End If
 
                         Cursor.Current = Cursors.Default
@@ -401,7 +401,7 @@ Partial Public Class pnlMain
     Private Sub btnGetTechnicians_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetTechnicians.Click
         Cursor.Current = Cursors.WaitCursor
         Try
-            With frmMain
+            With modForms.frmMain
                 ' Acts only when the selected tab's first control is a ctrlWorkOrder whose user
                 ' may edit technicians. The work order's current technicians are pre-checked in
                 ' the dialog.
@@ -426,14 +426,14 @@ Partial Public Class pnlMain
     Private Sub btnGetRequester_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetRequester.Click
         Cursor.Current = Cursors.WaitCursor
         Try
-            With frmMain
+            With modForms.frmMain
                 ' Same checks as for technicians, but with the requester permission and no
                 ' pre-checked users.
                 If .tbMain.SelectedTab.Controls.Count > 0 Then
                     If TypeOf (.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
                         With CType(.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
                             If .CurrentUser.User_SecurityRestrictions.Allow_editRequester = True Then
-                                Dim Frm As New frmBrowseForUsers(TheUserType.Requester)
+                                Dim Frm As New frmBrowseForUsers(TheUserType.Staff)
                                 Frm.ShowDialog()
                             End If
                         End With
@@ -472,7 +472,7 @@ Partial Public Class pnlMain
             Try
                 ' The implicit cast throws if the tab does not hold a ctrlWorkOrder, and that
                 ' exception is swallowed. Enter then leaves the focus where it is.
-                Dim WorkOrderPanel As ctrlWorkOrder = frmMain.tbMain.SelectedTab.Controls(0)
+                Dim WorkOrderPanel As ctrlWorkOrder = modForms.frmMain.tbMain.SelectedTab.Controls(0)
                 WorkOrderPanel.txtSummary.Select()
             Catch Err As Exception
             End Try
@@ -481,12 +481,12 @@ Partial Public Class pnlMain
 
     Private Sub txtLocation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLocation.TextChanged
         Try
-            If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
-                With CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
+            If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
+                With CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
                     ' The Tag must be the very ctrlWorkOrder in the selected tab. Text set while
                     ' the box was bound to another work order, or not bound at all, is then not
                     ' written into the wrong work order.
-                    If txtLocation.Tag Is CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
+                    If txtLocation.Tag Is CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
                         ' Without the permission the value is not stored. The work order is still
                         ' rechecked and marked unsaved.
                         If .CurrentUser.User_SecurityRestrictions.Allow_editLocation = True Then .CurrentWorkOrder.WoLocation = txtLocation.Text
@@ -502,9 +502,9 @@ Partial Public Class pnlMain
 
     Private Sub txtRequesterName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRequesterName.TextChanged
         Try
-            If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
-                With CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
-                    If txtRequesterName.Tag Is CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
+            If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
+                With CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
+                    If txtRequesterName.Tag Is CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
                         If .CurrentUser.User_SecurityRestrictions.Allow_editRequester = True Then .CurrentWorkOrder.WoRequester = txtRequesterName.Text
                         .CheckIfFilled()
 
@@ -518,9 +518,9 @@ Partial Public Class pnlMain
 
     Private Sub chkApproved_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkApproved.CheckedChanged
         Try
-            If TypeOf (frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
-                With CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
-                    If chkApproved.Tag Is CType(frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
+            If TypeOf (modForms.frmMain.tbMain.SelectedTab.Controls(0)) Is ctrlWorkOrder Then
+                With CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder)
+                    If chkApproved.Tag Is CType(modForms.frmMain.tbMain.SelectedTab.Controls(0), ctrlWorkOrder) Then
                         ' Approval is stored only with Allow_approveWorkOrder. The check box can
                         ' still change visually without it.
                         If .CurrentUser.User_SecurityRestrictions.Allow_approveWorkOrder = True Then .CurrentWorkOrder.WoApproved = chkApproved.Checked
@@ -537,7 +537,7 @@ Partial Public Class pnlMain
     Private Sub lblSecurityRestrictions_LinkClicked()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim Frm As New Forms.frmRestrictions
+        Dim Frm As New frmRestrictions
         Frm.ShowDialog()
 
         Cursor.Current = Cursors.Default
@@ -552,21 +552,21 @@ Partial Public Class pnlMain
 
         ' The UI is switched into search mode before the worker thread starts. DoEvents lets the
         ' cleared list and the Cancel link paint first.
-        frmMain.pnlStatus.PanelMode = TheStatusRenderMode.Search
-        frmMain.DisableFeaturesExtended(True, False)
-        frmMain.ctrlMain.lstMain.Items.Clear()
+        modForms.frmMain.pnlStatus.PanelMode = TheStatusRenderMode.Search
+        modForms.frmMain.DisableFeaturesExtended(True, False)
+        modForms.frmMain.ctrlMain.lstMain.Items.Clear()
 
         Application.DoEvents()
 
         ' Each search runs on its own new thread. A mode not listed here starts no thread.
         Select Case Me.CurrentSearchMode
-            Case TheSearchMode.WorkOrder
+            Case TheSearchMode.WorkOrders
                 GetSearchThread = New Threading.Thread(AddressOf xGetWorkOrderSearch)
                 GetSearchThread.Start()
             Case TheSearchMode.Archives
                 GetSearchThread = New Threading.Thread(AddressOf xGetArchivesSearch)
                 GetSearchThread.Start()
-            Case TheSearchMode.User
+            Case TheSearchMode.Users
                 GetSearchThread = New Threading.Thread(AddressOf xGetUsersSearch)
                 GetSearchThread.Start()
             Case TheSearchMode.RecycleBin

@@ -1,5 +1,5 @@
 Imports System.Xml.Serialization
-Imports FenraNor.DataTrack.Components.Services.Server
+Imports FenraNor.DataTrack.Components.Services
 
 Namespace DataTrack.Components
     ''' <summary>
@@ -92,7 +92,7 @@ Namespace DataTrack.Components
         Public xBrowseForRequestersUserType As TheUserType = TheUserType.Staff
         Public xChangeWorkOrderStatusToCompleteDateCompleted As Boolean = True
         Public xEnableUserDateFilter As Boolean = False
-        Public xUserDateFilterType As TheDateSearchType = TheDateSearchType.Date_DateCreated
+        Public xUserDateFilterType As TheDateSearchType = TheDateSearchType.DateCreated
         ''' <summary>
         ''' Stored as text, so the date range is resolved from this word when the filter is applied.
         ''' </summary>

@@ -103,7 +103,7 @@ Namespace DataTrack.Forms
                 If args(0).ToLower = "update" Then
                     FenraNor.DataTrack.Management.CurrentSession.modCurrentSession.CurrentModeIsUpdate = True
 
-                    Dim TheUpdateForm As New FenraNor.DataTrack.Forms.frmUpdate
+                    Dim TheUpdateForm As New FenraNor.frmUpdate
                     TheUpdateForm.ShowDialog()
                 Else
                     If IO.File.Exists(args(0)) Then
@@ -125,12 +125,13 @@ Namespace DataTrack.Forms
 
                 xFrmSplash.Hide()
 
-                ' Setup runs its own message loop first. Login then appears as a modal dialog once
-                ' setup closes.
+                ' Setup runs its own message loop first. Once it is completed, login runs the
+                ' message loop that the main window goes on using; a cancelled setup ends the program.
                 If FenraNor.DataTrack.Settings.ModSettings.SetupCompleted = False Then
                     Dim TheSetupForm As New frmSetup
                     Application.Run(TheSetupForm)
-                    xFrmLogin.ShowDialog()
+                    If FenraNor.DataTrack.Settings.ModSettings.SetupCompleted = False Then End
+                    Application.Run(xFrmLogin)
                 Else
                     Application.Run(xFrmLogin)
                 End If
@@ -216,11 +217,11 @@ Namespace DataTrack.Forms
 
                 If Not frmMain Is Nothing Then
                     Select Case frmMain.CurrentManagementMode
-                        Case TheCurrentManagementMode.Normal
+                        Case TheCurrentManagementMode.Mode_Standard
                             frmMain.Text = Application.ProductName
-                        Case TheCurrentManagementMode.Search
+                        Case TheCurrentManagementMode.Mode_Search
                             frmMain.Text = Application.ProductName & " - " & "Search"
-                        Case TheCurrentManagementMode.Folders
+                        Case TheCurrentManagementMode.Mode_Folders
                             frmMain.Text = Application.ProductName & " - " & "Folders"
                     End Select
 
@@ -239,6 +240,13 @@ Namespace DataTrack.Forms
                 System.Threading.Thread.Sleep(500)
 
             Loop
+        End Sub
+
+        ''' <summary>Repaints every open window (after a change of the colour scheme), each on the thread that owns it.</summary>
+        Public Sub RefreshForms()
+            For Each OpenForm As Form In Application.OpenForms
+                If OpenForm.IsHandleCreated Then OpenForm.BeginInvoke(New MethodInvoker(AddressOf OpenForm.Refresh))
+            Next
         End Sub
 
         Public Sub OnThreadException(ByVal sender As System.Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
