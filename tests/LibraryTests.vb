@@ -28,8 +28,13 @@ Public Class LibraryTests
         Assert.NotEqual("p@ssw0rd", Encryption.Decrypt(secret, "KEY-TWO"))
     End Sub
 
+    ' In a process of its own: the channel's remoting application name can be set once a process.
     <Fact>
     Public Sub Communication_MessageReachesTheStartedChannel()
+        OwnProcess.Run(GetType(LibraryTests), "MessageRoundTrip")
+    End Sub
+
+    Private Shared Sub MessageRoundTrip()
         Dim server As New Communication.Communication(True)
         Assert.True(server.CommunciationStarted)
         Dim received As String = Nothing
