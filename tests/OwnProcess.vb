@@ -22,12 +22,13 @@ Public Module OwnProcess
     End Sub
 
     Public Function Main(ByVal Args() As String) As Integer
+        ' Ends the process as a program's End does, whatever threads the job left running (a started server's).
         Try
             Type.GetType(Args(0)).GetMethod(Args(1), BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, Nothing)
-            Return 0
+            Environment.Exit(0)
         Catch ex As TargetInvocationException
             Console.WriteLine(ex.InnerException.ToString)
-            Return 1
+            Environment.Exit(1)
         End Try
     End Function
 End Module

@@ -911,8 +911,9 @@ Public Class frmMain
     End Sub
 
     Private Sub TCPServer_OnClientDisconnected(ByVal Client As Client) Handles TCPServer.OnClientDisconnected
-        ' Removes both the row and the TCPServer.Clients entry for that client ID.
-        For Each lvi As ListViewItem In lstClients.Items
+        ' Removes both the row and the TCPServer.Clients entry for that client ID, on the window's thread.
+        If InvokeRequired Then BeginInvoke(New Action(Of Client)(AddressOf TCPServer_OnClientDisconnected), Client) : Exit Sub
+        For Each lvi As ListViewItem In New ArrayList(lstClients.Items)
             If lvi.Text = Client.ID Then
                 lvi.Remove()
                 TCPServer.Clients.Remove(Client.ID)

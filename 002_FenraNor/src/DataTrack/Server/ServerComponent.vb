@@ -38,6 +38,7 @@ Public Class ServerComponent
         modForms.frmMain.BeginInvoke(New del_CreateLogEntry(AddressOf xCreateLogEntry), New Object() {Operation, User})
     End Sub
     Public Sub xCreateLogEntry(ByVal Operation As String, ByVal User As String)
+        If modForms.frmMain.InvokeRequired Then modForms.frmMain.Invoke(New del_CreateLogEntry(AddressOf xCreateLogEntry), Operation, User) : Exit Sub
         Dim objLogEntry As New LogEntry
         Dim objListViewItem As ListViewItem
 
@@ -459,6 +460,7 @@ Public Class ServerComponent
             objWorkOrder = WorkOrderManagement.WorkOrder_Retrieve(UserName, Password, WoID, Collection.Folders.Folders)
             If Not objWorkOrder Is Nothing Then
                 objWorkOrder.WoApproved = Approved
+                ChangeNotSaved()
                 Return True
             Else
                 Return False
@@ -683,7 +685,7 @@ Public Class ServerComponent
     End Function
 
     'The User_GetUser will return the user object with this method
-    Public Function User_GetUser(ByVal AdministratorUserName As String, ByVal AdministratorPassword As String, ByVal UserNameToGet As String, ByVal SessionSecurityRestictions As String) As Object
+    Public Function User_GetUser1(ByVal AdministratorUserName As String, ByVal AdministratorPassword As String, ByVal UserNameToGet As String, ByVal SessionSecurityRestictions As String) As Object
         Try
             Dim objAdministratorUser As User
             Dim objUser As User
@@ -919,7 +921,7 @@ Public Class ServerComponent
     End Function
 
     'This method will edit a user account
-    Public Function User_Edit(ByVal OldUserName As String, ByVal UserXML As String, ByVal AssemblySecurityKey As String) As Integer
+    Public Function User_Edit1(ByVal OldUserName As String, ByVal UserXML As String, ByVal AssemblySecurityKey As String) As Integer
         Try
 
             'Declarations
@@ -1005,6 +1007,7 @@ Public Class ServerComponent
 
     'The User_Add instance will add a new user
     Public Function User_Add(ByVal UserXML As String) As Integer
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, Integer)(AddressOf User_Add), UserXML)
         Try
 
             'Declaration
@@ -1123,6 +1126,7 @@ Public Class ServerComponent
 
             'Assign the security restrictions
             objDestinationUser.User_SecurityRestrictions.SetSecurityRestrictions(objDestinationSecurityRestrictions)
+            ChangeNotSaved()
 
             'Return 
             Return TheRequestResponse.[True]
@@ -1141,6 +1145,7 @@ Public Class ServerComponent
             objUser = UserManagement.GetUser(UserName)
             If Not objUser Is Nothing Then
                 objUser.User_Password = NewPassword
+                ChangeNotSaved()
                 Return TheRequestResponse.[True]
             Else
                 Return TheRequestResponse.User_NotFound
@@ -1206,6 +1211,7 @@ Public Class ServerComponent
 
     'The Server_CreateClient Function will create a client and start tracking it
     Public Function Server_CreateClient(ByVal UserName As String, ByVal ClientInformationXML As String) As Integer
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, String, Integer)(AddressOf Server_CreateClient), UserName, ClientInformationXML)
         Try
 
             'Deserialize xml
@@ -1256,6 +1262,7 @@ Public Class ServerComponent
 
     'The Server_DisconnectClient Function will disconnect a specific client thourgh the GUID
     Public Function Server_DisconnectClient(ByVal GUID As String) As Boolean
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, Boolean)(AddressOf Server_DisconnectClient), GUID)
         Try
             Dim strClient As String
             Dim objClient As Client
@@ -1266,7 +1273,7 @@ Public Class ServerComponent
                     If objClient.ID = GUID Then
                         'Remove it from the server and listview
                         modForms.frmMain.TCPServer.Clients.Remove(strClient)
-                        For Each lvi In modForms.frmMain.lstClients.Items
+                        For Each lvi In New ArrayList(modForms.frmMain.lstClients.Items)
                             If lvi.Text = objClient.ID Then
                                 lvi.Remove()
                             End If
@@ -1276,6 +1283,7 @@ Public Class ServerComponent
                     End If
                 End If
             Next
+            Return True
         Catch ex As Exception
             Return False
         End Try
@@ -1283,6 +1291,7 @@ Public Class ServerComponent
 
     'The Server_EditClient Function will edit a client based on its GUID
     Public Function Server_EditClient(ByVal UserName As String, ByVal ClientPropertiesXML As String) As Boolean
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, String, Boolean)(AddressOf Server_EditClient), UserName, ClientPropertiesXML)
         Try
 
             'Deserialize xml
@@ -1315,6 +1324,7 @@ Public Class ServerComponent
 
     'This method will return a collection of all the current clients connected
     Public Function Server_GetClients() As Object
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of Object)(AddressOf Server_GetClients))
         Try
 
             'Add all the clients to an array
@@ -1340,6 +1350,7 @@ Public Class ServerComponent
 
     'The Server_GetClientInformation function will return the client properties class
     Public Function Server_GetClientInformation(ByVal GUID As String) As String
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, String)(AddressOf Server_GetClientInformation), GUID)
         Dim lvi As ListViewItem
         Try
 
@@ -1422,6 +1433,7 @@ Public Class ServerComponent
             'Add the archive to the collection
             If modOrganization.Archive.Item(Archive_Name & ArchiveExtension(False)) Is Nothing Then
                 modOrganization.Archive.Add(Archive_Name & ArchiveExtension(False), objArchive)
+                ChangeNotSaved()
 
                 'Start the thread
                 objThread = New Threading.Thread(AddressOf ArchiveManagement.SaveAll)
@@ -1429,7 +1441,7 @@ Public Class ServerComponent
                 objThread.Start()
 
                 'Return archive object
-                Return New Object() {"Archive", Archive_Name & ArchiveExtension(False), ArchiveManagement.GenerateArchiveFolder & "\" & Archive_Name & ArchiveExtension(False), objArchive.Archive_DateCreated, objArchive.Archive_DateModified, TheRequestResponse.[True]}
+                Return New Object() {"Archive", Archive_Name & ArchiveExtension(False), ArchiveManagement.GenerateArchiveFolder & "\" & Archive_Name & ArchiveExtension(False), objArchive.Archive_DateCreated, objArchive.Archive_DateModified, CInt(TheRequestResponse.[True])}
 
             Else
                 Return Nothing

@@ -825,12 +825,13 @@ Namespace DataTrack.Components.Services
         ''' <summary>
         ''' This overload sends the same SOAP action as the two-argument User_GetUser above. The
         ''' WebMethod MessageName "User_GetUser1" is what keeps the two apart inside the proxy, and
-        ''' Invoke looks the method up by that name.
+        ''' Invoke looks the method up by that name; the request element carries it to the server's
+        ''' User_GetUser1 (Mono's remoting finds the method by the element's name alone).
         ''' </summary>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003#User_GetUser", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
-            "nt/FenraNor DataTrack Server 2003"),  _
+            "nt/FenraNor DataTrack Server 2003", RequestElementName:="User_GetUser1"),  _
          System.Web.Services.WebMethodAttribute(MessageName:="User_GetUser1")>  _
         Public Function User_GetUser(ByVal AdministratorUserName As String, ByVal AdministratorPassword As String, ByVal UserNameToGet As String, ByVal SessionSecurityRestictions As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object
             ' The string here must be the MessageName "User_GetUser1", not the method name. With
@@ -924,12 +925,13 @@ Namespace DataTrack.Components.Services
         
         ''' <summary>
         ''' A second overload that shares the "User_Edit" SOAP action with the five-argument
-        ''' version. MessageName "User_Edit1" is the key Invoke uses to find this parameter list.
+        ''' version. MessageName "User_Edit1" is the key Invoke uses to find this parameter list, and the
+        ''' request element of that name reaches the server's User_Edit1.
         ''' </summary>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003#User_Edit", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
-            "nt/FenraNor DataTrack Server 2003"),  _
+            "nt/FenraNor DataTrack Server 2003", RequestElementName:="User_Edit1"),  _
          System.Web.Services.WebMethodAttribute(MessageName:="User_Edit1")>  _
         Public Function User_Edit(ByVal OldUserName As String, ByVal UserXML As String, ByVal AssemblySecurityKey As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
             ' Must stay "User_Edit1". Passing "User_Edit" would serialize these three arguments
