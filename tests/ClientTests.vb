@@ -1,0 +1,75 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Runtime.Remoting
+Imports System.Runtime.Remoting.Channels
+Imports System.Runtime.Remoting.Channels.Http
+Imports FenraNor.DataTrack.Components
+Imports FenraNor.DataTrack.Organization
+Imports Xunit
+
+''' <summary>
+''' The Desktop Client's log-on path through its own modService to a real ServerComponent on a
+''' loopback port. The client's modules share names with the Server's, so it is reached by name.
+''' </summary>
+<Collection("Server")>
+Public Class ClientTests
+
+    Private Shared Channel As HttpServerChannel
+    Private Shared Url As String
+    Private Shared Client As Assembly = Assembly.LoadFrom(IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(ClientTests).Assembly.CodeBase).LocalPath), "FenraNor DataTrack Desktop Client 2003.exe"))
+
+    ''' <summary>Calls a member of one of the client's modules.</summary>
+    Private Shared Function Invoke(ByVal TypeName As String, ByVal Member As String, ByVal Flags As BindingFlags, ByVal ParamArray Args() As Object) As Object
+        Return Client.GetType(TypeName).InvokeMember(Member, Flags Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic, Nothing, Nothing, Args)
+    End Function
+
+    Private Shared Function Service(ByVal Method As String, ByVal ParamArray Args() As Object) As Object
+        Return Invoke("FenraNor.DataTrack.RemoteAccess.Service.modService", Method, BindingFlags.InvokeMethod, Args)
+    End Function
+
+    Private Shared Function FreePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        FreePort = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+    End Function
+
+    ''' <summary>A new organization with one user, served at DataTrack.soap on a free port as the Server's RemotingServer serves it; the client's modService pointed at it as frmLogin does.</summary>
+    Private Shared Sub StartServer()
+        modOrganization.Collection = modOrganization.Load(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
+        Dim u As New User
+        u.User_Name = "alice" : u.User_Password = "pw-alice"
+        UserManagement.AddUser(u)
+        If Channel Is Nothing Then
+            Dim Port As Integer = FreePort()
+            Channel = New HttpServerChannel("client-test", Port)
+            ChannelServices.RegisterChannel(Channel, False)
+            RemotingConfiguration.RegisterWellKnownServiceType(GetType(FenraNor.DataTrack.Server.ServerComponent), "DataTrack.soap", WellKnownObjectMode.SingleCall)
+            Url = "http://127.0.0.1:" & Port & "/DataTrack.soap"
+        End If
+        Dim Proxy As Object = Client.CreateInstance("FenraNor.DataTrack.Components.Services.ServerComponentService")
+        Proxy.Url = Url
+        Invoke("FenraNor.DataTrack.RemoteAccess.Service.modService", "Service", BindingFlags.SetProperty, Proxy)
+    End Sub
+
+    <Fact>
+    Public Sub VersionCheck_AcceptsThisClient()
+        StartServer()
+        Assert.Equal(CInt(TheRequestResponse.[True]), CInt(Service("Server_CheckVersion")))
+    End Sub
+
+    <Fact(Skip:="Waits for the Server: its overloaded User_GetUser is ambiguous to Mono's remoting dispatch (AmbiguousMatchException)")>
+    Public Sub LogOn_SeesTheInitialFoldersAndItems_AndAWrongPasswordIsRefused()
+        StartServer()
+        Assert.Null(Service("User_GetUser", "alice", "wrong"))
+        Dim alice As User = CType(Service("User_GetUser", "alice", "pw-alice"), User)
+        Assert.NotNull(alice)
+        Assert.True(alice.User_SecurityRestrictions.Allow_clientInterface)
+        Invoke("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentUser", BindingFlags.SetProperty, alice)
+        Dim Initial As Object() = CType(Service("System_GetInitialCollection"), Object())
+        Dim Folders As Object() = CType(Initial(0), Object())
+        Assert.Contains("\Work Orders", Folders.Select(Function(f) CStr(CType(f, Object())(1))))
+        Assert.NotNull(Initial(1))
+    End Sub
+End Class
