@@ -159,6 +159,8 @@ Public Class frmUpdate
         ' If we are in automated update mode, Application.Run(frmUpdate) will not exit after formclosing event by default
         ' Force application to exit properly, by destroying all contexts of the Application
         If CurrentModeIsUpdate Then
+            ' Application.Exit raises Closing again for the open forms (on Mono too): only once.
+            CurrentModeIsUpdate = False
             Application.Exit()
             End
         End If

@@ -14,6 +14,7 @@ Public Class frmSettings
     Private chkEnableSendTo As New CheckBox, chkCompletionDate As New CheckBox
     Private chkDefaultCompletion As New CheckBox, txtDefaultCompletion As New TextBox
     Private chkAutoLogOn As New CheckBox, txtUserName As New TextBox, txtPassword As New TextBox
+    Private txtCentralService As New TextBox
     Private tvFavorites As New TreeView
     Private lstSession As New ListView
 
@@ -45,6 +46,7 @@ Public Class frmSettings
         General.Controls.Add(btnBrowse)
         y += 34
         y = Buttons(General, y, New String() {"Send To &Menus...", "&Clear History...", "User &Profiles..."}, New EventHandler() {AddressOf btnMenus_Click, AddressOf btnClear_Click, AddressOf btnProfiles_Click})
+        Field(General, "Update service:", txtCentralService, CentralServiceURL, y + 4)
 
         Dim LogOn As TabPage = NewPage("Log On")
         y = Check(LogOn, chkAutoLogOn, "&Log on automatically with this user:", EnableAutoLogOn, 12)
@@ -210,6 +212,7 @@ Public Class frmSettings
         EnableAutoLogOn = chkAutoLogOn.Checked
         DefaultUserName = txtUserName.Text
         DefaultPassword = txtPassword.Text
+        CentralServiceURL = txtCentralService.Text
         SaveSettings()
         Try
             DataTrack.Management.Favorites.modFavorites.Favorites_Populate(DataTrack.Forms.modForms.frmMain.mnuFavorites)

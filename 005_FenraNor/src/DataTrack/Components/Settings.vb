@@ -99,5 +99,7 @@ Namespace DataTrack.Components
         Public xUserDateFilter As String = "Today"
         Public xShowHelpBalloon_TabularInformation As Boolean = True
         Public xSendToMoveAsDefault As Boolean
+        ''' <summary>The maker's central service (Check for Updates, Submit Feedback); by default its stand-in on this machine.</summary>
+        Public xCentralServiceURL As String = "http://localhost:1990/Service.asmx"
     End Class
 End Namespace

@@ -671,6 +671,15 @@ Namespace DataTrack.Settings
             End Set
         End Property
 
+        Public Property CentralServiceURL() As String
+            Get
+                Return xSettings.xCentralServiceURL
+            End Get
+            Set(ByVal Value As String)
+                xSettings.xCentralServiceURL = Value
+            End Set
+        End Property
+
 
 #End Region
 

@@ -60,6 +60,8 @@ Module modService
                 End If
 
             End If
+            ' The address comes from the settings at each use (Settings, General).
+            xFenraNorService.Url = Settings.ModSettings.CentralServiceURL
             Return xFenraNorService
         End Get
     End Property
