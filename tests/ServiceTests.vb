@@ -18,7 +18,7 @@ Public Class ServiceTests
     Private Shared Service As Soap.ServerComponentService
     Private Const WorkOrders As String = "\Work Orders\Incoming Work Orders"
 
-    ''' <summary>A new organization with an administrator and a staff user, its server started by its window on free ports.</summary>
+    ''' <summary>A new organization with an administrator and a staff user; its window loads it and starts the server on free ports.</summary>
     Private Shared Sub StartServer()
         modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
         With modOrganization.Collection
@@ -34,6 +34,7 @@ Public Class ServiceTests
                                  Window = Activator.CreateInstance(GetType(ServerComponent).Assembly.GetType("FenraNor.frmMain"))
                                  DataTrack.Forms.modForms.frmMain = Window
                                  Dim handle As IntPtr = Window.Handle
+                                 Window.InitializationProcedure()
                                  Window.Server_Start()
                                  ready.Set()
                                  Application.Run()
@@ -201,7 +202,7 @@ Public Class ServiceTests
     End Function
 
     <Fact>
-    Public Sub TcpChannel_BroadcastsAnAddedWorkOrderAndRelaysMessages()
+    Public Sub TcpChannel_BroadcastsAnAddedWorkOrderRelaysMessagesAndNotifies()
         OwnProcess.Run(GetType(ServiceTests), NameOf(TcpJob))
     End Sub
     Private Shared Sub TcpJob()
@@ -217,6 +218,20 @@ Public Class ServiceTests
         Dim message As Byte() = Text.Encoding.ASCII.GetBytes("Message|" & guidA & "|" & guidB & "|hello|admin|staff")
         a.GetStream.Write(message, 0, message.Length)
         Assert.Contains("|hello|", ReadUntil(b, "|hello|"))
+        ' A registered client with notification on hears of the next one; the operator's message reaches it.
+        Dim c As New ClientProperties
+        c.Client_GUID = guidA : c.Client_Name = "DESK-A" : c.Client_EnableClientNotification = True
+        Service.Server_CreateClient("admin", dtFunctions.GetSerializedClass(c, GetType(ClientProperties)))
+        c.Client_GUID = guidB : c.Client_Name = "DESK-B"
+        Service.Server_CreateClient("staff", dtFunctions.GetSerializedClass(c, GetType(ClientProperties)))
+        Assert.Contains("Notification|staff|DESK-B|" & guidA, ReadUntil(a, "Notification|"))
+        Window.Invoke(New MethodInvoker(Sub()
+                                            Dim f As New frmServerMessage
+                                            f.SelectedClients.Add(guidA) : f.txtMessage.Text = "Closing at six"
+                                            AddHandler f.Shown, Sub() f.btnSend.PerformClick()
+                                            f.ShowDialog()
+                                        End Sub))
+        Assert.Contains("ServerMessage|" & dtFunctions.EncodeString("Closing at six"), ReadUntil(a, "ServerMessage|"))
     End Sub
 
     <Fact>

@@ -643,7 +643,7 @@ Public Class frmMain
     Private Sub btnClientDisconnect_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClientDisconnect.Click
         Select Case MessageBox.Show("Are you sure you'd like to disconnect the selected client(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case Windows.Forms.DialogResult.Yes
-                For Each lvi As ListViewItem In lstClients.SelectedItems
+                For Each lvi As ListViewItem In New ArrayList(lstClients.SelectedItems)
                     ' Row text is the client ID, the key into TCPServer.Clients.
                     Dim Client As Client = DirectCast(Me.TCPServer.Clients(lvi.Text), Client)
                     If Client IsNot Nothing Then

@@ -431,16 +431,16 @@ Namespace DataTrack.Components
                     If (Not SpecialFolders) Then
                         If (mFolder IsNot Nothing AndAlso ((mFolder.FolderType = TheFolderType.Folder) _
                            Or (mFolder.FolderType = TheFolderType.WorkOrders))) Then
-                            ' Each entry is {name, path list, folder type as Integer, nested array
+                            ' Each entry is {name, path array, folder type as Integer, nested array
                             ' of that folder's children}. The nested call authenticates again at
                             ' every level.
-                            Collection(Folder.Folders.IndexOf(mFolder)) = New Object() {mFolder.FolderName, mFolder.FolderPath, CInt(mFolder.FolderType), _
+                            Collection(Folder.Folders.IndexOf(mFolder)) = New Object() {mFolder.FolderName, mFolder.FolderPath.ToArray, CInt(mFolder.FolderType), _
                                                                                  GetFolderCollection(UserName, Password, mFolder, SpecialFolders)}
 
                         End If
                     ElseIf (SpecialFolders = True) Then
                         If (mFolder IsNot Nothing) Then
-                            Collection(Folder.Folders.IndexOf(mFolder)) = New Object() {mFolder.FolderName, mFolder.FolderPath, CInt(mFolder.FolderType), _
+                            Collection(Folder.Folders.IndexOf(mFolder)) = New Object() {mFolder.FolderName, mFolder.FolderPath.ToArray, CInt(mFolder.FolderType), _
                                                                                  GetFolderCollection(UserName, Password, mFolder, SpecialFolders)}
                         End If
                     End If
