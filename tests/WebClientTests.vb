@@ -99,8 +99,6 @@ End Class
 Public Class WebClientServerTests
     Implements IDisposable
 
-    ' Log-in calls User_GetUser, overloaded on the Server: Mono's remoting refuses it as ambiguous until issue 6 names the overloads apart.
-    Const WaitsForOverloads As String = "User_GetUser/User_Edit overloads (issue 6)"
     Private Shared SoapPort As Integer
     Private Shared SiteCopy As String
     Private Host As FenraNor.DataTrack.Components.WebServer.Server
@@ -143,19 +141,19 @@ Public Class WebClientServerTests
         Return B.Post("Home.aspx", "txtUsername", "ann", "txtPassword", Password, "btnLogin", "Log In")
     End Function
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub LogIn_ShowsSubmit()
         Dim page As String = LogIn("pw-ann")
         Assert.Contains("Submit a Work Order</td>", page)
         Assert.Contains("id=""lblSubmit"" class=""clsLinkBold""", page)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub LogIn_WithAWrongPassword_ShowsTheMessage()
         Assert.Contains("Incorrect username or password.", LogIn("nope"))
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub Submit_ShowsInHistoryAndOpens()
         LogIn("pw-ann")
         Dim page As String = B.Post("Home.aspx?CurrentPage=0", "txtSummary", "Printer jams", "txtDescription", "Tray 2 & 3", "btnSubmit", "Submit")
@@ -168,7 +166,7 @@ Public Class WebClientServerTests
         Assert.Contains("Tray 2 & 3", page)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub ChangePassword_IsAcceptedByTheServer()
         LogIn("pw-ann")
         B.Get("ChangePassword.aspx")
@@ -177,7 +175,7 @@ Public Class WebClientServerTests
         Assert.Equal("new-pw", UserManagement.GetUser("ann").User_Password)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub Settings_SavesTheContactDetails()
         LogIn("pw-ann")
         B.Get("Home.aspx?CurrentPage=2")
