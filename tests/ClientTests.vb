@@ -15,7 +15,6 @@ Imports Xunit
 <Collection("Server")>
 Public Class ClientTests
 
-    Private Shared Channel As HttpServerChannel
     Private Shared Url As String
     Private Shared Client As Assembly = Assembly.LoadFrom(IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(ClientTests).Assembly.CodeBase).LocalPath), "FenraNor DataTrack Desktop Client 2003.exe"))
 
@@ -41,13 +40,7 @@ Public Class ClientTests
         Dim u As New User
         u.User_Name = "alice" : u.User_Password = "pw-alice"
         UserManagement.AddUser(u)
-        If Channel Is Nothing Then
-            Dim Port As Integer = FreePort()
-            Channel = New HttpServerChannel("client-test", Port)
-            ChannelServices.RegisterChannel(Channel, False)
-            RemotingConfiguration.RegisterWellKnownServiceType(GetType(FenraNor.DataTrack.Server.ServerComponent), "DataTrack.soap", WellKnownObjectMode.SingleCall)
-            Url = "http://127.0.0.1:" & Port & "/DataTrack.soap"
-        End If
+        Url = TestServer.Url()
         Dim Proxy As Object = Client.CreateInstance("FenraNor.DataTrack.Components.Services.ServerComponentService")
         Proxy.Url = Url
         Invoke("FenraNor.DataTrack.RemoteAccess.Service.modService", "Service", BindingFlags.SetProperty, Proxy)

@@ -106,9 +106,7 @@ Public Class WebClientServerTests
 
     Public Sub New()
         If SoapPort = 0 Then
-            SoapPort = WebClientTests.FreePort()
-            Runtime.Remoting.Channels.ChannelServices.RegisterChannel(New Runtime.Remoting.Channels.Http.HttpServerChannel("WebClientTests", SoapPort), False)
-            Runtime.Remoting.RemotingConfiguration.RegisterWellKnownServiceType(GetType(FenraNor.DataTrack.Server.ServerComponent), "DataTrack.soap", Runtime.Remoting.WellKnownObjectMode.SingleCall)
+            SoapPort = New Uri(TestServer.Url()).Port
             ' The site's proxy points at port 1988; a page of the test's own, in a copy of the site, points it here.
             SiteCopy = Path.Combine(Path.GetTempPath(), "webclient-" & Guid.NewGuid.ToString("N"))
             For Each f As String In Directory.GetFiles(WebClientTests.Site, "*", SearchOption.AllDirectories)
