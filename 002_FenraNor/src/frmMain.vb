@@ -140,8 +140,10 @@ Public Class frmMain
                             Dim MKey As String
                             Dim SKey As String
 
+                            ' Changes queued by the service wait while the queue is sent and cleared.
+                            SyncLock CollectionModifications.SyncRoot
                             Try
-                                For Each MKey In modForms.frmMain.TCPServer.Clients.Keys
+                                For Each MKey In New ArrayList(modForms.frmMain.TCPServer.Clients.Keys)
                                     Try
                                         If modForms.frmMain.TCPServer.Clients.Item(MKey) IsNot Nothing Then
                                             Dim Client As Client = DirectCast(Me.TCPServer.Clients(MKey), Client)
@@ -164,6 +166,7 @@ Public Class frmMain
                             ' The queue is cleared after one broadcast even when sends fail,
                             ' so a client that missed a change is not sent it again.
                             CollectionModifications.Clear()
+                            End SyncLock
                         Case 4
                             '   3) Shadow Copies
                             With New Thread(AddressOf ManageShadowCopies)

@@ -24,7 +24,7 @@ Friend Module modOrganization
     End Property
 
     Private xCollectionLastModified As Date
-    Private xCollectionModifications As New ArrayList
+    Private xCollectionModifications As ArrayList = ArrayList.Synchronized(New ArrayList)
     Public Property Collection() As FenraNor.DataTrack.Components.Organization
 
         Get

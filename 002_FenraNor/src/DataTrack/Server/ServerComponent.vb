@@ -605,6 +605,7 @@ Public Class ServerComponent
 
                 'Set the enabled property
                 objWorkOrder.WoProperties.Wo_EnableShadowCopy = Enabled
+                ChangeNotSaved()
 
                 'Return the result
                 Return CInt(TheRequestResponse.[True])
