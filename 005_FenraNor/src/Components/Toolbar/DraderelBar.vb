@@ -291,6 +291,7 @@ Namespace Components.Toolbar
         Public Function Add(ByVal Band As Control) As Integer
             Dim i As Integer = List.Add(Band)
             xOwner.Controls.Add(Band)
+            AddHandler Band.SizeChanged, AddressOf xOwner.OnBandSizeChanged
             xOwner.ArrangeBands()
             Return i
         End Function
@@ -299,6 +300,7 @@ Namespace Components.Toolbar
             If List.Contains(Band) Then
                 List.Remove(Band)
                 xOwner.Controls.Remove(Band)
+                RemoveHandler Band.SizeChanged, AddressOf xOwner.OnBandSizeChanged
                 xOwner.ArrangeBands()
             End If
         End Sub
@@ -323,6 +325,7 @@ Namespace Components.Toolbar
 
         Private xBands As SystemBarBandCollection
         Private xForm As Form
+        Private xArranging As Boolean
 
         Public Sub New()
             xBands = New SystemBarBandCollection(Me)
@@ -336,16 +339,36 @@ Namespace Components.Toolbar
             End Get
         End Property
 
+        ''' <summary>A band that changes its height (a tool bar laying out its buttons) moves the ones below it.</summary>
+        Friend Sub OnBandSizeChanged(ByVal sender As Object, ByVal e As EventArgs)
+            If Not xArranging Then ArrangeBands()
+        End Sub
+
         Friend Sub ArrangeBands()
+            If xArranging Then Return
+            xArranging = True
             Dim y As Integer = 0
             For Each Band As Control In xBands
                 Band.Dock = DockStyle.None
                 Band.Visible = True
-                Band.SetBounds(0, y, Me.Width, Band.Height)
+                ' A band never gets narrower than it is here: a tool bar squeezed to no width wraps
+                ' its buttons one under the other and grows tall.
+                Band.SetBounds(0, y, Math.Max(Me.Width, Band.Width), Band.Height)
                 Band.Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
                 y += Band.Height
             Next
             Me.Height = y
+            xArranging = False
+            If Not Me.Parent Is Nothing Then Me.Parent.PerformLayout()
+        End Sub
+
+        ''' <summary>The strip is always as high as its bands (the form's scaling and docking do not stretch it).</summary>
+        Protected Overrides Sub SetBoundsCore(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal specified As BoundsSpecified)
+            Dim BandsHeight As Integer = 0
+            For Each Band As Control In xBands
+                BandsHeight += Band.Height
+            Next
+            MyBase.SetBoundsCore(x, y, width, BandsHeight, specified)
         End Sub
 
         Protected Overrides Sub OnResize(ByVal e As EventArgs)
