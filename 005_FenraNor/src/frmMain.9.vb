@@ -352,7 +352,9 @@ Partial Public Class frmMain
 
     Public Sub SaveColumns(ByVal FolderType As TheFolderType)
         Dim Column As Integer
-        ' With no columns this is a zero-length array.
+        ' Before the first folder is shown the list has no columns (ctrlMain_Load clears them):
+        ' nothing to keep, and the widths loaded from the settings stay.
+        If ctrlMain.lstMain.Columns.Count = 0 Then Exit Sub
         Dim Columns(ctrlMain.lstMain.Columns.Count - 1) As Integer
         For Column = 0 To ctrlMain.lstMain.Columns.Count - 1
             Columns(Column) = ctrlMain.lstMain.Columns(Column).Width
