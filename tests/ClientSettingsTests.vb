@@ -131,11 +131,16 @@ Public Class ClientSettingsTests
         Return Central
     End Function
 
-    ''' <summary>Runs the update check as the window does and names the panel it ends on.</summary>
+    ''' <summary>Opens Check for Updates and names the panel it ends on.</summary>
     Private Shared Function CheckForUpdates(ByRef DownloadURL As String) As String
         Dim f As Form = Open("frmUpdate")
+        ' Shown, it checks on a thread of its own and stops its progress animation when done.
         f.Show()
-        f.GetType.GetMethod("CheckForUpdates").Invoke(f, Nothing)
+        Dim Until As Date = Now.AddSeconds(30)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop While CType(Part(f, "ctrlProgress"), Object).Animated AndAlso Now < Until
         DownloadURL = f.GetType.GetField("DownloadURL").GetValue(f)
         Dim Shown As String = ""
         For Each Name As String In New String() {"pnlUpdatesFound", "pnlNoUpdates", "pnlError"}
