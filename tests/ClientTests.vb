@@ -72,4 +72,37 @@ Public Class ClientTests
         Assert.Contains("\Work Orders", Folders.Select(Function(f) CStr(CType(f, Object())(1))))
         Assert.NotNull(Initial(1))
     End Sub
+
+    <Fact>
+    Public Sub MainWindow_ShowsTheServersFolders()
+        OwnProcess.Run(GetType(ClientTests), NameOf(ShowMainWindow))
+    End Sub
+
+    ''' <summary>The main window as frmLogin hands on to it after a log-on: GetInitialSystem fills the folder tree from the Server.</summary>
+    Private Shared Sub ShowMainWindow()
+        StartServer()
+        Const R As String = "FenraNor.DataTrack.Registration.Registration"
+        If CBool(Invoke(R, "GetFirstRun", BindingFlags.InvokeMethod)) Then
+            Invoke(R, "SetFirstRun", BindingFlags.InvokeMethod, False)
+            Invoke(R, "SetRegistrationDate", BindingFlags.InvokeMethod)
+        End If
+        Invoke("FenraNor.DataTrack.Settings.ModSettings", "FirstRun", BindingFlags.SetProperty, False)
+        Invoke("FenraNor.DataTrack.Settings.ModSettings", "EnableTips", BindingFlags.SetProperty, False)
+        Dim alice As New User With {.User_Name = "alice", .User_Password = "pw-alice"}
+        Invoke("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentUser", BindingFlags.SetProperty, alice)
+        Dim Main As Form = CType(Client.CreateInstance("FenraNor.frmMain"), Form)
+        Invoke("FenraNor.DataTrack.Forms.modForms", "frmMain", BindingFlags.SetProperty, Main)
+        Main.Show()
+        CType(Main, Object).GetInitialSystem()
+        Const Member As BindingFlags = BindingFlags.GetProperty Or BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim Side As Object = Main.GetType.InvokeMember("pnlFenraNor", Member, Nothing, Main, Nothing)
+        Dim Tree As TreeView = CType(Side.GetType.InvokeMember("lstFolders", Member, Nothing, Side, Nothing), TreeView)
+        Dim Until As Date = Now.AddSeconds(15)
+        ' The items are rendered after the folders, through the window's thread: it keeps running a while.
+        While (Tree.Nodes.Count = 0 OrElse Now < Until.AddSeconds(-12)) AndAlso Now < Until
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+        End While
+        Assert.Equal(New String() {"Work Orders", "Users", "Archives", "Recycle Bin"}, Tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
+        Main.Dispose()
+    End Sub
 End Class
