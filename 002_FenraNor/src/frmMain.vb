@@ -140,8 +140,10 @@ Public Class frmMain
                             Dim MKey As String
                             Dim SKey As String
 
+                            ' Changes queued by the service wait while the queue is sent and cleared.
+                            SyncLock CollectionModifications.SyncRoot
                             Try
-                                For Each MKey In modForms.frmMain.TCPServer.Clients.Keys
+                                For Each MKey In New ArrayList(modForms.frmMain.TCPServer.Clients.Keys)
                                     Try
                                         If modForms.frmMain.TCPServer.Clients.Item(MKey) IsNot Nothing Then
                                             Dim Client As Client = DirectCast(Me.TCPServer.Clients(MKey), Client)
@@ -164,6 +166,7 @@ Public Class frmMain
                             ' The queue is cleared after one broadcast even when sends fail,
                             ' so a client that missed a change is not sent it again.
                             CollectionModifications.Clear()
+                            End SyncLock
                         Case 4
                             '   3) Shadow Copies
                             With New Thread(AddressOf ManageShadowCopies)
@@ -643,7 +646,7 @@ Public Class frmMain
     Private Sub btnClientDisconnect_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClientDisconnect.Click
         Select Case MessageBox.Show("Are you sure you'd like to disconnect the selected client(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case Windows.Forms.DialogResult.Yes
-                For Each lvi As ListViewItem In lstClients.SelectedItems
+                For Each lvi As ListViewItem In New ArrayList(lstClients.SelectedItems)
                     ' Row text is the client ID, the key into TCPServer.Clients.
                     Dim Client As Client = DirectCast(Me.TCPServer.Clients(lvi.Text), Client)
                     If Client IsNot Nothing Then
@@ -911,8 +914,9 @@ Public Class frmMain
     End Sub
 
     Private Sub TCPServer_OnClientDisconnected(ByVal Client As Client) Handles TCPServer.OnClientDisconnected
-        ' Removes both the row and the TCPServer.Clients entry for that client ID.
-        For Each lvi As ListViewItem In lstClients.Items
+        ' Removes both the row and the TCPServer.Clients entry for that client ID, on the window's thread.
+        If InvokeRequired Then BeginInvoke(New Action(Of Client)(AddressOf TCPServer_OnClientDisconnected), Client) : Exit Sub
+        For Each lvi As ListViewItem In New ArrayList(lstClients.Items)
             If lvi.Text = Client.ID Then
                 lvi.Remove()
                 TCPServer.Clients.Remove(Client.ID)
