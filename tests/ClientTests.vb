@@ -52,7 +52,7 @@ Public Class ClientTests
         Assert.Equal(CInt(TheRequestResponse.[True]), CInt(Service("Server_CheckVersion")))
     End Sub
 
-    <Fact(Skip:="Waits for the Server: its overloaded User_GetUser is ambiguous to Mono's remoting dispatch (AmbiguousMatchException)")>
+    <Fact>
     Public Sub LogOn_SeesTheInitialFoldersAndItems_AndAWrongPasswordIsRefused()
         StartServer()
         Assert.Null(Service("User_GetUser", "alice", "wrong"))
@@ -62,7 +62,7 @@ Public Class ClientTests
         Invoke("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentUser", BindingFlags.SetProperty, alice)
         Dim Initial As Object() = CType(Service("System_GetInitialCollection"), Object())
         Dim Folders As Object() = CType(Initial(0), Object())
-        Assert.Contains("\Work Orders", Folders.Select(Function(f) CStr(CType(f, Object())(1))))
+        Assert.Contains("Work Orders", Folders.Select(Function(f) CStr(CType(f, Object())(0))))
         Assert.NotNull(Initial(1))
     End Sub
 
