@@ -1,0 +1,163 @@
+Imports System.IO
+Imports System.Reflection
+Imports FenraNor.DataTrack.Components
+Imports FenraNor.DataTrack.Organization
+Imports Xunit
+
+''' <summary>The Desktop Client's users, server and clients jobs against the real Server on loopback ports.</summary>
+<Collection("Server")>
+Public Class ClientAdminTests
+
+    Private Shared Client As Assembly
+    Private Shared ServerWindow As Object
+    Private Shared Finished As Boolean
+    Private Shared Window As Object
+
+    Private Shared Function ClientType(ByVal Name As String) As Type
+        Return Client.GetType(Name, True)
+    End Function
+
+    ''' <summary>A member of a client module, by its type's full name.</summary>
+    Private Shared Function Invoke(ByVal TypeName As String, ByVal Member As String, ByVal ParamArray Args() As Object) As Object
+        Return ClientType(TypeName).InvokeMember(Member, BindingFlags.InvokeMethod Or BindingFlags.GetProperty Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, Args)
+    End Function
+
+    Private Const Service As String = "FenraNor.DataTrack.RemoteAccess.Service.modService"
+    Private Const CurrentSession As String = "FenraNor.DataTrack.Management.CurrentSession.modCurrentSession"
+
+    ''' <summary>Starts the Server's window, service and push channel on free loopback ports with the user "admin"; points the client at it.</summary>
+    Private Shared Sub StartServer()
+        Client = Assembly.Load("FenraNor DataTrack Desktop Client 2003")
+        ' The client ends the process (End) when it refuses to go on: that must not pass as a job done.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                            If Not Finished Then Console.WriteLine("The client ended the process.") : Process.GetCurrentProcess.Kill()
+                                                        End Sub
+        ' A first start begins the trial, as the client's Main does.
+        Dim registration As Type = ClientType("FenraNor.DataTrack.Registration.Registration")
+        Const Friends As BindingFlags = BindingFlags.InvokeMethod Or BindingFlags.Static Or BindingFlags.NonPublic
+        If registration.InvokeMember("GetFirstRun", Friends, Nothing, Nothing, Nothing) Then
+            registration.InvokeMember("SetFirstRun", Friends, Nothing, Nothing, {False})
+            registration.InvokeMember("SetRegistrationDate", Friends, Nothing, Nothing, Nothing)
+        End If
+        modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
+        modOrganization.Collection.Settings_DefaultTCPipPort = WebClientTests.FreePort()
+        modOrganization.Collection.Settings_AuxiliarTCPipPort = WebClientTests.FreePort()
+        modOrganization.Collection.Settings_WebClientTCPipPort = WebClientTests.FreePort()
+        Dim admin As New User
+        admin.User_Name = "admin" : admin.User_Password = "pw" : admin.User_Type = TheUserType.Administrator
+        UserManagement.AddUser(admin)
+        ' The Server's window starts its service on a thread of its own, as in ServiceTests.
+        Dim ready As New Threading.ManualResetEvent(False)
+        Dim ui As New Threading.Thread(Sub()
+                                           ServerWindow = Activator.CreateInstance(GetType(FenraNor.DataTrack.Server.ServerComponent).Assembly.GetType("FenraNor.frmMain"))
+                                           FenraNor.DataTrack.Forms.modForms.frmMain = ServerWindow
+                                           Dim handle As IntPtr = ServerWindow.Handle
+                                           ServerWindow.InitializationProcedure()
+                                           ServerWindow.Server_Start()
+                                           ready.Set()
+                                           Application.Run()
+                                       End Sub)
+        ui.IsBackground = True
+        ui.Start()
+        ready.WaitOne()
+        Dim svc = Client.CreateInstance("FenraNor.DataTrack.Components.Services.ServerComponentService")
+        svc.Url = "http://127.0.0.1:" & modOrganization.Collection.Settings_DefaultTCPipPort & "/DataTrack.soap"
+        ClientType(Service).GetProperty("Service").SetValue(Nothing, svc, Nothing)
+    End Sub
+
+    ''' <summary>Runs a job against a started Server, then ends its process (the Server's push channel listens on a foreground thread).</summary>
+    Private Shared Sub Job(ByVal Body As Action)
+        Dim code As Integer = 1
+        Try
+            StartServer()
+            Body()
+            code = 0
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString)
+        End Try
+        Finished = True
+        ' The tray icon of a window left to the finalizer fails the exit on Mono.
+        If Window IsNot Nothing Then Window.Dispose()
+        Environment.Exit(code)
+    End Sub
+
+    ''' <summary>A control of a client form or control (the designer's fields are Friend).</summary>
+    Private Shared Function Part(ByVal Owner As Object, ByVal Name As String) As Object
+        Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim p As PropertyInfo = Owner.GetType.GetProperty(Name, Flags)
+        If p IsNot Nothing Then Return p.GetValue(Owner, Nothing)
+        Return Owner.GetType.GetField(Name, Flags).GetValue(Owner)
+    End Function
+
+    ''' <summary>The session as log-on leaves it: the signed-on user, and the client's main window.</summary>
+    Private Shared Function Session(ByVal UserName As String) As Object
+        Dim u As User = DirectCast(dtFunctions.GetDeserializedClass(dtFunctions.GetSerializedClass(UserManagement.GetUser(UserName), GetType(User)), GetType(User)), User)
+        ClientType(CurrentSession).GetProperty("CurrentUser").SetValue(Nothing, u, Nothing)
+        Dim main = Client.CreateInstance("FenraNor.frmMain")
+        Window = main
+        ClientType("FenraNor.DataTrack.Forms.modForms").GetProperty("frmMain").SetValue(Nothing, main, Nothing)
+        Answering(Sub() main.Show())
+        Return main
+    End Function
+
+    ''' <summary>Runs Job while answering each dialog it opens with Answer; returns the dialogs' type names.</summary>
+    Private Shared Function Answering(ByVal Job As Action, Optional ByVal Answer As Action(Of Form) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                   If f.Modal Then
+                                       seen.Add(f.GetType.Name)
+                                       If Answer Is Nothing Then f.Close() Else Answer(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Job()
+        t.Stop()
+        Return seen
+    End Function
+
+    Private Shared Sub NewUserLogsOn()
+        Job(Sub()
+            Dim main = Session("admin")
+            Part(Part(main, "pnlFenraNor"), "chkUserTechnician").Checked = True
+            Answering(Sub() main.User_Add())
+            Dim user = Part(main, "tbMain").SelectedTab.Controls(0)
+            Part(user, "txtUsername").Text = "carol"
+            Assert.Equal({"frmSetPassword"}, Answering(Sub() Part(user, "btnPassword").PerformClick(),
+                                                       Sub(f As Object)
+                                                           f.txtPass1.Text = "pw-c" : f.txtPass2.Text = "pw-c"
+                                                           f.AcceptButton.PerformClick()
+                                                       End Sub))
+            Answering(Sub() Part(user, "btnOK").PerformClick())
+            Assert.Equal(TheUserType.Technician, UserManagement.GetUser("carol").User_Type)
+            Assert.Equal("carol", Part(main, "tbMain").SelectedTab.Text)
+            Dim loggedOn As User = Invoke(Service, "User_GetUser", "carol", "pw-c")
+            Assert.NotNull(loggedOn) : Assert.Equal(TheUserType.Technician, loggedOn.User_Type)
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewUser_LogsOn()
+        OwnProcess.Run(GetType(ClientAdminTests), "NewUserLogsOn")
+    End Sub
+
+    Private Shared Sub RestrictedUserIsRefused()
+        Job(Sub()
+            Dim bob As New User : bob.User_Name = "bob" : bob.User_Password = "b"
+            bob.User_SecurityRestrictions.Allow_usersAdd = False
+            UserManagement.AddUser(bob)
+            Dim main = Session("bob")
+            Dim tabs As Integer = Part(main, "tbMain").TabPages.Count
+            Assert.Equal({"frmSecurityDialog"}, Answering(Sub() main.User_Add()))
+            Assert.Equal(tabs, Part(main, "tbMain").TabPages.Count)
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RestrictedUser_IsRefusedANewUser()
+        OwnProcess.Run(GetType(ClientAdminTests), "RestrictedUserIsRefused")
+    End Sub
+
+End Class
