@@ -78,6 +78,7 @@ Public Class ClientAdminTests
         Finished = True
         ' The tray icon of a window left to the finalizer fails the exit on Mono.
         If Window IsNot Nothing Then Window.Dispose()
+        If ServerWindow IsNot Nothing Then ServerWindow.Invoke(New MethodInvoker(Sub() Part(ServerWindow, "notificationIcon").Dispose()))
         Environment.Exit(code)
     End Sub
 
@@ -158,6 +159,96 @@ Public Class ClientAdminTests
     <Fact>
     Public Sub RestrictedUser_IsRefusedANewUser()
         OwnProcess.Run(GetType(ClientAdminTests), "RestrictedUserIsRefused")
+    End Sub
+
+    ''' <summary>Waits on the test's window thread until Done holds (15 s at most).</summary>
+    Private Shared Sub WaitFor(ByVal Done As Func(Of Boolean))
+        Dim Until As Date = Now.AddSeconds(15)
+        While Not Done() AndAlso Now < Until
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+        End While
+        Assert.True(Done())
+    End Sub
+
+    ''' <summary>The session's push connection to the Server, as log-on opens it; returns the GUID the Server gave it.</summary>
+    Private Shared Function ConnectSession() As String
+        Dim tcp = Client.CreateInstance("FenraNor.DataTrack.Components.TCPConnection")
+        ClientType(CurrentSession).GetProperty("CurrentClient").SetValue(Nothing, tcp, Nothing)
+        tcp.Connect("127.0.0.1", modOrganization.Collection.Settings_AuxiliarTCPipPort)
+        WaitFor(Function() Invoke(CurrentSession, "ConnectedTCP"))
+        Return Invoke("FenraNor.DataTrack.Settings.ModSettings", "ClientProperties").Client_GUID
+    End Function
+
+    ''' <summary>Reads another client's push connection until Wanted arrives.</summary>
+    Private Shared Function ReadUntil(ByVal Other As Net.Sockets.TcpClient, ByVal Wanted As String) As String
+        Dim read As String = "", buffer(1023) As Byte
+        Other.ReceiveTimeout = 15000
+        Do Until read.Contains(Wanted)
+            read &= Text.Encoding.ASCII.GetString(buffer, 0, Other.GetStream.Read(buffer, 0, 1024))
+        Loop
+        Return read
+    End Function
+
+    Private Shared Sub MessageRelayed()
+        Job(Sub()
+                Dim main = Session("admin")
+                Dim guidA As String = ConnectSession()
+                ' Another desktop client, signed on as staff on DESK-B.
+                Dim other As New Net.Sockets.TcpClient("127.0.0.1", modOrganization.Collection.Settings_AuxiliarTCPipPort)
+                Dim guidB As String = ReadUntil(other, "ClientGUID|").Split("|"c)(1)
+                Dim b As New ClientProperties With {.Client_GUID = guidB, .Client_Name = "DESK-B"}
+                Call New FenraNor.DataTrack.Server.ServerComponent().Server_CreateClient("staff", dtFunctions.GetSerializedClass(b, GetType(ClientProperties)))
+
+                ' Connected clients: pick DESK-B, send it a message.
+                Dim manager As Form = Client.CreateInstance("FenraNor.frmClientManager")
+                manager.Show()
+                Dim list As ListView = Part(manager, "lstClients")
+                WaitFor(Function() list.Items.Count = 2)
+                list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = guidB).Selected = True
+                Assert.Equal({"frmMessage"}, Answering(Sub() Part(manager, "btnMessage").PerformClick(),
+                                                       Sub(f As Object)
+                                                           f.txtMessage.Text = "Printer fixed"
+                                                           f.btnSend.PerformClick()
+                                                       End Sub))
+                Assert.Contains("Message|" & guidA & "|" & guidB & "|" & dtFunctions.EncodeString("Printer fixed") & "|admin|staff", ReadUntil(other, "|admin|staff"))
+
+                ' DESK-B answers: the message window opens here.
+                Dim reply As Byte() = Text.Encoding.ASCII.GetBytes("Message|" & guidB & "|" & guidA & "|" & dtFunctions.EncodeString("Thanks") & "|staff|admin")
+                other.GetStream.Write(reply, 0, reply.Length)
+                WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "frmMessage" AndAlso f.Text.StartsWith("Message from staff")))
+                Dim shown As Object = Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType.Name = "frmMessage")
+                Assert.Equal("Thanks", shown.txtMessage.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Message_IsRelayedBetweenTwoClients()
+        OwnProcess.Run(GetType(ClientAdminTests), "MessageRelayed")
+    End Sub
+
+    Private Shared Sub IdentificationSaved()
+        Job(Sub()
+                Dim main = Session("admin")
+                ClientType("FenraNor.DataTrack.Settings.ModSettings").GetProperty("FirstRun").SetValue(Nothing, False, Nothing)
+                Dim guid As String = ConnectSession()
+                Dim f As Form = Client.CreateInstance("FenraNor.frmIdentification")
+                f.Show()
+                Part(f, "txtCompanyName").Text = "Acme Works"
+                Part(f, "txtName").Text = "DESK-A"
+                Part(f, "btnOK").PerformClick()
+                Dim server As New FenraNor.DataTrack.Server.ServerComponent
+                WaitFor(Function() server.Server_GetClientInformation(guid).Contains("<Client_Name>DESK-A</Client_Name>"))
+                ' Client properties, as another client opens them, show the new name.
+                Dim props As Form = Client.CreateInstance("FenraNor.frmClientProperties", False, BindingFlags.Default, Nothing, {guid}, Nothing, Nothing)
+                props.Show()
+                Assert.Equal("DESK-A Properties", props.Text)
+                File.Delete(Path.Combine(Application.StartupPath, "Configuration Settings.xml"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Identification_IsSavedOnTheServer()
+        OwnProcess.Run(GetType(ClientAdminTests), "IdentificationSaved")
     End Sub
 
 End Class
