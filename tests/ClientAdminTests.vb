@@ -131,7 +131,15 @@ Public Class ClientAdminTests
                                                            f.txtPass1.Text = "pw-c" : f.txtPass2.Text = "pw-c"
                                                            f.AcceptButton.PerformClick()
                                                        End Sub))
+            ' Restrictions of the new user (side panel link), saved with it.
+            Dim side = Part(main, "pnlFenraNor")
+            Assert.Equal({"frmRestrictions"}, Answering(Sub() side.GetType.GetMethod("lblUserRestrictions_LinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(side, {Nothing}),
+                                                        Sub(f As Object)
+                                                            Part(f, "chkUserAddUsers").Checked = False
+                                                            Part(f, "btnOK").PerformClick()
+                                                        End Sub))
             Answering(Sub() Part(user, "btnOK").PerformClick())
+            Assert.False(UserManagement.GetUser("carol").User_SecurityRestrictions.Allow_usersAdd)
             Assert.Equal(TheUserType.Technician, UserManagement.GetUser("carol").User_Type)
             Assert.Equal("carol", Part(main, "tbMain").SelectedTab.Text)
             Dim loggedOn As User = Invoke(Service, "User_GetUser", "carol", "pw-c")

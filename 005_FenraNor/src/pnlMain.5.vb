@@ -342,12 +342,12 @@ Partial Public Class pnlMain
             ' editor.
             If ctrlUser.CurrentUserSecurityRestrictions.Allow_usersModify = True Then
                 Dim frmRestrictions As frmRestrictions
-                ' In Working mode the editor follows the user's default-profile flag. In Saving
-                ' mode the editor always receives False.
+                ' A user not yet created (Add) follows the user's default-profile flag; a user on
+                ' the Server (Edit) keeps its own restrictions.
                 Select Case ctrlUser.CurrentMode
-                    Case TheCurrentMode.Working
+                    Case TheCurrentMode.Add
                         frmRestrictions = New frmRestrictions(ctrlUser.CurrentUser, ctrlUser.CurrentUser.User_UseDefaultSecurityProfile)
-                    Case TheCurrentMode.Saving
+                    Case TheCurrentMode.Edit
                         frmRestrictions = New frmRestrictions(ctrlUser.CurrentUser, False)
                 End Select
                 Dim foo As DialogResult = frmRestrictions.ShowDialog
