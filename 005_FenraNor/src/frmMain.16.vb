@@ -221,6 +221,7 @@ Partial Public Class frmMain
     Public Delegate Sub del_RenderFolders(ByVal FolderCollection() As Object, ByVal Collection As TreeNodeCollection)
     Public Delegate Sub del_EditWorkOrder()
     Public Delegate Sub del_RenderSummaryBar(ByVal objCollection() As Object)
+    Public Delegate Sub del_RenderItems(ByVal Collection() As Object)
 
 #End Region
 

@@ -378,7 +378,7 @@ Partial Public Class frmMain
         ' Columns are cleared first because the Format methods append to what is already there.
         ctrlMain.lstMain.Columns.Clear()
         Select Case FolderType
-            Case TheFolderType.Folder
+            Case TheFolderType.Folder, TheFolderType.WorkOrders
                 ColumnWidths = DataTrack.Settings.ModSettings.ColumnWidths_Standard
                 FormatStandardColumns()
             Case TheFolderType.OutlookMode
