@@ -56,6 +56,8 @@ Public Class ClientJobsTests
             Assert.NotEqual(IntPtr.Zero, FenraNor.DataTrack.Forms.modForms.frmMain.Handle)
             modOrganization.Collection.Settings_AuxiliarTCPipPort = WebClientTests.FreePort()
             FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Server_Start()
+            ' A failing job must not leave the process waiting on the listener.
+            P(FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer, "xThread").IsBackground = True
 
             StartAnswering()
             ' As modForms.Main and frmLogin.Connect do it.
@@ -122,11 +124,26 @@ Public Class ClientJobsTests
         Public Shared Answer As DialogResult = DialogResult.Yes
         Public Shared Shown As New List(Of String)
         Private Shared Answerer As Timer
+        ''' <summary>The file that the next file dialog chooses.</summary>
+        Public Shared FileToChoose As String
+        Private Shared Function Find(Of C As Control)(ByVal Parent As Control) As C
+            For Each child As Control In Parent.Controls
+                If TypeOf child Is C AndAlso (Not TypeOf child Is Button OrElse child.Text.Contains("Save") OrElse child.Text.Contains("Open")) Then Return child
+                Dim inner As C = Find(Of C)(child)
+                If inner IsNot Nothing Then Return inner
+            Next
+            Return Nothing
+        End Function
         Private Shared Sub StartAnswering()
             Answerer = New Timer With {.Interval = 150}
             AddHandler Answerer.Tick, Sub()
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                                              If f.Modal AndAlso f.GetType.Name <> "frmOperations" AndAlso f.Visible Then
+                                              Dim fileName As ComboBox = Find(Of ComboBox)(f)
+                                              If FileToChoose IsNot Nothing AndAlso fileName IsNot Nothing AndAlso f.Visible Then
+                                                  ' Mono's file dialog: type the file's name and click Save/Open.
+                                                  fileName.Text = FileToChoose : FileToChoose = Nothing
+                                                  Find(Of Button)(f).PerformClick()
+                                              ElseIf f.Modal AndAlso f.GetType.Name <> "frmOperations" AndAlso f.Visible Then
                                                   Dim text As Reflection.FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                                   Shown.Add(f.GetType.Name & ": " & f.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(f))))
                                                   f.DialogResult = Answer
@@ -177,6 +194,138 @@ Public Class ClientJobsTests
         Client.Main.Open_WorkOrderItem(id + 0, True)
         Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
         Assert.Equal("Printer jams", Client.P(Client.Tab, "txtSummary").Text)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub OpenedWorkOrder_IsEditedAndSaved()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(EditAndSave))
+    End Sub
+    Private Shared Sub EditAndSave()
+        Client.Start()
+        ' The tab of a new work order goes on as its editor once saved.
+        Dim wo As Object = Client.AddOrder("Printer jams", "\Work Orders")
+        Client.P(wo, "txtSummary").Text = "Printer jams again"
+        Assert.Equal(TheRequestResponse.[True], wo.Edit())
+        Assert.Equal("Printer jams again", ServerOrder(wo.CurrentWorkOrderID).WoSummary)
+        Assert.Empty(Client.Shown.Where(Function(m) m.StartsWith("frmDialogLastWriteInfo")))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderSavedElsewhere_AsksBeforeOverwriting()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(ModifiedElsewhere))
+    End Sub
+    Private Shared Sub ModifiedElsewhere()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Printer jams", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        ' Another client saves it meanwhile.
+        Threading.Thread.Sleep(20)
+        Dim other As WorkOrder = ServerOrder(id)
+        Dim copy As WorkOrder = dtFunctions.GetDeserializedClass(dtFunctions.GetSerializedClass(other, GetType(WorkOrder)), GetType(WorkOrder))
+        copy.WoSummary = "Changed elsewhere" : copy.WoProperties.Wo_DateModified = Now
+        Assert.Equal(TheRequestResponse.[True], WorkOrderManagement.WorkOrder_Edit("tech", "pw", copy))
+
+        Client.P(Client.Tab, "txtSummary").Text = "Mine"
+        Client.Answer = DialogResult.Yes
+        Client.Tab.Edit()
+        Assert.Contains(Client.Shown, Function(m) m.StartsWith("frmDialogLastWriteInfo"))
+        Assert.Equal("Mine", ServerOrder(id).WoSummary)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Delete_MovesTheWorkOrderToTheRecycleBin()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(DeleteToRecycleBin))
+    End Sub
+    Private Shared Sub DeleteToRecycleBin()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Old request", "\Work Orders").CurrentWorkOrderID
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.Item_Delete()
+        Assert.Equal("\Recycle Bin", ServerOrder(id).WoPath)
+        Client.Browse("\Recycle Bin")
+        Client.SelectOrders(id)
+        Assert.Equal(1, Client.P(Client.Main, "ctrlMain", "lstMain").SelectedItems.Count)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub CutAndPaste_MovesTheWorkOrderToTheFolder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(CutAndPaste))
+    End Sub
+    Private Shared Sub CutAndPaste()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Move me", "\Work Orders").CurrentWorkOrderID
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.WorkOrder_Cut()
+        Client.Main.WorkOrder_Paste("\Work Orders\Incoming Work Orders", False)
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Revert_PutsTheShadowCopyBack()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RevertToShadowCopy))
+    End Sub
+    Private Shared Sub RevertToShadowCopy()
+        Client.Start()
+        Dim wo As Object = Client.AddOrder("First words", "\Work Orders")
+        Dim id As Integer = wo.CurrentWorkOrderID
+        Const svc As String = "FenraNor.DataTrack.RemoteAccess.Service.modService"
+        Assert.Equal(TheRequestResponse.[True], Client.M(svc, "WorkOrder_EnableDisableShadowCopy", id, True))
+        wo.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Client.P(Client.Tab, "txtSummary").Text = "Second words"
+        Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
+
+        Dim history As Object() = Client.M(svc, "WorkOrder_GetShadowCopyHistory", id)
+        Dim revert As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
+        revert.WorkOrder_Id = id
+        revert.ShadowCopy_Id = CInt(history(0)(0))
+        revert.Show()
+        Client.P(revert, "btnYes").PerformClick()
+        Client.WaitFor(Function() revert.Reverted AndAlso Client.P(revert, "btnYes").Enabled)
+        Assert.Equal("First words", ServerOrder(id).WoSummary)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub ExportedOfflineWorkOrder_OpensOffline_AndImportsBack()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(ExportOfflineImport))
+    End Sub
+    Private Shared Sub ExportOfflineImport()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Take it home", "\Work Orders").CurrentWorkOrderID
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".dtw")
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.FileToChoose = file
+        Client.Main.Export(TheExportType.WorkOrder)
+        Assert.True(IO.File.Exists(file), String.Join(" | ", Client.Shown))
+
+        ' The Offline Extension (the client started with the file) opens, edits and saves it.
+        Dim offline As Object = Activator.CreateInstance(Client.T("FenraNor.frmOfflineExtension"), file)
+        offline.Show()
+        Client.WaitFor(Function() Client.P(offline, "txtSummary").Text = "Take it home")
+        Client.P(offline, "txtSummary").Text = "Done at home"
+        Client.P(offline, "txtProblemDescription").Text = "Fixed"
+        offline.Edit()
+        Assert.True(offline.CurrentChangesSaved)
+        offline.Dispose()
+
+        Dim import As Object = Activator.CreateInstance(Client.T("FenraNor.frmOperations"))
+        import.OperationMode = TheOperationMode.Import
+        import.ImportedWorkOrders = New String() {file}
+        import.ShowDialog()
+        Assert.Empty(import.ErrorEncounters)
+        Assert.Equal("Done at home", ServerOrder(id).WoSummary)
         Client.Stop()
     End Sub
 

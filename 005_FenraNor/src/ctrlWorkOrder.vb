@@ -517,6 +517,8 @@ Public Class ctrlWorkOrder
 
                 ' On success the returned value is the server-assigned ID.
                 Me.CurrentWorkOrder.WoId = RequestResponse
+                ' Stamped as Edit does after a save, so the next save from this tab is not taken for a change made elsewhere.
+                Me.CurrentWorkOrder.WoProperties.Wo_DateModified = Now
 
                 ' Update
                 If FormatPath(modForms.frmMain.CurrentDirectory) = FormatPath(Me.CurrentWorkOrder.WoPath) Then
