@@ -126,23 +126,14 @@ Public Class ClientJobsTests
         Private Shared Answerer As Timer
         ''' <summary>The file that the next file dialog chooses.</summary>
         Public Shared FileToChoose As String
-        Private Shared Function Find(Of C As Control)(ByVal Parent As Control) As C
-            For Each child As Control In Parent.Controls
-                If TypeOf child Is C AndAlso (Not TypeOf child Is Button OrElse child.Text.Contains("Save") OrElse child.Text.Contains("Open")) Then Return child
-                Dim inner As C = Find(Of C)(child)
-                If inner IsNot Nothing Then Return inner
-            Next
-            Return Nothing
-        End Function
         Private Shared Sub StartAnswering()
             Answerer = New Timer With {.Interval = 150}
             AddHandler Answerer.Tick, Sub()
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                                              Dim fileName As ComboBox = Find(Of ComboBox)(f)
-                                              If FileToChoose IsNot Nothing AndAlso fileName IsNot Nothing AndAlso f.Visible Then
+                                              If FileToChoose IsNot Nothing AndAlso f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf P(f, "owner") Is FileDialog Then
                                                   ' Mono's file dialog: type the file's name and click Save/Open.
-                                                  fileName.Text = FileToChoose : FileToChoose = Nothing
-                                                  Find(Of Button)(f).PerformClick()
+                                                  P(f, "owner", "fileNameComboBox").Text = FileToChoose : FileToChoose = Nothing
+                                                  P(f, "owner", "openSaveButton").PerformClick()
                                               ElseIf f.Modal AndAlso f.GetType.Name <> "frmOperations" AndAlso f.Visible Then
                                                   Dim text As Reflection.FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                                   Shown.Add(f.GetType.Name & ": " & f.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(f))))
@@ -261,6 +252,7 @@ Public Class ClientJobsTests
     Private Shared Sub CutAndPaste()
         Client.Start()
         Dim id As Integer = Client.AddOrder("Move me", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close() ' an open work order is not moved
         Client.Browse("\Work Orders")
         Client.SelectOrders(id)
         Client.Main.WorkOrder_Cut()
