@@ -99,8 +99,6 @@ End Class
 Public Class WebClientServerTests
     Implements IDisposable
 
-    ' Log-in calls User_GetUser, overloaded on the Server: Mono's remoting refuses it as ambiguous until issue 6 names the overloads apart.
-    Const WaitsForOverloads As String = "User_GetUser/User_Edit overloads (issue 6)"
     Private Shared SoapPort As Integer
     Private Shared SiteCopy As String
     Private Host As FenraNor.DataTrack.Components.WebServer.Server
@@ -108,9 +106,7 @@ Public Class WebClientServerTests
 
     Public Sub New()
         If SoapPort = 0 Then
-            SoapPort = WebClientTests.FreePort()
-            Runtime.Remoting.Channels.ChannelServices.RegisterChannel(New Runtime.Remoting.Channels.Http.HttpServerChannel("WebClientTests", SoapPort), False)
-            Runtime.Remoting.RemotingConfiguration.RegisterWellKnownServiceType(GetType(FenraNor.DataTrack.Server.ServerComponent), "DataTrack.soap", Runtime.Remoting.WellKnownObjectMode.SingleCall)
+            SoapPort = New Uri(TestServer.Url()).Port
             ' The site's proxy points at port 1988; a page of the test's own, in a copy of the site, points it here.
             SiteCopy = Path.Combine(Path.GetTempPath(), "webclient-" & Guid.NewGuid.ToString("N"))
             For Each f As String In Directory.GetFiles(WebClientTests.Site, "*", SearchOption.AllDirectories)
@@ -143,19 +139,19 @@ Public Class WebClientServerTests
         Return B.Post("Home.aspx", "txtUsername", "ann", "txtPassword", Password, "btnLogin", "Log In")
     End Function
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub LogIn_ShowsSubmit()
         Dim page As String = LogIn("pw-ann")
         Assert.Contains("Submit a Work Order</td>", page)
         Assert.Contains("id=""lblSubmit"" class=""clsLinkBold""", page)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub LogIn_WithAWrongPassword_ShowsTheMessage()
         Assert.Contains("Incorrect username or password.", LogIn("nope"))
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub Submit_ShowsInHistoryAndOpens()
         LogIn("pw-ann")
         Dim page As String = B.Post("Home.aspx?CurrentPage=0", "txtSummary", "Printer jams", "txtDescription", "Tray 2 & 3", "btnSubmit", "Submit")
@@ -168,7 +164,7 @@ Public Class WebClientServerTests
         Assert.Contains("Tray 2 & 3", page)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub ChangePassword_IsAcceptedByTheServer()
         LogIn("pw-ann")
         B.Get("ChangePassword.aspx")
@@ -177,7 +173,7 @@ Public Class WebClientServerTests
         Assert.Equal("new-pw", UserManagement.GetUser("ann").User_Password)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub Settings_SavesTheContactDetails()
         LogIn("pw-ann")
         B.Get("Home.aspx?CurrentPage=2")
