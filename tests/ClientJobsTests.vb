@@ -109,8 +109,10 @@ Public Class ClientJobsTests
 
         ''' <summary>Opens a folder as a double-click on it does, and waits for its rows.</summary>
         Public Shared Sub Browse(ByVal Folder As String)
+            ' The status bar shows the folder once its rows are in.
+            P(Main, "pnlPath").Text = ""
             Main.SetCurrentDirectory(Folder)
-            WaitFor(Function() P(Main, "GetWorkOrdersThread") Is Nothing OrElse Not P(Main, "GetWorkOrdersThread").IsAlive)
+            WaitFor(Function() P(Main, "pnlPath").Text = Folder)
         End Sub
 
         ''' <summary>Selects the rows of the given work orders in the list.</summary>
@@ -240,6 +242,7 @@ Public Class ClientJobsTests
         Client.Main.Item_Delete()
         Assert.Equal("\Recycle Bin", ServerOrder(id).WoPath)
         Client.Browse("\Recycle Bin")
+        Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "lstMain").Items.Count > 0)
         Client.SelectOrders(id)
         Assert.Equal(1, Client.P(Client.Main, "ctrlMain", "lstMain").SelectedItems.Count)
         Client.Stop()

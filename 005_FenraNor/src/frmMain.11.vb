@@ -423,7 +423,8 @@ Partial Public Class frmMain
         If Not WorkOrders_Collection Is Nothing Then
             CurrentCollection_Folders = CType(WorkOrders_Collection(0), Object())
             Invoke(New del_RenderFolders(AddressOf RenderFolders), New Object() {CurrentCollection_Folders, Me.pnlFenraNor.lstFolders.Nodes})
-            RenderItems(CType(WorkOrders_Collection(1), Object()))
+            ' The list is filled on the window's thread, as the folders are (from this thread it could deadlock with a repaint).
+            Invoke(New Action(Of Object())(AddressOf RenderItems), New Object() {CType(WorkOrders_Collection(1), Object())})
         End If
     End Sub
     Private Sub xGetItems()
@@ -432,7 +433,7 @@ Partial Public Class frmMain
         ' sent.
         Thread.Sleep(100)
 
-        RenderItems(CType(modService.Folders_RetrieveFolderItems(CurrentDirectory), Object()))
+        Invoke(New Action(Of Object())(AddressOf RenderItems), New Object() {CType(modService.Folders_RetrieveFolderItems(CurrentDirectory), Object())})
 
     End Sub
     Private Sub xGetFolders()

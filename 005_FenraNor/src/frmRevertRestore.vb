@@ -126,7 +126,8 @@ Public Class frmRevertRestore
                         aWorkOrderControl = aTabPage.Controls.Item(0)
                         If aWorkOrderControl.CurrentWorkOrderID = WorkOrder_Id Then
                             aWorkOrderControl.CurrentChangesSaved = True
-                            aWorkOrderControl.Close()
+                            ' Closed on the window's thread: this runs on the revert thread.
+                            aWorkOrderControl.Invoke(New MethodInvoker(AddressOf aWorkOrderControl.Close))
                         End If
                     End If
                 End If
