@@ -324,4 +324,23 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub Print_WritesTheWorkOrderPage()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(PrintWorkOrder))
+    End Sub
+    Private Shared Sub PrintWorkOrder()
+        Client.Start()
+        Dim wo As Object = Client.AddOrder("Print me", "\Work Orders")
+        Dim page As String = Path.Combine(Application.StartupPath, "Work Order.htm")
+        IO.File.Delete(page)
+        Try
+            Client.P(wo, "btnPrint").PerformClick()
+        Catch ex As ComponentModel.Win32Exception
+            ' No program here opens the print form (an HTA); the page is written before it is opened.
+        End Try
+        Assert.Contains("Print me", IO.File.ReadAllText(page))
+        Assert.True(IO.File.Exists(Path.Combine(Application.StartupPath, "Print Form.hta")))
+        Client.Stop()
+    End Sub
+
 End Class
