@@ -128,6 +128,8 @@ Public Class ClientJobsTests
         Private Shared Answerer As Timer
         ''' <summary>The file that the next file dialog chooses.</summary>
         Public Shared FileToChoose As String
+        ''' <summary>Fills in the next dialog of the named type as the user would, instead of answering it.</summary>
+        Public Shared Driver As Tuple(Of String, Action(Of Form))
         Private Shared Sub StartAnswering()
             Answerer = New Timer With {.Interval = 150}
             AddHandler Answerer.Tick, Sub()
@@ -136,6 +138,9 @@ Public Class ClientJobsTests
                                                   ' Mono's file dialog: type the file's name and click Save/Open.
                                                   P(f, "owner", "fileNameComboBox").Text = FileToChoose : FileToChoose = Nothing
                                                   P(f, "owner", "openSaveButton").PerformClick()
+                                              ElseIf f.Modal AndAlso f.Visible AndAlso Driver IsNot Nothing AndAlso f.GetType.Name = Driver.Item1 Then
+                                                  Dim drive As Action(Of Form) = Driver.Item2 : Driver = Nothing
+                                                  drive(f)
                                               ElseIf f.Modal AndAlso f.GetType.Name <> "frmOperations" AndAlso f.Visible Then
                                                   Dim text As Reflection.FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                                   Shown.Add(f.GetType.Name & ": " & f.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(f))))
@@ -340,6 +345,51 @@ Public Class ClientJobsTests
         End Try
         Assert.Contains("Print me", IO.File.ReadAllText(page))
         Assert.True(IO.File.Exists(Path.Combine(Application.StartupPath, "Print Form.hta")))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Favorite_IsAddedAndOpensTheWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(FavoriteAddOpen))
+    End Sub
+    Private Shared Sub FavoriteAddOpen()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Keep an eye on it", "\Work Orders").CurrentWorkOrderID
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmFavoriteAddEdit", Sub(f)
+                                                                                          Dim tree As TreeView = Client.P(f, "lstFavorites")
+                                                                                          tree.SelectedNode = tree.Nodes(0)
+                                                                                          Client.P(f, "btnOK").PerformClick()
+                                                                                      End Sub)
+        Client.P(Client.Main, "mnuFavorites").PerformDropDown()
+        Client.P(Client.Main, "mnuAddFavorite").PerformClick()
+        Client.Tab.Close()
+        Dim favorite As Object = Nothing
+        For Each item As Object In Client.P(Client.Main, "mnuFavorites").Items
+            If CStr(item.Caption) = "Work Order #" & id & ": Keep an eye on it" Then favorite = item
+        Next
+        Assert.NotNull(favorite)
+        favorite.PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(id, Client.Tab.CurrentWorkOrderID)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub OpenedWorkOrder_IsInTheRecentMenu_AndOpensFromIt()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RecentOpen))
+    End Sub
+    Private Shared Sub RecentOpen()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Seen lately", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Client.Tab.Close()
+        Dim recent As Object = Client.P(Client.Main, "mnuRecentWorkOrders").Items(0)
+        Assert.Equal("&1  Work Order #" & id & ": Seen lately", recent.Caption)
+        recent.PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(id, Client.Tab.CurrentWorkOrderID)
         Client.Stop()
     End Sub
 
