@@ -393,4 +393,41 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub WorkOrderRestore_BringsBackAPermanentlyDeletedWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RestoreDeleted))
+    End Sub
+    Private Shared Sub RestoreDeleted()
+        Client.Start()
+        Const svc As String = "FenraNor.DataTrack.RemoteAccess.Service.modService"
+        Dim id As Integer = Client.AddOrder("Gone for good", "\Work Orders").CurrentWorkOrderID
+        Assert.Equal(TheRequestResponse.[True], Client.M(svc, "WorkOrder_EnableDisableShadowCopy", id, True))
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
+        ' Deleted, then the recycle bin emptied.
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.Item_Delete()
+        Client.Browse("\Recycle Bin")
+        Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "lstMain").Items.Count > 0)
+        Client.Main.RecycleBin_Empty()
+        Assert.False(Client.M(svc, "WorkOrder_Exists", id))
+
+        ' Work Order Restore finds its shadow copies by number; the restore goes to the folder chosen.
+        Dim found As Object() = Client.M(svc, "WorkOrder_GetShadowCopyRestore_WorkOrderID", id)
+        Dim restore As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
+        restore.ShadowCopy_RestoreRevertType = TheRevertOrRestore.Restore
+        restore.WorkOrder_Id = id
+        restore.ShadowCopy_Id = CInt(found(0)(3))
+        restore.Show()
+        Client.Answer = DialogResult.OK
+        Client.P(restore, "btnYes").PerformClick()
+        Client.WaitFor(Function() restore.Reverted AndAlso Client.P(restore, "btnYes").Enabled)
+        Dim folder As Folder = FolderManagement.Locate("\Work Orders", modOrganization.Collection.Folders.Folders)
+        Assert.Single(folder.FolderItems.OfType(Of WorkOrder).Where(Function(w) w.WoSummary = "Gone for good"))
+        Client.Stop()
+    End Sub
+
 End Class
