@@ -430,4 +430,24 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub SendTo_CopiesTheWorkOrderIntoTheFolder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(SendToCopy))
+    End Sub
+    Private Shared Sub SendToCopy()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Copy me", "\Work Orders").CurrentWorkOrderID
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmSendToOption", Sub(f)
+                                                                                       Client.P(f, "chkCopy").Checked = True
+                                                                                       f.DialogResult = DialogResult.OK
+                                                                                   End Sub)
+        Client.Main.WorkOrder_SendTo("\Work Orders\Incoming Work Orders")
+        Assert.Equal("\Work Orders", ServerOrder(id).WoPath)
+        Dim folder As Folder = FolderManagement.Locate("\Work Orders\Incoming Work Orders", modOrganization.Collection.Folders.Folders)
+        Assert.Single(folder.FolderItems.OfType(Of WorkOrder).Where(Function(w) w.WoSummary = "Copy me" AndAlso w.WoId <> id))
+        Client.Stop()
+    End Sub
+
 End Class
