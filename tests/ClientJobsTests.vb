@@ -450,4 +450,24 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub Undo_PutsAMovedWorkOrderBack_AndRedoMovesItAgain()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(UndoRedoMove))
+    End Sub
+    Private Shared Sub UndoRedoMove()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Moved by mistake", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.WorkOrder_Cut()
+        Client.Main.WorkOrder_Paste("\Work Orders\Incoming Work Orders", True) ' as Paste does
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Main.WorkOrder_Undo()
+        Assert.Equal("\Work Orders", ServerOrder(id).WoPath)
+        Client.Main.WorkOrder_Redo()
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Stop()
+    End Sub
+
 End Class

@@ -38,13 +38,12 @@ Partial Public Class frmMain
                     For Each workorderobjects In action.UndoRedoObjects
                         ClipBoard.WorkOrderItems.Add(workorderobjects)
                     Next
-                    ' An undone cut-paste goes to the recycle bin rather than back to its source
-                    ' directory.
-                    WorkOrder_Paste("\Recycle Bin", False)
+                    ' An undone cut-paste goes back where it came from (the move was recorded the other way round).
+                    WorkOrder_Paste(action.UndoRedoDestinationDirectory, False)
                     ' Removed only after the paste returns, so an exception from WorkOrder_Paste
                     ' leaves the entry in the list.
                     CurrentUndoRedoItems.UndoItems.Remove(action)
-                Case TheUndoRedoOperationType.Copy
+                Case TheUndoRedoOperationType.Copy, TheUndoRedoOperationType.Delete
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(action.UndoRedoSourceDirectory)
                     ClipBoard.ClipBoardType = TheClipBoardType.Cut
@@ -92,7 +91,7 @@ Partial Public Class frmMain
                     Next
                     WorkOrder_Paste(action.UndoRedoSourceDirectory, True)
                     CurrentUndoRedoItems.RedoItems.Remove(action)
-                Case TheUndoRedoOperationType.Copy
+                Case TheUndoRedoOperationType.Copy, TheUndoRedoOperationType.Delete
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(action.UndoRedoDestinationDirectory)
                     ClipBoard.ClipBoardType = TheClipBoardType.Cut
