@@ -470,4 +470,28 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub NewWorkOrder_KeepsTheItemAddedInItsDialog()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(AddWithItem))
+    End Sub
+    Private Shared Sub AddWithItem()
+        Client.Start()
+        Client.Main.WorkOrder_Add()
+        Dim wo As Object = Client.Tab
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmWorkOrderItemAddEdit", Sub(f)
+                                                                                               Client.P(f, "txtItemTask").Text = "Replace fuser"
+                                                                                               Client.P(f, "txtTechnician").Text = "tech"
+                                                                                               Client.P(f, "btnOK").PerformClick()
+                                                                                           End Sub)
+        Client.P(wo, "ctrlWorkOrderInformation", "btnItemAdd").PerformClick()
+        Client.P(wo, "txtSummary").Text = "Printer jams"
+        Client.P(wo, "lstPriority").SelectedIndex = 1
+        Client.P(wo, "lstStatus").SelectedIndex = 0
+        wo.Add()
+        Dim items As ArrayList = ServerOrder(wo.CurrentWorkOrderID).WoItems
+        Assert.Equal("Replace fuser", DirectCast(items(0), WorkOrderItem).Item_Task)
+        Assert.Single(items)
+        Client.Stop()
+    End Sub
+
 End Class
