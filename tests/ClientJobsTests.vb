@@ -494,4 +494,22 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub OpenByNumber_OpensTheWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(OpenByNumber))
+    End Sub
+    Private Shared Sub OpenByNumber()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Known by number", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmOpen", Sub(f)
+                                                                               Client.P(f, "txtWorkOrderID").Text = CStr(id)
+                                                                               Client.P(f, "btnOK").PerformClick()
+                                                                           End Sub)
+        Client.P(Client.Main, "mnuOpen").PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal("Known by number", Client.P(Client.Tab, "txtSummary").Text)
+        Client.Stop()
+    End Sub
+
 End Class
