@@ -87,7 +87,7 @@ Partial Public Class frmMain
         If EnableTips Then
             ' Held in the shared modForms field and shown modeless, so loading continues while it
             ' is open.
-            DataTrack.Forms.modForms.frmTipOfTheDay = New frmTipOfTheDay 'Tip Of The Day
+            DataTrack.Forms.modForms.frmTipOfTheDay = NewTipOfTheDay() 'Tip Of The Day
             DataTrack.Forms.modForms.frmTipOfTheDay.Show()
         End If
 

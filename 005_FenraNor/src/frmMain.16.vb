@@ -561,7 +561,7 @@ Partial Public Class frmMain
 
         ' show FenraNor DataTrack Tips Of The Day
         If modForms.frmTipOfTheDay Is Nothing = True Then
-            modForms.frmTipOfTheDay = New frmTipOfTheDay
+            modForms.frmTipOfTheDay = NewTipOfTheDay()
             modForms.frmTipOfTheDay.Show()
         Else
             modForms.frmTipOfTheDay.Show()

@@ -26,7 +26,7 @@ Public Class frmImportServerSettings
         If Properties Is Nothing Then
             lblInfo.Text = "The settings of the server could not be retrieved."
         Else
-            lblInfo.Text = "The server """ & Properties.xServerName & """ holds the default user profiles, the default completion folder (" & _
+            lblInfo.Text = "The server " & IIf(Properties.xServerName & "" = "", "", """" & Properties.xServerName & """ ") & "holds the default user profiles, the default completion folder (" & _
                 Properties.Settings_ClientDefaultCompletionFolder & ") and the notification setting for its clients. Import them?"
             btnImport.Enabled = True
         End If

@@ -291,6 +291,7 @@ Namespace Components.Toolbar
         Public Function Add(ByVal Band As Control) As Integer
             Dim i As Integer = List.Add(Band)
             xOwner.Controls.Add(Band)
+            AddHandler Band.SizeChanged, AddressOf xOwner.Band_SizeChanged
             xOwner.ArrangeBands()
             Return i
         End Function
@@ -298,6 +299,7 @@ Namespace Components.Toolbar
         Public Sub Remove(ByVal Band As Control)
             If List.Contains(Band) Then
                 List.Remove(Band)
+                RemoveHandler Band.SizeChanged, AddressOf xOwner.Band_SizeChanged
                 xOwner.Controls.Remove(Band)
                 xOwner.ArrangeBands()
             End If
@@ -346,6 +348,15 @@ Namespace Components.Toolbar
                 y += Band.Height
             Next
             Me.Height = y
+        End Sub
+
+        ''' <summary>A band that sizes itself later (a toolbar wraps its buttons while the form is narrow) moves the bands under it.</summary>
+        Friend Sub Band_SizeChanged(ByVal sender As Object, ByVal e As EventArgs)
+            Dim y As Integer = 0
+            For Each Band As Control In xBands
+                y += Band.Height
+            Next
+            If y <> Me.Height Then ArrangeBands()
         End Sub
 
         Protected Overrides Sub OnResize(ByVal e As EventArgs)
