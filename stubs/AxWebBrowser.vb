@@ -65,7 +65,7 @@ Namespace AxSHDocVw
             End Get
         End Property
 
-        Public ReadOnly Property LocationURL() As String
+        Private ReadOnly Property LocationURL() As String
             Get
                 If Position < 0 Then Return ""
                 Return CStr(History(Position))

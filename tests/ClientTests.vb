@@ -1,9 +1,4 @@
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
-Imports System.Runtime.Remoting
-Imports System.Runtime.Remoting.Channels
-Imports System.Runtime.Remoting.Channels.Http
 Imports FenraNor.DataTrack.Components
 Imports FenraNor.DataTrack.Organization
 Imports Xunit
@@ -15,7 +10,6 @@ Imports Xunit
 <Collection("Server")>
 Public Class ClientTests
 
-    Private Shared Url As String
     Private Shared Client As Assembly = Assembly.LoadFrom(IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(ClientTests).Assembly.CodeBase).LocalPath), "FenraNor DataTrack Desktop Client 2003.exe"))
 
     ''' <summary>Calls a member of one of the client's modules.</summary>
@@ -27,22 +21,14 @@ Public Class ClientTests
         Return Invoke("FenraNor.DataTrack.RemoteAccess.Service.modService", Method, BindingFlags.InvokeMethod, Args)
     End Function
 
-    Private Shared Function FreePort() As Integer
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        FreePort = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-    End Function
-
     ''' <summary>A new organization with one user, served at DataTrack.soap on a free port as the Server's RemotingServer serves it; the client's modService pointed at it as frmLogin does.</summary>
     Private Shared Sub StartServer()
         modOrganization.Collection = modOrganization.Load(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
         Dim u As New User
         u.User_Name = "alice" : u.User_Password = "pw-alice"
         UserManagement.AddUser(u)
-        Url = TestServer.Url()
         Dim Proxy As Object = Client.CreateInstance("FenraNor.DataTrack.Components.Services.ServerComponentService")
-        Proxy.Url = Url
+        Proxy.Url = TestServer.Url()
         Invoke("FenraNor.DataTrack.RemoteAccess.Service.modService", "Service", BindingFlags.SetProperty, Proxy)
     End Sub
 
@@ -52,7 +38,7 @@ Public Class ClientTests
         Assert.Equal(CInt(TheRequestResponse.[True]), CInt(Service("Server_CheckVersion")))
     End Sub
 
-    <Fact(Skip:="Waits for the Server: its overloaded User_GetUser is ambiguous to Mono's remoting dispatch (AmbiguousMatchException)")>
+    <Fact>
     Public Sub LogOn_SeesTheInitialFoldersAndItems_AndAWrongPasswordIsRefused()
         StartServer()
         Assert.Null(Service("User_GetUser", "alice", "wrong"))
@@ -62,7 +48,7 @@ Public Class ClientTests
         Invoke("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentUser", BindingFlags.SetProperty, alice)
         Dim Initial As Object() = CType(Service("System_GetInitialCollection"), Object())
         Dim Folders As Object() = CType(Initial(0), Object())
-        Assert.Contains("\Work Orders", Folders.Select(Function(f) CStr(CType(f, Object())(1))))
+        Assert.Contains("Work Orders", Folders.Select(Function(f) CStr(CType(f, Object())(0))))
         Assert.NotNull(Initial(1))
     End Sub
 End Class

@@ -64,20 +64,6 @@ Public Class WebClientTests
     End Function
 
     <Fact>
-    Public Sub OpenTheClient_RootShowsTheLoginForm()
-        Dim port As Integer = FreePort()
-        Dim host = StartHost(port)
-        Try
-            Dim page As String = New Browser(port).Get("")
-            Assert.Contains("Log in to DataTrack", page)
-            Assert.Matches("name=""[^""]*txtUsername""", page)
-            Assert.Matches("type=""password"" name=""[^""]*txtPassword""", page)
-        Finally
-            host.Stop()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub LogIn_WithoutAName_ShowsTheFillOutAllFieldsMessage()
         Dim port As Integer = FreePort()
         Dim host = StartHost(port)

@@ -49,7 +49,7 @@ Public Class frmMain
         Set(ByVal Value As TheCurrentManagementMode)
             xCurrentMode = Value
 
-            ' Values other than QuickSearch and FolderManagement are stored but do not change the
+            ' Values other than Mode_Search and Mode_Folders are stored but do not change the
             ' visible panel.
             Select Case Value
                 Case TheCurrentManagementMode.Mode_Search

@@ -30,7 +30,7 @@ Public Class ctrlFolders
 
 
     Private Sub lstFolders_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles lstFolders.AfterSelect
-        ' Each node's Tag must hold a DataTrack.Components.Folder. Temp folders may take subfolders but not
+        ' Each node's Tag must hold a DataTrack.Components.Folder. Work Orders folders may take subfolders but not
         ' be deleted. Recycle bin and archive allow only Properties. Any other type disables all
         ' three buttons.
         If lstFolders.SelectedNode IsNot Nothing Then
@@ -146,7 +146,7 @@ Public Class ctrlFolders
 
                 If DestinationNode.Equals(SourceNode) Then Exit Sub
 
-                ' IsSubNode also returns True for any non-User source, so protected folders end up
+                ' IsSubNode also returns True for any source but a plain Folder, so protected folders end up
                 ' in the refusal branch.
                 If Not IsSubNode(SourceNode, DestinationNode) Then
 
@@ -187,7 +187,7 @@ Public Class ctrlFolders
     End Sub
 
     ''' <summary>
-    ''' Archive, recycle bin and temp folders cannot be renamed. User and any other type fall
+    ''' Archive, recycle bin and Work Orders folders cannot be renamed. Folder and any other type fall
     ''' through and allow editing.
     ''' </summary>
     Private Sub lstFolders_BeforeLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.NodeLabelEditEventArgs) Handles lstFolders.BeforeLabelEdit
@@ -210,7 +210,7 @@ Public Class ctrlFolders
     End Sub
 
     ''' <summary>
-    ''' True means "refuse the move". Non-User sources, a destination found among the source's
+    ''' True means "refuse the move". Sources other than a Folder, a destination found among the source's
     ''' descendants, and any exception all return True. Siblings, including two root nodes, and
     ''' root-level destinations return False.
     ''' </summary>

@@ -27,7 +27,7 @@ Partial Public Class frmGenerating
     End Property
 
     ''' <summary>
-    ''' Defaults to PDF, so an unset type runs the HTML log report.
+    ''' Defaults to ExportLog, so an unset type runs the HTML log report.
     ''' </summary>
     Private xGenerationType As TheGenerationType = TheGenerationType.ExportLog
     Public Property GenerationType As TheGenerationType
@@ -76,7 +76,7 @@ Partial Public Class frmGenerating
 
         Select Case (GenerationType)
 
-            ' The PDF job writes the HTML log report and keeps the designer's default title and
+            ' The ExportLog job writes the HTML log report and keeps the designer's default title and
             ' status text.
             Case TheGenerationType.ExportLog
                 xGenerationThread = New System.Threading.Thread(AddressOf GenerateReport)

@@ -12,12 +12,6 @@ Namespace ColorScheme
         Private xScheme As TheColorScheme = TheColorScheme.Classic
         Private xCurrentARGB As Integer = SystemColors.Highlight.ToArgb
 
-        Public ReadOnly Property CurrentScheme() As TheColorScheme
-            Get
-                Return xScheme
-            End Get
-        End Property
-
         Public ReadOnly Property Color_CurrentARGB() As Integer
             Get
                 Return xCurrentARGB

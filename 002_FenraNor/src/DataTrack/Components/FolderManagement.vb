@@ -127,7 +127,7 @@ Namespace DataTrack.Components
                         ' the image list of the tree being filled.
                         mNode.SelectedImageIndex = 30
                         mNode.ImageIndex = 30
-                        ' With ShowAdvanced False, Organization, SpecialBin and Outstanding
+                        ' With ShowAdvanced False, Archives, RecycleBin and Users
                         ' folders are left out together with their whole subtree.
                         If (Not ShowAdvanced) Then Continue For
                     Case TheFolderType.RecycleBin
@@ -676,7 +676,7 @@ AddWorkOrder2:
                     Dim mCollection As New ArrayList
                     Dim mFolder As Folder = Locate(TheFolderType.RecycleBin, DataTrack.Organization.modOrganization.Collection.Folders.Folders)
                     If (mFolder IsNot Nothing) Then
-                        ' Only the first SpecialBin folder found depth-first is searched; with
+                        ' Only the first RecycleBin folder found depth-first is searched; with
                         ' none, the result is an empty array. Blank criteria return every item,
                         ' and an item that throws is skipped.
                         For Each mWorkOrder As WorkOrder In mFolder.FolderItems
@@ -712,7 +712,7 @@ AddWorkOrder2:
                         Try
                             If (User IsNot Nothing) Then
                                 If (Search.Search_Criteria.Trim.Length = 0) Then
-                                    ' Contact acts as a match-all type and takes every user. Any
+                                    ' AllUsers acts as a match-all type and takes every user. Any
                                     ' other type must equal User_Type.
                                     Select Case Search.Search_UserSearchType
                                         Case TheUserType.AllUsers
@@ -789,7 +789,7 @@ AddWorkOrder2:
 #Region "   Date \ Time Parse Functionality "
 
         ''' <summary>
-        ''' DateTime is read only for Date_Search. An unknown DateSearch value returns False by
+        ''' DateTime is read only for Specify. An unknown DateSearch value returns False by
         ''' default.
         ''' </summary>
         Public Shared Function DateIsCriteria(ByVal DateTime As String, ByVal DateSearch As TheDateSearch, ByVal ObjectDate As Date) As Boolean
