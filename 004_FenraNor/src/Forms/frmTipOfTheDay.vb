@@ -1,9 +1,10 @@
 Imports FenraNor.ColorScheme.modColorScheme
 
 ''' <summary>
-''' Tip of the day. The program hands in its tips ('|'-separated, its AssemblyTips); Next Tip steps
-''' round them. After the window closes, ShowAtStartup (the check box) is the tip-of-the-day setting
-''' for the program to store.
+''' Tip of the day. The program hands in its tips ('|'-separated, its AssemblyTips), the tip to
+''' start at (TipID) and its tip-of-the-day setting (ShowAtStartup, the check box); Next Tip steps
+''' round the tips. After the window closes, TipID is the tip after the last one shown and
+''' ShowAtStartup the box's state, for the program to store.
 ''' </summary>
 Public Class frmTipOfTheDay
     Inherits System.Windows.Forms.Form
@@ -41,6 +42,7 @@ Public Class frmTipOfTheDay
         btnClose.Text = "&Close"
         btnClose.DialogResult = DialogResult.Cancel
         btnClose.SetBounds(333, 182, 75, 24)
+        AddHandler btnClose.Click, AddressOf btnClose_Click
         Me.Controls.AddRange(New Control() {lblHeader, lblTip, chkShowTips, btnNext, btnClose})
         Me.CancelButton = btnClose
     End Sub
@@ -52,10 +54,23 @@ Public Class frmTipOfTheDay
         End Set
     End Property
 
-    Public ReadOnly Property ShowAtStartup() As Boolean
+    Public Property TipID() As Integer
+        Get
+            Return xTipID
+        End Get
+        Set(ByVal Value As Integer)
+            xTipID = Value
+            ShowTip()
+        End Set
+    End Property
+
+    Public Property ShowAtStartup() As Boolean
         Get
             Return chkShowTips.Checked
         End Get
+        Set(ByVal Value As Boolean)
+            chkShowTips.Checked = Value
+        End Set
     End Property
 
     Private Sub ShowTip()
@@ -66,5 +81,11 @@ Public Class frmTipOfTheDay
     Private Sub btnNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNext.Click
         xTipID += 1
         ShowTip()
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ' The next opening starts at the tip after this one.
+        xTipID = (xTipID + 1) Mod xTips.Length
+        Me.Close()
     End Sub
 End Class
