@@ -132,6 +132,8 @@ Public Class ClientSearchTests
     Private Shared Sub Job(ByVal Body As Action)
         Try
             Body()
+            ' The tray icon goes with the window, as on log-off; left to its finalizer it fails after the display has gone.
+            M(Main, "notificationIcon").Dispose()
             Environment.Exit(0)
         Catch ex As Exception
             Console.WriteLine(ex.ToString)

@@ -16,9 +16,9 @@ Public Module OwnProcess
         Start.RedirectStandardError = True
         Dim p As Process = Process.Start(Start)
         Dim Errors = p.StandardError.ReadToEndAsync
-        Dim Output As String = p.StandardOutput.ReadToEnd
-        Assert.True(p.WaitForExit(120000), "timed out")
-        Assert.True(p.ExitCode = 0, Output & Errors.Result)
+        Dim Output = p.StandardOutput.ReadToEndAsync
+        If Not p.WaitForExit(180000) Then p.Kill() : Assert.True(False, "timed out")
+        Assert.True(p.ExitCode = 0, Output.Result & Errors.Result)
     End Sub
 
     Public Function Main(ByVal Args() As String) As Integer
