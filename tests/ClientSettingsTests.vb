@@ -35,13 +35,6 @@ Public Class ClientSettingsTests
         Return CType(Activator.CreateInstance(Client.GetType("FenraNor." & Name)), Form)
     End Function
 
-    ''' <summary>A control or private member of a form, by name.</summary>
-    Private Shared Function Part(ByVal Form As Object, ByVal Name As String) As Object
-        Dim p As PropertyInfo = Form.GetType.GetProperty(Name, Flags)
-        If p IsNot Nothing Then Return p.GetValue(Form, Nothing)
-        Return Form.GetType.GetField(Name, Flags).GetValue(Form)
-    End Function
-
     Private Shared Sub Click(ByVal Form As Object, ByVal Handler As String)
         Form.GetType.GetMethod(Handler, Flags).Invoke(Form, New Object() {Nothing, EventArgs.Empty})
     End Sub

@@ -27,14 +27,6 @@ Public Class HelpCenterTests
         Return Activator.CreateInstance(Exe.GetType("FenraNor." & Name))
     End Function
 
-    ' A control or private member of a form, by name.
-    Private Shared Function Part(ByVal Form As Object, ByVal Name As String) As Object
-        Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        Dim p As PropertyInfo = Form.GetType.GetProperty(Name, Flags)
-        If p IsNot Nothing Then Return p.GetValue(Form, Nothing)
-        Return Form.GetType.GetField(Name, Flags).GetValue(Form)
-    End Function
-
     Private Shared Function Viewer() As Object
         Dim f As Object = Open("frmMain")
         f.Show()

@@ -32,3 +32,13 @@ Public Module OwnProcess
         End Try
     End Function
 End Module
+
+''' <summary>A control or private member of a form (or any object), by name: the programs' forms are reached by name.</summary>
+Public Module ByName
+    Public Function Part(ByVal Form As Object, ByVal Name As String) As Object
+        Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim p As PropertyInfo = Form.GetType.GetProperty(Name, Flags)
+        If p IsNot Nothing Then Return p.GetValue(Form, Nothing)
+        Return Form.GetType.GetField(Name, Flags).GetValue(Form)
+    End Function
+End Module

@@ -57,8 +57,8 @@ Public Class WebClientTests
         End Function
     End Class
 
-    Friend Shared Function StartHost(ByVal Port As Integer) As FenraNor.DataTrack.Components.WebServer.Server
-        Dim host As New FenraNor.DataTrack.Components.WebServer.Server(Port, "/", Site)
+    Friend Shared Function StartHost(ByVal Port As Integer, ByVal Folder As String) As FenraNor.DataTrack.Components.WebServer.Server
+        Dim host As New FenraNor.DataTrack.Components.WebServer.Server(Port, "/", Folder)
         host.Start()
         Return host
     End Function
@@ -66,7 +66,7 @@ Public Class WebClientTests
     <Fact>
     Public Sub LogIn_WithoutAName_ShowsTheFillOutAllFieldsMessage()
         Dim port As Integer = FreePort()
-        Dim host = StartHost(port)
+        Dim host = StartHost(port, Site)
         Try
             Dim b As New Browser(port)
             b.Get("Home.aspx")
@@ -110,8 +110,7 @@ Public Class WebClientServerTests
         FenraNor.DataTrack.Forms.modForms.frmMain = New FenraNor.frmMain
         Assert.NotEqual(IntPtr.Zero, FenraNor.DataTrack.Forms.modForms.frmMain.Handle)
         Dim port As Integer = WebClientTests.FreePort()
-        Host = New FenraNor.DataTrack.Components.WebServer.Server(port, "/", SiteCopy)
-        Host.Start()
+        Host = WebClientTests.StartHost(port, SiteCopy)
         B = New WebClientTests.Browser(port)
         B.Get("TestServer.aspx?url=" & Uri.EscapeDataString("http://127.0.0.1:" & SoapPort & "/DataTrack.soap"))
     End Sub
