@@ -5,6 +5,22 @@ Imports Xunit
 Public Class LibraryTests
 
     <Fact>
+    Public Sub Encode_RoundTripsAnOrganizationSizedXml()
+        Dim sb As New Text.StringBuilder("<?xml version=""1.0""?><Organization>")
+        For i As Integer = 1 To 2000
+            sb.Append("<WorkOrder Id=""" & (i + 50) & """><Title>Printer &amp; toner, room " & i & "</Title></WorkOrder>")
+        Next
+        sb.Append("</Organization>")
+        Dim xml As String = sb.ToString
+
+        Dim encoded As String = dtFunctions.Encode(xml, "YOUR_ASSEMBLY_SECURITY_KEY")
+        Assert.NotEqual(xml, encoded)
+        Assert.DoesNotContain("?", encoded)
+        Assert.Equal(xml, dtFunctions.Encode(encoded, "YOUR_ASSEMBLY_SECURITY_KEY"))
+        Assert.Null(dtFunctions.Encode(xml, "ANOTHER_KEY"))
+    End Sub
+
+    <Fact>
     Public Sub Encryption_DecryptsWithTheSameKeyOnly()
         Dim secret As String = Encryption.Encrypt("p@ssw0rd", "KEY-ONE")
         Assert.NotEqual("p@ssw0rd", secret)
