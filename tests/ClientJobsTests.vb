@@ -56,6 +56,8 @@ Public Class ClientJobsTests
             Assert.NotEqual(IntPtr.Zero, FenraNor.DataTrack.Forms.modForms.frmMain.Handle)
             modOrganization.Collection.Settings_AuxiliarTCPipPort = WebClientTests.FreePort()
             FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Server_Start()
+            ' A failing job must not leave the process waiting on the listener.
+            P(FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer, "xThread").IsBackground = True
 
             StartAnswering()
             ' As modForms.Main and frmLogin.Connect do it.
@@ -107,8 +109,10 @@ Public Class ClientJobsTests
 
         ''' <summary>Opens a folder as a double-click on it does, and waits for its rows.</summary>
         Public Shared Sub Browse(ByVal Folder As String)
+            ' The status bar shows the folder once its rows are in.
+            P(Main, "pnlPath").Text = ""
             Main.SetCurrentDirectory(Folder)
-            WaitFor(Function() P(Main, "GetWorkOrdersThread") Is Nothing OrElse Not P(Main, "GetWorkOrdersThread").IsAlive)
+            WaitFor(Function() P(Main, "pnlPath").Text = Folder)
         End Sub
 
         ''' <summary>Selects the rows of the given work orders in the list.</summary>
@@ -122,11 +126,22 @@ Public Class ClientJobsTests
         Public Shared Answer As DialogResult = DialogResult.Yes
         Public Shared Shown As New List(Of String)
         Private Shared Answerer As Timer
+        ''' <summary>The file that the next file dialog chooses.</summary>
+        Public Shared FileToChoose As String
+        ''' <summary>Fills in the next dialog of the named type as the user would, instead of answering it.</summary>
+        Public Shared Driver As Tuple(Of String, Action(Of Form))
         Private Shared Sub StartAnswering()
             Answerer = New Timer With {.Interval = 150}
             AddHandler Answerer.Tick, Sub()
                                           For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                                              If f.Modal AndAlso f.GetType.Name <> "frmOperations" AndAlso f.Visible Then
+                                              If FileToChoose IsNot Nothing AndAlso f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf P(f, "owner") Is FileDialog Then
+                                                  ' Mono's file dialog: type the file's name and click Save/Open.
+                                                  P(f, "owner", "fileNameComboBox").Text = FileToChoose : FileToChoose = Nothing
+                                                  P(f, "owner", "openSaveButton").PerformClick()
+                                              ElseIf f.Modal AndAlso f.Visible AndAlso Driver IsNot Nothing AndAlso f.GetType.Name = Driver.Item1 Then
+                                                  Dim drive As Action(Of Form) = Driver.Item2 : Driver = Nothing
+                                                  drive(f)
+                                              ElseIf f.Modal AndAlso f.GetType.Name <> "frmOperations" AndAlso f.Visible Then
                                                   Dim text As Reflection.FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                                   Shown.Add(f.GetType.Name & ": " & f.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(f))))
                                                   f.DialogResult = Answer
@@ -177,6 +192,323 @@ Public Class ClientJobsTests
         Client.Main.Open_WorkOrderItem(id + 0, True)
         Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
         Assert.Equal("Printer jams", Client.P(Client.Tab, "txtSummary").Text)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub OpenedWorkOrder_IsEditedAndSaved()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(EditAndSave))
+    End Sub
+    Private Shared Sub EditAndSave()
+        Client.Start()
+        ' The tab of a new work order goes on as its editor once saved.
+        Dim wo As Object = Client.AddOrder("Printer jams", "\Work Orders")
+        Client.P(wo, "txtSummary").Text = "Printer jams again"
+        Assert.Equal(TheRequestResponse.[True], wo.Edit())
+        Assert.Equal("Printer jams again", ServerOrder(wo.CurrentWorkOrderID).WoSummary)
+        Assert.Empty(Client.Shown.Where(Function(m) m.StartsWith("frmDialogLastWriteInfo")))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderSavedElsewhere_AsksBeforeOverwriting()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(ModifiedElsewhere))
+    End Sub
+    Private Shared Sub ModifiedElsewhere()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Printer jams", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        ' Another client saves it meanwhile.
+        Threading.Thread.Sleep(20)
+        Dim other As WorkOrder = ServerOrder(id)
+        Dim copy As WorkOrder = dtFunctions.GetDeserializedClass(dtFunctions.GetSerializedClass(other, GetType(WorkOrder)), GetType(WorkOrder))
+        copy.WoSummary = "Changed elsewhere" : copy.WoProperties.Wo_DateModified = Now
+        Assert.Equal(TheRequestResponse.[True], WorkOrderManagement.WorkOrder_Edit("tech", "pw", copy))
+
+        Client.P(Client.Tab, "txtSummary").Text = "Mine"
+        Client.Answer = DialogResult.Yes
+        Client.Tab.Edit()
+        Assert.Contains(Client.Shown, Function(m) m.StartsWith("frmDialogLastWriteInfo"))
+        Assert.Equal("Mine", ServerOrder(id).WoSummary)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Delete_MovesTheWorkOrderToTheRecycleBin()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(DeleteToRecycleBin))
+    End Sub
+    Private Shared Sub DeleteToRecycleBin()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Old request", "\Work Orders").CurrentWorkOrderID
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.Item_Delete()
+        Assert.Equal("\Recycle Bin", ServerOrder(id).WoPath)
+        Client.Browse("\Recycle Bin")
+        Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "lstMain").Items.Count > 0)
+        Client.SelectOrders(id)
+        Assert.Equal(1, Client.P(Client.Main, "ctrlMain", "lstMain").SelectedItems.Count)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub CutAndPaste_MovesTheWorkOrderToTheFolder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(CutAndPaste))
+    End Sub
+    Private Shared Sub CutAndPaste()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Move me", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close() ' an open work order is not moved
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.WorkOrder_Cut()
+        Client.Main.WorkOrder_Paste("\Work Orders\Incoming Work Orders", False)
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Revert_PutsTheShadowCopyBack()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RevertToShadowCopy))
+    End Sub
+    Private Shared Sub RevertToShadowCopy()
+        Client.Start()
+        Dim wo As Object = Client.AddOrder("First words", "\Work Orders")
+        Dim id As Integer = wo.CurrentWorkOrderID
+        Const svc As String = "FenraNor.DataTrack.RemoteAccess.Service.modService"
+        Assert.Equal(TheRequestResponse.[True], Client.M(svc, "WorkOrder_EnableDisableShadowCopy", id, True))
+        wo.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Client.P(Client.Tab, "txtSummary").Text = "Second words"
+        Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
+
+        Dim history As Object() = Client.M(svc, "WorkOrder_GetShadowCopyHistory", id)
+        Dim revert As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
+        revert.WorkOrder_Id = id
+        revert.ShadowCopy_Id = CInt(history(0)(0))
+        revert.Show()
+        Client.P(revert, "btnYes").PerformClick()
+        Client.WaitFor(Function() revert.Reverted AndAlso Client.P(revert, "btnYes").Enabled)
+        Assert.Equal("First words", ServerOrder(id).WoSummary)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub ExportedOfflineWorkOrder_OpensOffline_AndImportsBack()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(ExportOfflineImport))
+    End Sub
+    Private Shared Sub ExportOfflineImport()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Take it home", "\Work Orders").CurrentWorkOrderID
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".dtw")
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.FileToChoose = file
+        Client.Main.Export(TheExportType.WorkOrder)
+        Assert.True(IO.File.Exists(file), String.Join(" | ", Client.Shown))
+
+        ' The Offline Extension (the client started with the file) opens, edits and saves it.
+        Dim offline As Object = Activator.CreateInstance(Client.T("FenraNor.frmOfflineExtension"), file)
+        offline.Show()
+        Client.WaitFor(Function() Client.P(offline, "txtSummary").Text = "Take it home")
+        Client.P(offline, "txtSummary").Text = "Done at home"
+        Client.P(offline, "txtProblemDescription").Text = "Fixed"
+        offline.Edit()
+        Assert.True(offline.CurrentChangesSaved)
+        offline.Dispose()
+
+        Dim import As Object = Activator.CreateInstance(Client.T("FenraNor.frmOperations"))
+        import.OperationMode = TheOperationMode.Import
+        import.ImportedWorkOrders = New String() {file}
+        import.ShowDialog()
+        Assert.Empty(import.ErrorEncounters)
+        Assert.Equal("Done at home", ServerOrder(id).WoSummary)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Print_WritesTheWorkOrderPage()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(PrintWorkOrder))
+    End Sub
+    Private Shared Sub PrintWorkOrder()
+        Client.Start()
+        Dim wo As Object = Client.AddOrder("Print me", "\Work Orders")
+        Dim page As String = Path.Combine(Application.StartupPath, "Work Order.htm")
+        IO.File.Delete(page)
+        Try
+            Client.P(wo, "btnPrint").PerformClick()
+        Catch ex As ComponentModel.Win32Exception
+            ' No program here opens the print form (an HTA); the page is written before it is opened.
+        End Try
+        Assert.Contains("Print me", IO.File.ReadAllText(page))
+        Assert.True(IO.File.Exists(Path.Combine(Application.StartupPath, "Print Form.hta")))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Favorite_IsAddedAndOpensTheWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(FavoriteAddOpen))
+    End Sub
+    Private Shared Sub FavoriteAddOpen()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Keep an eye on it", "\Work Orders").CurrentWorkOrderID
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmFavoriteAddEdit", Sub(f)
+                                                                                          Dim tree As TreeView = Client.P(f, "lstFavorites")
+                                                                                          tree.SelectedNode = tree.Nodes(0)
+                                                                                          Client.P(f, "btnOK").PerformClick()
+                                                                                      End Sub)
+        Client.P(Client.Main, "mnuFavorites").PerformDropDown()
+        Client.P(Client.Main, "mnuAddFavorite").PerformClick()
+        Client.Tab.Close()
+        Dim favorite As Object = Nothing
+        For Each item As Object In Client.P(Client.Main, "mnuFavorites").Items
+            If CStr(item.Caption) = "Work Order #" & id & ": Keep an eye on it" Then favorite = item
+        Next
+        Assert.NotNull(favorite)
+        favorite.PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(id, Client.Tab.CurrentWorkOrderID)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub OpenedWorkOrder_IsInTheRecentMenu_AndOpensFromIt()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RecentOpen))
+    End Sub
+    Private Shared Sub RecentOpen()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Seen lately", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Client.Tab.Close()
+        Dim recent As Object = Client.P(Client.Main, "mnuRecentWorkOrders").Items(0)
+        Assert.Equal("&1  Work Order #" & id & ": Seen lately", recent.Caption)
+        recent.PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(id, Client.Tab.CurrentWorkOrderID)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderRestore_BringsBackAPermanentlyDeletedWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RestoreDeleted))
+    End Sub
+    Private Shared Sub RestoreDeleted()
+        Client.Start()
+        Const svc As String = "FenraNor.DataTrack.RemoteAccess.Service.modService"
+        Dim id As Integer = Client.AddOrder("Gone for good", "\Work Orders").CurrentWorkOrderID
+        Assert.Equal(TheRequestResponse.[True], Client.M(svc, "WorkOrder_EnableDisableShadowCopy", id, True))
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
+        ' Deleted, then the recycle bin emptied.
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.Item_Delete()
+        Client.Browse("\Recycle Bin")
+        Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "lstMain").Items.Count > 0)
+        Client.Main.RecycleBin_Empty()
+        Assert.False(Client.M(svc, "WorkOrder_Exists", id))
+
+        ' Work Order Restore finds its shadow copies by number; the restore goes to the folder chosen.
+        Dim found As Object() = Client.M(svc, "WorkOrder_GetShadowCopyRestore_WorkOrderID", id)
+        Dim restore As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
+        restore.ShadowCopy_RestoreRevertType = TheRevertOrRestore.Restore
+        restore.WorkOrder_Id = id
+        restore.ShadowCopy_Id = CInt(found(0)(3))
+        restore.Show()
+        Client.Answer = DialogResult.OK
+        Client.P(restore, "btnYes").PerformClick()
+        Client.WaitFor(Function() restore.Reverted AndAlso Client.P(restore, "btnYes").Enabled)
+        Dim folder As Folder = FolderManagement.Locate("\Work Orders", modOrganization.Collection.Folders.Folders)
+        Assert.Single(folder.FolderItems.OfType(Of WorkOrder).Where(Function(w) w.WoSummary = "Gone for good"))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub SendTo_CopiesTheWorkOrderIntoTheFolder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(SendToCopy))
+    End Sub
+    Private Shared Sub SendToCopy()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Copy me", "\Work Orders").CurrentWorkOrderID
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmSendToOption", Sub(f)
+                                                                                       Client.P(f, "chkCopy").Checked = True
+                                                                                       f.DialogResult = DialogResult.OK
+                                                                                   End Sub)
+        Client.Main.WorkOrder_SendTo("\Work Orders\Incoming Work Orders")
+        Assert.Equal("\Work Orders", ServerOrder(id).WoPath)
+        Dim folder As Folder = FolderManagement.Locate("\Work Orders\Incoming Work Orders", modOrganization.Collection.Folders.Folders)
+        Assert.Single(folder.FolderItems.OfType(Of WorkOrder).Where(Function(w) w.WoSummary = "Copy me" AndAlso w.WoId <> id))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Undo_PutsAMovedWorkOrderBack_AndRedoMovesItAgain()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(UndoRedoMove))
+    End Sub
+    Private Shared Sub UndoRedoMove()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Moved by mistake", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.WorkOrder_Cut()
+        Client.Main.WorkOrder_Paste("\Work Orders\Incoming Work Orders", True) ' as Paste does
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Main.WorkOrder_Undo()
+        Assert.Equal("\Work Orders", ServerOrder(id).WoPath)
+        Client.Main.WorkOrder_Redo()
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub NewWorkOrder_KeepsTheItemAddedInItsDialog()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(AddWithItem))
+    End Sub
+    Private Shared Sub AddWithItem()
+        Client.Start()
+        Client.Main.WorkOrder_Add()
+        Dim wo As Object = Client.Tab
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmWorkOrderItemAddEdit", Sub(f)
+                                                                                               Client.P(f, "txtItemTask").Text = "Replace fuser"
+                                                                                               Client.P(f, "txtTechnician").Text = "tech"
+                                                                                               Client.P(f, "btnOK").PerformClick()
+                                                                                           End Sub)
+        Client.P(wo, "ctrlWorkOrderInformation", "btnItemAdd").PerformClick()
+        Client.P(wo, "txtSummary").Text = "Printer jams"
+        Client.P(wo, "lstPriority").SelectedIndex = 1
+        Client.P(wo, "lstStatus").SelectedIndex = 0
+        wo.Add()
+        Dim items As ArrayList = ServerOrder(wo.CurrentWorkOrderID).WoItems
+        Assert.Equal("Replace fuser", DirectCast(items(0), WorkOrderItem).Item_Task)
+        Assert.Single(items)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub OpenByNumber_OpensTheWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(OpenByNumber))
+    End Sub
+    Private Shared Sub OpenByNumber()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Known by number", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmOpen", Sub(f)
+                                                                               Client.P(f, "txtWorkOrderID").Text = CStr(id)
+                                                                               Client.P(f, "btnOK").PerformClick()
+                                                                           End Sub)
+        Client.P(Client.Main, "mnuOpen").PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal("Known by number", Client.P(Client.Tab, "txtSummary").Text)
         Client.Stop()
     End Sub
 

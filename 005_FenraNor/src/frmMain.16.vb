@@ -221,6 +221,7 @@ Partial Public Class frmMain
     Public Delegate Sub del_RenderFolders(ByVal FolderCollection() As Object, ByVal Collection As TreeNodeCollection)
     Public Delegate Sub del_EditWorkOrder()
     Public Delegate Sub del_RenderSummaryBar(ByVal objCollection() As Object)
+    Public Delegate Sub del_RenderItems(ByVal Collection() As Object)
 
 #End Region
 
@@ -561,7 +562,7 @@ Partial Public Class frmMain
 
         ' show FenraNor DataTrack Tips Of The Day
         If modForms.frmTipOfTheDay Is Nothing = True Then
-            modForms.frmTipOfTheDay = New frmTipOfTheDay
+            modForms.frmTipOfTheDay = NewTipOfTheDay()
             modForms.frmTipOfTheDay.Show()
         Else
             modForms.frmTipOfTheDay.Show()
