@@ -98,4 +98,25 @@ Public Class ClientTests
         Assert.Equal(New String() {"Work Orders", "Users", "Archives", "Recycle Bin"}, Tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
         Main.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub PushedAdd_FromAnotherClient_AppearsInTheList()
+        OwnProcess.Run(GetType(ClientTests), NameOf(PushedAdd))
+    End Sub
+
+    ''' <summary>Another client adds a work order to the folder on screen; the Server pushes "Add|id|its GUID|path" and the list shows it.</summary>
+    Private Shared Sub PushedAdd()
+        ClientJobsTests.Client.Start()
+        Dim wo As New WorkOrder With {.WoSummary = "Pushed order"}
+        Assert.True(New FenraNor.DataTrack.Server.ServerComponent().WorkOrder_Add("tech", "pw", dtFunctions.GetSerializedClass(wo, GetType(WorkOrder)), "\Work Orders", "another client") >= 50)
+        ' Sent to every connected client as the Server's background loop sends its queue.
+        For Each m As String In modOrganization.CollectionModifications
+            For Each c As Object In FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Clients.Values
+                c.Send(m)
+            Next
+        Next
+        Dim List As ListView = ClientJobsTests.Client.P(ClientJobsTests.Client.Main, "ctrlMain", "lstMain")
+        ClientJobsTests.Client.WaitFor(Function() List.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Pushed order"))
+        ClientJobsTests.Client.Stop()
+    End Sub
 End Class

@@ -384,7 +384,7 @@ Public Class ServerComponent
                 Case TypeOf objReturnValue Is WorkOrder
                     Dim objWorkOrder As WorkOrder
                     objWorkOrder = objReturnValue
-                    Return New Object() {"Work Order", objWorkOrder.WoSummary, objWorkOrder.WoId, objWorkOrder.WoDateAssigned, objWorkOrder.WoDateCompleted, objWorkOrder.WoRequester, objWorkOrder.GenerateTechnicianString(True), objWorkOrder.WoStatus.ToString, objWorkOrder.WoHours, CInt(objWorkOrder.WoPriority), objWorkOrder.WoPath, objWorkOrder.WoApproved}
+                    Return New Object() {"Work Order", objWorkOrder.WoSummary, objWorkOrder.WoId, objWorkOrder.WoDateAssigned, objWorkOrder.WoDateCompleted, objWorkOrder.WoRequester, objWorkOrder.GenerateTechnicianString(True), objWorkOrder.WoStatus.ToString, objWorkOrder.WoHours, CInt(objWorkOrder.WoPriority), objWorkOrder.WoPath, objWorkOrder.WoApproved, objWorkOrder.WoCharge}
             End Select
         Catch ex As Exception
             Return Nothing

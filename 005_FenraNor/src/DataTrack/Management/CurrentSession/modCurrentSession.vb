@@ -189,7 +189,7 @@ Module modCurrentSession
                             ' drops the message silently.
                             Dim WorkOrder As Object() = CType(modService.Service.WorkOrder_GetWorkOrderCollectionItem(CurrentUser.User_Name, CurrentUser.User_Password, CInt(Tokens(1))), Object())
 
-                            modForms.frmMain.AddWorkOrderToListView(WorkOrder, True, False, True)
+                            modForms.frmMain.Invoke(New MethodInvoker(Sub() modForms.frmMain.AddWorkOrderToListView(WorkOrder, True, False, True)))
 
                         End If
                     End If
@@ -205,7 +205,7 @@ Module modCurrentSession
                                 Dim ItemWorkOrder_ID As String = item.SubItems(1).Text
                                 If ItemWorkOrder_ID = Tokens(1) Then
                                     Dim WorkOrder As Object() = CType(modService.Service.WorkOrder_GetWorkOrderCollectionItem(CurrentUser.User_Name, CurrentUser.User_Password, CInt(Tokens(1))), Object())
-                                    modForms.frmMain.EditWorkOrderToListView(WorkOrder)
+                                    modForms.frmMain.Invoke(New MethodInvoker(Sub() modForms.frmMain.EditWorkOrderToListView(WorkOrder)))
                                 End If
                             End If
                         Next
@@ -221,7 +221,7 @@ Module modCurrentSession
                             If TypeOf item.Tag Is String Then
                                 Dim ItemWorkOrder_ID As String = item.SubItems(1).Text
                                 If ItemWorkOrder_ID = Tokens(1) Then
-                                    item.Remove()
+                                    modForms.frmMain.Invoke(New MethodInvoker(AddressOf item.Remove))
                                 End If
                             End If
                         Next
