@@ -105,4 +105,24 @@ Public Class ClientTests
         ClientJobsTests.Client.WaitFor(Function() List.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Pushed order"))
         ClientJobsTests.Client.Stop()
     End Sub
+
+    <Fact>
+    Public Sub Browse_BackThenForward()
+        OwnProcess.Run(GetType(ClientTests), NameOf(BackAndForth))
+    End Sub
+
+    ''' <summary>Opens a folder, then Back and Forward as the Go menu does them.</summary>
+    Private Shared Sub BackAndForth()
+        ClientJobsTests.Client.Start()
+        Dim Main As Object = ClientJobsTests.Client.Main
+        ClientJobsTests.Client.Browse("\Users")
+        Main.GetBack()
+        ClientJobsTests.Client.WaitFor(Function() ClientJobsTests.Client.P(Main, "GetWorkOrdersThread") Is Nothing)
+        Assert.Equal("\Work Orders", Main.CurrentDirectory)
+        Assert.True(ClientJobsTests.Client.P(Main, "mnuForward").Enabled)
+        Main.GetForward()
+        ClientJobsTests.Client.WaitFor(Function() ClientJobsTests.Client.P(Main, "GetWorkOrdersThread") Is Nothing)
+        Assert.Equal("\Users", Main.CurrentDirectory)
+        ClientJobsTests.Client.Stop()
+    End Sub
 End Class

@@ -38,6 +38,9 @@ Partial Public Class frmMain
         'clear forward
         If Not (CurrentBackOrForward) Then Directories_Forward.Clear()
 
+        ' The tree follows the folder on screen; its AfterSelect must not open that folder again
+        ' (a second load cleared the forward list).
+        CurrentDirectoryCreatedFrom = TheCreatedFrom.None
         SelectNode(dtFunctions.FormatPath(CurrentDirectory), pnlFenraNor.lstFolders)
 
         'Cycle the recent folders objects
