@@ -15,7 +15,6 @@ Imports Xunit
 <Collection("Server")>
 Public Class ClientTests
 
-    Private Shared Channel As HttpServerChannel
     Private Shared Url As String
     Private Shared Client As Assembly = Assembly.LoadFrom(IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(ClientTests).Assembly.CodeBase).LocalPath), "FenraNor DataTrack Desktop Client 2003.exe"))
 
@@ -41,13 +40,7 @@ Public Class ClientTests
         Dim u As New User
         u.User_Name = "alice" : u.User_Password = "pw-alice"
         UserManagement.AddUser(u)
-        If Channel Is Nothing Then
-            Dim Port As Integer = FreePort()
-            Channel = New HttpServerChannel("client-test", Port)
-            ChannelServices.RegisterChannel(Channel, False)
-            RemotingConfiguration.RegisterWellKnownServiceType(GetType(FenraNor.DataTrack.Server.ServerComponent), "DataTrack.soap", WellKnownObjectMode.SingleCall)
-            Url = "http://127.0.0.1:" & Port & "/DataTrack.soap"
-        End If
+        Url = TestServer.Url()
         Dim Proxy As Object = Client.CreateInstance("FenraNor.DataTrack.Components.Services.ServerComponentService")
         Proxy.Url = Url
         Invoke("FenraNor.DataTrack.RemoteAccess.Service.modService", "Service", BindingFlags.SetProperty, Proxy)
@@ -59,7 +52,7 @@ Public Class ClientTests
         Assert.Equal(CInt(TheRequestResponse.[True]), CInt(Service("Server_CheckVersion")))
     End Sub
 
-    <Fact(Skip:="Waits for the Server: its overloaded User_GetUser is ambiguous to Mono's remoting dispatch (AmbiguousMatchException)")>
+    <Fact>
     Public Sub LogOn_SeesTheInitialFoldersAndItems_AndAWrongPasswordIsRefused()
         StartServer()
         Assert.Null(Service("User_GetUser", "alice", "wrong"))
@@ -69,7 +62,40 @@ Public Class ClientTests
         Invoke("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentUser", BindingFlags.SetProperty, alice)
         Dim Initial As Object() = CType(Service("System_GetInitialCollection"), Object())
         Dim Folders As Object() = CType(Initial(0), Object())
-        Assert.Contains("\Work Orders", Folders.Select(Function(f) CStr(CType(f, Object())(1))))
+        Assert.Contains("Work Orders", Folders.Select(Function(f) CStr(CType(f, Object())(0))))
         Assert.NotNull(Initial(1))
+    End Sub
+
+    <Fact>
+    Public Sub MainWindow_ShowsTheServersFolders()
+        OwnProcess.Run(GetType(ClientTests), NameOf(ShowMainWindow))
+    End Sub
+
+    ''' <summary>The main window as frmLogin hands on to it after a log-on: GetInitialSystem fills the folder tree from the Server.</summary>
+    Private Shared Sub ShowMainWindow()
+        StartServer()
+        Const R As String = "FenraNor.DataTrack.Registration.Registration"
+        If CBool(Invoke(R, "GetFirstRun", BindingFlags.InvokeMethod)) Then
+            Invoke(R, "SetFirstRun", BindingFlags.InvokeMethod, False)
+            Invoke(R, "SetRegistrationDate", BindingFlags.InvokeMethod)
+        End If
+        Invoke("FenraNor.DataTrack.Settings.ModSettings", "FirstRun", BindingFlags.SetProperty, False)
+        Invoke("FenraNor.DataTrack.Settings.ModSettings", "EnableTips", BindingFlags.SetProperty, False)
+        Dim alice As New User With {.User_Name = "alice", .User_Password = "pw-alice"}
+        Invoke("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentUser", BindingFlags.SetProperty, alice)
+        Dim Main As Form = CType(Client.CreateInstance("FenraNor.frmMain"), Form)
+        Invoke("FenraNor.DataTrack.Forms.modForms", "frmMain", BindingFlags.SetProperty, Main)
+        Main.Show()
+        CType(Main, Object).GetInitialSystem()
+        Const Member As BindingFlags = BindingFlags.GetProperty Or BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim Side As Object = Main.GetType.InvokeMember("pnlFenraNor", Member, Nothing, Main, Nothing)
+        Dim Tree As TreeView = CType(Side.GetType.InvokeMember("lstFolders", Member, Nothing, Side, Nothing), TreeView)
+        Dim Until As Date = Now.AddSeconds(15)
+        ' The items are rendered after the folders, through the window's thread: it keeps running a while.
+        While (Tree.Nodes.Count = 0 OrElse Now < Until.AddSeconds(-12)) AndAlso Now < Until
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+        End While
+        Assert.Equal(New String() {"Work Orders", "Users", "Archives", "Recycle Bin"}, Tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
+        Main.Dispose()
     End Sub
 End Class
