@@ -512,4 +512,38 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub Properties_ShowsTheShadowCopyHistory_AndSwitchesShadowCopies()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(PropertiesShadowCopies))
+    End Sub
+    Private Shared Sub PropertiesShadowCopies()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Watch its history", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.ViewProperties()
+        Dim props As Form = Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType.Name = "frmProperties")
+        Client.WaitFor(Function() props.Text = "Properties for Work Order #" & id)
+        ' The user clicks "enable shadow copies" off, then on again (a click toggles the box, then raises Click).
+        Dim chk As CheckBox = Client.P(props, "chkEnableShadowCopy")
+        For Each wanted As Boolean In {False, True}
+            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chk, {EventArgs.Empty})
+            Assert.Equal(wanted, chk.Checked)
+            Assert.Equal(wanted, ServerOrder(id).WoProperties.Wo_EnableShadowCopy)
+        Next
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Client.P(Client.Tab, "txtSummary").Text = "Changed once"
+        Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
+        props.Close()
+        Client.SelectOrders(id)
+        Client.Main.ViewProperties()
+        props = Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType.Name = "frmProperties")
+        Client.WaitFor(Function() props.Text = "Properties for Work Order #" & id)
+        Client.P(props, "TabControl1").SelectedTab = Client.P(props, "tbShadowCopies")
+        Client.WaitFor(Function() CType(Client.P(props, "lstShadowCopies"), ListView).Items.Count > 0)
+        Client.Stop()
+    End Sub
+
 End Class
