@@ -546,4 +546,135 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub Note_IsAddedInItsDialog_AndSavedWithTheUser()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(NoteAdd))
+    End Sub
+    Private Shared Sub NoteAdd()
+        Client.Start()
+        Client.Main.User_Add()
+        Dim user As Object = Client.Tab
+        Client.P(user, "txtUsername").Text = "dora"
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmNoteAddEdit", Sub(f)
+                                                                                      Client.P(f, "txtSummary").Text = "Call back"
+                                                                                      Client.P(f, "txtNotes").Text = "About the printer | fuser"
+                                                                                      Client.P(f, "btnOK").PerformClick()
+                                                                                  End Sub)
+        Client.P(user, "ctrlUserInfo").Note_Add()
+        user.Add()
+        Dim note() As String = CStr(UserManagement.GetUser("dora").User_Notes(0)).Split("|"c)
+        Assert.Equal("Call back", note(0))
+        Assert.Equal("About the printer / fuser", dtFunctions.DecodeString(note(2)))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub CopyToAndMoveToFolder_PutTheWorkOrderInTheChosenFolder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(CopyMoveToFolder))
+    End Sub
+    Private Shared Sub CopyMoveToFolder()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Goes elsewhere", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Const target As String = "\Work Orders\Incoming Work Orders"
+        Dim choose As Action(Of Form) = Sub(f)
+                                            Dim tree As TreeView = Client.P(f, "tvFolders")
+                                            Dim all As New List(Of TreeNode)(tree.Nodes.Cast(Of TreeNode))
+                                            For i As Integer = 0 To Integer.MaxValue
+                                                If i >= all.Count Then Exit For
+                                                all.AddRange(all(i).Nodes.Cast(Of TreeNode))
+                                            Next
+                                            tree.SelectedNode = all.First(Function(n) "\" & n.FullPath = target)
+                                            Client.P(f, "btnOK").PerformClick()
+                                        End Sub
+        For Each job As String In {"WorkOrder_CopyToFolder", "WorkOrder_MoveToFolder"}
+            Client.Browse("\Work Orders")
+            Client.SelectOrders(id)
+            Client.Driver = Tuple.Create("frmBrowseForFolder", choose)
+            CallByName(Client.Main, job, CallType.Method)
+        Next
+        Assert.Equal(target, ServerOrder(id).WoPath)
+        Dim folder As Folder = FolderManagement.Locate(target, modOrganization.Collection.Folders.Folders)
+        Assert.Equal(2, folder.FolderItems.OfType(Of WorkOrder).Where(Function(w) w.WoSummary = "Goes elsewhere").Count)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Export_WritesTheCurrentView_HtmlAndXml()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(ExportViewHtmlXml))
+    End Sub
+    Private Shared Sub ExportViewHtmlXml()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Export me", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(dir)
+        Client.FileToChoose = Path.Combine(dir, "view.html")
+        Client.P(Client.Main, "mnuExportCurrentView").PerformClick()
+        Client.FileToChoose = Path.Combine(dir, "order.html")
+        Client.Main.Export(TheExportType.HTML)
+        Client.FileToChoose = Path.Combine(dir, "order.xml")
+        Client.Main.Export(TheExportType.XML)
+        For Each name As String In {"view.html", "order.html", "order.xml"}
+            Assert.True(File.Exists(Path.Combine(dir, name)), name & ": " & String.Join(" | ", Client.Shown))
+            Assert.Contains("Export me", File.ReadAllText(Path.Combine(dir, name)))
+        Next
+        Dim xml As WorkOrder = dtFunctions.GetDeserializedClass(File.ReadAllText(Path.Combine(dir, "order.xml")), GetType(WorkOrder))
+        Assert.Equal(id, xml.WoId)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Pickers_SetTheTechnicianAndRequester()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(PickUsers))
+    End Sub
+    Private Shared Sub PickUsers()
+        Client.Start()
+        Client.Main.WorkOrder_Add()
+        Dim wo As Object = Client.Tab
+        ' The user lists all users, waits for them, ticks (or selects) "tech" and clicks OK.
+        Dim pick As Action(Of Form) = Nothing
+        pick = Sub(f)
+                   Dim list As ListView = Client.P(f, "lstUsers")
+                   Dim tech As ListViewItem = list.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = "tech")
+                   If Client.P(f, "lstUserType").SelectedIndex <> 3 Then Client.P(f, "lstUserType").SelectedIndex = 3
+                   If tech Is Nothing OrElse Client.P(f, "pnlHide").Visible Then Client.Driver = Tuple.Create("frmBrowseForUsers", pick) : Return
+                   tech.Checked = list.CheckBoxes : tech.Selected = True
+                   Client.P(f, "btnOK").PerformClick()
+               End Sub
+        For Each button As String In {"btnGetTechnicians", "btnGetRequester"}
+            Client.Driver = Tuple.Create("frmBrowseForUsers", pick)
+            Client.P(Client.Main, "pnlFenraNor", button).PerformClick()
+        Next
+        Client.P(wo, "txtSummary").Text = "Assigned"
+        Client.P(wo, "lstPriority").SelectedIndex = 1
+        Client.P(wo, "lstStatus").SelectedIndex = 0
+        wo.Add()
+        Assert.Equal({"tech"}, ServerOrder(wo.CurrentWorkOrderID).WoTechnician.Cast(Of String).ToArray)
+        Assert.Equal("tech", ServerOrder(wo.CurrentWorkOrderID).WoRequester)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub CompletedWorkOrder_GoesToTheDefaultCompletionFolder_WhenTheUserAgrees()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(DefaultCompletion))
+    End Sub
+    Private Shared Sub DefaultCompletion()
+        Client.Start()
+        Const settings As String = "FenraNor.DataTrack.Settings.ModSettings"
+        Client.M(settings, "EnableDefaultCompletionFolder", True)
+        Client.M(settings, "DefaultCompletionFolder", "\Work Orders\Incoming Work Orders")
+        ' Status "Completed": No leaves it unsaved, Yes saves it in the default completion folder.
+        Client.Answer = DialogResult.No
+        Dim wo As Object = Client.AddOrder("All done", "\Work Orders")
+        Assert.Equal(0, CInt(wo.CurrentWorkOrderID))
+        Client.Answer = DialogResult.Yes
+        wo.Add()
+        Assert.Contains(Client.Shown, Function(m) m.StartsWith("frmDefaultCompletion"))
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(wo.CurrentWorkOrderID).WoPath)
+        Client.Stop()
+    End Sub
+
 End Class
