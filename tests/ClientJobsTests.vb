@@ -677,4 +677,37 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub DragAndDrop_OntoAFolder_MovesTheWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(DragOntoFolder))
+    End Sub
+    Private Shared Sub DragOntoFolder()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Dragged", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Dim list As ListView = Client.P(Client.Main, "ctrlMain", "lstMain")
+        Dim tree As TreeView = Client.P(Client.Main, "pnlFenraNor", "lstFolders")
+        ' The drop as Windows Forms hands it on: the dragged row, at the screen point of the target.
+        Dim drop As Action(Of Control, Rectangle) = Sub(target, bounds)
+                                                        Dim at As Point = target.PointToScreen(New Point(bounds.X + 2, bounds.Y + bounds.Height \ 2))
+                                                        Dim row As ListViewItem = list.Items.Cast(Of ListViewItem).First(Function(i) TypeOf i.Tag Is String AndAlso i.SubItems(1).Text = CStr(id))
+                                                        Dim args As New DragEventArgs(New DataObject(row), 0, at.X, at.Y, DragDropEffects.Move, DragDropEffects.Move)
+                                                        GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {args})
+                                                    End Sub
+        ' Onto a folder's row in the list.
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        drop(list, list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Incoming Work Orders").Bounds)
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        ' Onto a folder in the folder tree.
+        Client.Browse("\Work Orders\Incoming Work Orders")
+        Client.WaitFor(Function() list.Items.Cast(Of ListViewItem).Any(Function(i) TypeOf i.Tag Is String AndAlso i.SubItems(1).Text = CStr(id)))
+        Client.SelectOrders(id)
+        Dim node As TreeNode = tree.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Work Orders")
+        node.EnsureVisible()
+        drop(tree, node.Bounds)
+        Assert.Equal("\Work Orders", ServerOrder(id).WoPath)
+        Client.Stop()
+    End Sub
+
 End Class
