@@ -5,6 +5,10 @@ Imports Xunit
 ' copied files, so a program's code that reads them from Application.StartupPath (the folder of the
 ' process's exe) finds them as it does when installed. The job is a Private Shared Sub of the class; the
 ' test passes when it returns without an exception.
+' The tests run one at a time, so that each job's programs (ASP.NET's first page compile, the GUI jobs'
+' own processes) have the machine and the display to themselves.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Module OwnProcess
     Public Sub Run(ByVal TestClass As Type, ByVal Job As String)
         ' The X server resets when its last client leaves and refuses clients meanwhile; this process
