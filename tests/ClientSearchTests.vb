@@ -32,7 +32,7 @@ Public Class ClientSearchTests
     ''' the client's main window logged on as ann, showing \Work Orders.</summary>
     Private Shared Sub LogOn()
         modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
-        modOrganization.Collection.Settings_ArchiveFolder = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)
+        modOrganization.Collection.Settings_ArchiveFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
         Dim ann As New User
         ann.User_Name = "ann" : ann.User_Password = "pw" : ann.User_Type = TheUserType.Administrator
         UserManagement.AddUser(ann)
@@ -60,6 +60,7 @@ Public Class ClientSearchTests
         SetShared("DataTrack.Settings.ModSettings", "FirstRun", False)
         SetShared("DataTrack.Settings.ModSettings", "EnableTips", False)
         Answerer.Start()
+        Handlers.Clear() : Handled.Clear() : Pending.Clear()
         Dim Service As Object = Activator.CreateInstance(ClientType("DataTrack.Components.Services.ServerComponentService"))
         Service.Url = "http://127.0.0.1:" & Port & "/DataTrack.soap"
         SetShared("DataTrack.RemoteAccess.Service.modService", "Service", Service)
@@ -69,6 +70,7 @@ Public Class ClientSearchTests
         Main.Show()
         Application.DoEvents()
         Main.GetInitialSystem()
+        WaitFor(Function() List.Items.Count > 0)
         Main.SetCurrentDirectory("\Work Orders")
         WaitFor(Function() List.Items.Count >= 2)
     End Sub
@@ -80,25 +82,47 @@ Public Class ClientSearchTests
             Application.DoEvents()
             Threading.Thread.Sleep(50)
         Loop
-        Assert.True(Condition(), "timed out")
+        Assert.True(Condition(), "timed out; listed: " & Listed())
     End Sub
 
-    ''' <summary>Button captions to press, in turn, in the dialogs the job opens; other message boxes get OK.</summary>
-    Private Shared Answers As New List(Of String)
+    ''' <summary>What to do in each window the job opens, by its class name (a message box: "MessageBoxForm"),
+    ''' in turn; a message box nothing waits for gets OK.</summary>
+    Private Shared Handlers As New List(Of KeyValuePair(Of String, Action(Of Form)))
+    Private Shared Handled As New HashSet(Of Form)
     Private Shared WithEvents Answerer As New Timer With {.Interval = 250}
 
-    Private Shared Sub Answer() Handles Answerer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-            If Not f.Modal Then Continue For
-            For Each Caption As String In Answers.Concat({"OK"}).ToArray
-                Dim b As Button = Buttons(f).FirstOrDefault(Function(x) x.Visible AndAlso x.Text.Replace("&", "") = Caption)
-                If b IsNot Nothing Then
-                    Answers.Remove(Caption)
-                    b.PerformClick()
-                    Exit For
-                End If
-            Next
+    Private Shared Sub Answer(ByVal FormName As String, ByVal Action As Action(Of Form))
+        Handlers.Add(New KeyValuePair(Of String, Action(Of Form))(FormName, Action))
+    End Sub
+
+    ''' <summary>Steps that wait for the window's own work: each runs once its condition holds.</summary>
+    Private Shared Pending As New List(Of KeyValuePair(Of Func(Of Boolean), Action))
+
+    Private Shared Sub When_(ByVal Condition As Func(Of Boolean), ByVal Action As Action)
+        Pending.Add(New KeyValuePair(Of Func(Of Boolean), Action)(Condition, Action))
+    End Sub
+
+    Private Shared Sub OnAnswererTick() Handles Answerer.Tick
+        For Each w In Pending.ToArray
+            If w.Key.Invoke() Then Pending.Remove(w) : DirectCast(Main, Form).BeginInvoke(w.Value)
         Next
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+            If Not f.Visible OrElse Handled.Contains(f) Then Continue For
+            Dim h = Handlers.FirstOrDefault(Function(x) x.Key = f.GetType.Name)
+            If h.Value IsNot Nothing Then
+                Handled.Add(f) : Handlers.Remove(h)
+                ' Run from the message loop, not inside the tick: a dialog it opens then still gets its answer.
+                f.BeginInvoke(New MethodInvoker(Sub() h.Value.Invoke(f)))
+            ElseIf f.GetType.Name = "MessageBoxForm" Then
+                Handled.Add(f)
+                Press(f, "OK")
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Clicks the button of that caption.</summary>
+    Private Shared Sub Press(ByVal f As Control, ByVal Caption As String)
+        Buttons(f).First(Function(x) x.Visible AndAlso x.Text.Replace("&", "").Trim = Caption).PerformClick()
     End Sub
 
     Private Shared Function Buttons(ByVal Parent As Control) As IEnumerable(Of Button)
@@ -132,6 +156,10 @@ Public Class ClientSearchTests
     Private Shared Sub Job(ByVal Body As Action)
         Try
             Body()
+            ' The windows go before the process ends (their tray icon's finalizer would find the X connection closed).
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                f.Dispose()
+            Next
             Environment.Exit(0)
         Catch ex As Exception
             Console.WriteLine(ex.ToString)
@@ -148,10 +176,86 @@ Public Class ClientSearchTests
                 M(pnl, "pnlSearchPanel.txtWoCriteria").Text = "printer"
                 ' Enter in the criteria box runs the search.
                 pnl.OnKeyPressed(M(pnl, "pnlSearchPanel.txtWoCriteria"), New KeyPressEventArgs(ChrW(Keys.Enter)))
-                WaitFor(Function() pnl.GetSearchThread Is Nothing)
-                Assert.Equal("\Search Results", Main.CurrentFolderHeader.Folder_Path)
+                WaitFor(Function() pnl.GetSearchThread Is Nothing AndAlso Main.CurrentFolderHeader.Folder_Path = "\Search Results")
                 Assert.Equal("Printer jammed", Listed())
             End Sub)
+    End Sub
+
+    ''' <summary>The item list's context menu opens (its Popup sets the menus from the selection).</summary>
+    Private Shared Sub RightClick()
+        Dim Menu As ContextMenu = M(Main, "MainContextMenu")
+        GetType(ContextMenu).GetMethod("OnPopup", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Menu, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub Select_(ByVal List As ListView, ByVal Text As String)
+        For Each Item As ListViewItem In List.Items
+            Item.Selected = (Item.Text = Text)
+        Next
+    End Sub
+
+    Private Shared Sub ArchiveJob()
+        Job(Sub()
+                LogOn()
+                ' A new archive with a password.
+                Answer("frmArchiveAddEdit", Sub(f)
+                                                M(f, "txtArchiveName").Text = "Old jobs"
+                                                Answer("frmSetPassword", Sub(p)
+                                                                             M(p, "txtPass1").Text = "secret" : M(p, "txtPass2").Text = "secret"
+                                                                             Press(p, "OK")
+                                                                         End Sub)
+                                                M(f, "chkPassword").Checked = True
+                                                Press(f, "Next >")
+                                                When_(Function() M(f, "pnlStep2").Visible AndAlso M(f, "btnNext").Enabled,
+                                                      Sub()
+                                                          Press(f, "Next >")
+                                                          Press(f, "Finish")
+                                                      End Sub)
+                                            End Sub)
+                M(Main, "mnuNewArchive").PerformClick()
+                WaitFor(Function() Handlers.Count = 0 AndAlso Pending.Count = 0 AndAlso Not Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType.Name = "frmArchiveAddEdit"))
+
+                ' Send a work order to it.
+                Select_(List, "Printer jammed")
+                Answer("frmArchiveSendTo", Sub(f)
+                                               When_(Function() M(f, "lstArchives").Items.Count = 1,
+                                                     Sub()
+                                                         M(f, "lstArchives").Items(0).Selected = True
+                                                         Press(f, "Select")
+                                                     End Sub)
+                                           End Sub)
+                RightClick()
+                M(Main, "mnuSendToArchive").PerformClick()
+                WaitFor(Function() Not Listed().Contains("Printer jammed"))
+
+                ' Open the archive and extract the work order back to \Work Orders.
+                Main.SetCurrentDirectory("\Archives")
+                WaitFor(Function() List.Items.Count = 1)
+                List.Items(0).Selected = True
+                Main.Item_Open()
+                Dim Details As Form = Nothing
+                WaitFor(Function()
+                            Details = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = "frmArchiveDetails")
+                            Return Details IsNot Nothing AndAlso M(Details, "lstWorkOrders").Items.Count = 1
+                        End Function)
+                ' The user turns to the tab of the archive's work orders and selects the one.
+                Dim Page As Control = M(Details, "lstWorkOrders").Parent
+                Do Until TypeOf Page Is TabPage : Page = Page.Parent : Loop
+                M(Details, "TabControl1").SelectedTab = Page
+                WaitFor(Function()
+                            M(Details, "lstWorkOrders").Items(0).Selected = True
+                            Return M(Details, "btnExtract").Enabled
+                        End Function)
+                Answer("frmBrowseForFolder", Sub(f) Press(f, "OK"))
+                M(Details, "btnExtract").PerformClick()
+                WaitFor(Function() M(Details, "lstWorkOrders").Items.Count = 0)
+                Main.SetCurrentDirectory("\Work Orders")
+                WaitFor(Function() Listed().Contains("Printer jammed"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Archive_TakesAWorkOrderAndGivesItBack()
+        OwnProcess.Run(GetType(ClientSearchTests), "ArchiveJob")
     End Sub
 
     <Fact>

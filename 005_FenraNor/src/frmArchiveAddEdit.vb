@@ -146,7 +146,12 @@ Public Class frmArchiveAddEdit
         ' The password is sent only in encrypted form, and only when the box is checked; otherwise
         ' Nothing is passed.
         xObject = modService.Archive_CreateArchive(txtArchiveName.Text, txtArchiveDescription.Text, lstArchiveType.SelectedIndex, If(chkPassword.Checked = False, Nothing, Encryption.Encrypt(Password, "ENCRYPTION_KEY_PLACEHOLDER")))
+        ' This runs on a worker thread: the outcome is shown on the window's thread, as Render is.
+        Me.Invoke(New del_Added(AddressOf RenderAdded), New Object() {xObject})
+    End Sub
 
+    Private Delegate Sub del_Added(ByVal xObject As Object)
+    Private Sub RenderAdded(ByVal xObject As Object)
         ' Nothing means the server did not create the archive. The controls are re-enabled so the
         ' user can correct the entries and press Finish again.
         If xObject Is Nothing = False Then

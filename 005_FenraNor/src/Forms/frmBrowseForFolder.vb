@@ -46,12 +46,11 @@ Public Class frmBrowseForFolder
         If tvFolders.SelectedNode Is Nothing AndAlso tvFolders.Nodes.Count > 0 Then tvFolders.SelectedNode = tvFolders.Nodes(0)
     End Sub
 
-    ''' <summary>Each listing: name (0), path (1), folder type (2), child listings (3).</summary>
+    ''' <summary>Each listing: name (0), path parts (1), folder type (2), child listings (3).</summary>
     Private Sub AddFolders(ByVal Folders As Object(), ByVal Nodes As TreeNodeCollection)
         For Each Listing As Object() In Folders
             If Not Listing Is Nothing Then
                 Dim Node As New TreeNode(CStr(Listing(0)))
-                Node.Tag = CStr(Listing(1))
                 Select Case CInt(Listing(2))
                     Case TheFolderType.WorkOrders : Node.ImageIndex = 29
                     Case TheFolderType.Archives : Node.ImageIndex = 30
@@ -61,6 +60,8 @@ Public Class frmBrowseForFolder
                 End Select
                 Node.SelectedImageIndex = Node.ImageIndex
                 Nodes.Add(Node)
+                ' Listing(1) is the path as a list of names; the path is the node's place in the tree, as the folders pane reads it.
+                Node.Tag = "\" & Node.FullPath
                 If dtFunctions.FormatPath(CStr(Node.Tag)) = dtFunctions.FormatPath(ReturnDirectory) Then tvFolders.SelectedNode = Node
                 If Listing.Length > 3 AndAlso TypeOf Listing(3) Is Object() Then AddFolders(CType(Listing(3), Object()), Node.Nodes)
             End If
