@@ -156,10 +156,8 @@ Public Class ClientSearchTests
     Private Shared Sub Job(ByVal Body As Action)
         Try
             Body()
-            ' The windows go before the process ends (their tray icon's finalizer would find the X connection closed).
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                f.Dispose()
-            Next
+            ' The tray icon goes with the window, as on log-off; left to its finalizer it fails after the display has gone.
+            M(Main, "notificationIcon").Dispose()
             Environment.Exit(0)
         Catch ex As Exception
             Console.WriteLine(ex.ToString)

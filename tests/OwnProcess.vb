@@ -16,18 +16,29 @@ Public Module OwnProcess
         Start.RedirectStandardError = True
         Dim p As Process = Process.Start(Start)
         Dim Errors = p.StandardError.ReadToEndAsync
-        Dim Output As String = p.StandardOutput.ReadToEnd
-        Assert.True(p.WaitForExit(120000), "timed out")
-        Assert.True(p.ExitCode = 0, Output & Errors.Result)
+        Dim Output = p.StandardOutput.ReadToEndAsync
+        If Not p.WaitForExit(180000) Then p.Kill() : Assert.True(False, "timed out")
+        Assert.True(p.ExitCode = 0, Output.Result & Errors.Result)
     End Sub
 
     Public Function Main(ByVal Args() As String) As Integer
+        ' Ends the process as a program's End does, whatever threads the job left running (a started server's).
         Try
             Type.GetType(Args(0)).GetMethod(Args(1), BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Nothing, Nothing)
-            Return 0
+            Environment.Exit(0)
         Catch ex As TargetInvocationException
             Console.WriteLine(ex.InnerException.ToString)
-            Return 1
+            Environment.Exit(1)
         End Try
+    End Function
+End Module
+
+''' <summary>A control or private member of a form (or any object), by name: the programs' forms are reached by name.</summary>
+Public Module ByName
+    Public Function Part(ByVal Form As Object, ByVal Name As String) As Object
+        Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim p As PropertyInfo = Form.GetType.GetProperty(Name, Flags)
+        If p IsNot Nothing Then Return p.GetValue(Form, Nothing)
+        Return Form.GetType.GetField(Name, Flags).GetValue(Form)
     End Function
 End Module

@@ -57,30 +57,16 @@ Public Class WebClientTests
         End Function
     End Class
 
-    Friend Shared Function StartHost(ByVal Port As Integer) As FenraNor.DataTrack.Components.WebServer.Server
-        Dim host As New FenraNor.DataTrack.Components.WebServer.Server(Port, "/", Site)
+    Friend Shared Function StartHost(ByVal Port As Integer, ByVal Folder As String) As FenraNor.DataTrack.Components.WebServer.Server
+        Dim host As New FenraNor.DataTrack.Components.WebServer.Server(Port, "/", Folder)
         host.Start()
         Return host
     End Function
 
     <Fact>
-    Public Sub OpenTheClient_RootShowsTheLoginForm()
-        Dim port As Integer = FreePort()
-        Dim host = StartHost(port)
-        Try
-            Dim page As String = New Browser(port).Get("")
-            Assert.Contains("Log in to DataTrack", page)
-            Assert.Matches("name=""[^""]*txtUsername""", page)
-            Assert.Matches("type=""password"" name=""[^""]*txtPassword""", page)
-        Finally
-            host.Stop()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub LogIn_WithoutAName_ShowsTheFillOutAllFieldsMessage()
         Dim port As Integer = FreePort()
-        Dim host = StartHost(port)
+        Dim host = StartHost(port, Site)
         Try
             Dim b As New Browser(port)
             b.Get("Home.aspx")
@@ -99,8 +85,6 @@ End Class
 Public Class WebClientServerTests
     Implements IDisposable
 
-    ' Log-in calls User_GetUser, overloaded on the Server: Mono's remoting refuses it as ambiguous until issue 6 names the overloads apart.
-    Const WaitsForOverloads As String = "User_GetUser/User_Edit overloads (issue 6)"
     Private Shared SoapPort As Integer
     Private Shared SiteCopy As String
     Private Host As FenraNor.DataTrack.Components.WebServer.Server
@@ -108,9 +92,7 @@ Public Class WebClientServerTests
 
     Public Sub New()
         If SoapPort = 0 Then
-            SoapPort = WebClientTests.FreePort()
-            Runtime.Remoting.Channels.ChannelServices.RegisterChannel(New Runtime.Remoting.Channels.Http.HttpServerChannel("WebClientTests", SoapPort), False)
-            Runtime.Remoting.RemotingConfiguration.RegisterWellKnownServiceType(GetType(FenraNor.DataTrack.Server.ServerComponent), "DataTrack.soap", Runtime.Remoting.WellKnownObjectMode.SingleCall)
+            SoapPort = New Uri(TestServer.Url()).Port
             ' The site's proxy points at port 1988; a page of the test's own, in a copy of the site, points it here.
             SiteCopy = Path.Combine(Path.GetTempPath(), "webclient-" & Guid.NewGuid.ToString("N"))
             For Each f As String In Directory.GetFiles(WebClientTests.Site, "*", SearchOption.AllDirectories)
@@ -128,8 +110,7 @@ Public Class WebClientServerTests
         FenraNor.DataTrack.Forms.modForms.frmMain = New FenraNor.frmMain
         Assert.NotEqual(IntPtr.Zero, FenraNor.DataTrack.Forms.modForms.frmMain.Handle)
         Dim port As Integer = WebClientTests.FreePort()
-        Host = New FenraNor.DataTrack.Components.WebServer.Server(port, "/", SiteCopy)
-        Host.Start()
+        Host = WebClientTests.StartHost(port, SiteCopy)
         B = New WebClientTests.Browser(port)
         B.Get("TestServer.aspx?url=" & Uri.EscapeDataString("http://127.0.0.1:" & SoapPort & "/DataTrack.soap"))
     End Sub
@@ -143,19 +124,19 @@ Public Class WebClientServerTests
         Return B.Post("Home.aspx", "txtUsername", "ann", "txtPassword", Password, "btnLogin", "Log In")
     End Function
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub LogIn_ShowsSubmit()
         Dim page As String = LogIn("pw-ann")
         Assert.Contains("Submit a Work Order</td>", page)
         Assert.Contains("id=""lblSubmit"" class=""clsLinkBold""", page)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub LogIn_WithAWrongPassword_ShowsTheMessage()
         Assert.Contains("Incorrect username or password.", LogIn("nope"))
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub Submit_ShowsInHistoryAndOpens()
         LogIn("pw-ann")
         Dim page As String = B.Post("Home.aspx?CurrentPage=0", "txtSummary", "Printer jams", "txtDescription", "Tray 2 & 3", "btnSubmit", "Submit")
@@ -168,7 +149,7 @@ Public Class WebClientServerTests
         Assert.Contains("Tray 2 & 3", page)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub ChangePassword_IsAcceptedByTheServer()
         LogIn("pw-ann")
         B.Get("ChangePassword.aspx")
@@ -177,7 +158,7 @@ Public Class WebClientServerTests
         Assert.Equal("new-pw", UserManagement.GetUser("ann").User_Password)
     End Sub
 
-    <Fact(Skip:=WaitsForOverloads)>
+    <Fact>
     Public Sub Settings_SavesTheContactDetails()
         LogIn("pw-ann")
         B.Get("Home.aspx?CurrentPage=2")

@@ -38,6 +38,9 @@ Partial Public Class frmMain
         'clear forward
         If Not (CurrentBackOrForward) Then Directories_Forward.Clear()
 
+        ' The tree follows the folder on screen; its AfterSelect must not open that folder again
+        ' (a second load cleared the forward list).
+        CurrentDirectoryCreatedFrom = TheCreatedFrom.None
         SelectNode(dtFunctions.FormatPath(CurrentDirectory), pnlFenraNor.lstFolders)
 
         'Cycle the recent folders objects
@@ -423,7 +426,7 @@ Partial Public Class frmMain
         If Not WorkOrders_Collection Is Nothing Then
             CurrentCollection_Folders = CType(WorkOrders_Collection(0), Object())
             Invoke(New del_RenderFolders(AddressOf RenderFolders), New Object() {CurrentCollection_Folders, Me.pnlFenraNor.lstFolders.Nodes})
-            RenderItems(CType(WorkOrders_Collection(1), Object()))
+            Invoke(New del_RenderItems(AddressOf RenderItems), New Object() {CType(WorkOrders_Collection(1), Object())})
         End If
     End Sub
     Private Sub xGetItems()
@@ -432,7 +435,7 @@ Partial Public Class frmMain
         ' sent.
         Thread.Sleep(100)
 
-        RenderItems(CType(modService.Folders_RetrieveFolderItems(CurrentDirectory), Object()))
+        Invoke(New del_RenderItems(AddressOf RenderItems), New Object() {CType(modService.Folders_RetrieveFolderItems(CurrentDirectory), Object())})
 
     End Sub
     Private Sub xGetFolders()

@@ -46,7 +46,7 @@ Public Class frmBrowseForFolder
         If tvFolders.SelectedNode Is Nothing AndAlso tvFolders.Nodes.Count > 0 Then tvFolders.SelectedNode = tvFolders.Nodes(0)
     End Sub
 
-    ''' <summary>Each listing: name (0), path parts (1), folder type (2), child listings (3).</summary>
+    ''' <summary>Each listing: name (0), path segments (1), folder type (2), child listings (3); a node's path is its place in the tree, as in the folders pane.</summary>
     Private Sub AddFolders(ByVal Folders As Object(), ByVal Nodes As TreeNodeCollection)
         For Each Listing As Object() In Folders
             If Not Listing Is Nothing Then
@@ -60,9 +60,7 @@ Public Class frmBrowseForFolder
                 End Select
                 Node.SelectedImageIndex = Node.ImageIndex
                 Nodes.Add(Node)
-                ' Listing(1) is the path as a list of names; the path is the node's place in the tree, as the folders pane reads it.
-                Node.Tag = "\" & Node.FullPath
-                If dtFunctions.FormatPath(CStr(Node.Tag)) = dtFunctions.FormatPath(ReturnDirectory) Then tvFolders.SelectedNode = Node
+                If dtFunctions.FormatPath("\" & Node.FullPath) = dtFunctions.FormatPath(ReturnDirectory) Then tvFolders.SelectedNode = Node
                 If Listing.Length > 3 AndAlso TypeOf Listing(3) Is Object() Then AddFolders(CType(Listing(3), Object()), Node.Nodes)
             End If
         Next
@@ -73,7 +71,7 @@ Public Class frmBrowseForFolder
             Me.DialogResult = DialogResult.None
             Return
         End If
-        ReturnDirectory = CStr(tvFolders.SelectedNode.Tag)
+        ReturnDirectory = "\" & tvFolders.SelectedNode.FullPath
         Me.DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -1,0 +1,515 @@
+Imports System.IO
+Imports System.Reflection
+Imports FenraNor.DataTrack.Components
+Imports FenraNor.DataTrack.Organization
+Imports Xunit
+
+''' <summary>
+''' The Desktop Client's work-order jobs through its own code (its main window, work-order tabs and
+''' frmOperations) against the real ServerComponent on a loopback port. Each job runs in a process of
+''' its own: the client keeps its session in modules, and the remoting channel is set once a process.
+''' </summary>
+Public Class ClientJobsTests
+
+    ''' <summary>The client as it stands after a log-on: its main window shown and its folders read.</summary>
+    Friend Class Client
+        Public Shared ReadOnly Asm As [Assembly] = [Assembly].Load("FenraNor DataTrack Desktop Client 2003")
+        Public Shared Main As Object
+
+        Public Shared Function T(ByVal Name As String) As Type
+            Return Asm.GetType(Name, True)
+        End Function
+        ''' <summary>Gets (no value) or sets a member of one of the client's modules.</summary>
+        Public Shared Function M(ByVal TypeName As String, ByVal Member As String, ByVal ParamArray Args() As Object) As Object
+            Dim flags As BindingFlags = BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+            Dim ty As Type = T(TypeName)
+            If ty.GetMethod(Member, flags) Is Nothing AndAlso ty.GetProperty(Member, flags) IsNot Nothing AndAlso Args.Length = 1 Then
+                ty.GetProperty(Member, flags).SetValue(Nothing, Args(0), Nothing) : Return Nothing
+            End If
+            Return ty.InvokeMember(Member, flags Or BindingFlags.InvokeMethod Or BindingFlags.GetProperty Or BindingFlags.GetField, Nothing, Nothing, Args)
+        End Function
+
+        ''' <summary>A member of a client object, Friend ones too (the designer's controls): P(frmMain, "ctrlMain", "lstMain").</summary>
+        Public Shared Function P(ByVal O As Object, ByVal ParamArray Path() As String) As Object
+            Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+            For Each name As String In Path
+                Dim ty As Type = O.GetType
+                While ty.GetProperty(name, flags) Is Nothing AndAlso ty.GetField(name, flags) Is Nothing
+                    ty = ty.BaseType
+                End While
+                O = If(ty.GetProperty(name, flags) IsNot Nothing, ty.GetProperty(name, flags).GetValue(O, Nothing), ty.GetField(name, flags).GetValue(O))
+            Next
+            Return O
+        End Function
+
+        ''' <summary>Starts the Server's endpoint, logs "tech" on and shows the client's main window.</summary>
+        Public Shared Sub Start()
+            Dim port As Integer = WebClientTests.FreePort()
+            Runtime.Remoting.Channels.ChannelServices.RegisterChannel(New Runtime.Remoting.Channels.Http.HttpServerChannel("ClientJobs", port), False)
+            Runtime.Remoting.RemotingConfiguration.RegisterWellKnownServiceType(GetType(DataTrack.Server.ServerComponent), "DataTrack.soap", Runtime.Remoting.WellKnownObjectMode.SingleCall)
+            modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
+            Dim u As New User
+            u.User_Name = "tech" : u.User_Password = "pw"
+            UserManagement.AddUser(u)
+            ' The Server logs each job in its window.
+            FenraNor.DataTrack.Forms.modForms.frmMain = New FenraNor.frmMain
+            Assert.NotEqual(IntPtr.Zero, FenraNor.DataTrack.Forms.modForms.frmMain.Handle)
+            modOrganization.Collection.Settings_AuxiliarTCPipPort = WebClientTests.FreePort()
+            FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Server_Start()
+            ' A failing job must not leave the process waiting on the listener.
+            P(FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer, "xThread").IsBackground = True
+
+            StartAnswering()
+            ' As modForms.Main and frmLogin.Connect do it.
+            If M("FenraNor.DataTrack.Registration.Registration", "GetFirstRun") Then
+                M("FenraNor.DataTrack.Registration.Registration", "SetFirstRun", False)
+                M("FenraNor.DataTrack.Registration.Registration", "SetRegistrationDate")
+            End If
+            M("FenraNor.DataTrack.Settings.ModSettings", "LoadSettings")
+            ' Past the first start's import of server settings and the tip of the day.
+            M("FenraNor.DataTrack.Settings.ModSettings", "FirstRun", False)
+            M("FenraNor.DataTrack.Settings.ModSettings", "EnableTips", False)
+            Dim svc As Object = Activator.CreateInstance(T("FenraNor.DataTrack.Components.Services.ServerComponentService"))
+            svc.Url = "http://127.0.0.1:" & port & "/DataTrack.soap"
+            M("FenraNor.DataTrack.RemoteAccess.Service.modService", "Service", svc)
+            M("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentUser", UserManagement.GetUser("tech"))
+            M("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentHost", "127.0.0.1")
+            ' The push connection: the Server answers with the client's GUID, which every job sends.
+            Dim tcp As Object = Activator.CreateInstance(T("FenraNor.DataTrack.Components.TCPConnection"))
+            M("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentClient", tcp)
+            Threading.Thread.Sleep(300)
+            tcp.Connect("127.0.0.1", modOrganization.Collection.Settings_AuxiliarTCPipPort)
+            WaitFor(Function() M("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "ConnectedTCP"))
+            Main = Activator.CreateInstance(T("FenraNor.frmMain"))
+            M("FenraNor.DataTrack.Forms.modForms", "frmMain", Main)
+            Main.DisableFeaturesExtended(True, True)
+            Main.Show()
+            Application.DoEvents()
+            Main.GetInitialSystem()
+            WaitFor(Function() P(Main, "GetWorkOrdersThread") Is Nothing OrElse Not P(Main, "GetWorkOrdersThread").IsAlive)
+        End Sub
+
+        ''' <summary>Ends the session so that the process can end (the tray icon goes with the window).</summary>
+        Public Shared Sub [Stop]()
+            Answerer.Stop()
+            P(Main, "notificationIcon").Dispose()
+            FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Server_Stop()
+        End Sub
+
+        ''' <summary>Pumps messages until the condition holds (or fails after 20 s).</summary>
+        Public Shared Sub WaitFor(ByVal Condition As Func(Of Boolean))
+            Dim until As Date = Now.AddSeconds(20)
+            While Not Condition()
+                Assert.True(Now < until, "timed out")
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            End While
+            Application.DoEvents()
+        End Sub
+
+        ''' <summary>Opens a folder as a double-click on it does, and waits for its rows.</summary>
+        Public Shared Sub Browse(ByVal Folder As String)
+            ' The status bar shows the folder once its rows are in.
+            P(Main, "pnlPath").Text = ""
+            Main.SetCurrentDirectory(Folder)
+            WaitFor(Function() P(Main, "pnlPath").Text = Folder)
+        End Sub
+
+        ''' <summary>Selects the rows of the given work orders in the list.</summary>
+        Public Shared Sub SelectOrders(ByVal ParamArray Ids() As Integer)
+            For Each li As ListViewItem In P(Main, "ctrlMain", "lstMain").Items
+                li.Selected = TypeOf li.Tag Is String AndAlso Ids.Contains(CInt(li.SubItems(1).Text))
+            Next
+        End Sub
+
+        ''' <summary>The answer given to every modal dialog and message box (but frmOperations, which closes itself).</summary>
+        Public Shared Answer As DialogResult = DialogResult.Yes
+        Public Shared Shown As New List(Of String)
+        Private Shared Answerer As Timer
+        ''' <summary>The file that the next file dialog chooses.</summary>
+        Public Shared FileToChoose As String
+        ''' <summary>Fills in the next dialog of the named type as the user would, instead of answering it.</summary>
+        Public Shared Driver As Tuple(Of String, Action(Of Form))
+        Private Shared Sub StartAnswering()
+            Answerer = New Timer With {.Interval = 150}
+            AddHandler Answerer.Tick, Sub()
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                              If FileToChoose IsNot Nothing AndAlso f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso TypeOf P(f, "owner") Is FileDialog Then
+                                                  ' Mono's file dialog: type the file's name and click Save/Open.
+                                                  P(f, "owner", "fileNameComboBox").Text = FileToChoose : FileToChoose = Nothing
+                                                  P(f, "owner", "openSaveButton").PerformClick()
+                                              ElseIf f.Modal AndAlso f.Visible AndAlso Driver IsNot Nothing AndAlso f.GetType.Name = Driver.Item1 Then
+                                                  Dim drive As Action(Of Form) = Driver.Item2 : Driver = Nothing
+                                                  drive(f)
+                                              ElseIf f.Modal AndAlso f.GetType.Name <> "frmOperations" AndAlso f.Visible Then
+                                                  Dim text As Reflection.FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                                  Shown.Add(f.GetType.Name & ": " & f.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(f))))
+                                                  f.DialogResult = Answer
+                                              End If
+                                          Next
+                                      End Sub
+            Answerer.Start()
+        End Sub
+
+        ''' <summary>The control of the selected tab (a work order's editor).</summary>
+        Public Shared Function Tab() As Object
+            Return P(Main, "tbMain").SelectedTab.Controls(0)
+        End Function
+
+        ''' <summary>Adds a work order through a new-work-order tab, as the user fills it in and clicks OK.</summary>
+        Public Shared Function AddOrder(ByVal Summary As String, ByVal Folder As String) As Object
+            Main.WorkOrder_Add()
+            Dim wo As Object = Tab()
+            P(wo, "txtSummary").Text = Summary
+            P(wo, "lstPriority").SelectedIndex = 1
+            P(wo, "lstStatus").SelectedIndex = 0
+            P(wo, "txtDirectory").Text = Folder
+            wo.Add()
+            Return wo
+        End Function
+    End Class
+
+    Private Shared Function ServerOrder(ByVal Id As Integer) As WorkOrder
+        Return WorkOrderManagement.WorkOrder_Retrieve(Id, modOrganization.Collection.Folders.Folders)
+    End Function
+
+    <Fact>
+    Public Sub NewWorkOrder_IsSavedAndOpens()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(AddThenOpen))
+    End Sub
+    Private Shared Sub AddThenOpen()
+        Client.Start()
+        Dim wo As Object = Client.AddOrder("Printer jams", "\Work Orders")
+        Dim id As Integer = wo.CurrentWorkOrderID
+        Assert.True(id > 0, String.Join(" | ", Client.Shown))
+        Assert.Equal("Work Order #" & id, wo.CurrentTabPage.Text)
+
+        Assert.Equal("Printer jams", ServerOrder(id).WoSummary)
+        Assert.Equal("\Work Orders", ServerOrder(id).WoPath)
+
+        ' Closed, then opened again by number.
+        wo.Close()
+        Client.Main.Open_WorkOrderItem(id + 0, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal("Printer jams", Client.P(Client.Tab, "txtSummary").Text)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub OpenedWorkOrder_IsEditedAndSaved()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(EditAndSave))
+    End Sub
+    Private Shared Sub EditAndSave()
+        Client.Start()
+        ' The tab of a new work order goes on as its editor once saved.
+        Dim wo As Object = Client.AddOrder("Printer jams", "\Work Orders")
+        Client.P(wo, "txtSummary").Text = "Printer jams again"
+        Assert.Equal(TheRequestResponse.[True], wo.Edit())
+        Assert.Equal("Printer jams again", ServerOrder(wo.CurrentWorkOrderID).WoSummary)
+        Assert.Empty(Client.Shown.Where(Function(m) m.StartsWith("frmDialogLastWriteInfo")))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderSavedElsewhere_AsksBeforeOverwriting()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(ModifiedElsewhere))
+    End Sub
+    Private Shared Sub ModifiedElsewhere()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Printer jams", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        ' Another client saves it meanwhile.
+        Threading.Thread.Sleep(20)
+        Dim other As WorkOrder = ServerOrder(id)
+        Dim copy As WorkOrder = dtFunctions.GetDeserializedClass(dtFunctions.GetSerializedClass(other, GetType(WorkOrder)), GetType(WorkOrder))
+        copy.WoSummary = "Changed elsewhere" : copy.WoProperties.Wo_DateModified = Now
+        Assert.Equal(TheRequestResponse.[True], WorkOrderManagement.WorkOrder_Edit("tech", "pw", copy))
+
+        Client.P(Client.Tab, "txtSummary").Text = "Mine"
+        Client.Answer = DialogResult.Yes
+        Client.Tab.Edit()
+        Assert.Contains(Client.Shown, Function(m) m.StartsWith("frmDialogLastWriteInfo"))
+        Assert.Equal("Mine", ServerOrder(id).WoSummary)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Delete_MovesTheWorkOrderToTheRecycleBin()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(DeleteToRecycleBin))
+    End Sub
+    Private Shared Sub DeleteToRecycleBin()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Old request", "\Work Orders").CurrentWorkOrderID
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.Item_Delete()
+        Assert.Equal("\Recycle Bin", ServerOrder(id).WoPath)
+        Client.Browse("\Recycle Bin")
+        Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "lstMain").Items.Count > 0)
+        Client.SelectOrders(id)
+        Assert.Equal(1, Client.P(Client.Main, "ctrlMain", "lstMain").SelectedItems.Count)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub CutAndPaste_MovesTheWorkOrderToTheFolder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(CutAndPaste))
+    End Sub
+    Private Shared Sub CutAndPaste()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Move me", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close() ' an open work order is not moved
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.WorkOrder_Cut()
+        Client.Main.WorkOrder_Paste("\Work Orders\Incoming Work Orders", False)
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Revert_PutsTheShadowCopyBack()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RevertToShadowCopy))
+    End Sub
+    Private Shared Sub RevertToShadowCopy()
+        Client.Start()
+        Dim wo As Object = Client.AddOrder("First words", "\Work Orders")
+        Dim id As Integer = wo.CurrentWorkOrderID
+        Const svc As String = "FenraNor.DataTrack.RemoteAccess.Service.modService"
+        Assert.Equal(TheRequestResponse.[True], Client.M(svc, "WorkOrder_EnableDisableShadowCopy", id, True))
+        wo.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Client.P(Client.Tab, "txtSummary").Text = "Second words"
+        Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
+
+        Dim history As Object() = Client.M(svc, "WorkOrder_GetShadowCopyHistory", id)
+        Dim revert As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
+        revert.WorkOrder_Id = id
+        revert.ShadowCopy_Id = CInt(history(0)(0))
+        revert.Show()
+        Client.P(revert, "btnYes").PerformClick()
+        Client.WaitFor(Function() revert.Reverted AndAlso Client.P(revert, "btnYes").Enabled)
+        Assert.Equal("First words", ServerOrder(id).WoSummary)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub ExportedOfflineWorkOrder_OpensOffline_AndImportsBack()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(ExportOfflineImport))
+    End Sub
+    Private Shared Sub ExportOfflineImport()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Take it home", "\Work Orders").CurrentWorkOrderID
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".dtw")
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.FileToChoose = file
+        Client.Main.Export(TheExportType.WorkOrder)
+        Assert.True(IO.File.Exists(file), String.Join(" | ", Client.Shown))
+
+        ' The Offline Extension (the client started with the file) opens, edits and saves it.
+        Dim offline As Object = Activator.CreateInstance(Client.T("FenraNor.frmOfflineExtension"), file)
+        offline.Show()
+        Client.WaitFor(Function() Client.P(offline, "txtSummary").Text = "Take it home")
+        Client.P(offline, "txtSummary").Text = "Done at home"
+        Client.P(offline, "txtProblemDescription").Text = "Fixed"
+        offline.Edit()
+        Assert.True(offline.CurrentChangesSaved)
+        offline.Dispose()
+
+        Dim import As Object = Activator.CreateInstance(Client.T("FenraNor.frmOperations"))
+        import.OperationMode = TheOperationMode.Import
+        import.ImportedWorkOrders = New String() {file}
+        import.ShowDialog()
+        Assert.Empty(import.ErrorEncounters)
+        Assert.Equal("Done at home", ServerOrder(id).WoSummary)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Print_WritesTheWorkOrderPage()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(PrintWorkOrder))
+    End Sub
+    Private Shared Sub PrintWorkOrder()
+        Client.Start()
+        Dim wo As Object = Client.AddOrder("Print me", "\Work Orders")
+        Dim page As String = Path.Combine(Application.StartupPath, "Work Order.htm")
+        IO.File.Delete(page)
+        Try
+            Client.P(wo, "btnPrint").PerformClick()
+        Catch ex As ComponentModel.Win32Exception
+            ' No program here opens the print form (an HTA); the page is written before it is opened.
+        End Try
+        Assert.Contains("Print me", IO.File.ReadAllText(page))
+        Assert.True(IO.File.Exists(Path.Combine(Application.StartupPath, "Print Form.hta")))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Favorite_IsAddedAndOpensTheWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(FavoriteAddOpen))
+    End Sub
+    Private Shared Sub FavoriteAddOpen()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Keep an eye on it", "\Work Orders").CurrentWorkOrderID
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmFavoriteAddEdit", Sub(f)
+                                                                                          Dim tree As TreeView = Client.P(f, "lstFavorites")
+                                                                                          tree.SelectedNode = tree.Nodes(0)
+                                                                                          Client.P(f, "btnOK").PerformClick()
+                                                                                      End Sub)
+        Client.P(Client.Main, "mnuFavorites").PerformDropDown()
+        Client.P(Client.Main, "mnuAddFavorite").PerformClick()
+        Client.Tab.Close()
+        Dim favorite As Object = Nothing
+        For Each item As Object In Client.P(Client.Main, "mnuFavorites").Items
+            If CStr(item.Caption) = "Work Order #" & id & ": Keep an eye on it" Then favorite = item
+        Next
+        Assert.NotNull(favorite)
+        favorite.PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(id, Client.Tab.CurrentWorkOrderID)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub OpenedWorkOrder_IsInTheRecentMenu_AndOpensFromIt()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RecentOpen))
+    End Sub
+    Private Shared Sub RecentOpen()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Seen lately", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Client.Tab.Close()
+        Dim recent As Object = Client.P(Client.Main, "mnuRecentWorkOrders").Items(0)
+        Assert.Equal("&1  Work Order #" & id & ": Seen lately", recent.Caption)
+        recent.PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(id, Client.Tab.CurrentWorkOrderID)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderRestore_BringsBackAPermanentlyDeletedWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RestoreDeleted))
+    End Sub
+    Private Shared Sub RestoreDeleted()
+        Client.Start()
+        Const svc As String = "FenraNor.DataTrack.RemoteAccess.Service.modService"
+        Dim id As Integer = Client.AddOrder("Gone for good", "\Work Orders").CurrentWorkOrderID
+        Assert.Equal(TheRequestResponse.[True], Client.M(svc, "WorkOrder_EnableDisableShadowCopy", id, True))
+        Client.Tab.Close()
+        Client.Main.Open_WorkOrderItem(id, True)
+        Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
+        ' Deleted, then the recycle bin emptied.
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.Item_Delete()
+        Client.Browse("\Recycle Bin")
+        Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "lstMain").Items.Count > 0)
+        Client.Main.RecycleBin_Empty()
+        Assert.False(Client.M(svc, "WorkOrder_Exists", id))
+
+        ' Work Order Restore finds its shadow copies by number; the restore goes to the folder chosen.
+        Dim found As Object() = Client.M(svc, "WorkOrder_GetShadowCopyRestore_WorkOrderID", id)
+        Dim restore As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
+        restore.ShadowCopy_RestoreRevertType = TheRevertOrRestore.Restore
+        restore.WorkOrder_Id = id
+        restore.ShadowCopy_Id = CInt(found(0)(3))
+        restore.Show()
+        Client.Answer = DialogResult.OK
+        Client.P(restore, "btnYes").PerformClick()
+        Client.WaitFor(Function() restore.Reverted AndAlso Client.P(restore, "btnYes").Enabled)
+        Dim folder As Folder = FolderManagement.Locate("\Work Orders", modOrganization.Collection.Folders.Folders)
+        Assert.Single(folder.FolderItems.OfType(Of WorkOrder).Where(Function(w) w.WoSummary = "Gone for good"))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub SendTo_CopiesTheWorkOrderIntoTheFolder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(SendToCopy))
+    End Sub
+    Private Shared Sub SendToCopy()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Copy me", "\Work Orders").CurrentWorkOrderID
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmSendToOption", Sub(f)
+                                                                                       Client.P(f, "chkCopy").Checked = True
+                                                                                       f.DialogResult = DialogResult.OK
+                                                                                   End Sub)
+        Client.Main.WorkOrder_SendTo("\Work Orders\Incoming Work Orders")
+        Assert.Equal("\Work Orders", ServerOrder(id).WoPath)
+        Dim folder As Folder = FolderManagement.Locate("\Work Orders\Incoming Work Orders", modOrganization.Collection.Folders.Folders)
+        Assert.Single(folder.FolderItems.OfType(Of WorkOrder).Where(Function(w) w.WoSummary = "Copy me" AndAlso w.WoId <> id))
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Undo_PutsAMovedWorkOrderBack_AndRedoMovesItAgain()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(UndoRedoMove))
+    End Sub
+    Private Shared Sub UndoRedoMove()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Moved by mistake", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.WorkOrder_Cut()
+        Client.Main.WorkOrder_Paste("\Work Orders\Incoming Work Orders", True) ' as Paste does
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Main.WorkOrder_Undo()
+        Assert.Equal("\Work Orders", ServerOrder(id).WoPath)
+        Client.Main.WorkOrder_Redo()
+        Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub NewWorkOrder_KeepsTheItemAddedInItsDialog()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(AddWithItem))
+    End Sub
+    Private Shared Sub AddWithItem()
+        Client.Start()
+        Client.Main.WorkOrder_Add()
+        Dim wo As Object = Client.Tab
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmWorkOrderItemAddEdit", Sub(f)
+                                                                                               Client.P(f, "txtItemTask").Text = "Replace fuser"
+                                                                                               Client.P(f, "txtTechnician").Text = "tech"
+                                                                                               Client.P(f, "btnOK").PerformClick()
+                                                                                           End Sub)
+        Client.P(wo, "ctrlWorkOrderInformation", "btnItemAdd").PerformClick()
+        Client.P(wo, "txtSummary").Text = "Printer jams"
+        Client.P(wo, "lstPriority").SelectedIndex = 1
+        Client.P(wo, "lstStatus").SelectedIndex = 0
+        wo.Add()
+        Dim items As ArrayList = ServerOrder(wo.CurrentWorkOrderID).WoItems
+        Assert.Equal("Replace fuser", DirectCast(items(0), WorkOrderItem).Item_Task)
+        Assert.Single(items)
+        Client.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub OpenByNumber_OpensTheWorkOrder()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(OpenByNumber))
+    End Sub
+    Private Shared Sub OpenByNumber()
+        Client.Start()
+        Dim id As Integer = Client.AddOrder("Known by number", "\Work Orders").CurrentWorkOrderID
+        Client.Tab.Close()
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmOpen", Sub(f)
+                                                                               Client.P(f, "txtWorkOrderID").Text = CStr(id)
+                                                                               Client.P(f, "btnOK").PerformClick()
+                                                                           End Sub)
+        Client.P(Client.Main, "mnuOpen").PerformClick()
+        Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
+        Assert.Equal("Known by number", Client.P(Client.Tab, "txtSummary").Text)
+        Client.Stop()
+    End Sub
+
+End Class
