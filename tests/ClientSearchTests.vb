@@ -251,6 +251,28 @@ Public Class ClientSearchTests
             End Sub)
     End Sub
 
+    Private Shared Sub RecycleBinJob()
+        Job(Sub()
+                LogOn()
+                Select_(List, "Printer jammed")
+                Call New ServerComponent().WorkOrder_Delete("ann", "pw", CInt(List.SelectedItems(0).SubItems(1).Text), "")
+                Main.SetCurrentDirectory("\Recycle Bin")
+                WaitFor(Function() Listed() = "Printer jammed")
+                List.Items(0).Selected = True
+                RightClick()
+                Answer("MessageBoxForm", Sub(f) Press(f, "Yes"))
+                Main.RecycleBin_Restore()
+                WaitFor(Function() List.Items.Count = 0)
+                Main.SetCurrentDirectory("\Work Orders")
+                WaitFor(Function() Listed().Contains("Printer jammed"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RecycleBin_RestoresAWorkOrder()
+        OwnProcess.Run(GetType(ClientSearchTests), "RecycleBinJob")
+    End Sub
+
     <Fact>
     Public Sub Archive_TakesAWorkOrderAndGivesItBack()
         OwnProcess.Run(GetType(ClientSearchTests), "ArchiveJob")
