@@ -39,6 +39,8 @@ Public Class ClientAdminTests
             registration.InvokeMember("SetFirstRun", Friends, Nothing, Nothing, {False})
             registration.InvokeMember("SetRegistrationDate", Friends, Nothing, Nothing, Nothing)
         End If
+        ' Errors on the window thread go to the client's handler, as its Main hands them.
+        AddHandler Application.ThreadException, [Delegate].CreateDelegate(GetType(Threading.ThreadExceptionEventHandler), ClientType("FenraNor.DataTrack.Forms.modForms").GetMethod("OnThreadException"))
         modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
         modOrganization.Collection.Settings_DefaultTCPipPort = WebClientTests.FreePort()
         modOrganization.Collection.Settings_AuxiliarTCPipPort = WebClientTests.FreePort()
@@ -167,6 +169,60 @@ Public Class ClientAdminTests
     <Fact>
     Public Sub RestrictedUser_IsRefusedANewUser()
         OwnProcess.Run(GetType(ClientAdminTests), "RestrictedUserIsRefused")
+    End Sub
+
+    ''' <summary>The main window showing \Users with that user selected, as a click in the list leaves it.</summary>
+    Private Shared Function UsersFolder(ByVal Main As Object, ByVal Selected As String) As ListView
+        Dim list As ListView = Part(Part(Main, "ctrlMain"), "lstMain")
+        Main.GetInitialSystem()
+        WaitFor(Function() list.Items.Count > 0)
+        Main.SetCurrentDirectory("\Users")
+        WaitFor(Function() list.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = Selected))
+        list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = Selected).Selected = True
+        Return list
+    End Function
+
+    ''' <summary>Clicks the button of that caption in a dialog (a message box's Yes).</summary>
+    Private Shared Sub Press(ByVal f As Control, ByVal Caption As String)
+        For Each c As Control In f.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = Caption Then DirectCast(c, Button).PerformClick() : Return
+            Press(c, Caption)
+        Next
+    End Sub
+
+    Private Shared Sub UserEditedAndDeleted()
+        Job(Sub()
+                Dim carol As New User With {.User_Name = "carol", .User_Password = "c", .User_FirstName = "Carol"}
+                UserManagement.AddUser(carol)
+                Dim main = Session("admin")
+                Dim list As ListView = UsersFolder(main, "carol")
+                Answering(Sub() main.Item_Open())
+                Dim user = Part(main, "tbMain").SelectedTab.Controls(0)
+                Answering(Sub() WaitFor(Function() Part(user, "txtFirst").Text = "Carol" AndAlso Not Part(user, "btnOK").Enabled))
+                Part(user, "txtLast").Text = "Smith"
+                ' A note on the user's notes panel.
+                Dim info = Part(user, "ctrlUserInfo")
+                Assert.Equal({"frmNoteAddEdit"}, Answering(Sub() Part(info, "btnNoteAdd").PerformClick(),
+                                                            Sub(f As Object)
+                                                                Part(f, "txtSummary").Text = "Laptop lent"
+                                                                Part(f, "btnOK").PerformClick()
+                                                            End Sub))
+                Answering(Sub() Part(user, "btnOK").PerformClick())
+                Assert.Equal("Smith", UserManagement.GetUser("carol").User_LastName)
+                Assert.StartsWith("Laptop lent|", UserManagement.GetUser("carol").User_Notes(0))
+                ' Delete: confirm, the operation runs and closes.
+                Answering(Sub() main.Item_Delete(), Sub(f As Form)
+                                                                 If f.GetType.Name = "MessageBoxForm" Then Press(f, "Yes") : Press(f, "OK")
+                                                             End Sub)
+                Assert.Null(UserManagement.GetUser("carol"))
+                Assert.DoesNotContain(list.Items.Cast(Of ListViewItem), Function(i) i.Text = "carol")
+                Assert.DoesNotContain(DirectCast(Part(main, "tbMain"), TabControl).TabPages.Cast(Of TabPage), Function(t) t.Text = "carol")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub User_IsEditedWithANoteAndDeleted()
+        OwnProcess.Run(GetType(ClientAdminTests), "UserEditedAndDeleted")
     End Sub
 
     ''' <summary>Waits on the test's window thread until Done holds (15 s at most).</summary>
