@@ -171,14 +171,17 @@ Public Class ClientAdminTests
         OwnProcess.Run(GetType(ClientAdminTests), "RestrictedUserIsRefused")
     End Sub
 
-    ''' <summary>The main window showing \Users with that user selected, as a click in the list leaves it.</summary>
-    Private Shared Function UsersFolder(ByVal Main As Object, ByVal Selected As String) As ListView
+    ''' <summary>The main window showing \Users with those users selected, as clicks in the list leave it.</summary>
+    Private Shared Function UsersFolder(ByVal Main As Object, ByVal ParamArray Selected() As String) As ListView
         Dim list As ListView = Part(Part(Main, "ctrlMain"), "lstMain")
-        Main.GetInitialSystem()
-        WaitFor(Function() list.Items.Count > 0)
         Main.SetCurrentDirectory("\Users")
-        WaitFor(Function() list.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = Selected))
-        list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = Selected).Selected = True
+        WaitFor(Function() list.Items.Cast(Of ListViewItem).Count(Function(i) Selected.Contains(i.Text)) = Selected.Length)
+        For Each i As ListViewItem In list.Items
+            i.Selected = Selected.Contains(i.Text)
+        Next
+        ' The selection's summary is asked for first (it cancels calls then in flight), as before a user's next click.
+        Dim settled As Date = Now.AddSeconds(1)
+        WaitFor(Function() Now > settled)
         Return list
     End Function
 
@@ -223,6 +226,85 @@ Public Class ClientAdminTests
     <Fact>
     Public Sub User_IsEditedWithANoteAndDeleted()
         OwnProcess.Run(GetType(ClientAdminTests), "UserEditedAndDeleted")
+    End Sub
+
+    Private Shared Sub RestrictionsChanged()
+        Job(Sub()
+                UserManagement.AddUser(New User With {.User_Name = "carol", .User_Password = "c"})
+                UserManagement.AddUser(New User With {.User_Name = "dave", .User_Password = "d"})
+                Dim main = Session("admin")
+                UsersFolder(main, "carol", "dave")
+                ' Change Selected User(s) Restrictions: take away deleting users, apply, confirm.
+                Dim seen = Answering(Sub() main.mnuChangeSecurityRestrictions.PerformClick(),
+                                     Sub(f As Form)
+                                         If f.GetType.Name = "MessageBoxForm" Then Press(f, "Yes")
+                                         If f.GetType.Name = "frmRestrictionsApply" AndAlso Part(f, "chkUserDeleteUsers").Checked Then
+                                             Part(f, "chkUserDeleteUsers").Checked = False
+                                             f.BeginInvoke(New MethodInvoker(Sub() Part(f, "btnChange").PerformClick()))
+                                         End If
+                                     End Sub)
+                Assert.Equal("frmRestrictionsApply", seen(0))
+                For Each name As String In {"carol", "dave"}
+                    Assert.False(UserManagement.GetUser(name).User_SecurityRestrictions.Allow_usersDelete)
+                    Assert.True(UserManagement.GetUser(name).User_SecurityRestrictions.Allow_usersAdd)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelectedUsers_RestrictionsAreChanged()
+        OwnProcess.Run(GetType(ClientAdminTests), "RestrictionsChanged")
+    End Sub
+
+    Private Shared Sub RestrictedUserRefusedChanges()
+        Job(Sub()
+                UserManagement.AddUser(New User With {.User_Name = "carol", .User_Password = "c", .User_FirstName = "Carol"})
+                Dim bob As New User With {.User_Name = "bob", .User_Password = "b"}
+                bob.User_SecurityRestrictions.Allow_usersModify = False : bob.User_SecurityRestrictions.Allow_usersDelete = False
+                UserManagement.AddUser(bob)
+                Dim main = Session("bob")
+                UsersFolder(main, "carol")
+                Assert.Equal({"frmSecurityDialog"}, Answering(Sub() main.Item_Delete()))
+                Assert.Equal({"frmSecurityDialog"}, Answering(Sub() main.mnuChangeSecurityRestrictions.PerformClick()))
+                Assert.NotNull(UserManagement.GetUser("carol"))
+                ' Another's account opens read-only.
+                Answering(Sub() main.Item_Open())
+                Dim user = Part(main, "tbMain").SelectedTab.Controls(0)
+                Answering(Sub() WaitFor(Function() Part(user, "txtFirst").Text = "Carol"))
+                Assert.False(Part(user, "pnlUserInformation").Enabled)
+                Assert.False(Part(user, "btnPassword").Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RestrictedUser_IsRefusedChangesToUsers()
+        OwnProcess.Run(GetType(ClientAdminTests), "RestrictedUserRefusedChanges")
+    End Sub
+
+    Private Shared Sub SessionRestrictionsShown()
+        Job(Sub()
+                Dim bob As New User With {.User_Name = "bob", .User_Password = "b"}
+                bob.User_SecurityRestrictions.Allow_usersDelete = False
+                UserManagement.AddUser(bob)
+                Dim main = Session("bob")
+                ' View Session Restrictions: the session's own, read-only.
+                Assert.Equal({"frmRestrictions"}, Answering(Sub() main.mnuSecurityRestrictions.PerformClick(),
+                                                             Sub(f As Form)
+                                                                 Dim delete As CheckBox = Part(f, "chkUserDeleteUsers")
+                                                                 Assert.False(delete.Checked)
+                                                                 Assert.True(Part(f, "chkUserAddUsers").Checked)
+                                                                 Assert.False(Part(f, "btnOK").Visible)
+                                                                 GetType(CheckBox).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(delete, {EventArgs.Empty})
+                                                                 Assert.False(delete.Checked)
+                                                                 Part(f, "btnCancel").PerformClick()
+                                                             End Sub))
+                Assert.False(Invoke(CurrentSession, "CurrentUser").User_SecurityRestrictions.Allow_usersDelete)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SessionRestrictions_AreShownReadOnly()
+        OwnProcess.Run(GetType(ClientAdminTests), "SessionRestrictionsShown")
     End Sub
 
     ''' <summary>Waits on the test's window thread until Done holds (15 s at most).</summary>
