@@ -259,4 +259,140 @@ Public Class ClientAdminTests
         OwnProcess.Run(GetType(ClientAdminTests), "IdentificationSaved")
     End Sub
 
+    Private Shared Sub FolderPropertiesShown()
+        Job(Sub()
+                Dim folder As Folder = FolderManagement.Locate("\Work Orders\Incoming Work Orders", modOrganization.Collection.Folders.Folders)
+                folder.FolderIsRestricted = True
+                folder.FolderPermissionEntries.Add(New FolderPermissionEntry With {.User = "admin", .Modify = False, .Delete = False})
+                folder.FolderPermissionEntries.Add(New FolderPermissionEntry With {.User = "bob", .Write = False, .Modify = False, .Delete = False, .ListContents = False})
+                Dim main = Session("admin")
+                main.SetCurrentDirectory("\Work Orders\Incoming Work Orders")
+                Dim warning = Part(Part(main, "pnlFenraNor"), "pnlWarning")
+                WaitFor(Function() Part(warning, "lblFolderPermissions").Text = "Read, List, and Write Permission Granted")
+                ' The side panel's security link opens the folder's properties and permissions.
+                Dim shown As New List(Of String)
+                Assert.Equal({"frmFolderProperties"}, Answering(Sub() warning.GetType.GetMethod("lblFolderSecurityProperties2_LinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(warning, {Nothing}),
+                                                                Sub(f As Object)
+                                                                    WaitFor(Function() Part(f, "lstPermissions").Items.Count = 2)
+                                                                    shown.Add(Part(f, "txtFolderType").Text)
+                                                                    For Each i In Part(f, "lstPermissions").Items : shown.Add(i.Text) : Next
+                                                                    shown.Add(Part(f, "chkWrite").Checked & "," & Part(f, "chkModify").Checked)
+                                                                    f.Close()
+                                                                End Sub))
+                Assert.Equal({"File Folder", "admin|Read, List, and Write Permission Granted", "bob|Read Permission Granted", "True,False"}, shown)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FolderProperties_ShowItsPermissions()
+        OwnProcess.Run(GetType(ClientAdminTests), "FolderPropertiesShown")
+    End Sub
+
+    Private Shared Other As Net.Sockets.TcpClient
+
+    ''' <summary>Another desktop client on the push channel, signed on as staff on DESK-B; returns its GUID.</summary>
+    Private Shared Function OtherClient() As String
+        Other = New Net.Sockets.TcpClient("127.0.0.1", modOrganization.Collection.Settings_AuxiliarTCPipPort)
+        Dim b As New ClientProperties With {.Client_GUID = ReadUntil(Other, "ClientGUID|").Split("|"c)(1), .Client_Name = "DESK-B", .Client_CompanyName = "Acme Works"}
+        Call New FenraNor.DataTrack.Server.ServerComponent().Server_CreateClient("staff", dtFunctions.GetSerializedClass(b, GetType(ClientProperties)))
+        Return b.Client_GUID
+    End Function
+
+    Private Shared Sub ClientPropertiesShown()
+        Job(Sub()
+                Dim main = Session("admin")
+                ConnectSession()
+                Dim guidB As String = OtherClient()
+                Dim manager As Form = Client.CreateInstance("FenraNor.frmClientManager")
+                manager.Show()
+                Dim list As ListView = Part(manager, "lstClients")
+                WaitFor(Function() list.Items.Count = 2)
+                list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = guidB).Selected = True
+                Part(manager, "btnProperties").PerformClick()
+                WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "frmClientProperties"))
+                Dim props As Form = Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType.Name = "frmClientProperties")
+                Assert.Equal("DESK-B Properties", props.Text)
+                Assert.Equal("Acme Works", Part(props, "lstProperties").Items(1).SubItems(1).Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClientProperties_OfAnotherClient()
+        OwnProcess.Run(GetType(ClientAdminTests), "ClientPropertiesShown")
+    End Sub
+
+    Private Shared Sub NotificationShown()
+        Job(Sub()
+                Dim main = Session("admin")
+                Invoke("FenraNor.DataTrack.Settings.ModSettings", "ClientProperties").Client_EnableClientNotification = True
+                ConnectSession()
+                ' Another client logs on: a balloon tells of it; a click on it shows that client's properties.
+                OtherClient()
+                Dim balloon As Form = Nothing
+                WaitFor(Function()
+                            balloon = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "BalloonWindow" AndAlso f.Text = "From: DESK-B")
+                            Return balloon IsNot Nothing AndAlso balloon.Visible
+                        End Function)
+                Dim shown As String = Nothing
+                Assert.Equal({"frmClientProperties"}, Answering(Sub()
+                                                                    Process.Start("xdotool", "mousemove " & (balloon.Left + 40) & " " & (balloon.Top + 20) & " click 1").WaitForExit()
+                                                                    WaitFor(Function() shown IsNot Nothing)
+                                                                End Sub,
+                                                                Sub(f As Form)
+                                                                    shown = f.Text : f.Close()
+                                                                End Sub))
+                Assert.Equal("DESK-B Properties", shown)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Notification_OfAClientsLogOn_OpensItsProperties()
+        OwnProcess.Run(GetType(ClientAdminTests), "NotificationShown")
+    End Sub
+
+    Private Shared Sub ServerMessageShown()
+        Job(Sub()
+                Dim main = Session("admin")
+                Dim guid As String = ConnectSession()
+                ' The Server's operator sends this client a message (the Server's list of clients fills SelectedClients).
+                ServerWindow.BeginInvoke(New MethodInvoker(Sub()
+                                                               Dim f As New frmServerMessage
+                                                               f.SelectedClients.Add(guid) : f.txtMessage.Text = "Closing at six"
+                                                               AddHandler f.Shown, Sub() f.btnSend.PerformClick()
+                                                               f.ShowDialog()
+                                                           End Sub))
+                WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "frmNote"))
+                Dim note As Form = Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType.Name = "frmNote")
+                Assert.Equal("Server Notification", note.Text)
+                Assert.Equal("Closing at six", Part(note, "txtNote").Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ServerMessage_IsShownAsANote()
+        OwnProcess.Run(GetType(ClientAdminTests), "ServerMessageShown")
+    End Sub
+
+    Private Shared Sub WebClientLaunched()
+        Job(Sub()
+                Dim main = Session("admin")
+                ClientType(CurrentSession).GetProperty("CurrentHost").SetValue(Nothing, "127.0.0.1", Nothing)
+                ' There is no browser here. Mono first looks up the address it is handed as a program on PATH:
+                ' a program standing at exactly http://127.0.0.1:<Web Client port>/Home.aspx notes its start.
+                Dim bin As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
+                Dim page As String = bin & "/http:/127.0.0.1:" & modOrganization.Collection.Settings_WebClientTCPipPort & "/Home.aspx"
+                Directory.CreateDirectory(Path.GetDirectoryName(page))
+                File.WriteAllText(page, "#!/bin/sh" & vbLf & "touch """ & bin & "/opened""" & vbLf)
+                Process.Start("chmod", "+x """ & page & """").WaitForExit()
+                Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+                Part(main, "mnuWebClient").PerformClick()
+                WaitFor(Function() File.Exists(Path.Combine(bin, "opened")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WebClient_IsLaunchedAtItsHomePage()
+        OwnProcess.Run(GetType(ClientAdminTests), "WebClientLaunched")
+    End Sub
+
 End Class

@@ -224,7 +224,7 @@ Public Class ServiceTests
         Service.Server_CreateClient("admin", dtFunctions.GetSerializedClass(c, GetType(ClientProperties)))
         c.Client_GUID = guidB : c.Client_Name = "DESK-B"
         Service.Server_CreateClient("staff", dtFunctions.GetSerializedClass(c, GetType(ClientProperties)))
-        Assert.Contains("Notification|staff|DESK-B|" & guidA, ReadUntil(a, "Notification|"))
+        Assert.Contains("Notification|staff|DESK-B|" & guidB, ReadUntil(a, "Notification|"))
         Window.Invoke(New MethodInvoker(Sub()
                                             Dim f As New frmServerMessage
                                             f.SelectedClients.Add(guidA) : f.txtMessage.Text = "Closing at six"

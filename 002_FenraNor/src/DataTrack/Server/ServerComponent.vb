@@ -1244,7 +1244,7 @@ Public Class ServerComponent
                         objClient = modForms.frmMain.TCPServer.Clients(objClientProp.Client_GUID)
                         If Not objClient Is Nothing Then
                             If Not objClientProp Is objClientProperties Then
-                                objClient.Send("Notification|" & UserName & "|" & objClientProperties.Client_Name & "|" & objClient.ID)
+                                objClient.Send("Notification|" & UserName & "|" & objClientProperties.Client_Name & "|" & objClientProperties.Client_GUID)
                             End If
                         End If
                     End If

@@ -157,7 +157,7 @@ Module modCurrentSession
                     ' The whole token array is kept. Tokens(1) is the user who logged on and
                     ' Tokens(2) the sender.
                     xCurrentNotification = Tokens
-                    modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "From: " & Tokens(2), Tokens(1) & " has just logged on.", 6000)
+                    modForms.frmMain.Invoke(New MethodInvoker(Sub() modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "From: " & Tokens(2), Tokens(1) & " has just logged on.", 6000)))
                 End If
             Case "Disconnect"
                 modForms.frmMain.Disconnect()
