@@ -268,6 +268,80 @@ Public Class ClientSearchTests
             End Sub)
     End Sub
 
+    ''' <summary>The window of that class, once it shows.</summary>
+    Private Shared Function Opened(ByVal Name As String) As Form
+        Dim f As Form = Nothing
+        WaitFor(Function()
+                    f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = Name AndAlso x.Visible)
+                    Return f IsNot Nothing
+                End Function)
+        Return f
+    End Function
+
+    Private Shared Sub ArchivedWorkOrderJob()
+        Job(Sub()
+                LogOn()
+                Select_(List, "Printer jammed")
+                Dim Id As Integer = CInt(List.SelectedItems(0).SubItems(1).Text)
+                Dim Server As New ServerComponent
+                Server.Archive_Create("Old jobs", "", TheArchiveType.Archive_WorkOrder, "")
+                Server.Archive_Archive("ann", "pw", "Old jobs.dta", Id)
+                Main.SetCurrentDirectory("\Archives")
+                WaitFor(Function() List.Items.Count = 1)
+                List.Items(0).Selected = True
+                Main.Item_Open()
+                Dim Details As Form = Opened("frmArchiveDetails")
+                Dim WorkOrders As ListView = M(Details, "lstWorkOrders")
+                WaitFor(Function() WorkOrders.Items.Count = 1)
+                M(Details, "TabControl1").SelectedIndex = 1
+                WaitFor(Function()
+                            WorkOrders.Items(0).Selected = True
+                            Return M(Details, "btnDetails").Enabled
+                        End Function)
+                ' The archived work order's details.
+                Dim Summary As String = Nothing
+                Answer("frmWorkOrderDetails", Sub(f) When_(Function() M(f, "txtSummary").Text <> "",
+                                                           Sub()
+                                                               Summary = M(f, "txtSummary").Text
+                                                               Press(f, "OK")
+                                                           End Sub))
+                M(Details, "btnDetails").PerformClick()
+                Assert.Equal("Printer jammed", Summary)
+                ' Deleted from the archive.
+                Answer("MessageBoxForm", Sub(f) Press(f, "Yes"))
+                M(Details, "btnDelete").PerformClick()
+                WaitFor(Function() WorkOrders.Items.Count = 0)
+                Assert.Null(Server.Archive_RetrieveWorkOrder("Old jobs.dta", Id))
+            End Sub)
+    End Sub
+
+    Private Shared Sub RecycleBinOpenEmptyJob()
+        Job(Sub()
+                LogOn()
+                ' The client's GUID, which the Server's push connection hands it at log-on, goes with the retrieval.
+                Shared_("DataTrack.Settings.ModSettings", "ClientProperties").Client_GUID = Guid.NewGuid.ToString
+                Dim Server As New ServerComponent
+                Dim Ids = List.Items.Cast(Of ListViewItem).Where(Function(x) TypeOf x.Tag Is String).Select(Function(x) CInt(x.SubItems(1).Text)).ToArray
+                For Each Id As Integer In Ids
+                    Server.WorkOrder_Delete("ann", "pw", Id, "")
+                Next
+                Main.SetCurrentDirectory("\Recycle Bin")
+                WaitFor(Function() List.Items.Count = 2)
+                Select_(List, "Broken chair")
+                Main.Item_Open()
+                Dim Details As Form = Opened("frmWorkOrderDetails")
+                WaitFor(Function() M(Details, "txtSummary").Text = "Broken chair")
+                Details.Close()
+                ' Emptied by the menu with one item selected: the whole bin goes, for good.
+                Answer("MessageBoxForm", Sub(f) Press(f, "Yes"))
+                M(Main, "mnuRecycleBinEmpty").PerformClick()
+                WaitFor(Function() List.Items.Count = 0)
+                For Each Id As Integer In Ids
+                    Assert.Equal(CInt(TheRequestResponse.WorkOrder_NotFound), Server.WorkOrder_Retrieve("ann", "pw", Id, ""))
+                Next
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub RecycleBin_RestoresAWorkOrder()
         OwnProcess.Run(GetType(ClientSearchTests), "RecycleBinJob")
@@ -276,6 +350,16 @@ Public Class ClientSearchTests
     <Fact>
     Public Sub Archive_TakesAWorkOrderAndGivesItBack()
         OwnProcess.Run(GetType(ClientSearchTests), "ArchiveJob")
+    End Sub
+
+    <Fact>
+    Public Sub Archive_ShowsAndDeletesAnArchivedWorkOrder()
+        OwnProcess.Run(GetType(ClientSearchTests), "ArchivedWorkOrderJob")
+    End Sub
+
+    <Fact>
+    Public Sub RecycleBin_OpensAnItemAndEmpties()
+        OwnProcess.Run(GetType(ClientSearchTests), "RecycleBinOpenEmptyJob")
     End Sub
 
     <Fact>
