@@ -278,6 +278,15 @@ Public Class ClientSearchTests
         Return f
     End Function
 
+    ''' <summary>Clicks a link of the side panel once it can be clicked: enabled (after the last selection)
+    ''' and its pane the one on top.</summary>
+    Private Shared Sub ClickLink(ByVal Name As String)
+        Dim Side As Control = M(Main, "pnlFenraNor"), Link As Control = M(Side, Name), Pane As Control = Link
+        Do Until Pane.Parent Is Side : Pane = Pane.Parent : Loop
+        WaitFor(Function() Link.Enabled AndAlso Side.GetChildAtPoint(Side.PointToClient(Link.PointToScreen(Point.Empty))) Is Pane)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(M(Link, "picImage"), New Object() {EventArgs.Empty})
+    End Sub
+
     Private Shared Sub ArchivedWorkOrderJob()
         Job(Sub()
                 LogOn()
@@ -289,7 +298,7 @@ Public Class ClientSearchTests
                 Main.SetCurrentDirectory("\Archives")
                 WaitFor(Function() List.Items.Count = 1)
                 List.Items(0).Selected = True
-                Main.Item_Open()
+                ClickLink("lblArchiveOpen")
                 Dim Details As Form = Opened("frmArchiveDetails")
                 Dim WorkOrders As ListView = M(Details, "lstWorkOrders")
                 WaitFor(Function() WorkOrders.Items.Count = 1)
@@ -298,6 +307,9 @@ Public Class ClientSearchTests
                             WorkOrders.Items(0).Selected = True
                             Return M(Details, "btnDetails").Enabled
                         End Function)
+                ' Its buttons are on their page, in reach.
+                Dim Page As Control = M(Details, "tbAdvanced"), Delete As Control = M(Details, "btnDelete")
+                Assert.True(Page.RectangleToScreen(Page.ClientRectangle).Contains(Delete.RectangleToScreen(Delete.ClientRectangle)), "Delete is off its page")
                 ' The archived work order's details.
                 Dim Summary As String = Nothing
                 Answer("frmWorkOrderDetails", Sub(f) When_(Function() M(f, "txtSummary").Text <> "",
@@ -332,9 +344,9 @@ Public Class ClientSearchTests
                 Dim Details As Form = Opened("frmWorkOrderDetails")
                 WaitFor(Function() M(Details, "txtSummary").Text = "Broken chair")
                 Details.Close()
-                ' Emptied by the menu with one item selected: the whole bin goes, for good.
+                ' Emptied by the side panel's link with one item selected: the whole bin goes, for good.
                 Answer("MessageBoxForm", Sub(f) Press(f, "Yes"))
-                M(Main, "mnuRecycleBinEmpty").PerformClick()
+                ClickLink("lblRecycleBinEmpty")
                 WaitFor(Function() List.Items.Count = 0)
                 For Each Id As Integer In Ids
                     Assert.Equal(CInt(TheRequestResponse.WorkOrder_NotFound), Server.WorkOrder_Retrieve("ann", "pw", Id, ""))

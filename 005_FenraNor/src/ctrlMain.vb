@@ -383,9 +383,12 @@ Partial Public Class ctrlMain
 
 #End Region
 
-    ''' <summary>Worker of RetrieveSelection: the main window fetches the summary of the selection on its own thread.</summary>
+    ''' <summary>Worker of RetrieveSelection: the main window sets its menus and links from the selection (as SelectAll
+    ''' does), and fetches the selection's totals and summary on its own threads.</summary>
     Private Sub xRetrieveSelection()
         Dim Main As frmMain = DataTrack.Forms.modForms.frmMain
+        Main.BeginInvoke(New MethodInvoker(AddressOf Main.CheckFeatures))
+        Main.BeginInvoke(New MethodInvoker(AddressOf Main.RenderDetails))
         Main.BeginInvoke(New MethodInvoker(AddressOf Main.GetItemInformation))
     End Sub
 

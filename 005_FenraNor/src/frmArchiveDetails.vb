@@ -11,6 +11,9 @@ Public Class frmArchiveDetails
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
+        ' Laid out in its designer font: no font scaling on load (on Mono it pushed the Advanced tab's
+        ' buttons off the window).
+        Me.AutoScale = False
 
         'Add any initialization after the InitializeComponent() call
 
