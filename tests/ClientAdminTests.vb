@@ -361,10 +361,12 @@ Public Class ClientAdminTests
                                                                AddHandler f.Shown, Sub() f.btnSend.PerformClick()
                                                                f.ShowDialog()
                                                            End Sub))
-                WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "frmNote"))
-                Dim note As Form = Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType.Name = "frmNote")
-                Assert.Equal("Server Notification", note.Text)
-                Assert.Equal("Closing at six", Part(note, "txtNote").Text)
+                Dim shown As String = Nothing
+                Assert.Equal({"frmNote"}, Answering(Sub() WaitFor(Function() shown IsNot Nothing),
+                                                    Sub(f As Form)
+                                                        shown = f.Text & ": " & Part(f, "txtNote").Text : f.Close()
+                                                    End Sub))
+                Assert.Equal("Server Notification: Closing at six", shown)
             End Sub)
     End Sub
 

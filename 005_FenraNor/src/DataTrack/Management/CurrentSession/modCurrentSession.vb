@@ -231,11 +231,13 @@ Module modCurrentSession
                 End Try
             Case "ServerMessage"
                 If Tokens.Length >= 2 Then
+                    modForms.frmMain.Invoke(New MethodInvoker(Sub()
                     With New frmNote
                         .txtNote.Text = dtFunctions.DecodeString(Tokens(1))
                         .Text = "Server Notification"
                         .ShowDialog()
                     End With
+                                                              End Sub))
                 End If
             Case "MessageError"
                 MessageBox.Show("An error occurred while attempting")
