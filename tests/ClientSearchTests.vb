@@ -179,6 +179,156 @@ Public Class ClientSearchTests
             End Sub)
     End Sub
 
+    ''' <summary>A work order filed in \Work Orders through the Server, as another client's New files it.</summary>
+    Private Shared Sub AddWorkOrder(ByVal Summary As String, ByVal Status As TheWorkOrderStatus, ByVal Priority As TheWorkOrderPriority, ByVal Approved As Boolean, ByVal Assigned As Date, Optional ByVal Requester As String = "")
+        Dim wo As New WorkOrder With {.WoSummary = Summary, .WoStatus = Status, .WoPriority = Priority, .WoApproved = Approved, .WoRequester = Requester}
+        wo.WoDateAssigned = FormatDateTime(Assigned, DateFormat.ShortDate)
+        Call New ServerComponent().WorkOrder_Add("ann", "pw", dtFunctions.GetSerializedClass(wo, GetType(WorkOrder)), "\Work Orders", "")
+    End Sub
+
+    ''' <summary>The mouse on a control: a link's button up, a search section's caption down.</summary>
+    Private Shared Sub Mouse(ByVal Control As Control, ByVal Handler As String)
+        GetType(Control).GetMethod(Handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 4, 4, 0)})
+    End Sub
+
+    ''' <summary>Runs the search pane's search by its link and waits for the results.</summary>
+    Private Shared Sub RunSearch(ByVal pnl As Object)
+        Mouse(M(pnl, "lblSearch"), "OnMouseUp")
+        WaitFor(Function() pnl.GetSearchThread Is Nothing AndAlso Main.CurrentFolderHeader.Folder_Path = "\Search Results")
+    End Sub
+
+    Private Shared Sub SearchFiltersJob()
+        Job(Sub()
+                LogOn()
+                ' Each lamp but the first fails one filter only.
+                AddWorkOrder("Lamp fits", TheWorkOrderStatus.Pending, TheWorkOrderPriority.Low, True, Now)
+                AddWorkOrder("Lamp started", TheWorkOrderStatus.Started, TheWorkOrderPriority.Low, True, Now)
+                AddWorkOrder("Lamp medium", TheWorkOrderStatus.Pending, TheWorkOrderPriority.Medium, True, Now)
+                AddWorkOrder("Lamp unapproved", TheWorkOrderStatus.Pending, TheWorkOrderPriority.Low, False, Now)
+                AddWorkOrder("Lamp old", TheWorkOrderStatus.Pending, TheWorkOrderPriority.Low, True, Now.AddDays(-60))
+                M(Main, "mnuSearch").PerformClick()
+                Dim pnl As Object = M(Main, "pnlFenraNor")
+                Dim s As Object = M(pnl, "pnlSearchPanel")
+                M(s, "txtWoCriteria").Text = "lamp"
+                ' The user opens the folded sections by their captions and picks the filters.
+                Mouse(M(s, "pnlWoSearch2"), "OnMouseDown")
+                Mouse(M(s, "pnlWoSearch3"), "OnMouseDown")
+                M(s, "lstWoStatus").SelectedItem = "Pending"
+                M(s, "lstWoPriority").SelectedItem = "Low"
+                M(s, "lstWoApproved").SelectedItem = "Yes"
+                M(s, "lstWoDate").SelectedItem = "Date Assigned"
+                M(s, "chkPastMonth").Checked = True
+                RunSearch(pnl)
+                Assert.Equal("Lamp fits", Listed())
+                ' A chosen range of dates.
+                M(s, "chkSpecify").Checked = True
+                M(s, "txtWoDates").Text = FormatDateTime(Now.AddDays(-70), DateFormat.ShortDate) & " to " & FormatDateTime(Now.AddDays(-50), DateFormat.ShortDate)
+                RunSearch(pnl)
+                Assert.Equal("Lamp old", Listed())
+            End Sub)
+    End Sub
+
+    Private Shared Sub SearchOtherFoldersJob()
+        Job(Sub()
+                LogOn()
+                Dim bob As New User With {.User_Name = "bob", .User_Password = "pw", .User_Type = TheUserType.Technician}
+                UserManagement.AddUser(bob)
+                Call New ServerComponent().Archive_Create("Old jobs", "", TheArchiveType.Archive_WorkOrder, "")
+                Select_(List, "Printer jammed")
+                Call New ServerComponent().WorkOrder_Delete("ann", "pw", CInt(List.SelectedItems(0).SubItems(1).Text), "")
+                M(Main, "mnuSearch").PerformClick()
+                Dim pnl As Object = M(Main, "pnlFenraNor")
+                Dim s As Object = M(pnl, "pnlSearchPanel")
+                ' The folder to search in, browsed for: the users.
+                Answer("frmBrowseForFolder", Sub(f)
+                                                 Dim Tree As TreeView = M(f, "tvFolders")
+                                                 Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Users")
+                                                 Press(f, "OK")
+                                             End Sub)
+                M(pnl, "btnBrowseDirectories").PerformClick()
+                Assert.Equal("\Users", M(pnl, "txtDirectory").Text)
+                M(s, "txtUserCriteria").Text = "bob"
+                RunSearch(pnl)
+                Assert.Equal("bob", Listed())
+                ' The user type filter; Clear sets it back to all users.
+                M(s, "txtUserCriteria").Text = ""
+                M(s, "lstUserType").SelectedItem = "Administrators"
+                RunSearch(pnl)
+                Assert.Equal("ann", Listed())
+                Mouse(M(pnl, "lblClear"), "OnMouseUp")
+                RunSearch(pnl)
+                Assert.Equal("ann|bob", Listed())
+
+                M(pnl, "txtDirectory").Text = "\Recycle Bin"
+                M(s, "txtRecycleBinCriteria").Text = "printer"
+                RunSearch(pnl)
+                Assert.Equal("Printer jammed", Listed())
+
+                M(pnl, "txtDirectory").Text = "\Archives"
+                M(s, "txtArchiveCriteria").Text = "old"
+                WaitFor(Function() Directory.GetFiles(modOrganization.Collection.Settings_ArchiveFolder, "*.dta").Length = 1)
+                RunSearch(pnl)
+                Assert.Equal("Old jobs.dta", Listed())
+            End Sub)
+    End Sub
+
+    ''' <summary>A user's pause after selecting: the selection's summary request (which cancels the calls in flight) goes first.</summary>
+    Private Shared Sub Pause()
+        Dim Until As Date = Now.AddSeconds(1)
+        WaitFor(Function() Now > Until)
+    End Sub
+
+    Private Shared Sub JobHistoryJob()
+        Job(Sub()
+                LogOn()
+                UserManagement.AddUser(New User With {.User_Name = "bob", .User_Password = "pw", .User_Type = TheUserType.Technician})
+                AddWorkOrder("Desk recent", TheWorkOrderStatus.Pending, TheWorkOrderPriority.Low, False, Now, "ann")
+                AddWorkOrder("Desk old", TheWorkOrderStatus.Pending, TheWorkOrderPriority.Low, False, Now.AddDays(-60), "ann")
+                AddWorkOrder("Desk of bob", TheWorkOrderStatus.Pending, TheWorkOrderPriority.Low, False, Now, "bob")
+                Main.SetCurrentDirectory("\Users")
+                WaitFor(Function() List.Items.Count = 2)
+                Select_(List, "ann")
+                Pause()
+                Main.Item_Open()
+                Dim Info As Object = Nothing
+                WaitFor(Function()
+                            Dim Tab As TabPage = M(Main, "tbMain").SelectedTab
+                            If Tab.Controls.Count > 0 AndAlso Tab.Controls(0).GetType.Name = "ctrlUser" Then Info = M(Tab.Controls(0), "ctrlUserInfo")
+                            Return Info IsNot Nothing
+                        End Function)
+                Dim History = Function() String.Join("|", DirectCast(M(Info, "lstWorkOrders"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
+                Dim Loaded = Function() Info.GetJobHistoryThread Is Nothing AndAlso Info.UserHistoryRetrieved
+                ' The side link shows ann's job history: what she asked for, not bob's.
+                Mouse(M(M(Main, "pnlFenraNor.lblViewUserJobHistory"), "picImage"), "OnClick")
+                WaitFor(Loaded)
+                Assert.Equal("Desk old|Desk recent", History())
+                ' Filtered by the date assigned, in a range chosen in frmSearchDate.
+                M(Info, "chkFilter").Checked = True
+                WaitFor(Loaded)
+                M(Info, "lstWoDate").SelectedItem = "Date Assigned"
+                WaitFor(Loaded)
+                Answer("frmSearchDate", Sub(f)
+                                            M(f, "chkDate1").Checked = True : M(f, "lstDate1").Value = Now.AddDays(-70)
+                                            M(f, "chkDate2").Checked = True : M(f, "lstDate2").Value = Now.AddDays(-50)
+                                            Press(f, "OK")
+                                        End Sub)
+                M(Info, "btnDates").PerformClick()
+                WaitFor(Loaded)
+                Assert.Equal("Desk old", History())
+                ' The filter stays for the next user opened.
+                Main.SetCurrentDirectory("\Users")
+                WaitFor(Function() List.Items.Count = 2)
+                Select_(List, "bob")
+                Pause()
+                Main.Item_Open()
+                WaitFor(Function() M(Main, "tbMain").SelectedTab.Text = "bob")
+                Dim Bob As Object = M(M(Main, "tbMain").SelectedTab.Controls(0), "ctrlUserInfo")
+                Assert.True(M(Bob, "chkFilter").Checked)
+                Assert.Equal("Date Assigned", M(Bob, "lstWoDate").SelectedItem)
+                Assert.Equal(M(Info, "txtWoDates").Text, M(Bob, "txtWoDates").Text)
+            End Sub)
+    End Sub
+
     ''' <summary>The item list's context menu opens (its Popup sets the menus from the selection).</summary>
     Private Shared Sub RightClick()
         Dim Menu As ContextMenu = M(Main, "MainContextMenu")
@@ -281,6 +431,21 @@ Public Class ClientSearchTests
     <Fact>
     Public Sub Search_FindsOneWorkOrderAndNotTheOther()
         OwnProcess.Run(GetType(ClientSearchTests), "SearchJob")
+    End Sub
+
+    <Fact>
+    Public Sub Search_FiltersByStatusPriorityApprovalAndDate()
+        OwnProcess.Run(GetType(ClientSearchTests), "SearchFiltersJob")
+    End Sub
+
+    <Fact>
+    Public Sub Search_FindsUsersDeletedWorkOrdersAndArchives()
+        OwnProcess.Run(GetType(ClientSearchTests), "SearchOtherFoldersJob")
+    End Sub
+
+    <Fact>
+    Public Sub JobHistory_ListsAUsersWorkOrdersInTheChosenDates()
+        OwnProcess.Run(GetType(ClientSearchTests), "JobHistoryJob")
     End Sub
 
 End Class
