@@ -418,6 +418,92 @@ Public Class ClientSearchTests
             End Sub)
     End Sub
 
+    ''' <summary>The window of that class, once it shows.</summary>
+    Private Shared Function Opened(ByVal Name As String) As Form
+        Dim f As Form = Nothing
+        WaitFor(Function()
+                    f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = Name AndAlso x.Visible)
+                    Return f IsNot Nothing
+                End Function)
+        Return f
+    End Function
+
+    ''' <summary>Clicks a link of the side panel once it can be clicked: enabled (after the last selection)
+    ''' and its pane the one on top.</summary>
+    Private Shared Sub ClickLink(ByVal Name As String)
+        Dim Side As Control = M(Main, "pnlFenraNor"), Link As Control = M(Side, Name), Pane As Control = Link
+        Do Until Pane.Parent Is Side : Pane = Pane.Parent : Loop
+        WaitFor(Function() Link.Enabled AndAlso Side.GetChildAtPoint(Side.PointToClient(Link.PointToScreen(Point.Empty))) Is Pane)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(M(Link, "picImage"), New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub ArchivedWorkOrderJob()
+        Job(Sub()
+                LogOn()
+                Select_(List, "Printer jammed")
+                Dim Id As Integer = CInt(List.SelectedItems(0).SubItems(1).Text)
+                Dim Server As New ServerComponent
+                Server.Archive_Create("Old jobs", "", TheArchiveType.Archive_WorkOrder, "")
+                Server.Archive_Archive("ann", "pw", "Old jobs.dta", Id)
+                Main.SetCurrentDirectory("\Archives")
+                WaitFor(Function() List.Items.Count = 1)
+                List.Items(0).Selected = True
+                ClickLink("lblArchiveOpen")
+                Dim Details As Form = Opened("frmArchiveDetails")
+                Dim WorkOrders As ListView = M(Details, "lstWorkOrders")
+                WaitFor(Function() WorkOrders.Items.Count = 1)
+                M(Details, "TabControl1").SelectedIndex = 1
+                WaitFor(Function()
+                            WorkOrders.Items(0).Selected = True
+                            Return M(Details, "btnDetails").Enabled
+                        End Function)
+                ' Its buttons are on their page, in reach.
+                Dim Page As Control = M(Details, "tbAdvanced"), Delete As Control = M(Details, "btnDelete")
+                Assert.True(Page.RectangleToScreen(Page.ClientRectangle).Contains(Delete.RectangleToScreen(Delete.ClientRectangle)), "Delete is off its page")
+                ' The archived work order's details.
+                Dim Summary As String = Nothing
+                Answer("frmWorkOrderDetails", Sub(f) When_(Function() M(f, "txtSummary").Text <> "",
+                                                           Sub()
+                                                               Summary = M(f, "txtSummary").Text
+                                                               Press(f, "OK")
+                                                           End Sub))
+                M(Details, "btnDetails").PerformClick()
+                Assert.Equal("Printer jammed", Summary)
+                ' Deleted from the archive.
+                Answer("MessageBoxForm", Sub(f) Press(f, "Yes"))
+                M(Details, "btnDelete").PerformClick()
+                WaitFor(Function() WorkOrders.Items.Count = 0)
+                Assert.Null(Server.Archive_RetrieveWorkOrder("Old jobs.dta", Id))
+            End Sub)
+    End Sub
+
+    Private Shared Sub RecycleBinOpenEmptyJob()
+        Job(Sub()
+                LogOn()
+                ' The client's GUID, which the Server's push connection hands it at log-on, goes with the retrieval.
+                Shared_("DataTrack.Settings.ModSettings", "ClientProperties").Client_GUID = Guid.NewGuid.ToString
+                Dim Server As New ServerComponent
+                Dim Ids = List.Items.Cast(Of ListViewItem).Where(Function(x) TypeOf x.Tag Is String).Select(Function(x) CInt(x.SubItems(1).Text)).ToArray
+                For Each Id As Integer In Ids
+                    Server.WorkOrder_Delete("ann", "pw", Id, "")
+                Next
+                Main.SetCurrentDirectory("\Recycle Bin")
+                WaitFor(Function() List.Items.Count = 2)
+                Select_(List, "Broken chair")
+                Main.Item_Open()
+                Dim Details As Form = Opened("frmWorkOrderDetails")
+                WaitFor(Function() M(Details, "txtSummary").Text = "Broken chair")
+                Details.Close()
+                ' Emptied by the side panel's link with one item selected: the whole bin goes, for good.
+                Answer("MessageBoxForm", Sub(f) Press(f, "Yes"))
+                ClickLink("lblRecycleBinEmpty")
+                WaitFor(Function() List.Items.Count = 0)
+                For Each Id As Integer In Ids
+                    Assert.Equal(CInt(TheRequestResponse.WorkOrder_NotFound), Server.WorkOrder_Retrieve("ann", "pw", Id, ""))
+                Next
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub RecycleBin_RestoresAWorkOrder()
         OwnProcess.Run(GetType(ClientSearchTests), "RecycleBinJob")
@@ -426,6 +512,16 @@ Public Class ClientSearchTests
     <Fact>
     Public Sub Archive_TakesAWorkOrderAndGivesItBack()
         OwnProcess.Run(GetType(ClientSearchTests), "ArchiveJob")
+    End Sub
+
+    <Fact>
+    Public Sub Archive_ShowsAndDeletesAnArchivedWorkOrder()
+        OwnProcess.Run(GetType(ClientSearchTests), "ArchivedWorkOrderJob")
+    End Sub
+
+    <Fact>
+    Public Sub RecycleBin_OpensAnItemAndEmpties()
+        OwnProcess.Run(GetType(ClientSearchTests), "RecycleBinOpenEmptyJob")
     End Sub
 
     <Fact>
