@@ -157,7 +157,7 @@ Module modCurrentSession
                     ' The whole token array is kept. Tokens(1) is the user who logged on and
                     ' Tokens(2) the sender.
                     xCurrentNotification = Tokens
-                    modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "From: " & Tokens(2), Tokens(1) & " has just logged on.", 6000)
+                    modForms.frmMain.Invoke(New MethodInvoker(Sub() modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "From: " & Tokens(2), Tokens(1) & " has just logged on.", 6000)))
                 End If
             Case "Disconnect"
                 modForms.frmMain.Disconnect()
@@ -231,11 +231,13 @@ Module modCurrentSession
                 End Try
             Case "ServerMessage"
                 If Tokens.Length >= 2 Then
+                    modForms.frmMain.Invoke(New MethodInvoker(Sub()
                     With New frmNote
                         .txtNote.Text = dtFunctions.DecodeString(Tokens(1))
                         .Text = "Server Notification"
                         .ShowDialog()
                     End With
+                                                              End Sub))
                 End If
             Case "MessageError"
                 MessageBox.Show("An error occurred while attempting")
