@@ -307,6 +307,40 @@ Public Class ClientAdminTests
         OwnProcess.Run(GetType(ClientAdminTests), "SessionRestrictionsShown")
     End Sub
 
+    Private Shared Sub ProfileAppliedToNewUser()
+        Job(Sub()
+                Dim main = Session("admin")
+                ' Settings: the technicians' profile loses deleting users.
+                Assert.Equal({"frmSettings", "frmUserProfiles"}, Answering(Sub() main.mnuSettings.PerformClick(),
+                    Sub(f As Form)
+                        If f.GetType.Name = "frmSettings" AndAlso Part(f, "lstUserType").SelectedIndex = 0 Then
+                            Part(f, "lstUserType").SelectedIndex = 2
+                            f.BeginInvoke(New MethodInvoker(Sub()
+                                                                Press(f, "User Profiles...")
+                                                                Press(f, "OK")
+                                                            End Sub))
+                        ElseIf f.GetType.Name = "frmUserProfiles" Then
+                            Part(f, "chkUserDeleteUsers").Checked = False
+                            Part(f, "btnOK").PerformClick()
+                        End If
+                    End Sub).Distinct)
+                File.Delete(Path.Combine(Application.StartupPath, "Configuration Settings.xml"))
+                ' A new technician takes that profile.
+                Part(Part(main, "pnlFenraNor"), "chkUserTechnician").Checked = True
+                Answering(Sub() main.User_Add())
+                Dim user = Part(main, "tbMain").SelectedTab.Controls(0)
+                Part(user, "txtUsername").Text = "tina"
+                Answering(Sub() Part(user, "btnOK").PerformClick())
+                Assert.False(UserManagement.GetUser("tina").User_SecurityRestrictions.Allow_usersDelete)
+                Assert.True(UserManagement.GetUser("tina").User_SecurityRestrictions.Allow_usersAdd)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UserProfile_IsTakenByANewUser()
+        OwnProcess.Run(GetType(ClientAdminTests), "ProfileAppliedToNewUser")
+    End Sub
+
     ''' <summary>Waits on the test's window thread until Done holds (15 s at most).</summary>
     Private Shared Sub WaitFor(ByVal Done As Func(Of Boolean))
         Dim Until As Date = Now.AddSeconds(15)

@@ -15,6 +15,7 @@ Public Class frmSettings
     Private chkDefaultCompletion As New CheckBox, txtDefaultCompletion As New TextBox
     Private chkAutoLogOn As New CheckBox, txtUserName As New TextBox, txtPassword As New TextBox
     Private txtCentralService As New TextBox
+    Private lstUserType As New ComboBox
     Private tvFavorites As New TreeView
     Private lstSession As New ListView
 
@@ -25,8 +26,8 @@ Public Class frmSettings
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
         Me.StartPosition = FormStartPosition.CenterParent
-        Me.ClientSize = New Size(420, 360)
-        tbMain.SetBounds(8, 8, 404, 306)
+        Me.ClientSize = New Size(420, 388)
+        tbMain.SetBounds(8, 8, 404, 334)
 
         Dim General As TabPage = NewPage("General")
         Dim y As Integer = 12
@@ -47,6 +48,13 @@ Public Class frmSettings
         y += 34
         y = Buttons(General, y, New String() {"Send To &Menus...", "&Clear History...", "User &Profiles..."}, New EventHandler() {AddressOf btnMenus_Click, AddressOf btnClear_Click, AddressOf btnProfiles_Click})
         Field(General, "Update service:", txtCentralService, CentralServiceURL, y + 4)
+        ' The role whose profile User Profiles edits: the list index is the TheUserType value, as in the Server's options.
+        General.Controls.Add(New Label With {.Text = "Profile of:", .Bounds = New Rectangle(30, y + 35, 90, 18)})
+        lstUserType.DropDownStyle = ComboBoxStyle.DropDownList
+        lstUserType.Items.AddRange(New Object() {"Staff Members", "Administrators", "Technicians"})
+        lstUserType.SelectedIndex = 0
+        lstUserType.SetBounds(124, y + 32, 200, 21)
+        General.Controls.Add(lstUserType)
 
         Dim LogOn As TabPage = NewPage("Log On")
         y = Check(LogOn, chkAutoLogOn, "&Log on automatically with this user:", EnableAutoLogOn, 12)
@@ -76,8 +84,8 @@ Public Class frmSettings
         btnOK.Text = "OK"
         btnCancel.Text = "Cancel"
         btnCancel.DialogResult = DialogResult.Cancel
-        btnOK.SetBounds(252, 324, 75, 24)
-        btnCancel.SetBounds(335, 324, 75, 24)
+        btnOK.SetBounds(252, 352, 75, 24)
+        btnCancel.SetBounds(335, 352, 75, 24)
         AddHandler btnOK.Click, AddressOf btnOK_Click
         Me.Controls.Add(btnOK)
         Me.Controls.Add(btnCancel)
@@ -192,7 +200,7 @@ Public Class frmSettings
     End Sub
 
     Private Sub btnProfiles_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim Profiles As New frmUserProfiles(TheUserType.Staff)
+        Dim Profiles As New frmUserProfiles(CType(lstUserType.SelectedIndex, TheUserType))
         Profiles.ShowDialog(Me)
     End Sub
 
