@@ -281,6 +281,29 @@ Public Class ClientAdminTests
         OwnProcess.Run(GetType(ClientAdminTests), "RestrictedUserRefusedChanges")
     End Sub
 
+    Private Shared Sub OwnAccountEdited()
+        Job(Sub()
+                Dim bob As New User With {.User_Name = "bob", .User_Password = "b", .User_FirstName = "Bob"}
+                bob.User_SecurityRestrictions.Allow_usersModify = False
+                UserManagement.AddUser(bob)
+                Dim main = Session("bob")
+                UsersFolder(main, "bob")
+                Answering(Sub() main.Item_Open())
+                Dim user = Part(main, "tbMain").SelectedTab.Controls(0)
+                Answering(Sub() WaitFor(Function() Part(user, "txtFirst").Text = "Bob" AndAlso Not Part(user, "btnOK").Enabled))
+                Assert.True(Part(user, "pnlUserInformation").Enabled)
+                ' Without the right to modify users, one's own account may still be changed.
+                Part(user, "txtPhone").Text = "555-0101"
+                Answering(Sub() Part(user, "btnOK").PerformClick())
+                Assert.Equal("555-0101", UserManagement.GetUser("bob").User_PhoneNumber)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OwnAccount_IsEditedWithoutTheRightToModifyUsers()
+        OwnProcess.Run(GetType(ClientAdminTests), "OwnAccountEdited")
+    End Sub
+
     Private Shared Sub SessionRestrictionsShown()
         Job(Sub()
                 Dim bob As New User With {.User_Name = "bob", .User_Password = "b"}
