@@ -333,7 +333,8 @@ Public Class ClientAdminTests
     Private Shared Sub ProfileAppliedToNewUser()
         Job(Sub()
                 Dim main = Session("admin")
-                ' Settings: the technicians' profile loses deleting users.
+                Dim shown As Boolean
+                ' Settings: the technicians' profile loses deleting users and managing archives.
                 Assert.Equal({"frmSettings", "frmUserProfiles"}, Answering(Sub() main.mnuSettings.PerformClick(),
                     Sub(f As Form)
                         If f.GetType.Name = "frmSettings" AndAlso Part(f, "lstUserType").SelectedIndex = 0 Then
@@ -344,9 +345,12 @@ Public Class ClientAdminTests
                                                             End Sub))
                         ElseIf f.GetType.Name = "frmUserProfiles" Then
                             Part(f, "chkUserDeleteUsers").Checked = False
+                            shown = Part(f, "chkManageArchives").Checked
+                            Part(f, "chkManageArchives").Checked = False
                             Part(f, "btnOK").PerformClick()
                         End If
                     End Sub).Distinct)
+                Assert.True(shown)
                 File.Delete(Path.Combine(Application.StartupPath, "Configuration Settings.xml"))
                 ' A new technician takes that profile.
                 Part(Part(main, "pnlFenraNor"), "chkUserTechnician").Checked = True
@@ -356,6 +360,7 @@ Public Class ClientAdminTests
                 Answering(Sub() Part(user, "btnOK").PerformClick())
                 Assert.False(UserManagement.GetUser("tina").User_SecurityRestrictions.Allow_usersDelete)
                 Assert.True(UserManagement.GetUser("tina").User_SecurityRestrictions.Allow_usersAdd)
+                Assert.False(UserManagement.GetUser("tina").User_SecurityRestrictions.Allow_manageArchives)
             End Sub)
     End Sub
 

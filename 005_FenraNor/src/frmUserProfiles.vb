@@ -99,6 +99,7 @@ Partial Public Class frmUserProfiles
                 chkApprove.Checked = .Allow_approveWorkOrder
                 chkUserClientInterface.Checked = .Allow_clientInterface
                 chkUserAllowAccessSettings.Checked = .Allow_accessClientSettings
+                chkManageArchives.Checked = .Allow_manageArchives
                 chkUsersListUserContents.Checked = .Allow_usersListUsersContents
                 chkUserAccessOtherAccounts.Checked = .Allow_usersAccessOtherAccounts
                 chkUserAddUsers.Checked = .Allow_usersAdd
@@ -146,6 +147,7 @@ Partial Public Class frmUserProfiles
             .Allow_approveWorkOrder = chkApprove.Checked
             .Allow_clientInterface = chkUserClientInterface.Checked
             .Allow_accessClientSettings = chkUserAllowAccessSettings.Checked
+            .Allow_manageArchives = chkManageArchives.Checked
             .Allow_usersListUsersContents = chkUsersListUserContents.Checked
             .Allow_usersAccessOtherAccounts = chkUserAccessOtherAccounts.Checked
             .Allow_usersAdd = chkUserAddUsers.Checked
