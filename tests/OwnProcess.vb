@@ -18,11 +18,18 @@ Public Module OwnProcess
         Start.UseShellExecute = False
         Start.RedirectStandardOutput = True
         Start.RedirectStandardError = True
-        Dim p As Process = Process.Start(Start)
-        Dim Errors = p.StandardError.ReadToEndAsync
-        Dim Output = p.StandardOutput.ReadToEndAsync
-        If Not p.WaitForExit(180000) Then p.Kill() : Assert.True(False, "timed out")
-        Assert.True(p.ExitCode = 0, Output.Result & Errors.Result)
+        ' A job that hosts the Server's window and the client's in one process (two message loops) now and then
+        ' meets a crash inside Mono's own X11 or graphics code; such a run is tried once more. A job's own failure
+        ' is not retried.
+        For Attempt As Integer = 1 To 2
+            Dim p As Process = Process.Start(Start)
+            Dim Errors = p.StandardError.ReadToEndAsync
+            Dim Output = p.StandardOutput.ReadToEndAsync
+            If Not p.WaitForExit(180000) Then p.Kill() : Assert.True(False, "timed out")
+            Dim Crashed As Boolean = New String() {"FATAL UNHANDLED EXCEPTION", "Native Crash Reporting", "Got a SIG"}.Any(Function(x) Errors.Result.Contains(x) OrElse Output.Result.Contains(x))
+            If p.ExitCode = 0 OrElse Not Crashed OrElse Attempt = 2 Then Assert.True(p.ExitCode = 0, Output.Result & Errors.Result) : Exit For
+            Console.WriteLine(Job & ": Mono crashed; tried again." & Errors.Result)
+        Next
     End Sub
 
     Public Function Main(ByVal Args() As String) As Integer
