@@ -84,14 +84,6 @@ Public Class ClientAdminTests
         Environment.Exit(code)
     End Sub
 
-    ''' <summary>A control of a client form or control (the designer's fields are Friend).</summary>
-    Private Shared Function Part(ByVal Owner As Object, ByVal Name As String) As Object
-        Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        Dim p As PropertyInfo = Owner.GetType.GetProperty(Name, Flags)
-        If p IsNot Nothing Then Return p.GetValue(Owner, Nothing)
-        Return Owner.GetType.GetField(Name, Flags).GetValue(Owner)
-    End Function
-
     ''' <summary>The session as log-on leaves it: the signed-on user, and the client's main window.</summary>
     Private Shared Function Session(ByVal UserName As String) As Object
         Dim u As User = DirectCast(dtFunctions.GetDeserializedClass(dtFunctions.GetSerializedClass(UserManagement.GetUser(UserName), GetType(User)), GetType(User)), User)

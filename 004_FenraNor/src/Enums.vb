@@ -291,7 +291,6 @@ Public Enum TheCurrentManagementMode
     Mode_Standard
     Mode_Search
     Mode_Folders
-    Management
 End Enum
 
 Public Enum TheGenerationType

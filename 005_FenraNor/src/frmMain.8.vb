@@ -63,7 +63,7 @@ Partial Public Class frmMain
 
             Select Case AppMode
 
-                Case TheCurrentManagementMode.Mode_Standard, TheCurrentManagementMode.Management
+                Case TheCurrentManagementMode.Mode_Standard
 
                     ' The selected tab must hold at least one control. The type of its first
                     ' control decides the panel before the folder type is checked.
