@@ -567,6 +567,23 @@ Public Class ClientAdminTests
         OwnProcess.Run(GetType(ClientAdminTests), "ServerMessageShown")
     End Sub
 
+    Private Shared Sub DisconnectedByTheServer()
+        Job(Sub()
+                Dim main As Form = Session("admin")
+                Dim guid As String = ConnectSession()
+                Dim login As Form = Client.CreateInstance("FenraNor.frmLogin")
+                ClientType("FenraNor.DataTrack.Forms.modForms").GetProperty("frmLogin").SetValue(Nothing, login, Nothing)
+                ' View Connected Clients, Disconnect: the Server sends the command on the client's push channel.
+                ServerWindow.Invoke(New MethodInvoker(Sub() ServerWindow.TCPServer.Clients(guid).Send("Disconnect|System Disconnected")))
+                Answering(Sub() WaitFor(Function() login.Visible AndAlso Not main.Visible))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DisconnectByTheServer_ShowsTheLogOnWindow()
+        OwnProcess.Run(GetType(ClientAdminTests), "DisconnectedByTheServer")
+    End Sub
+
     Private Shared Sub WebClientLaunched()
         Job(Sub()
                 Dim main = Session("admin")

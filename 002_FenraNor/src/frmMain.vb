@@ -913,9 +913,11 @@ Public Class frmMain
         End Select
     End Sub
 
+    Delegate Sub del_TCPServer_OnClientDisconnected(ByVal Client As Client)
+
     Private Sub TCPServer_OnClientDisconnected(ByVal Client As Client) Handles TCPServer.OnClientDisconnected
         ' Removes both the row and the TCPServer.Clients entry for that client ID, on the window's thread.
-        If InvokeRequired Then BeginInvoke(New Action(Of Client)(AddressOf TCPServer_OnClientDisconnected), Client) : Exit Sub
+        If InvokeRequired Then BeginInvoke(New del_TCPServer_OnClientDisconnected(AddressOf TCPServer_OnClientDisconnected), Client) : Exit Sub
         For Each lvi As ListViewItem In New ArrayList(lstClients.Items)
             If lvi.Text = Client.ID Then
                 lvi.Remove()

@@ -63,7 +63,7 @@ Public Class ctrlWorkOrder
                 Me.txtDirectory.Text = "\Work Orders"
 
             Case Else
-                Me.txtDirectory.Text = DataTrack.Forms.modForms.frmMain.CurrentDirectory
+                Me.txtDirectory.Text = modForms.frmMain.CurrentDirectory
 
         End Select
 

@@ -49,7 +49,10 @@ Public Class frmSettings
         y = Buttons(General, y, New String() {"Send To &Menus...", "&Clear History...", "User &Profiles..."}, New EventHandler() {AddressOf btnMenus_Click, AddressOf btnClear_Click, AddressOf btnProfiles_Click})
         Field(General, "Update service:", txtCentralService, CentralServiceURL, y + 4)
         ' The role whose profile User Profiles edits: the list index is the TheUserType value, as in the Server's options.
-        General.Controls.Add(New Label With {.Text = "Profile of:", .Bounds = New Rectangle(30, y + 35, 90, 18)})
+        Dim lblUserType As New Label
+        lblUserType.Text = "Profile of:"
+        lblUserType.SetBounds(30, y + 35, 90, 18)
+        General.Controls.Add(lblUserType)
         lstUserType.DropDownStyle = ComboBoxStyle.DropDownList
         lstUserType.Items.AddRange(New Object() {"Staff Members", "Administrators", "Technicians"})
         lstUserType.SelectedIndex = 0
@@ -162,7 +165,6 @@ Public Class frmSettings
     End Sub
 
     Private Sub FillSession()
-        Dim Session As New ArrayList
         Try
             With DataTrack.Management.CurrentSession.modCurrentSession.LogOnInformation
                 AddSession("User", .Log_User)

@@ -33,6 +33,12 @@ Public Class ServerComponent
 
     Delegate Sub del_CreateLogEntry(ByVal Operation As String, ByVal User As String)
     Delegate Sub del_StandardDelegate()
+    Delegate Function del_User_Add(ByVal UserXML As String) As Integer
+    Delegate Function del_Server_CreateClient(ByVal UserName As String, ByVal ClientInformationXML As String) As Integer
+    Delegate Function del_Server_DisconnectClient(ByVal GUID As String) As Boolean
+    Delegate Function del_Server_EditClient(ByVal UserName As String, ByVal ClientPropertiesXML As String) As Boolean
+    Delegate Function del_Server_GetClients() As Object
+    Delegate Function del_Server_GetClientInformation(ByVal GUID As String) As String
 
     Public Sub CreateLogEntry(ByVal Operation As String, ByVal User As String)
         modForms.frmMain.BeginInvoke(New del_CreateLogEntry(AddressOf xCreateLogEntry), New Object() {Operation, User})
@@ -1008,7 +1014,7 @@ Public Class ServerComponent
 
     'The User_Add instance will add a new user
     Public Function User_Add(ByVal UserXML As String) As Integer
-        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, Integer)(AddressOf User_Add), UserXML)
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New del_User_Add(AddressOf User_Add), UserXML)
         Try
 
             'Declaration
@@ -1212,7 +1218,7 @@ Public Class ServerComponent
 
     'The Server_CreateClient Function will create a client and start tracking it
     Public Function Server_CreateClient(ByVal UserName As String, ByVal ClientInformationXML As String) As Integer
-        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, String, Integer)(AddressOf Server_CreateClient), UserName, ClientInformationXML)
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New del_Server_CreateClient(AddressOf Server_CreateClient), UserName, ClientInformationXML)
         Try
 
             'Deserialize xml
@@ -1263,7 +1269,7 @@ Public Class ServerComponent
 
     'The Server_DisconnectClient Function will disconnect a specific client thourgh the GUID
     Public Function Server_DisconnectClient(ByVal GUID As String) As Boolean
-        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, Boolean)(AddressOf Server_DisconnectClient), GUID)
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New del_Server_DisconnectClient(AddressOf Server_DisconnectClient), GUID)
         Try
             Dim strClient As String
             Dim objClient As Client
@@ -1292,7 +1298,7 @@ Public Class ServerComponent
 
     'The Server_EditClient Function will edit a client based on its GUID
     Public Function Server_EditClient(ByVal UserName As String, ByVal ClientPropertiesXML As String) As Boolean
-        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, String, Boolean)(AddressOf Server_EditClient), UserName, ClientPropertiesXML)
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New del_Server_EditClient(AddressOf Server_EditClient), UserName, ClientPropertiesXML)
         Try
 
             'Deserialize xml
@@ -1325,7 +1331,7 @@ Public Class ServerComponent
 
     'This method will return a collection of all the current clients connected
     Public Function Server_GetClients() As Object
-        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of Object)(AddressOf Server_GetClients))
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New del_Server_GetClients(AddressOf Server_GetClients))
         Try
 
             'Add all the clients to an array
@@ -1351,7 +1357,7 @@ Public Class ServerComponent
 
     'The Server_GetClientInformation function will return the client properties class
     Public Function Server_GetClientInformation(ByVal GUID As String) As String
-        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New Func(Of String, String)(AddressOf Server_GetClientInformation), GUID)
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New del_Server_GetClientInformation(AddressOf Server_GetClientInformation), GUID)
         Dim lvi As ListViewItem
         Try
 

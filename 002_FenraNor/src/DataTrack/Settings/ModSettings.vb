@@ -41,6 +41,10 @@ Namespace DataTrack.Management.CurrentSession
     ''' the signed-in client user finds none here.
     ''' </summary>
     Friend Module modCurrentSession
-        Friend CurrentUser As New User With {.User_SecurityRestrictions = Nothing}
+        Friend CurrentUser As New User
+
+        Sub New()
+            CurrentUser.User_SecurityRestrictions = Nothing
+        End Sub
     End Module
 End Namespace

@@ -132,6 +132,28 @@ Module modCurrentSession
         End With
     End Sub
 
+    Public Delegate Sub del_ShowNotification(ByVal Text As String, ByVal Title As String)
+    Sub ShowNotification(ByVal Text As String, ByVal Title As String)
+        modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, Text, Title, 6000)
+    End Sub
+
+    Public Delegate Sub del_WorkOrderToListView(ByVal WorkOrder As Object())
+    Sub AddWorkOrderToListView(ByVal WorkOrder As Object())
+        modForms.frmMain.AddWorkOrderToListView(WorkOrder, True, False, True)
+    End Sub
+    Sub EditWorkOrderToListView(ByVal WorkOrder As Object())
+        modForms.frmMain.EditWorkOrderToListView(WorkOrder)
+    End Sub
+
+    Public Delegate Sub del_ShowServerMessage(ByVal Message As String)
+    Sub ShowServerMessage(ByVal Message As String)
+        With New frmNote
+            .txtNote.Text = dtFunctions.DecodeString(Message)
+            .Text = "Server Notification"
+            .ShowDialog()
+        End With
+    End Sub
+
     Private Sub xCurrentClient_DataReceived(ByVal sender As FenraNor.DataTrack.Components.TCPConnection, ByVal Data As String, ByVal BytesReceived As Long) Handles xCurrentClient.DataReceived
         ' Push messages are pipe-delimited with the command in the first token. Split always
         ' returns at least one element, so Tokens(0) exists even for empty data. Commands match
@@ -157,10 +179,10 @@ Module modCurrentSession
                     ' The whole token array is kept. Tokens(1) is the user who logged on and
                     ' Tokens(2) the sender.
                     xCurrentNotification = Tokens
-                    modForms.frmMain.Invoke(New MethodInvoker(Sub() modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "From: " & Tokens(2), Tokens(1) & " has just logged on.", 6000)))
+                    modForms.frmMain.Invoke(New del_ShowNotification(AddressOf ShowNotification), New Object() {"From: " & Tokens(2), Tokens(1) & " has just logged on."})
                 End If
             Case "Disconnect"
-                modForms.frmMain.Disconnect()
+                modForms.frmMain.Invoke(New MethodInvoker(AddressOf modForms.frmMain.Disconnect))
             Case "Update"
                 ' No length check is needed here because the balloon text is fixed. The tokens are
                 ' only stored.
@@ -189,7 +211,7 @@ Module modCurrentSession
                             ' drops the message silently.
                             Dim WorkOrder As Object() = CType(modService.Service.WorkOrder_GetWorkOrderCollectionItem(CurrentUser.User_Name, CurrentUser.User_Password, CInt(Tokens(1))), Object())
 
-                            modForms.frmMain.Invoke(New MethodInvoker(Sub() modForms.frmMain.AddWorkOrderToListView(WorkOrder, True, False, True)))
+                            modForms.frmMain.Invoke(New del_WorkOrderToListView(AddressOf AddWorkOrderToListView), New Object() {WorkOrder})
 
                         End If
                     End If
@@ -205,7 +227,7 @@ Module modCurrentSession
                                 Dim ItemWorkOrder_ID As String = item.SubItems(1).Text
                                 If ItemWorkOrder_ID = Tokens(1) Then
                                     Dim WorkOrder As Object() = CType(modService.Service.WorkOrder_GetWorkOrderCollectionItem(CurrentUser.User_Name, CurrentUser.User_Password, CInt(Tokens(1))), Object())
-                                    modForms.frmMain.Invoke(New MethodInvoker(Sub() modForms.frmMain.EditWorkOrderToListView(WorkOrder)))
+                                    modForms.frmMain.Invoke(New del_WorkOrderToListView(AddressOf EditWorkOrderToListView), New Object() {WorkOrder})
                                 End If
                             End If
                         Next
@@ -231,13 +253,7 @@ Module modCurrentSession
                 End Try
             Case "ServerMessage"
                 If Tokens.Length >= 2 Then
-                    modForms.frmMain.Invoke(New MethodInvoker(Sub()
-                    With New frmNote
-                        .txtNote.Text = dtFunctions.DecodeString(Tokens(1))
-                        .Text = "Server Notification"
-                        .ShowDialog()
-                    End With
-                                                              End Sub))
+                    modForms.frmMain.Invoke(New del_ShowServerMessage(AddressOf ShowServerMessage), New Object() {Tokens(1)})
                 End If
             Case "MessageError"
                 MessageBox.Show("An error occurred while attempting")
@@ -248,7 +264,7 @@ Module modCurrentSession
     ''' A dropped connection gets the same handling as a server Disconnect command.
     ''' </summary>
     Private Sub xCurrentClient_Disconnected(ByVal sender As FenraNor.DataTrack.Components.TCPConnection) Handles xCurrentClient.Disconnected
-        modForms.frmMain.Disconnect()
+        modForms.frmMain.Invoke(New MethodInvoker(AddressOf modForms.frmMain.Disconnect))
     End Sub
 
     Function SecurityRestrictions(ByVal UserSecurityRestrictions As UserSecurityRestrictions) As Boolean
