@@ -228,6 +228,29 @@ Public Class ClientSearchTests
             End Sub)
     End Sub
 
+    Private Shared Sub SearchFavoriteJob()
+        Job(Sub()
+                LogOn()
+                AddWorkOrder("Lamp pending", TheWorkOrderStatus.Pending, TheWorkOrderPriority.Low, True, Now)
+                M(Main, "mnuSearch").PerformClick()
+                Dim pnl As Object = M(Main, "pnlFenraNor")
+                M(pnl, "pnlSearchPanel.txtWoCriteria").Text = "lamp"
+                ' Saved as a favorite with the advanced options folded (status and priority All), then reopened.
+                Answer("frmFavoriteSearchAddEdit", Sub(f)
+                                                       Dim Tree As TreeView = M(f, "lstFavorites")
+                                                       Tree.SelectedNode = Tree.Nodes(0)
+                                                       Press(f, "OK")
+                                                   End Sub)
+                M(Main, "mnuFavorites").PerformDropDown()
+                M(Main, "mnuAddFavorite").PerformClick()
+                Dim Items As IEnumerable(Of Object) = CType(M(Main, "mnuFavorites").Items, IEnumerable).Cast(Of Object)
+                Items.Last(Function(i) CStr(i.Caption) = "Search: New Search Favorite").PerformClick()
+                Mouse(M(pnl, "pnlSearchPanel.pnlWoSearch2"), "OnMouseDown")
+                RunSearch(pnl)
+                Assert.Equal("Lamp pending", Listed())
+            End Sub)
+    End Sub
+
     Private Shared Sub SearchOtherFoldersJob()
         Job(Sub()
                 LogOn()
@@ -532,6 +555,11 @@ Public Class ClientSearchTests
     <Fact>
     Public Sub Search_FiltersByStatusPriorityApprovalAndDate()
         OwnProcess.Run(GetType(ClientSearchTests), "SearchFiltersJob")
+    End Sub
+
+    <Fact>
+    Public Sub Search_SavedAsFavorite_ComesBackWithItsFilters()
+        OwnProcess.Run(GetType(ClientSearchTests), "SearchFavoriteJob")
     End Sub
 
     <Fact>

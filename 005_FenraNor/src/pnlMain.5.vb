@@ -46,10 +46,10 @@ Partial Public Class pnlMain
                     X.Search_DoDateSearch = False
                 End If
                 '   Add wo search information
+                X.Search_WorkOrderStatus = pnlSearchPanel.lstWoStatus.SelectedIndex
+                X.Search_WorkOrderPriority = pnlSearchPanel.lstWoPriority.SelectedIndex
                 If pnlSearchPanel.pnlWoSearch2.Minimized = False Then
                     '   Work Order Details Search Panel has not been minimized.
-                    X.Search_WorkOrderStatus = pnlSearchPanel.lstWoStatus.SelectedIndex
-                    X.Search_WorkOrderPriority = pnlSearchPanel.lstWoPriority.SelectedIndex
                     ' Index 0 is "Yes", 1 is "No" and 2 is "All". Any other index, including -1
                     ' for no selection, leaves Search_WorkOrderApproved unset.
                     Select Case pnlSearchPanel.lstWoApproved.SelectedIndex
