@@ -302,7 +302,13 @@ Public Class ClientJobsTests
     End Sub
     Private Shared Sub ExportOfflineImport()
         Client.Start()
-        Dim id As Integer = Client.AddOrder("Take it home", "\Work Orders").CurrentWorkOrderID
+        Dim wo As Object = Client.AddOrder("Take it home", "\Work Orders")
+        Dim id As Integer = wo.CurrentWorkOrderID
+        ' A charge typed and left (the box shows it as currency, in the culture the client runs under).
+        Dim charge As TextBox = Client.P(wo, "ctrlWorkOrderInformation", "txtCharge")
+        charge.Text = "45.50"
+        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(charge, {EventArgs.Empty})
+        Assert.Equal(TheRequestResponse.[True], wo.Edit())
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".dtw")
         Client.Browse("\Work Orders")
         Client.SelectOrders(id)
@@ -316,6 +322,7 @@ Public Class ClientJobsTests
         Client.WaitFor(Function() Client.P(offline, "txtSummary").Text = "Take it home")
         Client.P(offline, "txtSummary").Text = "Done at home"
         Client.P(offline, "txtProblemDescription").Text = "Fixed"
+        Assert.True(Client.P(offline, "btnOK").Enabled, "the charge: " & Client.P(offline, "ctrlWorkOrderInformation", "txtCharge").Text)
         offline.Edit()
         Assert.True(offline.CurrentChangesSaved)
         offline.Dispose()
@@ -326,6 +333,7 @@ Public Class ClientJobsTests
         import.ShowDialog()
         Assert.Empty(import.ErrorEncounters)
         Assert.Equal("Done at home", ServerOrder(id).WoSummary)
+        Assert.Equal(45.5, CDbl(ServerOrder(id).WoCharge))
         Client.Stop()
     End Sub
 
