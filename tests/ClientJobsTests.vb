@@ -264,8 +264,14 @@ Public Class ClientJobsTests
         Client.Browse("\Work Orders")
         Client.SelectOrders(id)
         Client.Main.WorkOrder_Cut()
+        ' Pasted into the folder on screen: its row is whole there, not only its Summary.
+        Client.Browse("\Work Orders\Incoming Work Orders")
         Client.Main.WorkOrder_Paste("\Work Orders\Incoming Work Orders", False)
         Assert.Equal("\Work Orders\Incoming Work Orders", ServerOrder(id).WoPath)
+        Dim list As ListView = Client.P(Client.Main, "ctrlMain", "lstMain")
+        Dim row As ListViewItem = list.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Move me")
+        ' The WO # cell is in the row, where the user sees (and clicks) it.
+        Assert.Equal(CStr(id), list.HitTest(list.Columns(0).Width + 2, row.Bounds.Y + 2).SubItem?.Text)
         Client.Stop()
     End Sub
 

@@ -86,7 +86,7 @@ Public Class ClientTests
     End Sub
 
     <Fact>
-    Public Sub PushedAdd_FromAnotherClient_AppearsInTheList()
+    Public Sub PushedAddAndEdit_FromAnotherClient_ShowInTheList()
         OwnProcess.Run(GetType(ClientTests), NameOf(PushedAdd))
     End Sub
 
@@ -94,7 +94,8 @@ Public Class ClientTests
     Private Shared Sub PushedAdd()
         ClientJobsTests.Client.Start()
         Dim wo As New WorkOrder With {.WoSummary = "Pushed order"}
-        Assert.True(New FenraNor.DataTrack.Server.ServerComponent().WorkOrder_Add("tech", "pw", dtFunctions.GetSerializedClass(wo, GetType(WorkOrder)), "\Work Orders", "another client") >= 50)
+        Dim id As Integer = New FenraNor.DataTrack.Server.ServerComponent().WorkOrder_Add("tech", "pw", dtFunctions.GetSerializedClass(wo, GetType(WorkOrder)), "\Work Orders", "another client")
+        Assert.True(id >= 50)
         ' Sent to every connected client as the Server's background loop sends its queue.
         For Each m As String In modOrganization.CollectionModifications
             For Each c As Object In FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Clients.Values
@@ -103,6 +104,15 @@ Public Class ClientTests
         Next
         Dim List As ListView = ClientJobsTests.Client.P(ClientJobsTests.Client.Main, "ctrlMain", "lstMain")
         ClientJobsTests.Client.WaitFor(Function() List.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Pushed order"))
+        ' The other client edits it, with a charge; the Server pushes "Edit|id|its GUID" and the row shows it all.
+        wo = WorkOrderManagement.WorkOrder_Retrieve(id, modOrganization.Collection.Folders.Folders)
+        wo.WoSummary = "Pushed edit" : wo.WoCharge = "45.50"
+        Assert.Equal(CInt(TheRequestResponse.[True]), New FenraNor.DataTrack.Server.ServerComponent().WorkOrder_Edit("tech", "pw", dtFunctions.GetSerializedClass(wo, GetType(WorkOrder)), "another client"))
+        For Each c As Object In FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Clients.Values
+            c.Send(modOrganization.CollectionModifications.Cast(Of String).Last)
+        Next
+        ClientJobsTests.Client.WaitFor(Function() List.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Pushed edit"))
+        Assert.Equal(Format(45.5, "Currency"), List.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Pushed edit").SubItems(10).Text)
         ClientJobsTests.Client.Stop()
     End Sub
 

@@ -321,6 +321,20 @@ Public Class frmOperations
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' A copy of a row with cells of its own: Mono's ListViewItem.Clone gives the copy cells that
+    ''' still belong to the original row, so a pasted copy showed only its Summary.
+    ''' </summary>
+    Private Function CloneListViewItem(ByVal Item As ListViewItem) As ListViewItem
+        Dim Cells(Item.SubItems.Count - 1) As String
+        Dim I As Integer
+        For I = 0 To Cells.Length - 1
+            Cells(I) = Item.SubItems(I).Text
+        Next
+        CloneListViewItem = New ListViewItem(Cells, Item.ImageIndex)
+        CloneListViewItem.Tag = Item.Tag
+    End Function
+
     Private Sub xWorkOrder_Move()
         modForms.frmMain.IsOperating = True
         Thread.Sleep(100)
@@ -353,7 +367,7 @@ Public Class frmOperations
                 Try
                     ' The clone is added to the destination list while the original is removed
                     ' from the source rows.
-                    Dim tempListViewItem As ListViewItem = CType(CType(Value(0), ListViewItem).Clone, ListViewItem)
+                    Dim tempListViewItem As ListViewItem = CloneListViewItem(CType(Value(0), ListViewItem))
 
                     If tempListViewItem Is Nothing = False Then
 
@@ -447,7 +461,7 @@ Public Class frmOperations
         For Each Value() As Object In modForms.frmMain.ClipBoard.WorkOrderItems
             If btnCancel.Enabled = True Then
                 Try
-                    Dim tempListViewItem As ListViewItem = CType(CType(Value(0), ListViewItem).Clone, ListViewItem)
+                    Dim tempListViewItem As ListViewItem = CloneListViewItem(CType(Value(0), ListViewItem))
                     If tempListViewItem Is Nothing = False Then
                         Select Case modForms.frmMain.ClipBoard.DestinationPath
                             Case "\Users", "\Archives", "\Search Results"
