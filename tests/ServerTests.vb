@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports FenraNor.DataTrack.Components
 Imports FenraNor.DataTrack.Organization
 Imports FenraNor.DataTrack.Server
@@ -129,6 +130,36 @@ Public Class ServerTests
         Assert.Equal("alice", lstLog.Items(1).SubItems(2).Text)
         DataTrack.Forms.modForms.frmMain = Nothing
         IO.File.Delete(logFile)
+    End Sub
+
+    <Fact>
+    Public Sub StartupPassword_LocksTheWindowFirstShownFromTheTray()
+        OwnProcess.Run(GetType(ServerTests), NameOf(TrayStartShown))
+    End Sub
+
+    ''' <summary>Started in the tray with startup security, then Show Server from the tray menu: a click on the Log tab meets the lock.</summary>
+    Private Shared Sub TrayStartShown()
+        ' A first start begins the trial, as the setup wizard does.
+        Dim R As Type = GetType(ServerComponent).Assembly.GetType("FenraNor.DataTrack.Registration.Registration")
+        Const M As BindingFlags = BindingFlags.InvokeMethod Or BindingFlags.Static Or BindingFlags.NonPublic
+        If R.InvokeMember("GetFirstRun", M, Nothing, Nothing, Nothing) Then
+            R.InvokeMember("SetFirstRun", M, Nothing, Nothing, {False}) : R.InvokeMember("SetRegistrationDate", M, Nothing, Nothing, Nothing)
+        End If
+        With NewOrganization()
+            .Settings_StartupSecurity = True : .Settings_MinimizeToTrayStartup = True : .Settings_TipOfTheDay = False : .Settings_StartServerStartup = False
+        End With
+        Dim w As Object = NewMainWindow()
+        DataTrack.Forms.modForms.frmMain = w
+        w.Show() ' as Application.Run shows it
+        Dim mnuShow As MenuItem = Part(w, "mnuShow")
+        ClientJobsTests.Client.WaitFor(Function() mnuShow.Text = "Show Server")
+        mnuShow.PerformClick()
+        Dim tabs As TabControl = Part(w, "MainTabControl")
+        Dim p As Point = tabs.PointToScreen(tabs.GetTabRect(1).Location + New Size(8, 8))
+        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
+        ClientJobsTests.Client.WaitFor(Function() True)
+        Assert.Same(Part(w, "tbFolders"), tabs.SelectedTab)
+        Part(w, "notificationIcon").Dispose()
     End Sub
 
     <Fact>

@@ -737,7 +737,9 @@ Public Class frmMain
 
     Private Sub mnuShow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShow.Click
         ' Acts on the label text set by the background loop. A minimized window is restored
-        ' full-screen at the top-left corner.
+        ' full-screen at the top-left corner. Setting ShowInTaskbar re-creates a window that
+        ' exists (a start in the tray); Mono stacks its re-created panels in reverse, the lock
+        ' panel under the tabs, until it is shown anew: hence Hide before Show.
         Select Case mnuShow.Text
             Case "Hide Server"
                 HideForm()
@@ -745,7 +747,7 @@ Public Class frmMain
                 Select Case Me.WindowState
                     Case FormWindowState.Minimized
                         Me.ShowInTaskbar = True
-                        Show()
+                        Hide() : Show()
                         Me.WindowState = FormWindowState.Normal
                         Minimized = False
                         Location = New Point(0, 0)
@@ -758,7 +760,7 @@ Public Class frmMain
                                 HideForm()
                             Case True
                                 Me.ShowInTaskbar = True
-                                Show()
+                                Hide() : Show()
                                 Me.WindowState = FormWindowState.Normal
                                 Minimized = False
                                 Application.DoEvents()
