@@ -104,15 +104,15 @@ Public Class ClientTests
         Next
         Dim List As ListView = ClientJobsTests.Client.P(ClientJobsTests.Client.Main, "ctrlMain", "lstMain")
         ClientJobsTests.Client.WaitFor(Function() List.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Pushed order"))
-        ' The other client edits it, with a charge; the Server pushes "Edit|id|its GUID" and the row shows it all.
+        ' The other client edits it, its charge box left empty; the Server pushes "Edit|id|its GUID" and the row shows it all.
         wo = WorkOrderManagement.WorkOrder_Retrieve(id, modOrganization.Collection.Folders.Folders)
-        wo.WoSummary = "Pushed edit" : wo.WoCharge = "45.50"
+        wo.WoSummary = "Pushed edit" : wo.WoCharge = ""
         Assert.Equal(CInt(TheRequestResponse.[True]), New FenraNor.DataTrack.Server.ServerComponent().WorkOrder_Edit("tech", "pw", dtFunctions.GetSerializedClass(wo, GetType(WorkOrder)), "another client"))
         For Each c As Object In FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Clients.Values
             c.Send(modOrganization.CollectionModifications.Cast(Of String).Last)
         Next
         ClientJobsTests.Client.WaitFor(Function() List.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Pushed edit"))
-        Assert.Equal(Format(45.5, "Currency"), List.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Pushed edit").SubItems(10).Text)
+        Assert.Equal(Format(0, "Currency"), List.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Pushed edit").SubItems(10).Text)
         ClientJobsTests.Client.Stop()
     End Sub
 

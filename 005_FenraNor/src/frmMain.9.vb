@@ -234,9 +234,7 @@ Partial Public Class frmMain
                             Item.SubItems.Add(FormatDataBaseText(Wo(8), False))
                             Item.SubItems.Add(FormatDataBaseText(Wo(10), False))
                             Item.SubItems.Add(FormatDataBaseText(Wo(11), False))
-                            ' Unlike the add methods, the charge here goes through
-                            ' FormatDataBaseText with False.
-                            Item.SubItems.Add(Format(FormatDataBaseText(Wo(12), False), "currency"))
+                            Item.SubItems.Add(Format(FormatDataBaseText(Wo(12), True), "currency"))
                             Item.ImageIndex = 1 + Wo(9)
                             GetItemInformation()
                             Return True
