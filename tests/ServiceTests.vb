@@ -164,7 +164,7 @@ Public Class ServiceTests
         StartServer()
         modOrganization.Collection.Settings_ArchiveFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
         Dim id As Integer = Service.WorkOrder_Add("admin", "pw-admin", NewWorkOrder("Old lamp"), WorkOrders, "client")
-        Dim created As Object() = Service.Archive_Create("2025", "Last year", Soap.TheArchiveType.Archive_WorkOrder, "")
+        Dim created As Object() = Service.Archive_Create("2025", "Last year", Soap.TheArchiveType.Archive_WorkOrder, Nothing)
         Assert.Equal(CInt(TheRequestResponse.[True]), created(5))
         Assert.True(Service.Archive_IsArchiveNameUsed("2025"))
         Assert.Equal(CInt(TheRequestResponse.[True]), Service.Archive_Archive("admin", "pw-admin", created(1), id))

@@ -1303,7 +1303,7 @@ Namespace DataTrack.Components.Services
             "nt/FenraNor DataTrack Server 2003#Archive_Create", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003")>  _
-        Public Function Archive_Create(ByVal Archive_Name As String, ByVal Archive_Description As String, ByVal Archive_Type As TheArchiveType, ByVal Archive_Password As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object
+        Public Function Archive_Create(ByVal Archive_Name As String, ByVal Archive_Description As String, ByVal Archive_Type As TheArchiveType, <System.Xml.Serialization.SoapElementAttribute(IsNullable:=True)> ByVal Archive_Password As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object
             ' Archive_Type is an enum and is serialized by member name unless TheArchiveType maps
             ' it otherwise.
             Dim results() As Object = Me.Invoke("Archive_Create", New Object() {Archive_Name, Archive_Description, Archive_Type, Archive_Password})
