@@ -724,4 +724,33 @@ Public Class ClientJobsTests
         Client.Stop()
     End Sub
 
+    <Fact>
+    Public Sub OpenTabs_AreSavedAndClosedFromTheWindowMenu()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(CloseTabs))
+    End Sub
+    Private Shared Sub CloseTabs()
+        Client.Start()
+        Dim wo As Object = Client.AddOrder("First", "\Work Orders")
+        Dim id As Integer = wo.CurrentWorkOrderID
+        Client.P(wo, "txtSummary").Text = "Saved from Manage Tabs"
+        ' Window > Manage Tabs: the order's tab chosen, Save, then Close Tab(s).
+        Client.Driver = Tuple.Create(Of String, Action(Of Form))("frmWindowManager", Sub(f)
+                                                                                        Dim tabs As ListView = Client.P(f, "lstMain")
+                                                                                        Client.WaitFor(Function() tabs.Items.Count > 0)
+                                                                                        tabs.Items.Cast(Of ListViewItem).First(Function(i) i.Tag Is wo.CurrentTabPage).Selected = True
+                                                                                        Client.P(f, "btnSave").PerformClick()
+                                                                                        Client.WaitFor(Function() ServerOrder(id).WoSummary = "Saved from Manage Tabs")
+                                                                                        Client.P(f, "btnCloseTabs").PerformClick()
+                                                                                        f.Close()
+                                                                                    End Sub)
+        Client.P(Client.Main, "mnuWindow").PerformDropDown()
+        Client.P(Client.Main, "mnuWindows").PerformClick()
+        Assert.Equal(1, Client.P(Client.Main, "tbMain").TabPages.Count)
+        ' Window > Close All Tabs.
+        Client.AddOrder("Second", "\Work Orders")
+        Client.P(Client.Main, "mnuCloseAll").PerformClick()
+        Assert.Equal(1, Client.P(Client.Main, "tbMain").TabPages.Count)
+        Client.Stop()
+    End Sub
+
 End Class

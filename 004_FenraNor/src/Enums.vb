@@ -330,10 +330,6 @@ Public Enum TheCurrentMode
 
     Add
     Edit
-    Show
-    Read
-    Working
-    Saving
 
 End Enum
 

@@ -821,17 +821,17 @@ Partial Public Class frmMain
                 Else
                     If TypeOf MyTabPage.Controls(0) Is ctrlWorkOrder Then
                         MyWorkOrder = MyTabPage.Controls(0)
-                        ' Only tabs in Read mode are closed; work orders and users in any other
-                        ' mode stay open.
+                        ' Only tabs in Edit mode (saved work orders and users) are closed; new ones
+                        ' in Add mode stay open.
                         Select Case MyWorkOrder.CurrentMode
-                            Case TheCurrentMode.Read
+                            Case TheCurrentMode.Edit
                                 MyWorkOrder.Close()
                         End Select
 
                     ElseIf TypeOf MyTabPage.Controls(0) Is ctrlUser Then
                         MyUser = MyTabPage.Controls(0)
                         Select Case MyUser.CurrentMode
-                            Case TheCurrentMode.Read
+                            Case TheCurrentMode.Edit
                                 MyUser.Close()
                         End Select
 

@@ -47,9 +47,9 @@ Partial Public Class frmWindowManager
                     'Closing ctrlWorkOrder now closes the tab from frmmain
                     ctrlWorkOrder = CType(tbPage.Controls.Item(0), ctrlWorkOrder)
                     WorkOrderMode = ctrlWorkOrder.CurrentMode
-                    ' Only tabs in Show mode are closed. Tabs in any other mode stay open and stay
-                    ' in this list.
-                    If WorkOrderMode = TheCurrentMode.Show Then
+                    ' Only tabs in Edit mode are closed. Tabs in Add mode stay open and stay in
+                    ' this list.
+                    If WorkOrderMode = TheCurrentMode.Edit Then
                         ctrlWorkOrder.Close()
                         ' Close may leave the tab open, so the list item is removed only once the
                         ' page is really gone from tbMain.
@@ -62,7 +62,7 @@ Partial Public Class frmWindowManager
 
                 ElseIf TypeOf tbPage.Controls.Item(0) Is ctrlUser Then
                     ctrlUser = CType(tbPage.Controls.Item(0), ctrlUser)
-                    If ctrlUser.CurrentMode = TheCurrentMode.Show Then
+                    If ctrlUser.CurrentMode = TheCurrentMode.Edit Then
                         ctrlUser.Close()
                         If DataTrack.Forms.modForms.frmMain.tbMain.TabPages.IndexOf(tbPage) = -1 Then
                             'The USER has been closed
@@ -128,7 +128,7 @@ Partial Public Class frmWindowManager
 
     ''' <summary>
     ''' Runs on the worker thread started in btnSave_Click. Edit(True) is called only for tabs in
-    ''' Show mode. User tabs are also skipped when CurrentChangesSaved is set, but work orders have
+    ''' Edit mode. User tabs are also skipped when CurrentChangesSaved is set, but work orders have
     ''' no such check.
     ''' </summary>
     Public Sub SaveItems()
@@ -146,14 +146,14 @@ Partial Public Class frmWindowManager
                 If TypeOf tbPage.Controls.Item(0) Is ctrlWorkOrder Then
                     ctrlWorkOrder = CType(tbPage.Controls.Item(0), ctrlWorkOrder)
                     WorkOrderMode = ctrlWorkOrder.CurrentMode
-                    If WorkOrderMode = TheCurrentMode.Show Then
+                    If WorkOrderMode = TheCurrentMode.Edit Then
                         ctrlWorkOrder.Edit(True)
                     End If
 
                 ElseIf TypeOf tbPage.Controls.Item(0) Is ctrlUser Then
                     ctrlUser = CType(tbPage.Controls.Item(0), ctrlUser)
                     If ctrlUser.CurrentChangesSaved = False Then
-                        If ctrlUser.CurrentMode = TheCurrentMode.Show Then
+                        If ctrlUser.CurrentMode = TheCurrentMode.Edit Then
                             ctrlUser.Edit(True)
                         End If
                     End If
