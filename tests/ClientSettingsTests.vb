@@ -73,7 +73,7 @@ Public Class ClientSettingsTests
         Assert.Equal("alice", Setting("DefaultUserName"))
     End Sub
 
-    ''' <summary>The main window's list laid out for a work-order folder, as on opening one.</summary>
+    ''' <summary>The main window's list laid out for the root \Work Orders folder, as on opening it.</summary>
     Private Shared Function MainWindow() As Object
         Dim Forms As Type = Client.GetType("FenraNor.DataTrack.Forms.modForms")
         Dim Main As Object = Open("frmMain")
@@ -81,7 +81,7 @@ Public Class ClientSettingsTests
         ' The list control's Load, as the window is shown.
         Main.RenderColumns(TheFolderType.FilesAndFolders)
         Dim Header As New FolderHeader
-        Header.Folder_Type = TheFolderType.Folder
+        Header.Folder_Type = TheFolderType.WorkOrders
         Main.GetType.GetProperty("CurrentFolderHeader").SetValue(Main, Header, Nothing)
         Return Main
     End Function

@@ -358,7 +358,7 @@ Partial Public Class frmMain
             Columns(Column) = ctrlMain.lstMain.Columns(Column).Width
         Next
         Select Case FolderType
-            Case TheFolderType.Folder
+            Case TheFolderType.Folder, TheFolderType.WorkOrders
                 DataTrack.Settings.ModSettings.ColumnWidths_Standard = Columns
             ' Outlook mode shares the standard widths. Other folder types save nothing.
             Case TheFolderType.OutlookMode
