@@ -250,6 +250,9 @@ Public Class ClientJobsTests
         Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "lstMain").Items.Count > 0)
         Client.SelectOrders(id)
         Assert.Equal(1, Client.P(Client.Main, "ctrlMain", "lstMain").SelectedItems.Count)
+        ' A sub-folder opened next has the work orders' File menu again, not the bin's.
+        Client.Browse("\Work Orders\Incoming Work Orders")
+        Assert.True(Client.P(Client.Main, "mnuFile").Items.Contains(Client.P(Client.Main, "mnuNewWorkOrder")))
         Client.Stop()
     End Sub
 

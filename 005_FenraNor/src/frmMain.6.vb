@@ -21,7 +21,7 @@ Partial Public Class frmMain
         Dim itmArrangeBy As DraderelBarItem
 
 
-        If FolderType = TheFolderType.WorkOrders Or FolderType = TheFolderType.Archives Then
+        If FolderType = TheFolderType.WorkOrders Or FolderType = TheFolderType.Folder Or FolderType = TheFolderType.Archives Then
 
             ' The same item objects are added again on every call, so the list is cleared
             ' first to keep them from piling up.
