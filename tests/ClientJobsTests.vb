@@ -751,6 +751,7 @@ Public Class ClientJobsTests
         Assert.Equal(1, Client.P(Client.Main, "tbMain").TabPages.Count)
         ' Window > Close All Tabs.
         Client.AddOrder("Second", "\Work Orders")
+        Client.AddOrder("Third", "\Work Orders")
         Client.P(Client.Main, "mnuCloseAll").PerformClick()
         Assert.Equal(1, Client.P(Client.Main, "tbMain").TabPages.Count)
         Client.Stop()

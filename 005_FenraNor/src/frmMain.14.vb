@@ -815,7 +815,9 @@ Partial Public Class frmMain
         Cursor.Current = Cursors.WaitCursor
 
         Try
-            For Each MyTabPage In tbMain.TabPages
+            ' A copy of the list: closing a tab removes it from tbMain.TabPages, whose own
+            ' enumerator (Mono's) would then skip the next tab.
+            For Each MyTabPage In New ArrayList(tbMain.TabPages)
                 ' The folder listing tab is never closed.
                 If MyTabPage Is tbWorkOrders Then
                 Else
