@@ -189,6 +189,9 @@ Public Class ClientJobsTests
 
         ' Closed, then opened again by number.
         wo.Close()
+        ' The view's details count it in \Work Orders.
+        Client.Browse("\Work Orders")
+        Client.WaitFor(Function() Client.P(Client.Main, "pnlFenraNor", "lblDetails").Text = "1 Work Order(s)")
         Client.Main.Open_WorkOrderItem(id + 0, True)
         Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
         Assert.Equal("Printer jams", Client.P(Client.Tab, "txtSummary").Text)

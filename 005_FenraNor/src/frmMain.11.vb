@@ -200,9 +200,9 @@ Partial Public Class frmMain
                 Select Case DataTrack.Forms.modForms.frmMain.ctrlMain.lstMain.SelectedItems.Count
                     'If the selection count is greater than 0 ( there is selected items )
                     Case Is > 0
-                        ' Totals are only summed for SubFolder and Standard folders. Other folder
-                        ' types show zero values under the same titles.
-                        If Me.CurrentFolderType = TheFolderType.Folder Or Me.CurrentFolderType = TheFolderType.Folder Then
+                        ' Totals are only summed for work-order folders (sub-folders and \Work Orders).
+                        ' Other folder types show zero values under the same titles.
+                        If Me.CurrentFolderType = TheFolderType.Folder Or Me.CurrentFolderType = TheFolderType.WorkOrders Then
 
                             For Each Item As ListViewItem In DataTrack.Forms.modForms.frmMain.ctrlMain.lstMain.SelectedItems
                                 Try
@@ -225,7 +225,7 @@ Partial Public Class frmMain
 
                     ' With nothing selected, the totals cover every row in the view.
                     Case Is = 0
-                        If Me.CurrentFolderType = TheFolderType.Folder Or Me.CurrentFolderType = TheFolderType.Folder Then
+                        If Me.CurrentFolderType = TheFolderType.Folder Or Me.CurrentFolderType = TheFolderType.WorkOrders Then
 
                             For Each Item As ListViewItem In DataTrack.Forms.modForms.frmMain.ctrlMain.lstMain.Items
                                 Try
