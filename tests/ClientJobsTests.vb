@@ -529,6 +529,8 @@ Public Class ClientJobsTests
         Client.P(Client.Main, "mnuOpen").PerformClick()
         Client.WaitFor(Function() Client.P(Client.Main, "tbMain").SelectedIndex > 0 AndAlso Client.P(Client.Tab, "pnlMain").Enabled)
         Assert.Equal("Known by number", Client.P(Client.Tab, "txtSummary").Text)
+        ' The dialog closed itself (not answered for the user).
+        Assert.DoesNotContain(Client.Shown, Function(m) m.StartsWith("frmOpen"))
         Client.Stop()
     End Sub
 

@@ -75,6 +75,7 @@ Public Class frmOpen
                     ' Catch and shows the balloon.
                     modForms.frmMain.Open_WorkOrderItem(CInt(strID), True)
                 Next
+                Me.Enabled = True ' Mono does not close a disabled form
                 Close()
 
             Else
