@@ -426,6 +426,14 @@ Public Class ClientJobsTests
         Client.Main.Open_WorkOrderItem(id, True)
         Client.WaitFor(Function() Client.P(Client.Tab, "pnlMain").Enabled)
         Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
+        ' Not restored while it exists: the user is told so and the dialog closes.
+        Dim restore As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
+        restore.ShadowCopy_RestoreRevertType = TheRevertOrRestore.Restore
+        restore.ShadowCopy_Id = CInt(Client.M(svc, "WorkOrder_GetShadowCopyRestore_WorkOrderID", id)(0)(3))
+        restore.Show()
+        Client.P(restore, "btnYes").PerformClick()
+        Client.WaitFor(Function() restore.IsDisposed)
+        Assert.Contains(Client.Shown, Function(m) m.Contains("currently exists"))
         ' Deleted, then the recycle bin emptied.
         Client.Browse("\Work Orders")
         Client.SelectOrders(id)
@@ -437,7 +445,7 @@ Public Class ClientJobsTests
 
         ' Work Order Restore finds its shadow copies by number; the restore goes to the folder chosen.
         Dim found As Object() = Client.M(svc, "WorkOrder_GetShadowCopyRestore_WorkOrderID", id)
-        Dim restore As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
+        restore = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
         restore.ShadowCopy_RestoreRevertType = TheRevertOrRestore.Restore
         restore.WorkOrder_Id = id
         restore.ShadowCopy_Id = CInt(found(0)(3))

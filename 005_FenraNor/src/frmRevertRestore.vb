@@ -276,12 +276,10 @@ Public Class frmRevertRestore
     Public Delegate Sub del_ErrorOccurred(ByVal Message As String)
 
     ''' <summary>
-    ''' Closes the dialog after any failure. The form is disabled first, so nothing else can be
-    ''' clicked before it closes.
+    ''' Closes the dialog after any failure.
     ''' </summary>
     Public Sub ErrorOccurred(ByVal Message As String)
         MessageBox.Show(Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-        Me.Enabled = False
         Me.Close()
     End Sub
 
