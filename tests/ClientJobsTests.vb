@@ -347,6 +347,13 @@ Public Class ClientJobsTests
         Assert.Equal("Done at home", ServerOrder(id).WoSummary)
         Assert.Equal(45.5, CDbl(ServerOrder(id).WoCharge))
         Client.Stop()
+
+        ' Started with the file, the client ends once its window is closed.
+        Dim closer As New Timer With {.Interval = 500}
+        AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "frmOfflineExtension").ToList.ForEach(Sub(f) f.Close())
+        closer.Start()
+        Client.M("FenraNor.DataTrack.Forms.modForms", "Main", CObj({file}))
+        Assert.False(Client.M("FenraNor.DataTrack.Forms.modForms", "BackgroundProcess").IsAlive, "the process runs on")
     End Sub
 
     <Fact>

@@ -115,6 +115,8 @@ Namespace DataTrack.Forms
                         End If
                     End If
                 End If
+                ' The background loop would keep the process running.
+                End
             Else
                 ' The background loop skips its title and caption updates until frmMain is
                 ' assigned here.
