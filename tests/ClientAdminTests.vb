@@ -418,6 +418,8 @@ Public Class ClientAdminTests
                 WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "frmMessage" AndAlso f.Text.StartsWith("Message from staff")))
                 Dim shown As Object = Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType.Name = "frmMessage")
                 Assert.Equal("Thanks", shown.txtMessage.Text)
+                CType(shown, Form).Controls.OfType(Of Button).First(Function(x) x.Text = "Close").PerformClick()
+                WaitFor(Function() shown.IsDisposed)
             End Sub)
     End Sub
 

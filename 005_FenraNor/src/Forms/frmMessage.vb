@@ -39,8 +39,15 @@ Public Class frmMessage
         txtMessage.ScrollBars = ScrollBars.Vertical
         Layout.Full(txtMessage, 120)
         btnSend = DialogLayout.NewButton("&Send", DialogResult.None)
-        Layout.Buttons(btnSend, DialogLayout.NewButton("Close", DialogResult.Cancel))
+        Dim btnClose As Button = DialogLayout.NewButton("Close", DialogResult.Cancel)
+        Layout.Buttons(btnSend, btnClose)
         AddHandler btnSend.Click, AddressOf btnSend_Click
+        ' A received message is not modal: its Cancel result would not close it.
+        AddHandler btnClose.Click, AddressOf btnClose_Click
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Close()
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As Object, ByVal e As EventArgs)
