@@ -332,6 +332,7 @@ Public Class ClientJobsTests
         Dim offline As Object = Activator.CreateInstance(Client.T("FenraNor.frmOfflineExtension"), file)
         offline.Show()
         Client.WaitFor(Function() Client.P(offline, "txtSummary").Text = "Take it home")
+        Assert.InRange(CType(offline, Form).Width, 1, Screen.PrimaryScreen.WorkingArea.Width)
         Client.P(offline, "txtSummary").Text = "Done at home"
         Client.P(offline, "txtProblemDescription").Text = "Fixed"
         Assert.True(Client.P(offline, "btnOK").Enabled, "the charge: " & Client.P(offline, "ctrlWorkOrderInformation", "txtCharge").Text)

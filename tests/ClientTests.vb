@@ -71,7 +71,9 @@ Public Class ClientTests
         Invoke("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentUser", BindingFlags.SetProperty, alice)
         Dim Main As Form = CType(Client.CreateInstance("FenraNor.frmMain"), Form)
         Invoke("FenraNor.DataTrack.Forms.modForms", "frmMain", BindingFlags.SetProperty, Main)
+        Main.Size = Screen.PrimaryScreen.WorkingArea.Size
         Main.Show()
+        Assert.InRange(Main.Width, 1, Screen.PrimaryScreen.WorkingArea.Width)
         CType(Main, Object).GetInitialSystem()
         Const Member As BindingFlags = BindingFlags.GetProperty Or BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
         Dim Side As Object = Main.GetType.InvokeMember("pnlFenraNor", Member, Nothing, Main, Nothing)

@@ -39,6 +39,7 @@ Public Class HelpCenterTests
         Try
             Dim tree As TreeView = Part(f, "lstContents")
             Assert.Equal("DataTrack Help", tree.Nodes(0).Text)
+            Assert.InRange(CType(f, Form).Width, 1, Screen.PrimaryScreen.WorkingArea.Width)
             Assert.Equal("Welcome", tree.SelectedNode.Text)
             Assert.Equal("Welcome", f.pnlBrowser.LocationName)
             ' A link inside a page selects the linked page's node; Back returns to the first page.

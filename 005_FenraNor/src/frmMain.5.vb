@@ -252,6 +252,9 @@ Partial Public Class frmMain
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
+        ' Laid out in its designer font and sized to the screen at log-on: no font scaling on load
+        ' (where Tahoma is missing, e.g. Mono, it widened the window off the screen).
+        Me.AutoScale = False
 
         ' Add any initialization after the InitializeComponent() call
 
