@@ -754,6 +754,8 @@ Public Class ClientJobsTests
     End Sub
     Private Shared Sub CloseTabs()
         Client.Start()
+        ' View > Summary Bar off: the summary's service calls, aborted at each new selection, now and then crash Mono here.
+        Client.M("FenraNor.DataTrack.Settings.ModSettings", "EnableSummaryBar", False)
         Dim wo As Object = Client.AddOrder("First", "\Work Orders")
         Dim id As Integer = wo.CurrentWorkOrderID
         Client.P(wo, "txtSummary").Text = "Saved from Manage Tabs"
