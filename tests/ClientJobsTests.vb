@@ -59,16 +59,7 @@ Public Class ClientJobsTests
             ' A failing job must not leave the process waiting on the listener.
             P(FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer, "xThread").IsBackground = True
 
-            StartAnswering()
-            ' As modForms.Main and frmLogin.Connect do it.
-            If M("FenraNor.DataTrack.Registration.Registration", "GetFirstRun") Then
-                M("FenraNor.DataTrack.Registration.Registration", "SetFirstRun", False)
-                M("FenraNor.DataTrack.Registration.Registration", "SetRegistrationDate")
-            End If
-            M("FenraNor.DataTrack.Settings.ModSettings", "LoadSettings")
-            ' Past the first start's import of server settings and the tip of the day.
-            M("FenraNor.DataTrack.Settings.ModSettings", "FirstRun", False)
-            M("FenraNor.DataTrack.Settings.ModSettings", "EnableTips", False)
+            Prepare()
             Dim svc As Object = Activator.CreateInstance(T("FenraNor.DataTrack.Components.Services.ServerComponentService"))
             svc.Url = "http://127.0.0.1:" & port & "/DataTrack.soap"
             M("FenraNor.DataTrack.RemoteAccess.Service.modService", "Service", svc)
@@ -87,6 +78,20 @@ Public Class ClientJobsTests
             Application.DoEvents()
             Main.GetInitialSystem()
             WaitFor(Function() P(Main, "GetWorkOrdersThread") Is Nothing OrElse Not P(Main, "GetWorkOrdersThread").IsAlive)
+        End Sub
+
+        ''' <summary>The client as modForms.Main and frmLogin.Connect start it (errors on the window thread to its handler); dialogs answered.</summary>
+        Public Shared Sub Prepare()
+            StartAnswering()
+            AddHandler Application.ThreadException, [Delegate].CreateDelegate(GetType(Threading.ThreadExceptionEventHandler), T("FenraNor.DataTrack.Forms.modForms").GetMethod("OnThreadException"))
+            If M("FenraNor.DataTrack.Registration.Registration", "GetFirstRun") Then
+                M("FenraNor.DataTrack.Registration.Registration", "SetFirstRun", False)
+                M("FenraNor.DataTrack.Registration.Registration", "SetRegistrationDate")
+            End If
+            M("FenraNor.DataTrack.Settings.ModSettings", "LoadSettings")
+            ' Past the first start's import of server settings and the tip of the day.
+            M("FenraNor.DataTrack.Settings.ModSettings", "FirstRun", False)
+            M("FenraNor.DataTrack.Settings.ModSettings", "EnableTips", False)
         End Sub
 
         ''' <summary>Ends the session so that the process can end (the tray icon goes with the window).</summary>
@@ -282,6 +287,41 @@ Public Class ClientJobsTests
     End Sub
 
     <Fact>
+    Public Sub LogOffAndLogOnAgain_FillsTheFolderTreeEachRound()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(LogOnAgain))
+    End Sub
+    ''' <summary>
+    ''' Log In on the log-on window to the Server, a process of its own; then File, Log Off and Log In again,
+    ''' round after round, the tree holding the last session's folders.
+    ''' </summary>
+    Private Shared Sub LogOnAgain()
+        Client.Prepare()
+        Dim login As Form = Activator.CreateInstance(Client.T("FenraNor.frmLogin"))
+        Dim main As Object = Activator.CreateInstance(Client.T("FenraNor.frmMain"))
+        Dim server As Process = ServiceTests.ServerProcess()
+        Client.Main = main
+        Client.M("FenraNor.DataTrack.Forms.modForms", "frmLogin", login)
+        Client.M("FenraNor.DataTrack.Forms.modForms", "frmMain", main)
+        Const settings As String = "FenraNor.DataTrack.Settings.ModSettings"
+        Client.M(settings, "Host", "127.0.0.1")
+        Client.M(settings, "Port", CInt(server.StartInfo.EnvironmentVariables("SOAP_PORT")))
+        Client.M(settings, "AuxPort", CInt(server.StartInfo.EnvironmentVariables("PUSH_PORT")))
+        login.Show()
+        Dim tree As TreeView = Client.P(main, "pnlFenraNor", "lstFolders")
+        For round As Integer = 1 To 20
+            Client.P(login, "txtUserName").Text = "admin" : Client.P(login, "txtPassword").Text = "pw-admin"
+            Client.P(login, "btnLogin").PerformClick()
+            Client.WaitFor(Function() main.Visible AndAlso tree.Nodes.Count > 0 AndAlso main.GetWorkOrdersThread Is Nothing)
+            ' View, Folders: the tree on screen.
+            If round = 1 Then Client.P(main, "mnuFolders").PerformClick()
+            main.LogOff()
+            Client.WaitFor(Function() login.Visible AndAlso Not main.Visible)
+        Next
+        main.notificationIcon.Dispose()
+        server.Kill()
+    End Sub
+
+    <Fact>
     Public Sub Revert_PutsTheShadowCopyBack()
         OwnProcess.Run(GetType(ClientJobsTests), NameOf(RevertToShadowCopy))
     End Sub
@@ -298,13 +338,27 @@ Public Class ClientJobsTests
         Assert.Equal(TheRequestResponse.[True], Client.Tab.Edit())
 
         Dim history As Object() = Client.M(svc, "WorkOrder_GetShadowCopyHistory", id)
-        Dim revert As Object = Activator.CreateInstance(Client.T("FenraNor.frmRevertRestore"))
-        revert.WorkOrder_Id = id
-        revert.ShadowCopy_Id = CInt(history(0)(0))
-        revert.Show()
-        Client.P(revert, "btnYes").PerformClick()
-        Client.WaitFor(Function() revert.Reverted AndAlso Client.P(revert, "btnYes").Enabled)
+        ' The order's Properties, Shadow Copies tab: the first copy, Revert; Yes, then OK once it is done.
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(id)
+        Client.Main.ViewProperties()
+        Dim props As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.GetType.Name = "frmProperties")
+        Client.P(props, "TabControl1").SelectedTab = Client.P(props, "tbShadowCopies")
+        Client.WaitFor(Function() props.Text = "Properties for Work Order #" & id AndAlso Client.P(props, "grpShadowCopies").Enabled)
+        CType(Client.P(props, "lstShadowCopies"), ListView).Items.Cast(Of ListViewItem).Single(Function(i) i.Text = CStr(history(0)(0))).Selected = True
+        Dim done As Action(Of Form) = Nothing
+        done = Sub(f As Object)
+                   If f.Reverted AndAlso Client.P(f, "btnYes").Enabled Then Client.P(f, "btnYes").PerformClick() Else Client.Driver = Tuple.Create("frmRevertRestore", done)
+               End Sub
+        Dim yes As Action(Of Form) = Sub(f As Form)
+                                         Client.P(f, "btnYes").PerformClick()
+                                         Client.Driver = Tuple.Create("frmRevertRestore", done)
+                                     End Sub
+        Client.Driver = Tuple.Create("frmRevertRestore", yes)
+        Client.P(props, "btnRevert").PerformClick()
         Assert.Equal("First words", ServerOrder(id).WoSummary)
+        ' The Properties window, showing the order as it was, closes with the dialog.
+        Client.WaitFor(Function() props.IsDisposed)
         Client.Stop()
     End Sub
 

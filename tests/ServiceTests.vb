@@ -23,8 +23,8 @@ Public Class ServiceTests
         modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
         With modOrganization.Collection
             .Organization_Name = "Acme Works"
-            .Settings_DefaultTCPipPort = WebClientTests.FreePort()
-            .Settings_AuxiliarTCPipPort = WebClientTests.FreePort()
+            .Settings_DefaultTCPipPort = If(Environment.GetEnvironmentVariable("SOAP_PORT"), WebClientTests.FreePort())
+            .Settings_AuxiliarTCPipPort = If(Environment.GetEnvironmentVariable("PUSH_PORT"), WebClientTests.FreePort())
             .Settings_WebClientTCPipPort = WebClientTests.FreePort()
         End With
         AddUser("admin", TheUserType.Administrator)
@@ -43,6 +43,30 @@ Public Class ServiceTests
         ui.Start()
         ready.WaitOne()
         Service = New Soap.ServerComponentService With {.Url = "http://127.0.0.1:" & modOrganization.Collection.Settings_DefaultTCPipPort & "/DataTrack.soap"}
+    End Sub
+
+    ''' <summary>The Server in a process of its own, as beside a client: this StartServer on the ports SOAP_PORT and PUSH_PORT of its start, until its input closes (when the process that started it ends).</summary>
+    Friend Shared Function ServerProcess() As Process
+        Dim start As New ProcessStartInfo("mono", """" & New Uri(GetType(ServiceTests).Assembly.CodeBase).LocalPath & """ " & GetType(ServiceTests).FullName & " " & NameOf(Serve))
+        start.UseShellExecute = False
+        start.RedirectStandardInput = True
+        start.EnvironmentVariables("SOAP_PORT") = CStr(WebClientTests.FreePort())
+        start.EnvironmentVariables("PUSH_PORT") = CStr(WebClientTests.FreePort())
+        Dim p As Process = Process.Start(start)
+        Dim until As Date = Now.AddSeconds(30)
+        Dim probe As New Soap.ServerComponentService With {.Url = "http://127.0.0.1:" & start.EnvironmentVariables("SOAP_PORT") & "/DataTrack.soap"}
+        Do
+            Assert.True(Now < until, "the Server did not start")
+            Thread.Sleep(500)
+            Try
+                If probe.IsConnected Then Return p
+            Catch ex As Net.WebException
+            End Try
+        Loop
+    End Function
+    Private Shared Sub Serve()
+        StartServer()
+        Console.In.ReadToEnd()
     End Sub
 
     Private Shared Function AddUser(ByVal Name As String, ByVal Type As TheUserType) As User

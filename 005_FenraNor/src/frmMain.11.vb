@@ -310,6 +310,8 @@ Partial Public Class frmMain
             If GetWorkOrdersThread Is Nothing Then
                 Me.ctrlMain.lstMain.Items.Clear()
                 Me.ctrlMain.lstMain.ListViewItemSorter = Nothing
+                ' Emptied here, on the window's thread: Mono's tree view, emptied from another thread, hangs.
+                pnlFenraNor.lstFolders.Nodes.Clear()
                 GetWorkOrdersThread = New Threading.Thread(AddressOf xGetInitialSystem)
                 GetWorkOrdersThread.Start()
             Else
@@ -419,7 +421,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub xGetInitialSystem()
 
-        pnlFenraNor.lstFolders.Nodes.Clear()
         CheckFeatures()
         Dim WorkOrders_Collection As Object() = CType(modService.System_GetInitialCollection(), Object())
 
@@ -441,12 +442,16 @@ Partial Public Class frmMain
     Private Sub xGetFolders()
         Dim CurrentCollection_Folders As Object() = CType(modService.Folders_RetrieveTreeView(True), Object())
 
-        Me.pnlFenraNor.lstFolders.Nodes.Clear()
+        Invoke(New del_StandardDelegate(AddressOf ClearFolders))
 
         Invoke(New del_RenderFolders(AddressOf RenderFolders), New Object() {CurrentCollection_Folders, Me.pnlFenraNor.lstFolders.Nodes})
 
         Cursor.Current = Cursors.Default
 
+    End Sub
+    ''' <summary>Empties the folder tree on the window's thread (see GetInitialSystem).</summary>
+    Private Sub ClearFolders()
+        Me.pnlFenraNor.lstFolders.Nodes.Clear()
     End Sub
     ''' <summary>
     ''' Element 0 names the kind of result. For "Work Order", elements 1 to 7 fill the summary

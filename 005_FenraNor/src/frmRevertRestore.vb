@@ -340,6 +340,7 @@ Public Class frmRevertRestore
                         'close the window:
                         DataTrack.Forms.modForms.frmMain.Select()
                         DataTrack.Forms.modForms.frmMain.BringToFront()
+                        aProperties.Enabled = True ' disabled under this modal dialog: Mono does not close a disabled form
                         aProperties.Close()
                         ' Only the first properties window that matches is closed.
                         Exit For
