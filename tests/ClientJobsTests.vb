@@ -312,8 +312,9 @@ Public Class ClientJobsTests
             Client.P(login, "txtUserName").Text = "admin" : Client.P(login, "txtPassword").Text = "pw-admin"
             Client.P(login, "btnLogin").PerformClick()
             Client.WaitFor(Function() main.Visible AndAlso tree.Nodes.Count > 0 AndAlso main.GetWorkOrdersThread Is Nothing)
-            ' View, Folders: the tree on screen.
+            ' View, Folders: the tree on screen; the user opens \Users (no summary bar there) and logs off.
             If round = 1 Then Client.P(main, "mnuFolders").PerformClick()
+            Client.Browse("\Users")
             main.LogOff()
             Client.WaitFor(Function() login.Visible AndAlso Not main.Visible)
         Next

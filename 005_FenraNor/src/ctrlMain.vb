@@ -22,6 +22,7 @@ Partial Public Class ctrlMain
     Public GetRetrieveSelectionThread As System.Threading.Thread
 
     Public Delegate Sub del_StandardDelegate()
+    Private Delegate Sub del_SummaryMode(ByVal Value As TheSummaryMode)
 
 #End Region
 
@@ -49,6 +50,12 @@ Partial Public Class ctrlMain
             Return xSummaryMode
         End Get
         Set(ByVal Value As TheSummaryMode)
+            ' The summary and retrieval threads set it too: the change and the DoEvents below run on
+            ' the window's thread (Mono's X11 driver hangs when another thread takes the window's events).
+            If InvokeRequired Then
+                Invoke(New del_SummaryMode(AddressOf SetSummaryMode), Value)
+                Exit Property
+            End If
             xSummaryMode = Value
             Select Case Value
                 Case TheSummaryMode.NoSelection
@@ -91,6 +98,10 @@ Partial Public Class ctrlMain
             Application.DoEvents()
         End Set
     End Property
+
+    Private Sub SetSummaryMode(ByVal Value As TheSummaryMode)
+        SummaryMode = Value
+    End Sub
 
     Public Overloads Property ListViewCollectionMode() As TheListViewCollectionMode
         Get

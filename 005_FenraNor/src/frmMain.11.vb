@@ -262,7 +262,6 @@ Partial Public Class frmMain
         Catch ex As Exception
 
         End Try
-        Application.DoEvents()
     End Sub
 
 
