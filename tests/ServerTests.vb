@@ -139,12 +139,7 @@ Public Class ServerTests
 
     ''' <summary>Started in the tray with startup security, then Show Server from the tray menu: a click on the Log tab meets the lock.</summary>
     Private Shared Sub TrayStartShown()
-        ' A first start begins the trial, as the setup wizard does.
-        Dim R As Type = GetType(ServerComponent).Assembly.GetType("FenraNor.DataTrack.Registration.Registration")
-        Const M As BindingFlags = BindingFlags.InvokeMethod Or BindingFlags.Static Or BindingFlags.NonPublic
-        If R.InvokeMember("GetFirstRun", M, Nothing, Nothing, Nothing) Then
-            R.InvokeMember("SetFirstRun", M, Nothing, Nothing, {False}) : R.InvokeMember("SetRegistrationDate", M, Nothing, Nothing, Nothing)
-        End If
+        BeginTrial()
         With NewOrganization()
             .Settings_StartupSecurity = True : .Settings_MinimizeToTrayStartup = True : .Settings_TipOfTheDay = False : .Settings_StartServerStartup = False
         End With
@@ -159,6 +154,51 @@ Public Class ServerTests
         Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
         ClientJobsTests.Client.WaitFor(Function() True)
         Assert.Same(Part(w, "tbFolders"), tabs.SelectedTab)
+        Part(w, "notificationIcon").Dispose()
+    End Sub
+
+    ''' <summary>A first start begins the trial, as the setup wizard does.</summary>
+    Private Shared Sub BeginTrial()
+        Dim R As Type = GetType(ServerComponent).Assembly.GetType("FenraNor.DataTrack.Registration.Registration")
+        Const M As BindingFlags = BindingFlags.InvokeMethod Or BindingFlags.Static Or BindingFlags.NonPublic
+        If R.InvokeMember("GetFirstRun", M, Nothing, Nothing, Nothing) Then
+            R.InvokeMember("SetFirstRun", M, Nothing, Nothing, {False}) : R.InvokeMember("SetRegistrationDate", M, Nothing, Nothing, Nothing)
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationReminder_FromTheBackgroundLoopIsPaintedAndGoes()
+        OwnProcess.Run(GetType(ServerTests), NameOf(ReminderOffTheWindowsThread))
+    End Sub
+
+    ''' <summary>In the trial, the reminder raised from a thread of its own, as the background loop raises it: its balloon is painted, then gone after its time-out.</summary>
+    Private Shared Sub ReminderOffTheWindowsThread()
+        BeginTrial()
+        With NewOrganization()
+            .Settings_TipOfTheDay = False : .Settings_StartServerStartup = False
+        End With
+        Dim w As Object = NewMainWindow()
+        DataTrack.Forms.modForms.frmMain = w
+        Dim Balloon As Func(Of Form) = Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "BalloonWindow" AndAlso f.Visible)
+        w.Show()
+        ' The start's own reminder, from the window's thread, comes and goes first.
+        ClientJobsTests.Client.WaitFor(Function() Balloon() IsNot Nothing)
+        ClientJobsTests.Client.WaitFor(Function() Balloon() Is Nothing)
+        Dim Reminder As New Threading.Thread(Sub() w.CheckRegistration())
+        Reminder.Start()
+        Reminder.Join()
+        ' Painted: the balloon's background colour inside its frame.
+        Dim Painted As Func(Of Boolean) =
+            Function()
+                Dim b As Form = Balloon()
+                If b Is Nothing Then Return False
+                Using Shot As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(Shot)
+                    g.CopyFromScreen(b.Right - 6, b.Bottom - 6, 0, 0, New Size(1, 1))
+                    Return Shot.GetPixel(0, 0).ToArgb = SystemColors.Info.ToArgb
+                End Using
+            End Function
+        ClientJobsTests.Client.WaitFor(Painted)
+        ClientJobsTests.Client.WaitFor(Function() Balloon() Is Nothing)
         Part(w, "notificationIcon").Dispose()
     End Sub
 

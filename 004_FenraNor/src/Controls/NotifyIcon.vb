@@ -16,9 +16,12 @@ Public Class NotifyIcon
     Public Event BalloonClick(ByVal sender As Object)
 
     Private WithEvents xIcon As New System.Windows.Forms.NotifyIcon
+    ' Made on the window's thread: a balloon asked for from another thread (a background loop) is shown through it.
+    Private xInvoker As New Control
 
     Public Sub New()
         MyBase.New()
+        xInvoker.CreateControl()
     End Sub
 
     Public Sub New(ByVal Container As System.ComponentModel.IContainer)
@@ -62,8 +65,14 @@ Public Class NotifyIcon
         End Set
     End Property
 
+    Delegate Sub del_ShowBalloon(ByVal Icon As EBalloonIcon, ByVal Text As String, ByVal Title As String, ByVal TimeOut As Integer)
+
     Public Sub ShowBalloon(ByVal Icon As EBalloonIcon, ByVal Text As String, ByVal Title As String, ByVal TimeOut As Integer)
-        xIcon.ShowBalloonTip(TimeOut, Title, Text, CType(Icon, ToolTipIcon))
+        If xInvoker.InvokeRequired Then
+            xInvoker.BeginInvoke(New del_ShowBalloon(AddressOf ShowBalloon), New Object() {Icon, Text, Title, TimeOut})
+        Else
+            xIcon.ShowBalloonTip(TimeOut, Title, Text, CType(Icon, ToolTipIcon))
+        End If
     End Sub
 
     Private Sub xIcon_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles xIcon.DoubleClick
@@ -75,7 +84,7 @@ Public Class NotifyIcon
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing Then xIcon.Dispose()
+        If disposing Then xIcon.Dispose() : xInvoker.Dispose()
         MyBase.Dispose(disposing)
     End Sub
 End Class
