@@ -323,6 +323,24 @@ Public Class ClientJobsTests
     End Sub
 
     <Fact>
+    Public Sub Refresh_FillsTheFolderTreeEachTime()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(RefreshTwenty))
+    End Sub
+    ''' <summary>View, Folders on, then View, Refresh twenty times: each refresh ends with the tree filled.</summary>
+    Private Shared Sub RefreshTwenty()
+        Client.Start()
+        Dim tree As TreeView = Client.P(Client.Main, "pnlFenraNor", "lstFolders")
+        Dim refresh As Object = Client.P(Client.Main, "mnuRefresh")
+        Client.P(Client.Main, "mnuFolders").PerformClick()
+        For round As Integer = 1 To 20
+            Client.WaitFor(Function() refresh.Enabled)
+            refresh.PerformClick()
+            Client.WaitFor(Function() refresh.Enabled AndAlso tree.Nodes.Count > 0)
+        Next
+        Client.Stop()
+    End Sub
+
+    <Fact>
     Public Sub Revert_PutsTheShadowCopyBack()
         OwnProcess.Run(GetType(ClientJobsTests), NameOf(RevertToShadowCopy))
     End Sub

@@ -359,8 +359,9 @@ Partial Public Class frmMain
 
         CurrentDirectoryCreatedFrom = TheCreatedFrom.None
 
-        GetFolders()
+        ' The list first: GetItems aborts the proxy's request under way, which must not be the folders'.
         GetItems()
+        GetFolders()
 
         CheckFeatures()
 
