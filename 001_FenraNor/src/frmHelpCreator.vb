@@ -75,23 +75,26 @@ Public Class frmHelpCreator
             If nResult = DialogResult.OK Then
                 CurrentPath = Load.FileName
                 Dim HelpCenterXMLReader As New Xml.XmlTextReader(CurrentPath)
-                ' Resources referenced by the file are not fetched.
-                HelpCenterXMLReader.XmlResolver = Nothing
-                ' Whitespace between elements would otherwise take up Reads and break the pairing
-                ' below.
-                HelpCenterXMLReader.WhitespaceHandling = Xml.WhitespaceHandling.None
-                Do Until HelpCenterXMLReader.EOF
-                    HelpCenterXMLReader.Read()
-                    If HelpCenterXMLReader.Name = "HelpDocument" Then
-                        CreateNode(HelpCenterXMLReader.GetAttribute("DocumentVirtualPath"), CInt(HelpCenterXMLReader.GetAttribute("DocumentImageIndex")), _
-                        lstContents.Nodes, HelpCenterXMLReader.GetAttribute("DocumentFile"), HelpCenterXMLReader.GetAttribute("DocumentDescription"), HelpCenterXMLReader.GetAttribute("DocumentKeywords"))
-                    End If
-                    ' The second Read skips the closing tag that export writes after each
-                    ' HelpDocument. The name test only runs after the first Read of each pair, so
-                    ' it relies on that layout.
-                    HelpCenterXMLReader.Read()
-                Loop
-                HelpCenterXMLReader.Close()
+                Try
+                    ' Resources referenced by the file are not fetched.
+                    HelpCenterXMLReader.XmlResolver = Nothing
+                    ' Whitespace between elements would otherwise take up Reads and break the pairing
+                    ' below.
+                    HelpCenterXMLReader.WhitespaceHandling = Xml.WhitespaceHandling.None
+                    Do Until HelpCenterXMLReader.EOF
+                        HelpCenterXMLReader.Read()
+                        If HelpCenterXMLReader.Name = "HelpDocument" Then
+                            CreateNode(HelpCenterXMLReader.GetAttribute("DocumentVirtualPath"), CInt(HelpCenterXMLReader.GetAttribute("DocumentImageIndex")), _
+                            lstContents.Nodes, HelpCenterXMLReader.GetAttribute("DocumentFile"), HelpCenterXMLReader.GetAttribute("DocumentDescription"), HelpCenterXMLReader.GetAttribute("DocumentKeywords"))
+                        End If
+                        ' The second Read skips the closing tag that export writes after each
+                        ' HelpDocument. The name test only runs after the first Read of each pair, so
+                        ' it relies on that layout.
+                        HelpCenterXMLReader.Read()
+                    Loop
+                Finally
+                    HelpCenterXMLReader.Close()
+                End Try
             Else
                 ' Without a file there is nothing to save back to, so cancelling the dialog ends
                 ' the editor.
@@ -101,6 +104,12 @@ Public Class frmHelpCreator
             End If
 
         Catch ex As Exception
+            ' A file that cannot be read in full is not kept for saving, as Save would replace it
+            ' with the partial tree.
+            MessageBox.Show(ex.Message)
+            Me.Hide()
+            Application.DoEvents()
+            Me.Close()
         End Try
 
 
@@ -109,8 +118,8 @@ Public Class frmHelpCreator
     End Sub
 
     ''' <summary>
-    ''' Walks one path segment per call, with Iteration as the segment index. Matching segments are
-    ''' reused and missing ones are created with the document's image. Only the last segment gets
+    ''' Walks one path segment per call, with Iteration as the segment index. Matching segments before
+    ''' the last are reused and the others are created with the document's image. Only the last segment gets
     ''' the description and keywords.
     ''' </summary>
     Sub CreateNode(ByVal VirtualPath As String, ByVal ImageIndex As Int32, ByVal Collection As TreeNodeCollection, ByVal DocumentPath As String, ByVal DocumentDescription As String, ByVal DocumentKeywords As String, Optional ByVal Iteration As Int32 = 0)
@@ -118,16 +127,18 @@ Public Class frmHelpCreator
         Dim DirSplit() As String = FormattedPath.Split(CChar("\"))
         If DirSplit IsNot Nothing Then
             If DirSplit.Length > 0 Then
-                For Each tnod As Windows.Forms.TreeNode In Collection
+                For TnodIndex As Int32 = Collection.Count - 1 To 0 Step -1
+                    Dim tnod As Windows.Forms.TreeNode = Collection(TnodIndex)
                     ' Segments match regardless of case, so "guide" joins an existing "Guide"
-                    ' node.
-                    If tnod.Text.ToLower = DirSplit(Iteration).ToLower Then
+                    ' node. Only segments before the last are matched, against the latest sibling
+                    ' with that label, as export writes each parent just before its children.
+                    If Iteration < DirSplit.Length - 1 AndAlso tnod.Text.ToLower = DirSplit(Iteration).ToLower Then
                         CreateNode(VirtualPath, ImageIndex, tnod.Nodes, DocumentPath, DocumentDescription, DocumentKeywords, Iteration + 1)
                         Exit Sub
                     End If
                 Next
-                ' Iteration can be past the last segment when the whole path already exists as a
-                ' leaf. In that case nothing is added.
+                ' Iteration stays within the segments, as the last segment is always added as a
+                ' new node.
                 If DirSplit.Length - 1 >= Iteration Then
                     Dim Nod As New Windows.Forms.TreeNode(DirSplit(Iteration), ImageIndex, ImageIndex)
 
@@ -210,7 +221,7 @@ Public Class frmHelpCreator
     Sub MoveNodeLeft(ByVal Nod As TreeNode)
         Try
             If Nod.Parent.Parent IsNot Nothing Then
-                Nod.Parent.Parent.Nodes.Insert(Nod.Parent.Parent.Index + 2, CType(Nod.Clone, TreeNode))
+                Nod.Parent.Parent.Nodes.Insert(Nod.Parent.Index + 1, CType(Nod.Clone, TreeNode))
                 Nod.Remove()
             End If
         Catch ex As Exception
@@ -242,6 +253,12 @@ Public Class frmHelpCreator
                 ' Retrieve the node at the drop location.
                 Dim dt As TreeNode = lstContents.GetNodeAt(anotherPoint)
                 ds = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
+                ' A node cannot be dropped on itself or inside its own subtree.
+                Dim Ancestor As TreeNode = dt
+                Do While Ancestor IsNot Nothing AndAlso Ancestor IsNot ds
+                    Ancestor = Ancestor.Parent
+                Loop
+                If Ancestor IsNot Nothing Then Exit Sub
                 lstContents.SelectedNode = dt
                 ' The dropped entry becomes the last child of the node under the cursor. Dropping
                 ' on empty space fails here, before Remove, so nothing moves.
