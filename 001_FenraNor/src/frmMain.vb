@@ -120,8 +120,9 @@ Public Class frmMain
     End Sub
 
     Public Sub RenderHelpList()
+        Dim xTextReader As XmlTextReader = Nothing
         Try
-            Dim xTextReader As New XmlTextReader(Application.StartupPath & _
+            xTextReader = New XmlTextReader(Application.StartupPath & _
             "\Help Center Structure.xml")
             xTextReader.WhitespaceHandling = WhitespaceHandling.None
             Do Until xTextReader.EOF
@@ -142,6 +143,8 @@ Public Class frmMain
             ' A bad entry stops loading of all later entries. The nodes added so far stay in the
             ' tree.
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If Not xTextReader Is Nothing Then xTextReader.Close()
         End Try
         lstContents.ExpandAll()
     End Sub
@@ -163,8 +166,10 @@ Public Class frmMain
                 ' Segments match existing nodes case-insensitively, so "Setup\Install" and
                 ' "setup\Upgrade" share one "Setup" parent.
                 If xTreeNode.Text.ToLower = ItemPathArray(Iteration).ToLower Then
-                    CreateNode(VirtualPath, ImageIndex, xTreeNode.Nodes, DocumentPath, _
-                    DocumentDescription, DocumentKeywords, Iteration + 1)
+                    If Iteration < ItemPathArray.Length - 1 Then
+                        CreateNode(VirtualPath, ImageIndex, xTreeNode.Nodes, DocumentPath, _
+                        DocumentDescription, DocumentKeywords, Iteration + 1)
+                    End If
                     Exit Sub
 
                 End If
@@ -203,7 +208,7 @@ Public Class frmMain
 
                 For Each xTreeNode In Collection
                     If xTreeNode.Text.ToLower = Title.ToLower Then
-                        xTreeNode.Parent.Expand()
+                        If Not xTreeNode.Parent Is Nothing Then xTreeNode.Parent.Expand()
                         xTreeNode.TreeView.SelectedNode = xTreeNode
                         Return True
                     Else
@@ -305,8 +310,9 @@ Public Class frmMain
 
     Public Sub DoSearch()
         Dim xSearchResults As String
+        Dim SearchXortReader As XmlTextReader = Nothing
         Try
-            Dim SearchXortReader As New XmlTextReader(Application.StartupPath & _
+            SearchXortReader = New XmlTextReader(Application.StartupPath & _
             "\Help Center Structure.xml")
             SearchXortReader.WhitespaceHandling = WhitespaceHandling.None
             Do Until SearchXortReader.EOF
@@ -342,9 +348,10 @@ Public Class frmMain
 
                 SearchXortReader.Read()
             Loop
-            SearchXortReader.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If Not SearchXortReader Is Nothing Then SearchXortReader.Close()
         End Try
 
         ' When nothing matched, xSearchResults is still Nothing, and Nothing = "" is True in VB.
