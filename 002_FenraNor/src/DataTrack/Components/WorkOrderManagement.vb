@@ -432,9 +432,9 @@ Public Class WorkOrderManagement
             Dim FoundItems As New ArrayList
             If SearchSubFolders = True Then
                 For Each _folder As Folder In Folder.Folders
-                    Dim SubReturned() As Object = WorkOrder_Search(UserName, Password, Criteria, _folder, SearchSubFolders)
-                    If Not SubReturned Is Nothing Then
-                        For Each Lst As Object In SubReturned
+                    Dim SubResult As Object = WorkOrder_Search(UserName, Password, Criteria, _folder, SearchSubFolders)
+                    If TypeOf SubResult Is Object() Then
+                        For Each Lst As Object In DirectCast(SubResult, Object())
                             FoundItems.Add(Lst)
                         Next
                     End If
