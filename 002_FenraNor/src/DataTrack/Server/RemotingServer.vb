@@ -51,6 +51,7 @@ Public Class RemotingServer
                             ChangeNotSaved()
                             StopServer()
                             StartServer()
+                            Return
                         End If
                     Case Windows.Forms.DialogResult.No
                 End Select
