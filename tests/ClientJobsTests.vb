@@ -98,6 +98,8 @@ Public Class ClientJobsTests
         Public Shared Sub [Stop]()
             Answerer.Stop()
             P(Main, "notificationIcon").Dispose()
+            ' The push connection is let go first: the stopped Server closes it.
+            M("FenraNor.DataTrack.Management.CurrentSession.modCurrentSession", "CurrentClient", New Object() {Nothing})
             FenraNor.DataTrack.Forms.modForms.frmMain.TCPServer.Server_Stop()
         End Sub
 

@@ -923,9 +923,9 @@ Public Class frmMain
         For Each lvi As ListViewItem In New ArrayList(lstClients.Items)
             If lvi.Text = Client.ID Then
                 lvi.Remove()
-                TCPServer.Clients.Remove(Client.ID)
             End If
         Next
+        TCPServer.Clients.Remove(Client.ID)
     End Sub
 
     Private Sub lstDraderelUsers_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstDraderelUsers.SelectedIndexChanged

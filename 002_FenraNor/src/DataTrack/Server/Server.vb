@@ -19,6 +19,7 @@ Public Class TCPserver
     Private xThread As Thread
     Private xTcpListener As TcpListener
     Private xClients As New Hashtable
+    Private xSockets As New Hashtable
     Private xIP As IPAddress
 
     Public Sub New()
@@ -51,6 +52,14 @@ Public Class TCPserver
         xThread.Abort()
         xThread = Nothing
 
+        Dim arSockets As ArrayList
+        SyncLock xClients.SyncRoot
+            arSockets = New ArrayList(xSockets.Values)
+        End SyncLock
+        For Each objSocket As TcpClient In arSockets
+            objSocket.Close()
+        Next
+
     End Sub
 
     Private Sub DoListen()
@@ -66,15 +75,22 @@ Public Class TCPserver
 
                 ' AcceptTcpClient blocks until a connection arrives. Stopping the listener makes
                 ' it throw, and the empty Catch ends the loop quietly.
-                Dim objClient As New Client(xTcpListener.AcceptTcpClient)
+                Dim objSocket As TcpClient = xTcpListener.AcceptTcpClient
+                Dim objClient As New Client(objSocket)
                 AddHandler objClient.OnClientConnected, AddressOf client_OnClientConnected
                 AddHandler objClient.OnClientDataReceived, AddressOf client_OnClientDataReceived
                 AddHandler objClient.OnClientDisconnected, AddressOf client_OnClientDisconnected
-                Clients.Add(objClient.ID, objClient)
+                SyncLock xClients.SyncRoot
+                    Clients.Add(objClient.ID, objClient)
+                    xSockets.Add(objClient.ID, objSocket)
+                End SyncLock
 
                 ' Client raises its own OnClientConnected inside its constructor, before any
                 ' handler is attached. The connection is announced here instead.
-                RaiseEvent OnClientConnected(objClient)
+                Try
+                    RaiseEvent OnClientConnected(objClient)
+                Catch ex As Exception
+                End Try
 
             Loop
 
@@ -123,6 +139,10 @@ Public Class TCPserver
 
     Private Sub client_OnClientDisconnected(ByVal Client As Client)
 
+        ' The window's handler takes the client out of Clients, on the window's thread.
+        SyncLock xClients.SyncRoot
+            xSockets.Remove(Client.ID)
+        End SyncLock
         RaiseEvent OnClientDisconnected(Client)
 
     End Sub
@@ -182,6 +202,7 @@ Public Class Client
 
             If bytesRead < 1 Then
                 ' If read 0 the socket was closed
+                mobjClient.Close()
                 RaiseEvent OnClientDisconnected(Me)
                 Exit Sub
             End If
@@ -197,6 +218,7 @@ Public Class Client
 
                 ' An exception from a data handler is treated as a disconnect, and no further
                 ' reads are started.
+                mobjClient.Close()
                 RaiseEvent OnClientDisconnected(Me)
                 Exit Sub
 
@@ -217,6 +239,7 @@ Public Class Client
 
             Catch ex As Exception
 
+                mobjClient.Close()
                 RaiseEvent OnClientDisconnected(Me)
                 Exit Sub
 
@@ -224,6 +247,7 @@ Public Class Client
 
         Catch ex As Exception
 
+            mobjClient.Close()
             RaiseEvent OnClientDisconnected(Me)
 
         End Try
