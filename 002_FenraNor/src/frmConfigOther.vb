@@ -29,18 +29,18 @@ Public Class frmConfigOther
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Cursor.Current = Cursors.WaitCursor
         ' Non-numeric text leaves the stored value unchanged; text such as "2.5" passes IsNumeric
-        ' and is rounded to 2, and a number beyond Integer range throws.
-        If IsNumeric(txtMaxShadowCopies.Text) = True Then
+        ' and is rounded to 2, and a number beyond Integer range is ignored.
+        If IsIntegerText(txtMaxShadowCopies.Text) = True Then
             Collection.Settings_MaxShadowCopies = CType(txtMaxShadowCopies.Text, Integer)
         End If
-        If IsNumeric(txtMaxLogEntries.Text) = True Then
+        If IsIntegerText(txtMaxLogEntries.Text) = True Then
             Collection.Settings_MaxLogEntries = CType(txtMaxLogEntries.Text, Integer)
         End If
 
         Collection.Settings_EnableRecycleBin = chkEnableRecycle.Checked
         Collection.Settings_RecycleBinClearOnQuit = chkClearRecyleBin.Checked
 
-        If IsNumeric(txtRecycleBinMax.Text) = True Then
+        If IsIntegerText(txtRecycleBinMax.Text) = True Then
             Collection.Settings_RecycleBinMaxValue = CType(txtRecycleBinMax.Text, Integer)
         End If
         ' The path box is read-only, so only the load or Change button sets it; a missing folder
@@ -65,6 +65,12 @@ Public Class frmConfigOther
         Me.Close()
         modOrganization.ChangeNotSaved()
     End Sub
+
+    Private Function IsIntegerText(ByVal strValue As String) As Boolean
+        If IsNumeric(strValue) = False Then Return False
+        Dim dblValue As Double = Math.Round(CDbl(strValue))
+        Return dblValue >= Integer.MinValue AndAlso dblValue <= Integer.MaxValue
+    End Function
 
     Private Sub frmConfigOther_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim bMyboolean As Boolean = True
@@ -96,7 +102,7 @@ Public Class frmConfigOther
                 txtArchivePath.Text = strArchivesFolder
             Else
                 Dim MyArchives As DirectoryInfo = Directory.CreateDirectory(strArchivesFolder)
-
+                txtArchivePath.Text = strArchivesFolder
             End If
         End If
         txtDefaultIncomingFolder.Text = Collection.Settings_DefaultIncomingWorkOrder
@@ -145,7 +151,7 @@ Public Class frmConfigOther
     End Sub
 
     Private Sub btnChange2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange2.Click
-        Dim MyBrowse As New frmBrowse
+        Using MyBrowse As New frmBrowse
         MyBrowse.ReturnDirectory = txtDefaultIncomingFolder.Text
         Dim rct As Windows.Forms.DialogResult = MyBrowse.ShowDialog
         If rct = Windows.Forms.DialogResult.OK Then
@@ -153,5 +159,6 @@ Public Class frmConfigOther
         Else
             Exit Sub
         End If
+        End Using
     End Sub
 End Class
