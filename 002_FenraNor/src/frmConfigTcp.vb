@@ -33,6 +33,11 @@ Public Class frmConfigTcp : Inherits System.Windows.Forms.Form
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
+        If Not (PortInRange(Me.txtAuxPort.Text) AndAlso PortInRange(Me.txtDefaultPort.Text) AndAlso PortInRange(Me.txtWebClient.Text)) Then
+            MessageBox.Show("Each TCP/IP port must be a number from 1 to 65535.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+
         ' This is shown before saving, even when nothing changed or no entry is numeric,
         ' unless the caller cleared ShowNotification.
         If ShowNotification Then MessageBox.Show("You have changed the TCP/IP connection settings for this server.  These changes will not take effect until you have restarted the application.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -47,6 +52,12 @@ Public Class frmConfigTcp : Inherits System.Windows.Forms.Form
         Me.DialogResult = Windows.Forms.DialogResult.OK
         ChangeNotSaved()
     End Sub
+
+    Private Function PortInRange(ByVal text As String) As Boolean
+        If Not IsNumeric(text) Then Return True
+        Dim value As Double = Math.Round(CDbl(text))
+        Return value >= 1 AndAlso value <= 65535
+    End Function
 
     Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
 
