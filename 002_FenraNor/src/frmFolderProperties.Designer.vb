@@ -442,7 +442,7 @@ Partial Public Class frmFolderProperties
         'btnApply
         '
         Me.btnApply.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnApply.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnApply.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnApply.Enabled = False
         Me.btnApply.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnApply.Location = New System.Drawing.Point(287, 392)
