@@ -187,7 +187,7 @@ Partial Public Class frmFolderProperties
                     ' The folder-or-subfolders prompt only appears when there are subfolders;
                     ' otherwise the folder alone is updated.
                     If CurrentFolder.Folders.Count > 0 Then
-                        Dim ChangeMappingSelect As New frmApplyChanges
+                        Using ChangeMappingSelect As New frmApplyChanges
                         ChangeMappingSelect.lblDirectory.Text = txtFolderPath.Text
                         ChangeMappingSelect.ShowDialog()
                         Select Case ChangeMappingSelect.ReturnResult
@@ -200,6 +200,7 @@ Partial Public Class frmFolderProperties
                             Case TheReturnResult.FolderOnly
                                 ChangeFolderPermissions(CurrentFolder)
                         End Select
+                        End Using
                     Else
                         ChangeFolderPermissions(CurrentFolder)
                     End If
@@ -267,13 +268,13 @@ Partial Public Class frmFolderProperties
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ApplyChanges()
-        Me.Close()
+        If Not CurrentPermissionChangesMade Then
+            Me.Close()
+        End If
     End Sub
 
     Private Sub btnApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnApply.Click
         ApplyChanges()
-        btnApply.Enabled = False
-        CurrentPermissionChangesMade = False
     End Sub
 
 #End Region
@@ -294,6 +295,7 @@ Partial Public Class frmFolderProperties
             ' The flag is set on OK even when the dialog returned no entry.
             CurrentPermissionChangesMade = True
         End If
+        frmAddEditPermission.Dispose()
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
 
@@ -313,6 +315,7 @@ Partial Public Class frmFolderProperties
                 End If
                 CurrentPermissionChangesMade = True
             End If
+            frmAddEditPermission.Dispose()
             ' The item text was changed in place, so the list must repaint to show it.
             lstPermissions.Refresh()
         End If

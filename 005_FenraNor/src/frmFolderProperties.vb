@@ -134,6 +134,7 @@ Partial Public Class frmFolderProperties
                 tbPermissions.Enabled = False
             End If
 
+        Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
         Catch ex As Exception
 
         End Try
