@@ -455,7 +455,7 @@ Partial Class frmMain
         '
         'mnuCtxtExit
         '
-        Me.mnuCtxtExit.DefaultItem = True
+        Me.mnuCtxtExit.DefaultItem = False
         Me.mnuCtxtExit.Index = 4
         Me.mnuCtxtExit.Text = "Exit"
         '
