@@ -67,6 +67,7 @@ Public Class frmPermissionAddEdit
             txtName.Text = frm.User
             Me.AcceptButton = btnOK
         End If
+        frm.Dispose()
 
         Cursor.Current = Cursors.Default
 
