@@ -142,6 +142,7 @@ Public Class frmSetup
     Private Sub lblPrivacyPolicy_LinkClicked(ByVal Sender As Object) Handles lblPrivacyPolicy.LinkClicked
         Dim frmPrivacy As New frmPrivacyPolicy
         frmPrivacy.ShowDialog()
+        frmPrivacy.Dispose()
     End Sub
 #End Region
 
