@@ -82,8 +82,9 @@ Public Class frmUserAddEdit
                     CurrentUser = New User
                 End If
             Catch Ex As Exception
-                CurrentMode = TheCurrentMode.Add
-                CurrentUser = New User
+                btnOK.Enabled = False
+                MessageBox.Show("An error occurred while loading the user. Please try again.", _
+                                "DataCenter", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End Set
     End Property
