@@ -207,5 +207,7 @@ Module modMain
 		End If
 	End Sub
 	Sub OnApplicationThreadError(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
+		MessageBox.Show(e.Exception.ToString(), Application.ProductName, _
+		 MessageBoxButtons.OK, MessageBoxIcon.Error)
 	End Sub
 End Module
