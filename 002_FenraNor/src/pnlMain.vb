@@ -54,6 +54,7 @@ Public Class pnlMain
         ' The wait cursor stays until the modal dialog is closed.
         Dim Dialog As New frmOptions
         Dialog.ShowDialog()
+        Dialog.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
