@@ -88,8 +88,8 @@ Public Class ctrlHistory
                 Next
             End If
 
-        Catch ex As Exception
-
+        Catch ex As Exception When Not TypeOf ex Is System.Threading.ThreadAbortException
+            Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.UnknownError)
         End Try
 
     End Sub
