@@ -79,8 +79,9 @@ Public Class ctrlLogin
                     'The user couldn't be authenticated.
                     Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.WrongPassword)
                 End If
-            Catch ex As Exception
-
+            Catch ex As Exception When Not TypeOf ex Is System.Threading.ThreadAbortException
+                HttpContext.Current.Session.Remove("CurrentUser")
+                Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.UnknownError)
             End Try
         Else
             Response.Redirect("Home.aspx?CurrentPage=4&RequestType=" & TheRequestType.FillOutAllFields)
