@@ -78,7 +78,8 @@ Public Class PageTitle
                 End If
             End If
         Catch ex As Exception
-
+            Trace.Warn("PageTitle", "Work order load failed", ex)
+            lblWorkOrder.Text = "Unable to load the work order."
         End Try
     End Sub
 
