@@ -197,6 +197,8 @@ Namespace Components
 
 
         Public Sub AddImageToImageList(ByVal ImageList As ImageList)
+            Dim FormerCount As Integer = 0
+            If ImageList IsNot Nothing Then FormerCount = ImageList.Images.Count
             Try
                 If ImageList IsNot Nothing Then
                     Dim UseAlternative As Boolean = ItemUseAlternative
@@ -219,7 +221,9 @@ Namespace Components
                     End Select
                 End If
             Catch ex As Exception
-
+                If ImageList IsNot Nothing AndAlso ImageList.Images.Count = FormerCount Then
+                    ImageList.Images.Add(New Bitmap(ImageList.ImageSize.Width, ImageList.ImageSize.Height))
+                End If
             End Try
         End Sub
 
@@ -245,8 +249,9 @@ Namespace Components
         End Function
 
         Public Function Add(ByVal ImageItem As ImageItem) As Integer
-            List.Add(ImageItem)
+            Dim NewIndex As Integer = List.Add(ImageItem)
             Parent.OnImageAddedHandler()
+            Return NewIndex
         End Function
 
         Public Sub Remove(ByVal ImageItem As ImageItem)
