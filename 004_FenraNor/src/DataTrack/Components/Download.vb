@@ -47,6 +47,12 @@ Namespace DataTrack.Components
         Dim ReadBytes As Byte() = New Byte(CInt(myWebResponse.ContentLength)) {}
         Dim ReadLength As Int32 = ReadBytes.Length
         Dim ReadCounter As Int32 = 0
+        If myWebResponse.ContentLength < 0 Then
+          Dim ms As New System.IO.MemoryStream()
+          ReadStream.CopyTo(ms)
+          ReadBytes = ms.ToArray()
+          ReadCounter = ReadBytes.Length
+        End If
         While Not ReadLength <= 0
           Dim Readed As Integer = ReadStream.Read(ReadBytes, ReadCounter, ReadLength)
           If Readed = 0 Then Exit While
@@ -62,6 +68,9 @@ Namespace DataTrack.Components
         RaiseEvent OnComplete()
       Catch ex As Exception
         RaiseEvent OnError()
+      Finally
+        If fs IsNot Nothing Then fs.Close()
+        myWebResponse.Close()
       End Try
     End Sub
   End Class
