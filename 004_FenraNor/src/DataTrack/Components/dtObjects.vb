@@ -395,8 +395,7 @@ MessageBoxDefaultButton.Button1)
                 If WithCommas = False Then
                     TechString &= " " & item
                 ElseIf WithCommas = True Then
-                    Dim index As Integer = WoTechnician.IndexOf(item)
-                    If index = 0 Then
+                    If TechString Is Nothing Then
                         TechString = item
                     Else
                         TechString &= ", " & item
