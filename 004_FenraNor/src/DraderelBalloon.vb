@@ -181,7 +181,7 @@ Public Class DraderelBalloon
             0, 0, 0, 0, SWP_NOMOVE Or SWP_NOSIZE Or SWP_NOACTIVATE)
             Dim pTI As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(ti))
 
-            Marshal.StructureToPtr(ti, pTI, True)
+            Marshal.StructureToPtr(ti, pTI, False)
             SendMessage(m_tool.Handle, TTM_ADDTOOL, 0, pTI)
             ' Reading the structure back keeps ti equal to what was registered, because Display
             ' sends it again to identify the tool.
@@ -197,6 +197,7 @@ Public Class DraderelBalloon
 
             ' SendMessage returns only after the tooltip has handled the message, so both buffers
             ' can be freed here.
+            Marshal.DestroyStructure(pTI, GetType(TOOLINFO))
             Marshal.FreeHGlobal(pTI)
             Marshal.FreeHGlobal(pTitle)
         End Sub
@@ -205,7 +206,7 @@ Public Class DraderelBalloon
         ''' With x = 300 and y = 80 the result is 80 * 65536 + 300 = 5243180.
         ''' </summary>
         Private Function MAKELONG(ByVal wLow As Integer, ByVal wHigh As Integer) As Long
-            MAKELONG = LoWord(wLow) Or (&H10000 * LoWord(wHigh))
+            MAKELONG = (wLow And &HFFFF&) Or (&H10000 * LoWord(wHigh))
         End Function
         ''' <summary>
         ''' Keeps the low 16 bits and sign-extends when bit 15 is set, so 16-bit values from 32768
@@ -259,9 +260,10 @@ Public Class DraderelBalloon
         End Sub
         Private Sub Display(ByVal show As Integer)
             Dim pTrack As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(ti))
-            Marshal.StructureToPtr(ti, pTrack, True)
+            Marshal.StructureToPtr(ti, pTrack, False)
             ' A wParam of -1 (True) shows the tracked tip and 0 hides it.
             SendMessage(m_tool.Handle, TTM_TRACKACTIVATE, show, pTrack)
+            Marshal.DestroyStructure(pTrack, GetType(TOOLINFO))
             Marshal.FreeHGlobal(pTrack)
         End Sub
         Public Sub Hide() Handles m_tool.DeActivate
@@ -377,6 +379,8 @@ Public Class DraderelBalloon
                         RemoveHandler Balloon.Parent.FindForm.Deactivate, AddressOf OnParentDeactivate
                         'Remove onEnter event
                         RemoveHandler Balloon.Parent.Enter, AddressOf OnParentEnter
+                        'Remove the remaining parent subscriptions
+                        Call RemoveParentHandlers(Balloon.Parent)
                     End If
                     ' Parent is replaced only after the previous parent's Move, Deactivate and
                     ' Enter handlers are removed above, so those events no longer hide the new
@@ -467,15 +471,32 @@ Public Class DraderelBalloon
         Public Sub Hide(ByVal Control As Control)
             Try
                 ' Only the current parent can hide the balloon this way. Clearing Parent
-                ' afterwards makes the move, deactivate and tab handlers do nothing until the next
-                ' Show.
+                ' afterwards also removes the handlers that were attached for that parent.
                 If Balloon.Parent Is Control Then
                     Balloon.Hide()
                     Balloon.Parent = Nothing
+                    Call RemoveParentHandlers(Control)
                 End If
             Catch ex As Exception
 
             End Try
+        End Sub
+        Private Sub RemoveParentHandlers(ByVal ParentControl As Control)
+            Dim ParentForm As Form = ParentControl.FindForm
+            If Not ParentForm Is Nothing Then
+                RemoveHandler ParentForm.Move, AddressOf OnParentMove
+                RemoveHandler ParentForm.Deactivate, AddressOf OnParentDeactivate
+            End If
+            RemoveHandler ParentControl.Enter, AddressOf OnParentEnter
+            RemoveHandler CType(ParentControl, Component).Disposed, AddressOf Me.OnParentEnter
+            RemoveHandler ParentControl.Layout, AddressOf OnParentLayOutChanged
+            If TypeOf ParentControl Is TabPage Then
+                If Not ParentControl.Parent Is Nothing Then
+                    RemoveHandler CType(ParentControl.Parent, TabControl).SelectedIndexChanged, AddressOf OnParentPerformedEvent
+                End If
+            ElseIf Not TabControl Is Nothing Then
+                RemoveHandler TabControl.SelectedIndexChanged, AddressOf OnParentPerformedEvent
+            End If
         End Sub
         Private Sub OnParentFormGotFocus(ByVal Sender As Object, ByVal e As EventArgs)
             Call Show(xText, xTitle, xIcon, xParentControl, xAlignment, xShowAlternativeMessage, xUseCenterPosition, xTimeOut)
