@@ -20,7 +20,7 @@ Partial Public Class DraderelCloseBox
     ''' </summary>
     Public Sub IntitializeRegion()
         Dim g As New System.Drawing.Drawing2D.GraphicsPath
-        g.AddPolygon(New System.Drawing.PointF() {New System.Drawing.PointF(1.0!, 0.0!), New System.Drawing.PointF(12.0!, 0.0!), New System.Drawing.PointF(13.0!, 1.0!), New System.Drawing.PointF(13.0!, 12.0!), New System.Drawing.PointF(12.0!, 12.0!), New System.Drawing.PointF(1.0!, 13.0!), New System.Drawing.PointF(0.0!, 11.0!), New System.Drawing.PointF(0.0!, 1.0!)})
+        g.AddPolygon(New System.Drawing.PointF() {New System.Drawing.PointF(1.0!, 0.0!), New System.Drawing.PointF(12.0!, 0.0!), New System.Drawing.PointF(13.0!, 1.0!), New System.Drawing.PointF(13.0!, 12.0!), New System.Drawing.PointF(12.0!, 13.0!), New System.Drawing.PointF(1.0!, 13.0!), New System.Drawing.PointF(0.0!, 12.0!), New System.Drawing.PointF(0.0!, 1.0!)})
         Me.Region = New System.Drawing.Region(g)
     End Sub
 #End Region
