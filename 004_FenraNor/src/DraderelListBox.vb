@@ -144,8 +144,10 @@ Public Class DraderelListBox
                                 Else
                                     sText = sItems(0)
                                 End If
-                                e.Graphics.DrawString(sText, New Font("Tahoma", 8, FontStyle.Bold), xForeColor, e.Bounds.X + 23, e.Bounds.Y + 6)
-                                e.Graphics.DrawString(sText2, New Font("Tahoma", 8, FontStyle.Regular), xSubBrush, e.Bounds.X + 23, e.Bounds.Y + 21)
+                                Using xBoldFont As New Font("Tahoma", 8, FontStyle.Bold), xRegularFont As New Font("Tahoma", 8, FontStyle.Regular)
+                                    e.Graphics.DrawString(sText, xBoldFont, xForeColor, e.Bounds.X + 23, e.Bounds.Y + 6)
+                                    e.Graphics.DrawString(sText2, xRegularFont, xSubBrush, e.Bounds.X + 23, e.Bounds.Y + 21)
+                                End Using
 
 
                             End If
@@ -163,11 +165,15 @@ Public Class DraderelListBox
                             ' In single-line mode only the part before the first pipe is shown, so
                             ' the same items display in either mode.
                             If xLBText.IndexOf("|") = -1 Then
-                                e.Graphics.DrawString(xLBText, New Font("Tahoma", 8, FontStyle.Bold), xForeColor, e.Bounds.X + 23, e.Bounds.Y + 6)
+                                Using xBoldFont As New Font("Tahoma", 8, FontStyle.Bold)
+                                    e.Graphics.DrawString(xLBText, xBoldFont, xForeColor, e.Bounds.X + 23, e.Bounds.Y + 6)
+                                End Using
 
                             Else
                                 Dim sText() As String = xLBText.Split("|")
-                                e.Graphics.DrawString(sText(0), New Font("Tahoma", 8, FontStyle.Bold), xForeColor, e.Bounds.X + 23, e.Bounds.Y + 6)
+                                Using xBoldFont As New Font("Tahoma", 8, FontStyle.Bold)
+                                    e.Graphics.DrawString(sText(0), xBoldFont, xForeColor, e.Bounds.X + 23, e.Bounds.Y + 6)
+                                End Using
                             End If
                     End Select
                 Catch ex As Exception
