@@ -4,8 +4,9 @@ Public Class Win32
     Public Shared Sub AddImageToImageList(ByVal ImageList As ImageList, ByVal Image As Bitmap)
         Try
 
-            If Environment.OSVersion.Version.Major >= 5 And _
-                Environment.OSVersion.Version.Minor >= 1 Then
+            If Environment.OSVersion.Version.Major > 5 OrElse _
+                (Environment.OSVersion.Version.Major = 5 AndAlso _
+                Environment.OSVersion.Version.Minor >= 1) Then
                 AddImageToImageListXP(ImageList, Image)
             Else
                 AddImageToImageListLegacy(ImageList, Image)
@@ -107,6 +108,10 @@ Public Class Win32
        ByVal dwcount As Integer) As Boolean
     End Function
 
+    <DllImport("gdi32.dll", EntryPoint:="DeleteObject")> _
+    Private Shared Function DeleteObject(ByVal hObject As IntPtr) As Boolean
+    End Function
+
     Friend Shared Sub AddImageToImageListXP( _
        ByVal ImageList As ImageList, ByVal Image As Bitmap)
 
@@ -125,6 +130,7 @@ Public Class Win32
             Image.PixelFormat)
         ' Scaled to the list's ImageSize, so the DIB matches the list's image dimensions.
         loBmp = New Bitmap(loBmpClone, ImageList.ImageSize)
+        loBmpClone.Dispose()
 
         ' Vertically inverse the bitmap. 
         ' Note: This is done to match the orientation
@@ -181,9 +187,11 @@ Public Class Win32
 
         ' Scan0 is valid only while the bits are locked, so unlocking must follow the copy.
         loBmp.UnlockBits(loBMD)
+        loBmp.Dispose()
 
         ' Step 7: Adds the new bitmap to the image list
         ImageList_Add(ImageList.Handle, lhBmp, New IntPtr(0))
+        DeleteObject(lhBmp)
 
     End Sub
 End Class
