@@ -34,8 +34,9 @@ Public Class ctrlSeparator_VeryLong
             Dim Rectangle As Rectangle
 
             Rectangle = New Rectangle(0, 0, pnlTopRight.Width, pnlTopRight.Height)
-            Dim LGB As New Drawing2D.LinearGradientBrush(Rectangle, Color_Gradient, Color_SubColor, Drawing2D.LinearGradientMode.Horizontal)
-            .FillRectangle(LGB, Rectangle)
+            Using LGB As New Drawing2D.LinearGradientBrush(Rectangle, Color_Gradient, Color_SubColor, Drawing2D.LinearGradientMode.Horizontal)
+                .FillRectangle(LGB, Rectangle)
+            End Using
         End With
     End Sub
 
@@ -47,8 +48,9 @@ Public Class ctrlSeparator_VeryLong
 
             Dim Rectangle As Rectangle
             Rectangle = New Rectangle(0, 0, pnlTopLeft.Width, pnlTopLeft.Height)
-            Dim LGB As New Drawing2D.LinearGradientBrush(Rectangle, Color_SubColor, Color_Gradient, Drawing2D.LinearGradientMode.Horizontal)
-            .FillRectangle(LGB, Rectangle)
+            Using LGB As New Drawing2D.LinearGradientBrush(Rectangle, Color_SubColor, Color_Gradient, Drawing2D.LinearGradientMode.Horizontal)
+                .FillRectangle(LGB, Rectangle)
+            End Using
 
         End With
     End Sub
