@@ -51,8 +51,9 @@ Imports FenraNor.ColorScheme.modColorScheme
                     ' At the designed height of 16, the panel starts at row 15, so only its first
                     ' row is visible; the gradient fills just that row.
                     Rectangle = New Rectangle(0, 0, pnlTop.Width, 1)
-                    Dim LGB As New Drawing2D.LinearGradientBrush(Rectangle, Color_Gradient, Color_SubColor, Drawing2D.LinearGradientMode.Horizontal)
-                    .FillRectangle(LGB, Rectangle)
+                    Using LGB As New Drawing2D.LinearGradientBrush(Rectangle, Color_Gradient, Color_SubColor, Drawing2D.LinearGradientMode.Horizontal)
+                        .FillRectangle(LGB, Rectangle)
+                    End Using
                 End With
             End If
         Catch ex As Exception
