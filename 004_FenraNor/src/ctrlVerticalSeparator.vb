@@ -32,6 +32,7 @@ Public Class ctrlVerticalSeparator
             ' Gradient colour at the top fading to the sub colour at the bottom.
             Dim LGB As New Drawing2D.LinearGradientBrush(Rectangle, Color_Gradient, Color_SubColor, Drawing2D.LinearGradientMode.Vertical)
             .FillRectangle(LGB, Rectangle)
+            LGB.Dispose()
         End With
     End Sub
 
