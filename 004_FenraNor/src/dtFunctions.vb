@@ -229,7 +229,7 @@ Return1:        Return False
                     End If
                 Next
                 Return False
-            ElseIf [String].IndexOf(";") <> 0 Then
+            ElseIf [String].IndexOf(";") > -1 Then
                 For Each str As String In [String].Split(";")
                     If str.ToLower.TrimStart().TrimEnd() = String2.ToLower Then
                         Return True
@@ -257,7 +257,7 @@ Return1:        Return False
                     Next
                 Next
                 Return False
-            ElseIf [String].IndexOf(";") <> 0 Then
+            ElseIf [String].IndexOf(";") > -1 Then
                 For Each str As String In [String].Split(";")
                     For Each st As String In ArrayList
                         If st.ToLower = str.ToLower.TrimEnd().TrimStart() Then
@@ -280,9 +280,9 @@ Return1:        Return False
     End Function
     Public Function EncodeString(ByVal str As Object) As String
         Try
-            If Not str() = Nothing Then
-                If str() IsNot DBNull.Value Then
-                    Return CType(str(), String).Replace(Chr(13) & Chr(10), "{NewLine}")
+            If Not str = Nothing Then
+                If str IsNot DBNull.Value Then
+                    Return CType(str, String).Replace(Chr(13) & Chr(10), "{NewLine}")
                 Else : Return Nothing
                 End If
             Else : Return Nothing
@@ -515,6 +515,7 @@ Return1:        Return False
             result = False
             Return result
         Finally
+            If objResp IsNot Nothing Then objResp.Close()
             objResp = Nothing
         End Try
     End Function
@@ -658,7 +659,7 @@ Return1:        Return False
 
         ' Leading and trailing backslashes are dropped: "\a\b" and "a\b\" both give {"a", "b"}.
         For Index = 0 To Path.Length - 1
-            If Index = 0 Then
+            If Index = 0 And Path.Length > 1 Then
                 If Path(Index) <> "\" Then Segment &= Path(Index)
             ElseIf Index = Path.Length - 1 Then
                 If Path(Index) <> "\" Then Segment &= Path(Index)
