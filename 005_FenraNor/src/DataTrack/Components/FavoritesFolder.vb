@@ -66,6 +66,10 @@ Namespace DataTrack.Components
         ''' appends itself to the destination.
         ''' </summary>
         Public Overloads Function Move(ByVal DestinationFolder As FavoritesFolder) As Boolean
+            If xContains(Me, DestinationFolder) Then
+                Return False
+            End If
+
             For x As Integer = 0 To DestinationFolder.Folders.Count - 1
                 If CType(DestinationFolder.Folders.Item(x), FavoritesFolder).FolderName = Me.FolderName Then
                     Return False
@@ -152,5 +156,21 @@ Namespace DataTrack.Components
                 Next
             End If
         End Sub
+
+        Private Function xContains(ByVal Folder As FavoritesFolder, ByVal Target As FavoritesFolder) As Boolean
+            If Folder Is Target Then
+                Return True
+            End If
+
+            If Not Folder.Folders Is Nothing Then
+                For x As Integer = 0 To Folder.Folders.Count - 1
+                    If xContains(CType(Folder.Folders.Item(x), FavoritesFolder), Target) Then
+                        Return True
+                    End If
+                Next
+            End If
+
+            Return False
+        End Function
     End Class
 End Namespace
