@@ -22,6 +22,7 @@ Module modCurrentSession
     ''' the thread raising DataReceived.
     ''' </summary>
     Private var_ShowMessage As New del_ShowMessage(AddressOf ShowMessage)
+    Private Delegate Sub del_DataReceived(ByVal sender As FenraNor.DataTrack.Components.TCPConnection, ByVal Data As String, ByVal BytesReceived As Long)
 
     Private xCurrentServerProperties As ServerProperties
     Public Property CurrentServerProperties() As ServerProperties
@@ -159,6 +160,11 @@ Module modCurrentSession
         ' returns at least one element, so Tokens(0) exists even for empty data. Commands match
         ' case-sensitively, and unknown ones are ignored.
         Dim Tokens() As String = Data.Split("|"c)
+        If (Tokens(0) = "Add" OrElse Tokens(0) = "Edit" OrElse Tokens(0) = "Delete" OrElse Tokens(0) = "ServerMessage" OrElse Tokens(0) = "MessageError") AndAlso modForms.frmMain.InvokeRequired Then
+            ' List changes, server notes and the error box are handled on the thread that owns frmMain.
+            modForms.frmMain.BeginInvoke(New del_DataReceived(AddressOf xCurrentClient_DataReceived), New Object() {sender, Data, BytesReceived})
+            Exit Sub
+        End If
         Select Case Tokens(0)
             Case "ClientGUID"
                 If Tokens.Length >= 2 Then
