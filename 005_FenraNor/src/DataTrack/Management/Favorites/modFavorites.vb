@@ -91,6 +91,7 @@ Module ModFavorites
     End Sub
 
     Private Sub PopulateMenuItem(ByVal Menu As DraderelBarItem, ByVal Folder As FavoritesFolder)
+        If Not Folder.Folders Is Nothing Then
         For Each Nested As FavoritesFolder In Folder.Folders
             ' Folder entries get no Click handler and only open as submenus.
             Dim MenuItem As New DraderelBarItem(Nested.FolderName)
@@ -99,6 +100,7 @@ Module ModFavorites
             PopulateMenuItem(MenuItem, Nested)
             Menu.Items.Add(MenuItem)
         Next
+        End If
 
         For Each Item As Object In Folder.Favorites
             ' A favorite that fails to build is skipped and the rest are still listed.
