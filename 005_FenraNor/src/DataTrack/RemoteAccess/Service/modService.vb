@@ -227,7 +227,7 @@ Module modService
                 ' exception occurs (215). Callers should therefore set it before the call.
                 If ISErrorType(xObject) Then
 
-                    RequestResponse = xObject
+                    RequestResponse = If(TypeOf xObject Is String, [Enum].Parse(GetType(TheRequestResponse), CStr(xObject)), xObject)
 
                     Return Nothing
 
