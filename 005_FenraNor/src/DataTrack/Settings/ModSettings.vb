@@ -697,10 +697,11 @@ Namespace DataTrack.Settings
                 Dim xWriter As New System.Xml.Serialization.XmlSerializer(xSettings.GetType)
                 ' The path must match the one LoadSettings reads, or saved settings will never
                 ' load back.
-                Dim xTextWriter As New System.Xml.XmlTextWriter(Application.StartupPath & "\Configuration Settings.xml", System.Text.Encoding.UTF8)
+                Using xTextWriter As New System.Xml.XmlTextWriter(Application.StartupPath & "\Configuration Settings.xml", System.Text.Encoding.UTF8)
 
-                xWriter.Serialize(xTextWriter, xSettings)
-                xTextWriter.Close()
+                    xWriter.Serialize(xTextWriter, xSettings)
+                    xTextWriter.Close()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -718,13 +719,14 @@ Namespace DataTrack.Settings
                 ' defaults.
                 Dim reader As New System.Xml.Serialization.XmlSerializer(GetType(Components.Settings))
                 If System.IO.File.Exists(Application.StartupPath & "\Configuration Settings.xml") Then
-                    Dim textReader As New System.Xml.XmlTextReader(Application.StartupPath & "\Configuration Settings.xml")
-                    ' Must be set before Deserialize reads anything. A file containing a DOCTYPE
-                    ' then makes the reader throw, and the catch below falls back to default
-                    ' settings.
-                    textReader.DtdProcessing = System.Xml.DtdProcessing.Prohibit
-                    xSettings = CType(reader.Deserialize(textReader), Components.Settings)
-                    textReader.Close()
+                    Using textReader As New System.Xml.XmlTextReader(Application.StartupPath & "\Configuration Settings.xml")
+                        ' Must be set before Deserialize reads anything. A file containing a DOCTYPE
+                        ' then makes the reader throw, and the catch below falls back to default
+                        ' settings.
+                        textReader.DtdProcessing = System.Xml.DtdProcessing.Prohibit
+                        xSettings = CType(reader.Deserialize(textReader), Components.Settings)
+                        textReader.Close()
+                    End Using
                 Else
                     xSettings = New Components.Settings
                 End If
