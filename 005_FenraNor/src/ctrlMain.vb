@@ -152,7 +152,7 @@ Partial Public Class ctrlMain
             If Not DataTrack.Forms.modForms.frmMain Is Nothing Then
                 ' The menu toggle is hidden for Archive and Users, since those modes force the
                 ' summary bar off.
-                If Value = TheListViewCollectionMode.Management_Archive Or Value = TheListViewCollectionMode.Management_Users Then
+                If xListViewCollectionMode = TheListViewCollectionMode.Management_Archive Or xListViewCollectionMode = TheListViewCollectionMode.Management_Users Then
                     DataTrack.Forms.modForms.frmMain.mnuEnableSummaryBar.Visible = False
                 Else
                     DataTrack.Forms.modForms.frmMain.mnuEnableSummaryBar.Visible = True
