@@ -289,6 +289,7 @@ Public Class ctrlUser
 
             ' Add the current department field to history
             Me.AddDepartmentFieldToHistory()
+            Me.AddLocationFieldToHistory()
 
             ' Add all of the users information into the user object
             Me.CurrentUser.User_Name = txtUsername.Text
@@ -405,6 +406,7 @@ Public Class ctrlUser
 
             ' Add the current department field to history
             Me.AddDepartmentFieldToHistory()
+            Me.AddLocationFieldToHistory()
 
             ' Check if we are modifying our own account
             Me.CheckIfChangingOwnAccount(DisplayErrorMessage)
@@ -511,7 +513,11 @@ Public Class ctrlUser
                         ' Save and close
 
                         ' Save
-                        Me.Edit()
+                        If Me.CurrentMode = TheCurrentMode.Add Then
+                            Me.Add()
+                        Else
+                            Me.Edit()
+                        End If
 
                         ' Close
                         Me.Close()
@@ -630,8 +636,30 @@ Public Class ctrlUser
                                                                                                            tmpRequestResponse, _
                                                                                                            Me.CurrentUserSecurityRestrictions)
 
-        ' Checks if the user has been retrieved
-        If Not tmpUser Is Nothing Then
+        ' Checks if the user has been retrieved; nothing is rendered once the tab is closed
+        Try
+            If Not tmpUser Is Nothing Then
+
+                ' Show the user on the UI thread
+                Me.Invoke(New del_RenderUser(AddressOf Me.RenderUser), tmpUser)
+
+            Else
+
+                ' Render error
+
+                ' Render the reason of why the server has failed
+                Me.Invoke(New del_RenderError(AddressOf Me.RenderError), tmpRequestResponse)
+            End If
+        Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+        End Try
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Fills the form with the retrieved user. Runs on the UI thread.
+    ''' </summary>
+    Private Sub RenderUser(ByVal tmpUser As DataTrack.Components.User)
 
             ' Set the user object
             Me.CurrentUser = tmpUser
@@ -677,16 +705,6 @@ Public Class ctrlUser
 
             ' Turn off the status panel
             Me.pnlStat.Visible = False
-
-
-        Else
-
-            ' Render error
-
-            ' Render the reason of why the server has failed
-            Me.Invoke(New del_RenderError(AddressOf Me.RenderError), tmpRequestResponse)
-        End If
-
 
     End Sub
 
@@ -904,6 +922,7 @@ Public Class ctrlUser
                         DraderelBalloon.Show("You have specified a blank password for this user.", "Blank Password", Me.txtUserPassword)
                     End If
             End Select
+            f.Dispose()
             Cursor.Current = Cursors.Default
         End If
     End Sub
@@ -1016,6 +1035,8 @@ Public Class ctrlUser
     Private xCurrentUserTabPage As TabPage
 
     Private Delegate Sub del_RenderError(ByVal RequestResponse As TheRequestResponse)
+
+    Private Delegate Sub del_RenderUser(ByVal User As DataTrack.Components.User)
 
     ''' <summary>
     ''' Starts as False until the constructor, a load or a save sets it.
