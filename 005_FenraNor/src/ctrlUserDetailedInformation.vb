@@ -7,6 +7,7 @@ Public Class ctrlUserDetailedInformation
     Inherits System.Windows.Forms.UserControl
 #Region " Private Variables and Properties "
     Public Delegate Sub del_ShowJobDetailsPanel()
+    Private Delegate Sub del_RenderWorkOrders(ByVal objCollection() As Object)
     Private xUserName As String
     Private xUserInformationMode
     Private xUserHistoryRetrieved As Boolean = False
@@ -83,9 +84,17 @@ Public Class ctrlUserDetailedInformation
             Case 2 'Admin
                 tmpSearch.Search_Criteria = "Technician:" & Me.UserName
         End Select
-        Dim objResult As Object() = RemoteAccess.Service.Folders_Search(tmpSearch, 0)
-        RenderWorkOrders(objResult)
-        RenderDetails()
+        Dim objResult As Object() = Nothing
+        Try
+            objResult = RemoteAccess.Service.Folders_Search(tmpSearch, 0)
+        Catch ex As Exception
+        End Try
+        Try
+            Me.Invoke(New del_RenderWorkOrders(AddressOf RenderWorkOrders), New Object() {objResult})
+            Me.Invoke(New del_ShowJobDetailsPanel(AddressOf RenderDetails))
+        Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+            ' The tab was closed before the search ended.
+        End Try
     End Sub
 
     Public Sub RenderWorkOrders(ByVal objCollection() As Object)
@@ -159,14 +168,20 @@ Public Class ctrlUserDetailedInformation
     End Sub
     Private Sub xRenderDetails()
         Try
-            Dim sTitle, sDetail As String
-            Dim dCharge As Double
-            Dim iCount As Integer
-            Dim dHours As Double
             ' The 250 ms wait lets a burst of selection changes collapse into one result: each new
             ' RenderDetails call aborts the sleeping thread and starts again, so only the last one
             ' writes the totals.
             Thread.Sleep(250)
+            Me.Invoke(New del_ShowJobDetailsPanel(AddressOf xRenderTotals))
+        Catch ex As Exception
+        End Try
+    End Sub
+    Private Sub xRenderTotals()
+        Try
+            Dim sTitle, sDetail As String
+            Dim dCharge As Double
+            Dim iCount As Integer
+            Dim dHours As Double
             ' With a selection, only the selected rows are totalled. With none, every row in the
             ' list is.
             Select Case lstWorkOrders.SelectedItems.Count
@@ -281,6 +296,7 @@ Public Class ctrlUserDetailedInformation
                 tmpUser.CurrentChangesSaved = False
             End If
         End If
+        frmNoteAddEdit1.Dispose()
         Me.lstNotes.Refresh()
         Cursor.Current = Cursors.Default
     End Sub
