@@ -96,6 +96,7 @@ Public Class ctrlWorkOrderDetailedInformation
         If openform = Windows.Forms.DialogResult.OK Then
             AddItemToListView(form.WorkOrderItem)
         End If
+        form.Dispose()
         lstItems.Refresh()
         Cursor.Current = Cursors.Default
     End Sub
@@ -121,6 +122,7 @@ Public Class ctrlWorkOrderDetailedInformation
                 ' runs CheckIfFilled.
                 txtDate2.Text = CStr(form.ReturnDate)
             End If
+            form.Dispose()
             Cursor.Current = Cursors.Default
         End If
     End Sub
@@ -197,6 +199,7 @@ Public Class ctrlWorkOrderDetailedInformation
             If openform = Windows.Forms.DialogResult.OK Then
                 EditItemToListView(listboxitem, form.WorkOrderItem)
             End If
+            form.Dispose()
         End If
         lstItems.Refresh()
         Cursor.Current = Cursors.Default
@@ -214,6 +217,7 @@ Public Class ctrlWorkOrderDetailedInformation
             If openform = Windows.Forms.DialogResult.OK Then
                 EditItemToListView(listboxitem, form.WorkOrderItem)
             End If
+            form.Dispose()
         End If
         lstItems.Refresh()
         Cursor.Current = Cursors.Default
