@@ -82,6 +82,7 @@ Public Class frmAbout
 
         Dim frm As New frmContactInformation
         frm.ShowDialog()
+        frm.Dispose()
 
         Cursor.Current = Cursors.Default
 
