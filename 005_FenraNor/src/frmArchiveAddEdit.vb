@@ -22,6 +22,11 @@ Public Class frmArchiveAddEdit
     Private xCurrentStep As TheCurrentStep = 1
     Public CheckArchive As Boolean = True
     Public Password As String
+    Private xNameToCheck As String
+    Private xArchiveName As String
+    Private xArchiveDescription As String
+    Private xArchiveType As Integer
+    Private xUsePassword As Boolean
     Private Delegate Sub del_Standard(ByVal ArchiveUsed As Boolean)
 
     Public RestrictedCharacters As Char() = New Char() {"\", "/", ":", "*", "?", """", "<", ">", "|"}
@@ -137,6 +142,11 @@ Public Class frmArchiveAddEdit
         btnBack.Enabled = False
         btnNext.Enabled = False
 
+        xArchiveName = txtArchiveName.Text
+        xArchiveDescription = txtArchiveDescription.Text
+        xArchiveType = lstArchiveType.SelectedIndex
+        xUsePassword = chkPassword.Checked
+
         Dim xThread As New Thread(AddressOf AddArchive)
         xThread.Start()
     End Sub
@@ -145,7 +155,7 @@ Public Class frmArchiveAddEdit
         Dim xObject As Object
         ' The password is sent only in encrypted form, and only when the box is checked; otherwise
         ' Nothing is passed.
-        xObject = modService.Archive_CreateArchive(txtArchiveName.Text, txtArchiveDescription.Text, lstArchiveType.SelectedIndex, If(chkPassword.Checked = False, Nothing, Encryption.Encrypt(Password, "ENCRYPTION_KEY_PLACEHOLDER")))
+        xObject = modService.Archive_CreateArchive(xArchiveName, xArchiveDescription, xArchiveType, If(xUsePassword = False, Nothing, Encryption.Encrypt(Password, "ENCRYPTION_KEY_PLACEHOLDER")))
         ' This runs on a worker thread: the outcome is shown on the window's thread, as Render is.
         Me.Invoke(New del_Added(AddressOf RenderAdded), New Object() {xObject})
     End Sub
@@ -162,6 +172,7 @@ Public Class frmArchiveAddEdit
             dtFunctions.RefreshListView(modForms.frmMain.ctrlMain.lstMain)
         Else
             MessageBox.Show("An error occurred while attempting to process the request.  Please review the information specified.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            xCurrentStep = TheCurrentStep.Third
             pnlStep3.Enabled = True
             btnBack.Enabled = True
             btnNext.Enabled = True
@@ -174,13 +185,14 @@ Public Class frmArchiveAddEdit
         pnlStep1.Enabled = False
         btnNext.Enabled = False
 
+        xNameToCheck = txtArchiveName.Text
         Dim xThread As New Thread(AddressOf xCheckArchiveName)
         xThread.Start()
     End Sub
 
     Public Sub xCheckArchiveName()
         Thread.Sleep(500)
-        Dim xArchiveUsed As Boolean = modService.Archive_IsArchiveNameUsed(txtArchiveName.Text)
+        Dim xArchiveUsed As Boolean = modService.Archive_IsArchiveNameUsed(xNameToCheck)
         ' This runs on a worker thread, so Render is marshalled back to the UI thread through
         ' Invoke.
         Me.Invoke(New del_Standard(AddressOf Render), xArchiveUsed)
@@ -345,6 +357,7 @@ Public Class frmArchiveAddEdit
             Case DialogResult.OK
                 Password = xForm.Password
         End Select
+        xForm.Dispose()
     End Sub
 
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
