@@ -362,7 +362,7 @@
         'btnRefresh
         '
         Me.btnRefresh.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnRefresh.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnRefresh.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnRefresh.Enabled = False
         Me.btnRefresh.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnRefresh.Location = New System.Drawing.Point(429, 157)
@@ -373,7 +373,7 @@
         'btnDetails
         '
         Me.btnDetails.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnDetails.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnDetails.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnDetails.Enabled = False
         Me.btnDetails.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnDetails.Location = New System.Drawing.Point(429, 51)
@@ -384,7 +384,7 @@
         'btnDelete
         '
         Me.btnDelete.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnDelete.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnDelete.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnDelete.Enabled = False
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnDelete.Location = New System.Drawing.Point(429, 109)
