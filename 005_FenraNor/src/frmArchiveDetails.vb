@@ -122,7 +122,11 @@ Public Class frmArchiveDetails
         ' When no archive comes back, the header fields stay blank, but the work order list is
         ' still requested.
         If Archive IsNot Nothing Then
-            Me.Invoke(New del_RenderArchive(AddressOf RenderArchive))
+            Try
+                Me.Invoke(New del_RenderArchive(AddressOf RenderArchive))
+            Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+                Exit Sub
+            End Try
         End If
 
         ' Waits 700 ms between the two service calls.
@@ -138,11 +142,12 @@ Public Class frmArchiveDetails
         ' at least four values: kind, summary, work order ID and date archived.
         Dim xCollection() As Object = DirectCast(FenraNor.DataTrack.RemoteAccess.Service.modService.Archive_RetrieveWorkOrders(Archive_Name), Object())
 
-        ' If Nothing comes back, RenderArchiveWorkOrders never runs. The cover panel then stays
-        ' up, Refresh stays disabled and the filter stays read-only.
-        If Not xCollection Is Nothing Then
+        ' If Nothing comes back, the list is rendered empty, so the cover panel comes down,
+        ' Refresh is enabled again and the filter becomes editable.
+        Try
             Me.Invoke(New del_RenderArchiveWorkOrders(AddressOf RenderArchiveWorkOrders), New Object() {xCollection})
-        End If
+        Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+        End Try
 
     End Sub
 
