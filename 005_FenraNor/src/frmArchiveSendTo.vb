@@ -64,12 +64,17 @@ Public Class frmArchiveSendTo
             If Not Archive_Collection Is Nothing Then
                 Me.Invoke(New del_RenderArchives(AddressOf RenderArchives))
             Else
-                lblStat.Text = "An error occurred while processing the request."
+                Me.Invoke(New MethodInvoker(AddressOf ShowErrorStatus))
             End If
+        Catch Ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
         Catch Ex As Exception
             MsgBox(Ex.Message)
-            lblStat.Text = "An error occurred while processing the request."
+            Me.Invoke(New MethodInvoker(AddressOf ShowErrorStatus))
         End Try
+    End Sub
+
+    Private Sub ShowErrorStatus()
+        lblStat.Text = "An error occurred while processing the request."
     End Sub
 
     Public Delegate Sub del_RenderArchives()
