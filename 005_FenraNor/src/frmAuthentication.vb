@@ -90,5 +90,8 @@ End Sub
 
     Private Sub chkRemember_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRemember.CheckedChanged
         ModSettings.AuthenticationRemember = chkRemember.Checked
+        If Not chkRemember.Checked Then
+            ModSettings.AuthenticationPassword = String.Empty
+        End If
     End Sub
 End Class
