@@ -37,6 +37,7 @@ Public Class frmBrowseForUsers
             GetUsersThread.Start()
         Else
             GetUsersThread.Abort()
+            GetUsersThread.Join()
             GetUsersThread = Nothing
             GetUsers()
         End If
@@ -45,9 +46,19 @@ Public Class frmBrowseForUsers
         Try
             Users = DataTrack.RemoteAccess.Service.modService.User_GetUsers(UserType)
             Thread.Sleep(250)
-            RenderUsers()
+            Me.Invoke(New Action(Of Thread)(AddressOf RenderUsersFor), Thread.CurrentThread)
+        Catch ex As ThreadAbortException
+        Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
         Catch ex As Exception
+            Me.BeginInvoke(New Action(Of String)(AddressOf ShowLoadError), ex.Message)
         End Try
+    End Sub
+    Private Sub RenderUsersFor(ByVal source As Thread)
+        If source Is GetUsersThread Then RenderUsers()
+    End Sub
+    Private Sub ShowLoadError(ByVal message As String)
+        pnlHide.Visible = False
+        MessageBox.Show(message)
     End Sub
     Sub PaintForm()
         pnlHeader.BackColor = ColorScheme.modColorScheme.Color_SubColor
@@ -59,7 +70,7 @@ Public Class frmBrowseForUsers
             ' holds those names.
             For Each srccontact As Object() In Users
                 Dim lviCurrent As New ListViewItem
-                If UserType = TheUserType.Technician AndAlso CheckedUsers.IndexOf(srccontact(1)) > -1 Then lviCurrent.Checked = True
+                If MainUserType = TheUserType.Technician AndAlso CheckedUsers.IndexOf(srccontact(1)) > -1 Then lviCurrent.Checked = True
                 lviCurrent.Text = CStr(srccontact(1))
                 lstUsers.Items.Add(lviCurrent)
             Next
@@ -69,6 +80,8 @@ Public Class frmBrowseForUsers
         pnlHide.Visible = False
     End Sub
     Private Sub frmUsers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The checks are kept in a copy, which OK hands to the work order.
+        CheckedUsers = New ArrayList(CheckedUsers)
         PaintForm()
         Select Case UserType
             ' The saved index is restored here, and because it raises SelectedIndexChanged, this
@@ -137,13 +150,20 @@ Public Class frmBrowseForUsers
     Private Sub txtUserName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserName.TextChanged
         If Users Is Nothing Then Exit Sub
         Dim Filters As ArrayList = dtFunctions.GetStrings(txtUserName.Text)
+        For Each x As ListViewItem In lstUsers.Items
+            If x.Checked AndAlso CheckedUsers.IndexOf(x.Text) = -1 Then CheckedUsers.Add(x.Text)
+            If Not x.Checked Then CheckedUsers.Remove(x.Text)
+        Next
         lstUsers.Items.Clear()
 
         For Each Users As Object() In Me.Users
             ' Whitespace alone counts as an empty filter.
             Dim FilterLength As Integer = txtUserName.Text.Trim.Length
             If FilterLength = 0 Then
-                lstUsers.Items.Add(Users(1))
+                Dim lviAll As New ListViewItem
+                If CheckedUsers.IndexOf(Users(1)) > -1 Then lviAll.Checked = True
+                lviAll.Text = CStr(Users(1))
+                lstUsers.Items.Add(lviAll)
             Else
                 Dim Filter As String
                 For Each Filter In Filters
