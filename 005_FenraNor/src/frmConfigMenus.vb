@@ -47,7 +47,7 @@ Public Class frmConfigMenus
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Cursor.Current = Cursors.WaitCursor
         Try
-            Dim dlg As New frmBrowseForFolder(TheFolderRetrievalMode.NONE)
+            Using dlg As New frmBrowseForFolder(TheFolderRetrievalMode.NONE)
             dlg.ReturnDirectory = "\Work Orders"
             dlg.lblMain.Text = "Select a Send To folder..."
             Dim result As DialogResult
@@ -56,6 +56,7 @@ Public Class frmConfigMenus
             If result = DialogResult.OK Then
                 Me.lstItems.Items.Add(dlg.ReturnDirectory)
             End If
+            End Using
         Catch objException As Exception
             MessageBox.Show(objException.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
