@@ -40,8 +40,8 @@ Public Class frmConnectionSettings
 
 			Cursor.Current = Cursors.WaitCursor
 
-			' The same checks as DetermineOK. On failure the dialog stays open.
-			If txtHost.Text.Trim.Length > 0 And IsNumeric(txtPort.Text) And IsNumeric(txtAuxPort.Text) Then
+			' The same checks as DetermineOK, and the ports from 1 to 65535. On failure the dialog stays open.
+			If txtHost.Text.Trim.Length > 0 And IsNumeric(txtPort.Text) And IsNumeric(txtAuxPort.Text) AndAlso CDbl(txtPort.Text) >= 1 AndAlso CDbl(txtPort.Text) <= 65535 AndAlso CDbl(txtAuxPort.Text) >= 1 AndAlso CDbl(txtAuxPort.Text) <= 65535 Then
 				ModSettings.Host = txtHost.Text
 				' The host is added only when it is not already listed.
 				If ModSettings.HostHistory.IndexOf(txtHost.Text) = -1 Then
@@ -54,7 +54,7 @@ Public Class frmConnectionSettings
 				' The same key string must be used here and in the Load handler; if they differ,
 				' the stored proxy login cannot be decrypted.
 				ModSettings.ProxySettings.Proxy_Password = Encryption.Encrypt(txtProxyPassword.Text, "YOUR_ENCRYPTION_KEY")
-				ModSettings.ProxySettings.Proxy_Port = CInt(txtProxyPort.Text)
+				If IsNumeric(txtProxyPort.Text) Then ModSettings.ProxySettings.Proxy_Port = CInt(txtProxyPort.Text)
 				ModSettings.ProxySettings.Proxy_Username = Encryption.Encrypt(txtProxyUsername.Text, "YOUR_ENCRYPTION_KEY")
 
 				ModSettings.EnableProxy = chkProxy.Checked()
