@@ -40,7 +40,7 @@ Public Class frmFeedback
 
         Try
 
-            ' Major 5 with minor 1 selects XP, and 5.0 selects 2000. Major 4 with minor 9, 1 or 0
+            ' Major 5 with minor 1 selects XP, and 5.0 selects 2000. Major 4 with minor 9, 10 or 0
             ' selects Me, 98 or 95. Any other major version leaves the list unselected.
             Select Case Environment.OSVersion.Version.Major
                 Case 5
@@ -56,7 +56,7 @@ Public Class frmFeedback
                     Select Case Environment.OSVersion.Version.Minor
                         Case 9
                             lstOperatingSystem.SelectedItem = "Microsoft Windows Me"
-                        Case 1
+                        Case 10
                             lstOperatingSystem.SelectedItem = "Microsoft Windows 98"
                         Case 0
                             lstOperatingSystem.SelectedItem = "Microsoft Windows 95"
@@ -72,6 +72,12 @@ Public Class frmFeedback
     End Sub
 
 
+    Private mSummary As String
+    Private mDescription As String
+    Private mOperatingSystem As String
+    Private mType As String
+    Private mEmail As String
+
     Public Sub Submit()
 
         ' Locking the inputs and the button while the request runs prevents edits and a second
@@ -84,6 +90,14 @@ Public Class frmFeedback
 
     End Sub
 
+    Private Sub CaptureInputs()
+        mSummary = txtSummary.Text
+        mDescription = txtDescription.Text
+        mOperatingSystem = CStr(lstOperatingSystem.SelectedItem)
+        mType = CStr(lstType.SelectedItem)
+        mEmail = txtEmail.Text
+    End Sub
+
 
     Public Sub xSubmit()
 
@@ -92,8 +106,9 @@ Public Class frmFeedback
 
         Try
             ' This runs on the worker thread started by Submit, so the dialog stays responsive
-            ' while the web service call is in progress.
-            tGood = DataTrack.RemoteAccess.Service.modService.FenraNorService.Products_SubmitRequestOrDefect(txtSummary.Text, txtDescription.Text, CStr(lstOperatingSystem.SelectedItem), "00000000-0000-0000-0000-000000000000", CStr(lstType.SelectedItem), txtEmail.Text, "YOUR_SERVICE_KEY")
+            ' while the web service call is in progress. The inputs are read on the UI thread.
+            Me.Invoke(New MethodInvoker(AddressOf CaptureInputs))
+            tGood = DataTrack.RemoteAccess.Service.modService.FenraNorService.Products_SubmitRequestOrDefect(mSummary, mDescription, mOperatingSystem, "00000000-0000-0000-0000-000000000000", mType, mEmail, "YOUR_SERVICE_KEY")
 
             If tGood = True Then
                 ' The worker thread must not touch the form's controls, so the result is passed to
@@ -107,7 +122,11 @@ Public Class frmFeedback
         Catch ex As Exception
             ' Any exception is reported as a failure, which re-enables the inputs so the user can
             ' retry.
-            Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), False, "An error occurred while processing the request.  Please try again.", "Error Submitting")
+            Try
+                Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), False, "An error occurred while processing the request.  Please try again.", "Error Submitting")
+            Catch ex2 As Exception
+                ' The dialog may already be closed, so there is nothing left to report to.
+            End Try
         End Try
 
     End Sub
