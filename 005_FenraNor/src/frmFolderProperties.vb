@@ -131,17 +131,21 @@ Partial Public Class frmFolderProperties
                 ' rendering finishes.
                 Me.Invoke(New del_RenderProperties(AddressOf Me.RenderProperties))
             Else
-                tbPermissions.Enabled = False
+                Me.Invoke(New del_RenderProperties(AddressOf Me.DisablePermissionsTab))
             End If
 
         Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, "Folder Properties", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
 
     End Sub
 
 #End Region
+
+    Private Sub DisablePermissionsTab()
+        tbPermissions.Enabled = False
+    End Sub
 
 #Region " PaintForm() "
 
