@@ -169,8 +169,8 @@ NextItem:
                 ListView = ctrlMain.lstMain
             End If
 
-            ' Any exception ends the whole loop without a message. For example, a subitem text
-            ' that does not convert to Integer stops the remaining selected items from opening.
+            ' An exception for one selected item is shown to the user and the remaining selected
+            ' items still open. For example, a subitem text that does not convert to Integer.
             Try
                 'Select the first show tab
                 tbMain.SelectedIndex = 0
@@ -178,6 +178,7 @@ NextItem:
                 ' created.
                 Application.DoEvents()
                 For Each li As ListViewItem In ListView.SelectedItems
+                    Try
                     'Only work if the user clicks on a Work Order and not a user
                     If TypeOf (li.Tag) Is String Then
                         ' Only the last selected item passes True. An already open tab is brought
@@ -190,6 +191,9 @@ NextItem:
                             Open_WorkOrderItem(CType(li.SubItems(1).Text, Integer), False)
                         End If
                     End If
+                    Catch ex As Exception
+                        System.Windows.Forms.MessageBox.Show(ex.Message, System.Windows.Forms.Application.ProductName, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+                    End Try
                 Next
             Catch ex As Exception
             End Try
@@ -251,6 +255,7 @@ NextItem:
             tbMain.SelectedIndex = 0
 
             For Each li As ListViewItem In ctrlMain.lstMain.SelectedItems
+                Try
                 'Only work if the user clicks on a User and not a work order
                 If Not (TypeOf (li.Tag) Is String) Then
                     'Then try to search the available tabs for a user with the same UserID
@@ -296,6 +301,9 @@ NextItem:
 
                     CurrentUser3.txtUsername.Select()
                 End If
+                Catch ex As Exception
+                    System.Windows.Forms.MessageBox.Show(ex.Message, System.Windows.Forms.Application.ProductName, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+                End Try
 NextItem:
             Next
         Catch ex As Exception
