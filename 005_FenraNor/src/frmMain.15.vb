@@ -95,12 +95,12 @@ Partial Public Class frmMain
     ''' </summary>
     ''' <param name="sender">The sender object.</param>
     Private Sub notificationIcon_BalloonClick(ByVal sender As Object) Handles notificationIcon.BalloonClick
-        ' Errors raised while opening either form are caught and dropped, so a failed balloon
-        ' click shows nothing.
+        ' Errors raised while opening either form are caught and shown to the user in a
+        ' message.
         Try
             ' Index 0 of CurrentNotification names the kind of balloon. Any kind other than
             ' "Notification" or "Update" is ignored.
-            If Not CurrentNotification(0) Is Nothing Then
+            If CurrentNotification IsNot Nothing AndAlso Not CurrentNotification(0) Is Nothing Then
                 Select Case CurrentNotification(0)
                     Case "Notification"
                         Cursor.Current = Cursors.WaitCursor
@@ -124,6 +124,8 @@ Partial Public Class frmMain
                 End Select
             End If
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -828,7 +830,7 @@ Partial Public Class frmMain
                         If TypeOf xListViewItem.Tag Is String Then
                             Dim currentWorkOrder As WorkOrder
                             ' The second column (SubItems(1)) must hold the work order id as text.
-                            ' A value CInt cannot convert throws, and the Catch below drops it, so
+                            ' A value CInt cannot convert throws, and the Catch below reports it, so
                             ' the loop moves on to the next item.
                             currentWorkOrder = WorkOrder_Retrieve(CInt(xListViewItem.SubItems(1).Text), strError)
 
@@ -877,13 +879,14 @@ Partial Public Class frmMain
                             End If
                         End If
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                     End Try
                 Next
 
             Case Else ' A Work Order or User
-                ' Any exception raised while exporting from a tab is caught and dropped, so the
-                ' user sees no message.
+                ' Any exception raised while exporting from a tab is caught and shown to the
+                ' user in a message.
                 Try
                     ' Export from a tab runs only when the tab page holds exactly one control, and
                     ' that control is a ctrlWorkOrder. A ctrlUser tab falls through and exports
@@ -944,6 +947,7 @@ Partial Public Class frmMain
                         End If
                     End If
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
         End Select
