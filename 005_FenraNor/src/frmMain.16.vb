@@ -319,6 +319,7 @@ Partial Public Class frmMain
         ' show privacy policy
         Dim frmPrivacyPolicy As New frmPrivacyPolicy
         frmPrivacyPolicy.ShowDialog()
+        frmPrivacyPolicy.Dispose()
 
         ' hide cursor
         Cursor.Current = Cursors.Default
@@ -357,7 +358,7 @@ Partial Public Class frmMain
 
                 EnableDeSelectedItemContextMenu()
 
-                MainContextMenuTabs.Items = MainContextMenu.Items
+                MainContextMenuTabs.Items = mnuCtxtMenu.Items
 
             ElseIf TypeOf tbMain.SelectedTab.Controls(0) Is ctrlWorkOrder Then ' work order tab
 
