@@ -41,7 +41,7 @@ Public Class frmNoteAddEdit
             ' The raw value is kept, so Cancel hands back the original note unchanged.
             xReturnNote = Value
             ' Break note up here if necessary...
-            If Value.IndexOf("|") > -1 Then
+            If Value.Length > 0 Then
                 Dim aNote() As String = Value.Split(Char.Parse("|"))
                 ' A value that splits into more than three parts matches no case, so no field is
                 ' filled.
