@@ -48,7 +48,7 @@ Public Class frmOpen
                     If Not (strArr Is Nothing) Then
 
                         For Each objID In strArr
-                            If IsNumeric(objID) Then
+                            If IsNumeric(objID) AndAlso Fix(CDbl(objID)) = CDbl(objID) Then
                                 arrIDs.Add(objID)
                             End If
                         Next
@@ -57,7 +57,7 @@ Public Class frmOpen
 
                 Else
 
-                    If IsNumeric(txtWorkOrderID.Text) Then arrIDs.Add(txtWorkOrderID.Text)
+                    If IsNumeric(txtWorkOrderID.Text) AndAlso Fix(CDbl(txtWorkOrderID.Text)) = CDbl(txtWorkOrderID.Text) Then arrIDs.Add(txtWorkOrderID.Text)
 
                 End If
 
