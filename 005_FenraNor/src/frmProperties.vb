@@ -76,12 +76,22 @@ Partial Public Class frmProperties
         If Me.WorkOrderProperties IsNot Nothing Then
             ' This runs on the worker thread, so rendering is marshalled back to the UI thread
             ' through Invoke.
-            Me.Invoke(varRenderWorkOrders)
+            Try
+                Me.Invoke(varRenderWorkOrders)
+            Catch ex As InvalidOperationException
+            End Try
         End If
     End Sub
 
     Private Sub xGetShadowCopyhistory()
         Me.ShadowCopyCollection = CType(Service.modService.WorkOrder_GetShadowCopyHistory(Me.WorkOrderID), Object())
+        Try
+            Me.Invoke(New MethodInvoker(AddressOf xRenderShadowCopyHistory))
+        Catch ex As InvalidOperationException
+        End Try
+    End Sub
+
+    Private Sub xRenderShadowCopyHistory()
 
         If Me.ShadowCopyCollection IsNot Nothing Then
             ' Each element is read as an Object() of ID, creator and date. Any row that fails to
