@@ -35,8 +35,9 @@ Public Class frmRegister
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-        Dim objfrmPrivacyPolicy As New frmPrivacyPolicy
-        objfrmPrivacyPolicy.ShowDialog()
+        Using objfrmPrivacyPolicy As New frmPrivacyPolicy
+            objfrmPrivacyPolicy.ShowDialog()
+        End Using
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
