@@ -83,6 +83,7 @@ Public Class frmRestrictions
     End Sub
 
     Private Sub frmRestrictions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If CurrentUser Is Nothing OrElse CurrentUser.User_SecurityRestrictions Is Nothing Then Exit Sub
         With CurrentUser.User_SecurityRestrictions
 
             Me.chkUserAddWorkOrders.Checked = .Allow_addWorkOrders
@@ -197,13 +198,13 @@ Public Class frmRestrictions
 
     ''' <summary>
     ''' Viewing other accounts requires listing the Users folder, so clearing the list permission
-    ''' also clears and locks that option.
+    ''' locks that option, and also clears it when editing.
     ''' </summary>
     Private Sub chkUsersListUserContents_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkUsersListUserContents.CheckedChanged
         Select Case Me.chkUsersListUserContents.Checked
             Case False
                 Me.chkUserAccessOtherAccounts.Enabled = False
-                Me.chkUserAccessOtherAccounts.Checked = False
+                If Me.btnOK.Enabled Then Me.chkUserAccessOtherAccounts.Checked = False
             Case True
                 Me.chkUserAccessOtherAccounts.Enabled = True
         End Select
