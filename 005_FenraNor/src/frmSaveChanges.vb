@@ -143,11 +143,13 @@ Partial Public Class frmSaveChanges
                     ManageSavingUsers(CType(lstItem.Tag, ctrlUser))
                 End If
 
+                If Me.DialogResult = DialogResult.Cancel Then Exit For
+
             Next lstItem
 
             System.Windows.Forms.Cursor.Current = Cursors.Default
 
-            Me.DialogResult = DialogResult.OK
+            If Me.DialogResult <> DialogResult.Cancel Then Me.DialogResult = DialogResult.OK
         End If
     End Sub
 
