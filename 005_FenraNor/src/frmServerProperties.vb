@@ -35,8 +35,18 @@ Public Class frmServerProperties
     ''' Runs on the worker thread started in the Load handler.
     ''' </summary>
     Sub GetServerProperties()
-        Dim ServerProperties As FenraNor.DataTrack.Components.ServerProperties
-        ServerProperties = modService.Server_GetServerProperties()
+        Call Me.ShowServerProperties(modService.Server_GetServerProperties())
+    End Sub
+
+    Private Sub ShowServerProperties(ByVal ServerProperties As FenraNor.DataTrack.Components.ServerProperties)
+        If Me.InvokeRequired Then
+            Try
+                Call Me.Invoke(New Action(Of FenraNor.DataTrack.Components.ServerProperties)(AddressOf Me.ShowServerProperties), ServerProperties)
+            Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+                ' The dialog was closed before the server answered.
+            End Try
+            Return
+        End If
 
         ' When the service returns Nothing, every field keeps its designer value, including the
         ' default country, and the tabs are still re-enabled.
