@@ -47,23 +47,33 @@ Public Class frmUpdate
 
             Dim VersionResult As String = FenraNorService.Products_getVersion("<product-id>")
 
-            If VersionResult > Application.ProductVersion Then
+            If New Version(VersionResult) > New Version(Application.ProductVersion) Then
 
                 DownloadURL = FenraNorService.Products_getDownloadURL("<product-id>")
 
-                pnlUpdatesFound.Location = pnlScan.Location
-                pnlUpdatesFound.BringToFront()
-                Me.AcceptButton = btnDownload
+                Me.Invoke(New ShowPanelHandler(AddressOf ShowPanel), New Object() {pnlUpdatesFound, btnDownload})
             Else
-                pnlNoUpdates.Location = pnlScan.Location
-                pnlNoUpdates.BringToFront()
-                Me.AcceptButton = btnClose
+                Me.Invoke(New ShowPanelHandler(AddressOf ShowPanel), New Object() {pnlNoUpdates, btnClose})
 
             End If
+        Catch Ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+            ' The window was closed while the check ran.
         Catch Ex As System.Exception
-            pnlError.Location = pnlScan.Location
-            pnlError.BringToFront()
+            Try
+                Me.Invoke(New ShowPanelHandler(AddressOf ShowPanel), New Object() {pnlError, Nothing})
+            Catch ex2 As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+            End Try
         End Try
+    End Sub
+
+    Private Delegate Sub ShowPanelHandler(ByVal pnl As Control, ByVal acceptBtn As IButtonControl)
+
+    Private Sub ShowPanel(ByVal pnl As Control, ByVal acceptBtn As IButtonControl)
+        pnl.Location = pnlScan.Location
+        pnl.BringToFront()
+        If Not (acceptBtn Is Nothing) Then
+            Me.AcceptButton = acceptBtn
+        End If
 
         ctrlProgress.Animated = False
     End Sub
@@ -106,6 +116,8 @@ Public Class frmUpdate
     End Sub
 
     Private Sub Download_OnDownload(ByVal PercentComplete As Double, ByVal BytesRead As Integer, ByVal TotalBytes As Integer) Handles Download.OnDownload
+        ' The download raises its events on its own thread; the window is changed on its own.
+        If Me.InvokeRequired Then Me.BeginInvoke(New FenraNor.DataTrack.Components.Download.OnDownloadEventHandler(AddressOf Download_OnDownload), PercentComplete, BytesRead, TotalBytes) : Return
         progMain.Value = CInt(PercentComplete)
 
         lblStat.Text = System.Math.Round(BytesRead / 1000, 1) & " KB downloaded of " & System.Math.Round(TotalBytes / 1000, 1) & " KB"
@@ -120,12 +132,14 @@ Public Class frmUpdate
     End Sub
 
     Private Sub Download_OnError() Handles Download.OnError
+        If Me.InvokeRequired Then Me.BeginInvoke(New FenraNor.DataTrack.Components.Download.OnErrorEventHandler(AddressOf Download_OnError)) : Return
         pnlError.BringToFront()
         pnlError.Location = pnlScan.Location
         Me.AcceptButton = btnOK
     End Sub
 
     Private Sub Download_OnComplete() Handles Download.OnComplete
+        If Me.InvokeRequired Then Me.BeginInvoke(New FenraNor.DataTrack.Components.Download.OnCompleteEventHandler(AddressOf Download_OnComplete)) : Return
         pnlCompleted.Location = pnlScan.Location
         pnlCompleted.BringToFront()
         Me.AcceptButton = Me.btnInstall
