@@ -127,7 +127,7 @@ Partial Public Class frmWindowManager
     End Sub
 
     ''' <summary>
-    ''' Runs on the worker thread started in btnSave_Click. Edit(True) is called only for tabs in
+    ''' Queued on the UI thread by btnSave_Click. Edit(True) is called only for tabs in
     ''' Edit mode. User tabs are also skipped when CurrentChangesSaved is set, but work orders have
     ''' no such check.
     ''' </summary>
@@ -215,16 +215,15 @@ Partial Public Class frmWindowManager
     Public Delegate Sub del_LoadItems()
     Public Delegate Sub del_SaveItems()
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' Save stays disabled while the worker thread runs. DoEvents lets the disabled button
-        ' repaint before Service.Abort and the thread start.
+        ' Save stays disabled while SaveItems runs. DoEvents lets the disabled button
+        ' repaint before Service.Abort and SaveItems is queued.
         btnSave.Enabled = False
         Application.DoEvents()
 
         Service.Abort()
 
 
-        Dim Thread_SaveFiles As Thread = New Thread(AddressOf SaveItems)
-        Thread_SaveFiles.Start()
+        BeginInvoke(New del_SaveItems(AddressOf SaveItems))
     End Sub
 
     Private Sub lstMain_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstMain.DoubleClick
