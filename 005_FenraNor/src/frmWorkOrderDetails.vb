@@ -121,6 +121,14 @@ Public Class frmWorkOrderDetails
                 Case FenraNor.TheRetrievalType.Archived
                     xWorkOrder = FenraNor.DataTrack.RemoteAccess.Service.modService.Archive_RetrieveWorkOrder(Me.WorkOrder_Archive_Name, Me.WorkOrderID)
             End Select
+            Me.Invoke(New ShowWorkOrderDelegate(AddressOf ShowWorkOrder), New Object() {ResponseType})
+        Catch ex As Exception
+            ' The window was closed before the read ended; nothing is left to fill.
+        End Try
+    End Sub
+    Private Delegate Sub ShowWorkOrderDelegate(ByVal ResponseType As TheRequestResponse)
+    Private Sub ShowWorkOrder(ByVal ResponseType As TheRequestResponse)
+        Try
             ' On any response other than EnumSuccess, the form is hidden and the pending messages
             ' are processed before the modal message appears. Filling still goes on if a work
             ' order came back.
@@ -162,7 +170,7 @@ Public Class frmWorkOrderDetails
                 Next
             End With
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
     Public Sub PaintForm()
@@ -311,6 +319,7 @@ Public Class frmWorkOrderDetails
                 R.WorkOrderItem = CType(I.Tag, FenraNor.DataTrack.Components.WorkOrderItem)
                 R.pnlMain.Enabled = False
                 R.ShowDialog()
+                R.Dispose()
             End If
             Me.lstItems.Refresh()
             Cursor.Current = Cursors.Default
