@@ -66,24 +66,36 @@ Public Class frmWorkOrderRestore
         Me.Close()
     End Sub
 
+    Private xByWoID As Boolean
+    Private xWoIDText As String
+    Private xSearchText As String
+
     Public Sub GetRestores()
         pnlHide.Visible = True
+        ' Control values are copied here on the UI thread for the worker thread to use.
+        xByWoID = chkByWoID.Checked
+        xWoIDText = txtWoID.Text
+        xSearchText = txtSearch.Text
         ' The service call runs off the UI thread so the window keeps painting while it waits.
         ' pnlHide covers the list until RenderCollection hides it.
         GetShadowCopyRestoresThread = New Threading.Thread(AddressOf xGetRestores)
         GetShadowCopyRestoresThread.Start()
     End Sub
     Public Sub xGetRestores()
-        Dim xNewResult() As Object
-        Select Case chkByWoID.Checked
-            Case True
-                xNewResult = CType(RemoteAccess.Service.modService.WorkOrder_GetShadowCopyRestore_WorkOrderID(CInt(txtWoID.Text)), Object())
-            Case False
-                xNewResult = CType(RemoteAccess.Service.modService.WorkOrder_GetShadowCopyRestore_Criteria(txtSearch.Text), Object())
-        End Select
-        ' ListView may only be touched on the UI thread, so the result is sent back through
-        ' Invoke.
-        Me.Invoke(New del_RenderCollection(AddressOf RenderCollection), New Object() {xNewResult})
+        Try
+            Dim xNewResult() As Object
+            Select Case xByWoID
+                Case True
+                    xNewResult = CType(RemoteAccess.Service.modService.WorkOrder_GetShadowCopyRestore_WorkOrderID(CInt(xWoIDText)), Object())
+                Case False
+                    xNewResult = CType(RemoteAccess.Service.modService.WorkOrder_GetShadowCopyRestore_Criteria(xSearchText), Object())
+            End Select
+            ' ListView may only be touched on the UI thread, so the result is sent back through
+            ' Invoke.
+            Me.Invoke(New del_RenderCollection(AddressOf RenderCollection), New Object() {xNewResult})
+        Catch ex As Exception
+            ' A failed lookup or a form closed meanwhile ends the thread; the overlay stays.
+        End Try
     End Sub
     Public Delegate Sub del_RenderCollection(ByVal Collection() As Object)
     Public Sub RenderCollection(ByVal Collection() As Object)
@@ -121,9 +133,9 @@ Public Class frmWorkOrderRestore
                             btnNext.Enabled = False
                         End If
                     Case True
-                        ' Next is enabled only for non-empty numeric text, which the CInt in
+                        ' Next is enabled only for non-empty whole-number text, which the CInt in
                         ' xGetRestores relies on.
-                        If txtWoID.Text.Trim.Length > 0 And IsNumeric(txtWoID.Text) = True Then
+                        If txtWoID.Text.Trim.Length > 0 And IsNumeric(txtWoID.Text) = True AndAlso Fix(CDbl(txtWoID.Text)) = CDbl(txtWoID.Text) Then
                             btnNext.Enabled = True
                         Else
                             btnNext.Enabled = False
