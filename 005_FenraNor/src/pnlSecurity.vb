@@ -145,6 +145,7 @@ Partial Public Class pnlSecurity
         Cursor.Current = Cursors.WaitCursor
         Dim ThePropertiesForm As New frmFolderProperties(modForms.frmMain.CurrentDirectory)
         ThePropertiesForm.ShowDialog()
+        ThePropertiesForm.Dispose()
         Cursor.Current = Cursors.Default
 
     End Sub
