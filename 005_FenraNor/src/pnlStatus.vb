@@ -25,7 +25,7 @@ Partial Public Class pnlStatus
             ' form the mode is only stored, and nothing changes on screen until ChangeMode runs.
             xPanelMode = Value
             If Not Me.ParentForm Is Nothing Then
-                If Me.Handle.ToInt32 <> 0 Then
+                If Me.IsHandleCreated Then
                     ' Invoke runs ChangeMode on the control's UI thread and waits for it, so
                     ' setters on other threads can change the mode.
                     Me.Invoke(New delChangeMode(AddressOf Me.ChangeMode))
