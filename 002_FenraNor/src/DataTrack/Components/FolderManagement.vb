@@ -386,7 +386,7 @@ Namespace DataTrack.Components
             Dim xFolderName As String
             Dim x As Integer
             For x = 0 To Path.Length - 1
-                If (x = 0) Then
+                If (x = 0) And Path.Length > 1 Then
                     If (Path.Chars(x) <> "\") Then
                         ' xFolderName starts as Nothing, which VB concatenation treats as empty
                         ' text.
