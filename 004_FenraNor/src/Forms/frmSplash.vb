@@ -34,6 +34,8 @@ Public Class frmSplash
 
     Protected Overrides Sub OnPaintBackground(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim Area As New Rectangle(0, 0, Math.Max(Me.Width, 1), Math.Max(Me.Height, 1))
-        e.Graphics.FillRectangle(New Drawing2D.LinearGradientBrush(Area, Color_MainColor, Color_SubColor, Drawing2D.LinearGradientMode.ForwardDiagonal), Area)
+        Using Brush As New Drawing2D.LinearGradientBrush(Area, Color_MainColor, Color_SubColor, Drawing2D.LinearGradientMode.ForwardDiagonal)
+            e.Graphics.FillRectangle(Brush, Area)
+        End Using
     End Sub
 End Class
