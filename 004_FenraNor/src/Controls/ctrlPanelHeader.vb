@@ -64,7 +64,9 @@ Imports FenraNor.ColorScheme.modColorScheme
             StartColor = Color_MainColor
             TextColor = Color.White
         End If
-        e.Graphics.FillRectangle(New Drawing2D.LinearGradientBrush(Bar, StartColor, Color_SubColor, Drawing2D.LinearGradientMode.Horizontal), Bar)
+        Using Brush As New Drawing2D.LinearGradientBrush(Bar, StartColor, Color_SubColor, Drawing2D.LinearGradientMode.Horizontal)
+            e.Graphics.FillRectangle(Brush, Bar)
+        End Using
         Dim TitleFont As New Font(Me.Font, FontStyle.Bold)
         Dim Format As New StringFormat
         Format.LineAlignment = StringAlignment.Center
@@ -72,7 +74,9 @@ Imports FenraNor.ColorScheme.modColorScheme
         Format.FormatFlags = StringFormatFlags.NoWrap
         Dim Right As Integer = Me.Width - Me.DockPadding.Left
         If CloseBox.Visible Then Right = CloseBox.Left - 4
-        e.Graphics.DrawString(xTitle, TitleFont, New SolidBrush(TextColor), New RectangleF(Me.DockPadding.Left, 0, Math.Max(Right - Me.DockPadding.Left, 1), Me.Height), Format)
+        Using TextBrush As New SolidBrush(TextColor)
+            e.Graphics.DrawString(xTitle, TitleFont, TextBrush, New RectangleF(Me.DockPadding.Left, 0, Math.Max(Right - Me.DockPadding.Left, 1), Me.Height), Format)
+        End Using
         TitleFont.Dispose()
     End Sub
 
