@@ -35,11 +35,15 @@ Public Class DraderelProgress
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         e.Graphics.Clear(Color_Gradient)
-        e.Graphics.DrawRectangle(New Pen(Color_SubColor), 0, 0, Me.Width - 1, Me.Height - 1)
+        Using Border As New Pen(Color_SubColor)
+            e.Graphics.DrawRectangle(Border, 0, 0, Me.Width - 1, Me.Height - 1)
+        End Using
         If Timer.Enabled Then
             Dim Block As New Rectangle(Position - Me.Width \ 3, 2, Me.Width \ 3, Math.Max(Me.Height - 4, 1))
             If Block.Width > 0 Then
-                e.Graphics.FillRectangle(New Drawing2D.LinearGradientBrush(Block, Color_SubColor, Color_MainColor, Drawing2D.LinearGradientMode.Horizontal), Block)
+                Using Brush As New Drawing2D.LinearGradientBrush(Block, Color_SubColor, Color_MainColor, Drawing2D.LinearGradientMode.Horizontal)
+                    e.Graphics.FillRectangle(Brush, Block)
+                End Using
             End If
         End If
     End Sub
