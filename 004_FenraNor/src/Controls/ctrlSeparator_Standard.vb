@@ -22,8 +22,12 @@ Public Class ctrlSeparator_Standard
         With e.Graphics
             Dim Left As New Rectangle(8, 6, Half, 1)
             Dim Right As New Rectangle(8 + Half, 6, Half, 1)
-            .FillRectangle(New Drawing2D.LinearGradientBrush(Left, Color_SubColor, Color_Gradient, Drawing2D.LinearGradientMode.Horizontal), Left)
-            .FillRectangle(New Drawing2D.LinearGradientBrush(Right, Color_Gradient, Color_SubColor, Drawing2D.LinearGradientMode.Horizontal), Right)
+            Using LeftBrush As New Drawing2D.LinearGradientBrush(Left, Color_SubColor, Color_Gradient, Drawing2D.LinearGradientMode.Horizontal)
+                .FillRectangle(LeftBrush, Left)
+            End Using
+            Using RightBrush As New Drawing2D.LinearGradientBrush(Right, Color_Gradient, Color_SubColor, Drawing2D.LinearGradientMode.Horizontal)
+                .FillRectangle(RightBrush, Right)
+            End Using
             .FillRectangle(Brushes.White, 8, 7, Half * 2, 1)
         End With
     End Sub
