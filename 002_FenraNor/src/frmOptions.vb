@@ -51,6 +51,7 @@ Public Class frmOptions
         Cursor.Current = Cursors.WaitCursor
         Dim frmAdvancedSettings As New frmConfigTcp
         frmAdvancedSettings.ShowDialog()
+        frmAdvancedSettings.Dispose()
         ' The port box is reloaded from the collection after the advanced dialog closes. This
         ' replaces any unapplied text in the box and turns Apply on through TextChanged.
         txtConnectionPort.Text = CStr(modOrganization.Collection.Settings_DefaultTCPipPort)
@@ -139,6 +140,7 @@ Public Class frmOptions
         Try
             Dim frmNewOtherConfig As New frmConfigOther
             frmNewOtherConfig.ShowDialog()
+            frmNewOtherConfig.Dispose()
         Catch ex As Exception
         End Try
         Cursor.Current = Cursors.Default
@@ -247,6 +249,7 @@ Public Class frmOptions
             ' tied to that enum's values.
             Dim frmUserSettings As New frmUserProfiles(CType(lstUserType.SelectedIndex, TheUserType))
             frmUserSettings.ShowDialog()
+            frmUserSettings.Dispose()
         End If
         Cursor.Current = Cursors.Default
     End Sub
@@ -304,10 +307,10 @@ Public Class frmOptions
         Else
             modOrganization.Collection.Settings_LockServer = False
         End If
-        ' Non-numeric port text is skipped without a message, and the old port stays. The
+        ' Non-numeric port text, or a port outside 1 to 65535, is skipped without a message, and the old port stays. The
         ' comparison uses CDbl but the store uses CInt, so "1988.5" shows the restart notice yet
         ' is stored as 1988, since CInt rounds half to even.
-        If IsNumeric(txtConnectionPort.Text) = True Then
+        If IsNumeric(txtConnectionPort.Text) = True AndAlso CDbl(txtConnectionPort.Text) >= 1 AndAlso CDbl(txtConnectionPort.Text) <= 65535 Then
             If modOrganization.Collection.Settings_DefaultTCPipPort <> CDbl(txtConnectionPort.Text) Then
                 MessageBox.Show("You have changed the TCP/IP connection settings for this server.  These changes will not take effect until you have restarted the application.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
