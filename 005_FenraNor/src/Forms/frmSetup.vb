@@ -39,9 +39,9 @@ Public Class frmSetup
         Dim Problem As Control = Nothing
         If txtHost.Text.Trim.Length = 0 Then
             Problem = txtHost
-        ElseIf Not IsNumeric(txtPort.Text) OrElse CInt(Val(txtPort.Text)) < 1 OrElse CInt(Val(txtPort.Text)) > 65535 Then
+        ElseIf Not IsNumeric(txtPort.Text) OrElse Val(txtPort.Text) < 1 OrElse Val(txtPort.Text) > 65535 Then
             Problem = txtPort
-        ElseIf Not IsNumeric(txtAuxPort.Text) OrElse CInt(Val(txtAuxPort.Text)) < 1 OrElse CInt(Val(txtAuxPort.Text)) > 65535 Then
+        ElseIf Not IsNumeric(txtAuxPort.Text) OrElse Val(txtAuxPort.Text) < 1 OrElse Val(txtAuxPort.Text) > 65535 Then
             Problem = txtAuxPort
         ElseIf txtCompanyName.Text.Trim.Length = 0 Then
             Problem = txtCompanyName
