@@ -135,7 +135,7 @@ Namespace DataTrack.Components
       Dim Value As String
       Try
         For Each StrVal As String In User_Notes
-          If StrVal.IndexOf("|") > -1 Then
+          If StrVal.Length > 0 Then
             Try
               Dim tmp2 As String() = StrVal.Split("|")
               If Not tmp2 Is Nothing Then
