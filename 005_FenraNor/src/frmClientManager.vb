@@ -105,8 +105,11 @@ Public Class frmClientManager
       ' delay
       System.Threading.Thread.Sleep(500)
 
-      ' render clients
-      Me.Invoke(var_RenderClients)
+      ' render clients, unless the window was closed meanwhile
+      Try
+        Me.Invoke(var_RenderClients)
+      Catch ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+      End Try
     End If
 
   End Sub
