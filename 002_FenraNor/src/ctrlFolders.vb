@@ -267,6 +267,7 @@ Public Class ctrlFolders
                         Try
                             Dim tCG As New frmConfigOther()
                             tCG.ShowDialog()
+                            tCG.Dispose()
                         Catch ex As Exception
 
                         End Try
@@ -274,6 +275,7 @@ Public Class ctrlFolders
                         Try
                             Dim tCG As New frmConfigOther()
                             tCG.ShowDialog()
+                            tCG.Dispose()
                         Catch ex As Exception
 
                         End Try
