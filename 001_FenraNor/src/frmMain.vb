@@ -310,23 +310,23 @@ Public Class frmMain
 
     Public Sub DoSearch()
         Dim xSearchResults As String
-        Dim SearchXortReader As XmlTextReader = Nothing
+        Dim SearchXmlReader As XmlTextReader = Nothing
         Try
-            SearchXortReader = New XmlTextReader(Application.StartupPath & _
+            SearchXmlReader = New XmlTextReader(Application.StartupPath & _
             "\Help Center Structure.xml")
-            SearchXortReader.WhitespaceHandling = WhitespaceHandling.None
-            Do Until SearchXortReader.EOF
-                SearchXortReader.Read()
+            SearchXmlReader.WhitespaceHandling = WhitespaceHandling.None
+            Do Until SearchXmlReader.EOF
+                SearchXmlReader.Read()
 
                 ' A failure here, such as a non-numeric DocumentImageIndex, skips only this entry
                 ' and the scan goes on.
                 Try
-                    If SearchXortReader.Name = "HelpDocument" Then
-                        Dim VirtualPathParam As String = SearchXortReader.GetAttribute("DocumentVirtualPath")
-                        Dim DocumentFileParam As String = SearchXortReader.GetAttribute("DocumentFile")
-                        Dim DocumentDescriptionParam As String = SearchXortReader.GetAttribute("DocumentDescription")
-                        Dim DocumentKeywordsParam As String = SearchXortReader.GetAttribute("DocumentKeywords")
-                        Dim DocumentImageIndexParam As Integer = CInt(SearchXortReader.GetAttribute("DocumentImageIndex"))
+                    If SearchXmlReader.Name = "HelpDocument" Then
+                        Dim VirtualPathParam As String = SearchXmlReader.GetAttribute("DocumentVirtualPath")
+                        Dim DocumentFileParam As String = SearchXmlReader.GetAttribute("DocumentFile")
+                        Dim DocumentDescriptionParam As String = SearchXmlReader.GetAttribute("DocumentDescription")
+                        Dim DocumentKeywordsParam As String = SearchXmlReader.GetAttribute("DocumentKeywords")
+                        Dim DocumentImageIndexParam As Integer = CInt(SearchXmlReader.GetAttribute("DocumentImageIndex"))
                         Dim xResult As String
                         ' An image index of 0 marks a folder entry, and those are never listed, as
                         ' in the contents tree. The plain Or evaluates both checks.
@@ -346,12 +346,12 @@ Public Class frmMain
 
                 End Try
 
-                SearchXortReader.Read()
+                SearchXmlReader.Read()
             Loop
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            If Not SearchXortReader Is Nothing Then SearchXortReader.Close()
+            If Not SearchXmlReader Is Nothing Then SearchXmlReader.Close()
         End Try
 
         ' When nothing matched, xSearchResults is still Nothing, and Nothing = "" is True in VB.

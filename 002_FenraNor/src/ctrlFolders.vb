@@ -314,20 +314,20 @@ Public Class ctrlFolders
 
                 Dim currentNum As Integer = 0
 ' Repeats until Locate finds no folder at the candidate path.
-Hell:
+TryNextName:
                 If currentNum = 0 Then
                     If DataTrack.Components.FolderManagement.Locate(tFolder.GetFolderPath & "\" & "New Folder", Collection.Folders.Folders) Is Nothing Then
                         tNode.Text = "New Folder"
                     Else
                         currentNum += 1
-                        GoTo Hell
+                        GoTo TryNextName
                     End If
                 Else
                     If DataTrack.Components.FolderManagement.Locate(tFolder.GetFolderPath & "\" & "New Folder" & " (" & currentNum & ")", Collection.Folders.Folders) Is Nothing Then
                         tNode.Text = "New Folder" & " (" & currentNum & ")"
                     Else
                         currentNum += 1
-                        GoTo Hell
+                        GoTo TryNextName
                     End If
                 End If
 
@@ -337,14 +337,14 @@ Hell:
                     Select Case nFolder Is Nothing
                         Case True
                             tNode.Remove()
-                            GoTo Nexxt
+                            GoTo AddNode
 
                         Case False
                             tNode.Tag = nFolder
 
                     End Select
                 End If
-Nexxt:
+AddNode:
                 ' The node must be in the tree and its parent expanded before BeginEdit. The typed
                 ' name then goes through AfterLabelEdit.
                 lstFolders.SelectedNode.Nodes.Add(tNode)

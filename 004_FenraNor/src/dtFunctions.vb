@@ -198,22 +198,22 @@ Return1:        Return False
         End Try
     End Function
     Public Function GetCriteria(ByVal strCriteria As String) As ArrayList
-        Dim x As Integer, StringDroplet As String, Criteria As New ArrayList
+        Dim x As Integer, Word As String, Criteria As New ArrayList
 
         ' A word ends at the last character or where the next character is a space. Chunks are
         ' trimmed and empty ones dropped, so "  fix  printer " gives {"fix", "printer"}. A Nothing
         ' input throws from Length.
         For x = 0 To strCriteria.Length - 1
             If x = strCriteria.Length - 1 Then
-                StringDroplet &= strCriteria(x)
-                If StringDroplet.Trim.Length > 0 Then Criteria.Add(StringDroplet.Trim)
-                StringDroplet = ""
+                Word &= strCriteria(x)
+                If Word.Trim.Length > 0 Then Criteria.Add(Word.Trim)
+                Word = ""
             Else
                 If strCriteria(x + 1) = " " Then
-                    StringDroplet &= strCriteria(x)
-                    If StringDroplet.Trim.Length > 0 Then Criteria.Add(StringDroplet.Trim)
-                    StringDroplet = ""
-                Else : StringDroplet &= strCriteria(x)
+                    Word &= strCriteria(x)
+                    If Word.Trim.Length > 0 Then Criteria.Add(Word.Trim)
+                    Word = ""
+                Else : Word &= strCriteria(x)
                 End If
             End If
         Next
@@ -520,17 +520,17 @@ Return1:        Return False
         End Try
     End Function
     Public Function GetStrings(ByVal strText As String) As ArrayList
-        Dim Chra As Char, CharDroplet As String = "", Arrayer As ArrayList
+        Dim Letter As Char, Word As String = "", Words As ArrayList
         ' Splits only on the space character. A blank or whitespace-only input gives an empty
         ' list, and Nothing throws.
         If strText.Trim.Length = 0 Then Return New ArrayList
-        Arrayer = New ArrayList
+        Words = New ArrayList
 
-        For Each Chra In strText
-            If Chra <> " " Then CharDroplet &= Chra Else If CharDroplet.Trim.Length = 0 Then Else : Arrayer.Add(CharDroplet) : CharDroplet = ""
+        For Each Letter In strText
+            If Letter <> " " Then Word &= Letter Else If Word.Trim.Length = 0 Then Else : Words.Add(Word) : Word = ""
         Next
-        If CharDroplet.Trim.Length = 0 Then Else Arrayer.Add(CharDroplet)
-        Return Arrayer
+        If Word.Trim.Length = 0 Then Else Words.Add(Word)
+        Return Words
     End Function
     Public Function ErrorGenerator(ByVal RequestResponse As TheRequestResponse) As String
         Try
@@ -651,11 +651,11 @@ Return1:        Return False
         End Try
     End Function
     Public Function ParsePath(ByVal Path As String) As ArrayList
-        Dim Index As Integer, Seperator As New ArrayList, Segment As String
+        Dim Index As Integer, Segments As New ArrayList, Segment As String
 
         ' "\" and "" both mean the root and give an empty list; Nothing compares equal to "" here
         ' too.
-        If Path = "\" = True Or Path = "" Then Return Seperator
+        If Path = "\" = True Or Path = "" Then Return Segments
 
         ' Leading and trailing backslashes are dropped: "\a\b" and "a\b\" both give {"a", "b"}.
         For Index = 0 To Path.Length - 1
@@ -663,18 +663,18 @@ Return1:        Return False
                 If Path(Index) <> "\" Then Segment &= Path(Index)
             ElseIf Index = Path.Length - 1 Then
                 If Path(Index) <> "\" Then Segment &= Path(Index)
-                Seperator.Add(Segment)
+                Segments.Add(Segment)
                 Exit For
             Else
                 If Path(Index) = "\" Then
-                    Seperator.Add(Segment)
+                    Segments.Add(Segment)
                     Segment = ""
                 Else : Segment &= Path(Index)
                 End If
             End If
         Next
 
-        Return Seperator
+        Return Segments
     End Function
     Public Function FormatPath(ByVal Path As String) As String
         Try

@@ -360,11 +360,11 @@ NextItem:
     Public Sub Open_WorkOrderItemAs()
         If ctrlMain.lstMain.SelectedItems.Count > 0 Then
 
-            Dim Oauthentication As New frmAuthentication
+            Dim AuthenticationForm As New frmAuthentication
 
             ' Only OK from the authentication dialog opens anything. Any other result leaves the
             ' tabs unchanged.
-            Select Case Oauthentication.ShowDialog()
+            Select Case AuthenticationForm.ShowDialog()
                 Case Windows.Forms.DialogResult.OK
                     Application.DoEvents()
 
@@ -383,7 +383,7 @@ NextItem:
                                         ' An already open work order switches to the authenticated
                                         ' user, and its restrictions are re-rendered for that
                                         ' user.
-                                        CurrentWorkOrder2.CurrentUser = Oauthentication.CurrentUser
+                                        CurrentWorkOrder2.CurrentUser = AuthenticationForm.CurrentUser
                                         CurrentWorkOrder2.RenderRestrictionSettings()
                                         'If the TabPage is already open, then only select it if it's the last selected item.
                                         'This way the code can automatically select the last tabpage when the loop is done.
@@ -402,7 +402,7 @@ NextItem:
                             'The tabpage is ready to be used
                             Dim CurrentWorkOrder3 As ctrlWorkOrder
                             'Instantiate the ctrlWorkOrder
-                            CurrentWorkOrder3 = New ctrlWorkOrder(tbp2, CType(li.SubItems(1).Text, Integer), Oauthentication.CurrentUser)
+                            CurrentWorkOrder3 = New ctrlWorkOrder(tbp2, CType(li.SubItems(1).Text, Integer), AuthenticationForm.CurrentUser)
                             tbp2.Text = "Work Order #" & li.SubItems(1).Text
                             'Add it to tbMain and add CurrentWorkOrder3 to it
                             tbMain.TabPages.Add(tbp2)
@@ -428,9 +428,9 @@ NextItem:
     Public Sub Open_UserItemAs()
         If ctrlMain.lstMain.SelectedItems.Count > 0 Then
 
-            Dim Oauthentication As New frmAuthentication
+            Dim AuthenticationForm As New frmAuthentication
 
-            Select Case Oauthentication.ShowDialog()
+            Select Case AuthenticationForm.ShowDialog()
                 Case Windows.Forms.DialogResult.OK
                     Application.DoEvents()
 
@@ -455,7 +455,7 @@ NextItem:
                                             ' An already open user tab takes the authenticated
                                             ' user's restrictions in place of the ones it was
                                             ' opened with.
-                                            CurrentUser2.CurrentUserSecurityRestrictions = Oauthentication.CurrentUserSecurityRestrictions
+                                            CurrentUser2.CurrentUserSecurityRestrictions = AuthenticationForm.CurrentUserSecurityRestrictions
                                             CurrentUser2.RenderSecurityRestrictions()
                                             If ctrlMain.lstMain.SelectedItems.IndexOf(li) = ctrlMain.lstMain.SelectedItems.Count - 1 Then
                                                 tbMain.SelectedTab = tbp
@@ -472,7 +472,7 @@ NextItem:
                                 'The tabpage is ready to be used
                                 Dim CurrentUser3 As ctrlUser
                                 'Instantiate the ctrlUser with basic info
-                                CurrentUser3 = New ctrlUser(tbp3, li.Text, TheCurrentMode.Edit, Oauthentication.CurrentUserSecurityRestrictions)
+                                CurrentUser3 = New ctrlUser(tbp3, li.Text, TheCurrentMode.Edit, AuthenticationForm.CurrentUserSecurityRestrictions)
                                 'Add it to tbMain
                                 tbp3.Text = li.Text
                                 tbMain.TabPages.Add(tbp3)

@@ -172,8 +172,8 @@ Partial Public Class pnlMain
         X.lblMain.Text = strLabel
         ' The dialog opens at the current directory, and Cancel leaves the text box unchanged.
         X.ReturnDirectory = txtDirectory.Text
-        Dim Foo As DialogResult = X.ShowDialog
-        Select Case Foo
+        Dim Result As DialogResult = X.ShowDialog
+        Select Case Result
             Case DialogResult.OK
                 txtDirectory.Text = X.ReturnDirectory
             Case DialogResult.Cancel
@@ -350,9 +350,9 @@ Partial Public Class pnlMain
                     Case TheCurrentMode.Edit
                         frmRestrictions = New frmRestrictions(ctrlUser.CurrentUser, False)
                 End Select
-                Dim foo As DialogResult = frmRestrictions.ShowDialog
+                Dim Result As DialogResult = frmRestrictions.ShowDialog
                 ' Only OK marks the user as changed, so Cancel leaves the saved state as it was.
-                If foo = DialogResult.OK Then
+                If Result = DialogResult.OK Then
                     ctrlUser.CurrentChangesSaved = False
                 End If
             Else

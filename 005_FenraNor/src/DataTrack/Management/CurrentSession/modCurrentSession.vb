@@ -16,7 +16,7 @@ Module modCurrentSession
     ''' connection is assigned through CurrentClient.
     ''' </summary>
     Private WithEvents xCurrentClient As TCPConnection
-    Public Delegate Sub del_ShowMessage(ByVal [From] As String, ByVal [Tox] As String, ByVal SenderGUID As String, ByVal ReceiverGUID As String, ByVal Message As String)
+    Public Delegate Sub del_ShowMessage(ByVal [From] As String, ByVal [To] As String, ByVal SenderGUID As String, ByVal ReceiverGUID As String, ByVal Message As String)
     ''' <summary>
     ''' Lets ShowMessage run through frmMain.Invoke, on the thread that owns frmMain, rather than on
     ''' the thread raising DataReceived.
@@ -117,10 +117,10 @@ Module modCurrentSession
     ''' Opens each incoming message minimized and flashing so it does not take focus from the user.
     ''' Send becomes Reply, and the body is passed through DecodeString before display.
     ''' </summary>
-    Sub ShowMessage(ByVal From As String, ByVal Tox As String, ByVal SenderGUID As String, ByVal ReceiverGUID As String, ByVal Message As String)
+    Sub ShowMessage(ByVal From As String, ByVal [To] As String, ByVal SenderGUID As String, ByVal ReceiverGUID As String, ByVal Message As String)
         With New frmMessage
             .txtFrom.Text = From
-            .txtTo.Text = Tox
+            .txtTo.Text = [To]
             .Message_SenderGUID = SenderGUID
             .Message_ReceiverGUID = ReceiverGUID
             .txtMessage.Text = dtFunctions.DecodeString(Message)
