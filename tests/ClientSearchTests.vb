@@ -6,7 +6,7 @@ Imports FenraNor.DataTrack.Server
 Imports Xunit
 
 ''' <summary>
-''' The Desktop Client's search, archives and recycle bin (issue 10), each job in a process of its own:
+''' The Desktop Client's search, archives and recycle bin, each job in a process of its own:
 ''' the real ServerComponent on a loopback port, the client's main window logged on to it as its log-on
 ''' window leaves it, the job driven through the client's own links, menus and dialogs.
 ''' </summary>

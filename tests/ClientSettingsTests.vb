@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports FenraNor.DataTrack.Components
 Imports Xunit
 
-' The Desktop Client's settings, views and maker's-service jobs (issue 12) through its own forms. The client
+' The Desktop Client's settings, views and maker's-service jobs through its own forms. The client
 ' keeps its settings beside its exe (Application.StartupPath) and its modules are process-wide, so each job
 ' runs in a process of its own (OwnProcess); the client is reached by name (its frmMain shares the name).
 <Collection("GUI")>
