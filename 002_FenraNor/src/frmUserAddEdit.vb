@@ -26,7 +26,7 @@ Public Class frmUserAddEdit
 
 #Region "# Variables "
 
-    Private xCurrentMode As TheCurrentMode = 0
+    Private xCurrentMode As TheCurrentMode = TheCurrentMode.Add
     Private xCurrentUserID As Integer
 
     Private xCurrentUser As User

@@ -19,7 +19,7 @@ Public Class frmArchiveAddEdit
 
 #Region " Handlers "
 #Region " Main Form "
-    Private xCurrentStep As TheCurrentStep = 1
+    Private xCurrentStep As TheCurrentStep = TheCurrentStep.First
     Public CheckArchive As Boolean = True
     Public Password As String
     Private xNameToCheck As String

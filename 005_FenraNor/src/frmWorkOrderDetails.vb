@@ -108,7 +108,7 @@ Public Class frmWorkOrderDetails
     ''' </summary>
     Private Sub xGetWorkOrder()
         Try
-            Dim ResponseType As TheRequestResponse = 1
+            Dim ResponseType As TheRequestResponse = TheRequestResponse.[True]
             Select Case Me.WorkOrder_RetrievalType
                 Case FenraNor.TheRetrievalType.ShadowCopy
                     xWorkOrder = FenraNor.DataTrack.RemoteAccess.Service.modService.WorkOrder_GetShadowCopyWorkOrder(Me.WorkOrder_ShadowCopyID)
