@@ -44,8 +44,7 @@ Public Module dtFunctions
                             Else : Return Nothing
                             End If
                         Case False
-                            Dim NewText As String = CType(strText, String)
-                            Return NewText
+                            Return CType(strText, String)
                     End Select
             End Select
         Catch ex As Exception

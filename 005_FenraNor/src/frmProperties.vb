@@ -158,7 +158,7 @@ Partial Public Class frmProperties
 
             Next
 
-            Me.Text = "Properties for Work Order #" & CType(Me.WorkOrderID, String)
+            Me.Text = "Properties for Work Order #" & Me.WorkOrderID
         End If
 
         tbGeneral.Enabled = True
@@ -277,7 +277,7 @@ Partial Public Class frmProperties
         If lstShadowCopies.SelectedItems.Count = 1 Then
             Cursor.Current = Cursors.WaitCursor
             Dim l_Properties As New frmWorkOrderDetails(TheRetrievalType.ShadowCopy)
-            l_Properties.Text = "Shadow Copy Details (Work Order #" & CType(Me.WorkOrderID, String) & ")"
+            l_Properties.Text = "Shadow Copy Details (Work Order #" & Me.WorkOrderID & ")"
             l_Properties.WorkOrder_ShadowCopyID = CType(Me.lstShadowCopies.SelectedItems(0).Text, Integer)
             l_Properties.WorkOrderID = Me.WorkOrderID
             l_Properties.WorkOrder_ShadowCopyDate = CType(Me.lstShadowCopies.SelectedItems(0).SubItems(2).Text, Date)
