@@ -74,6 +74,11 @@ Public Class HelpCenterTests
             Dim Tree As TreeView = Part(Editor, "lstContents")
             Editor.CreateNode("Guide", 0, Tree.Nodes, Nothing, "", "")
             Editor.CreateNode("Guide\Printing", 1, Tree.Nodes, Nothing, "How to print <reports>.", "print report")
+            For Each Entry As String In {"Guide\New Item", "Guide\New Item\Step", "Guide\New Item", "Guide\Zed"}
+                Editor.CreateNode(Entry, 1, Tree.Nodes, Nothing, "", "")
+            Next
+            Assert.Equal({"Printing", "New Item", "New Item", "Zed"}, Tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+            Assert.Equal("Step", Tree.Nodes(0).Nodes(1).Nodes(0).Text)
             Editor.GetType.GetField("CurrentPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Editor, StructureFile)
             Editor.GetType.GetMethod("btnExport_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Editor, New Object() {Nothing, EventArgs.Empty})
 
@@ -83,6 +88,7 @@ Public Class HelpCenterTests
                 Assert.Equal("Guide", tree2.Nodes(0).Text)
                 Assert.Equal("Printing", tree2.Nodes(0).Nodes(0).Text)
                 Assert.Equal("How to print <reports>.|print report", tree2.Nodes(0).Nodes(0).Tag)
+                Assert.Equal("Zed", tree2.Nodes(0).LastNode.Text)
             Finally
                 f.Close()
             End Try

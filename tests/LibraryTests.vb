@@ -28,6 +28,28 @@ Public Class LibraryTests
         Assert.NotEqual("p@ssw0rd", Encryption.Decrypt(secret, "KEY-TWO"))
     End Sub
 
+    <Fact>
+    Public Sub Download_SavesAChunkedResponse()
+        Dim Url As String = "http://127.0.0.1:" & WebClientTests.FreePort() & "/Setup.exe"
+        Dim Listener As New Net.HttpListener
+        Listener.Prefixes.Add(Url.Replace("Setup.exe", ""))
+        Listener.Start()
+        Dim Body As Byte() = Text.Encoding.ASCII.GetBytes("MZ setup bytes")
+        Dim Serve As New Thread(Sub()
+                                    Dim c As Net.HttpListenerContext = Listener.GetContext()
+                                    c.Response.SendChunked = True
+                                    c.Response.OutputStream.Write(Body, 0, Body.Length)
+                                    c.Response.Close()
+                                End Sub)
+        Serve.Start()
+        Dim Target As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString & ".exe")
+        Dim d As New Download(Url, Target)
+        d.DownLoadFile()
+        Listener.Stop()
+        Assert.True(d.DownloadComplete)
+        Assert.Equal(Body, IO.File.ReadAllBytes(Target))
+    End Sub
+
     ' In a process of its own: the channel's remoting application name can be set once a process.
     <Fact>
     Public Sub Communication_MessageReachesTheStartedChannel()

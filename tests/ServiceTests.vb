@@ -259,9 +259,7 @@ Public Class ServiceTests
         Dim d As New TcpClient("127.0.0.1", modOrganization.Collection.Settings_AuxiliarTCPipPort)
         Dim guidD As String = ReadUntil(d, "ClientGUID|").Split("|"c)(1)
         d.Close()
-        Dim until As Date = Now.AddSeconds(10)
-        Do While Window.TCPServer.Clients.ContainsKey(guidD) AndAlso Now < until : Thread.Sleep(100) : Loop
-        Assert.False(Window.TCPServer.Clients.ContainsKey(guidD))
+        ClientJobsTests.Client.WaitFor(Function() Not Window.TCPServer.Clients.ContainsKey(guidD))
         Window.Invoke(New MethodInvoker(Sub() Window.Server_Stop()))
         Dim buffer(1023) As Byte
         Do : Loop Until a.GetStream.Read(buffer, 0, buffer.Length) = 0

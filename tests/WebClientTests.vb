@@ -134,6 +134,8 @@ Public Class WebClientServerTests
     <Fact>
     Public Sub LogIn_WithAWrongPassword_ShowsTheMessage()
         Assert.Contains("Incorrect username or password.", LogIn("nope"))
+        B.Get("TestServer.aspx?url=" & Uri.EscapeDataString("http://127.0.0.1:1/DataTrack.soap"))
+        Assert.Contains("An unspecified error has occurred.", LogIn("pw-ann"))
     End Sub
 
     <Fact>
@@ -147,6 +149,8 @@ Public Class WebClientServerTests
         page = B.Get("pageTitle.aspx?WoId=51")
         Assert.Contains("<title id=""pageTitleElement"">Work Order #51</title>", page)
         Assert.Contains("Tray 2 & 3", page)
+        B.Get("TestServer.aspx?url=" & Uri.EscapeDataString("http://127.0.0.1:1/DataTrack.soap"))
+        Assert.Contains("An unspecified error has occurred.", B.Get("Home.aspx?CurrentPage=1"))
     End Sub
 
     <Fact>
