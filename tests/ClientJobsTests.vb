@@ -622,6 +622,14 @@ Public Class ClientJobsTests
         Assert.Equal("Known by number", Client.P(Client.Tab, "txtSummary").Text)
         ' The dialog closed itself (not answered for the user).
         Assert.DoesNotContain(Client.Shown, Function(m) m.StartsWith("frmOpen"))
+        ' A fraction is no work order number: nothing opens and the dialog stays.
+        Client.Tab.Close()
+        Dim open As Form = Activator.CreateInstance(Client.T("FenraNor.frmOpen"))
+        open.Show()
+        Client.P(open, "txtWorkOrderID").Text = id & ".4"
+        Client.P(open, "btnOK").PerformClick()
+        Assert.Equal(1, Client.P(Client.Main, "tbMain").TabPages.Count)
+        Assert.True(open.Visible)
         Client.Stop()
     End Sub
 
@@ -761,6 +769,14 @@ Public Class ClientJobsTests
             Client.Driver = Tuple.Create("frmBrowseForUsers", pick)
             Client.P(Client.Main, "pnlFenraNor", button).PerformClick()
         Next
+        ' Opened again (on the saved type), the picker keeps the ticked technician through an untouched OK.
+        Dim again As Action(Of Form) = Nothing
+        again = Sub(f)
+                    If Client.P(f, "pnlHide").Visible Then Client.Driver = Tuple.Create("frmBrowseForUsers", again) : Return
+                    Client.P(f, "btnOK").PerformClick()
+                End Sub
+        Client.Driver = Tuple.Create("frmBrowseForUsers", again)
+        Client.P(Client.Main, "pnlFenraNor", "btnGetTechnicians").PerformClick()
         Client.P(wo, "txtSummary").Text = "Assigned"
         Client.P(wo, "lstPriority").SelectedIndex = 1
         Client.P(wo, "lstStatus").SelectedIndex = 0

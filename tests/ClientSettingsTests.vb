@@ -150,6 +150,10 @@ Public Class ClientSettingsTests
         Assert.Equal("pnlUpdatesFound", CheckForUpdates(Url))
         Assert.EndsWith("/Setup.exe", Url)
         Central.Stop()
+        ' Compared part by part: build 10 is newer than build 3.
+        Central = StartCentral("1.0.1780.10")
+        Assert.Equal("pnlUpdatesFound", CheckForUpdates(Url))
+        Central.Stop()
         Central = StartCentral(Application.ProductVersion)
         Assert.Equal("pnlNoUpdates", CheckForUpdates(Url))
         Assert.Null(Url)
