@@ -142,6 +142,12 @@ Public Class ServiceTests
         Assert.Equal(CInt(TheRequestResponse.[False]), Service.WorkOrder_Add("staff", "pw-staff", NewWorkOrder("Desk"), WorkOrders, "client"))
         Assert.Equal(CInt(TheRequestResponse.User_ReadAccessDenied), Service.User_GetUser("staff", "pw-staff", "admin", ""))
         Assert.Contains("<User_Name>staff</User_Name>", CStr(Service.User_GetUser("admin", "pw-admin", "staff", "")))
+        ' A user who may read but not modify a folder does not approve its work orders.
+        Dim id As Integer = Service.WorkOrder_Add("admin", "pw-admin", NewWorkOrder("Lamp"), "\Work Orders\Completed Work Orders", "client")
+        Dim done As Folder = FolderManagement.Locate("\Work Orders\Completed Work Orders", modOrganization.Collection.Folders.Folders)
+        done.FolderIsRestricted = True
+        done.FolderPermissionEntries.Add(New FolderPermissionEntry With {.User = "staff", .Modify = False})
+        Assert.False(Service.WorkOrder_Approve("staff", "pw-staff", id, True))
     End Sub
 
     <Fact>
@@ -152,15 +158,19 @@ Public Class ServiceTests
         StartServer()
         Dim u As New User
         u.User_Name = "tech" : u.User_Password = "pw" : u.User_Type = TheUserType.Technician
-        Assert.Equal(CInt(TheRequestResponse.[True]), Service.User_Add(dtFunctions.GetSerializedClass(u, GetType(User))))
-        Assert.Equal(CInt(TheRequestResponse.User_UsernameAlreadyUsed), Service.User_Add(dtFunctions.GetSerializedClass(u, GetType(User))))
+        Assert.Equal(CInt(TheRequestResponse.User_ReadAccessDenied), Service.User_Add("admin", "wrong", dtFunctions.GetSerializedClass(u, GetType(User))))
+        Assert.Equal(CInt(TheRequestResponse.[True]), Service.User_Add("admin", "pw-admin", dtFunctions.GetSerializedClass(u, GetType(User))))
+        Assert.Equal(CInt(TheRequestResponse.User_UsernameAlreadyUsed), Service.User_Add("admin", "pw-admin", dtFunctions.GetSerializedClass(u, GetType(User))))
         Dim techs As Object() = Service.User_GetUsers(Soap.TheUserType.Technician)
         Assert.Equal("tech", CType(techs.Single, Object())(1))
         u.User_eMail = "tech@example.com"
         Assert.Equal(CInt(TheRequestResponse.[True]), Service.User_Edit("admin", "pw-admin", "", "tech", dtFunctions.GetSerializedClass(u, GetType(User))))
-        Assert.Equal(CInt(TheRequestResponse.[False]), Service.User_Edit("tech", dtFunctions.GetSerializedClass(u, GetType(User)), "wrong key"))
+        Assert.Equal(CInt(TheRequestResponse.[False]), Service.User_Edit("tech", dtFunctions.GetSerializedClass(u, GetType(User)), "YOUR_ASSEMBLY_SECURITY_KEY"))
+        Assert.Equal(CInt(TheRequestResponse.[False]), Service.User_ChangePassword("tech", "new", "YOUR_ASSEMBLY_SECURITY_KEY"))
+        Assert.Equal("pw", UserManagement.GetUser("tech").User_Password)
         Assert.Equal("tech@example.com", Service.User_GetUserSummary("tech")(0))
-        Assert.True(Service.User_Delete("tech"))
+        Assert.False(Service.User_Delete("admin", "wrong", "tech"))
+        Assert.True(Service.User_Delete("admin", "pw-admin", "tech"))
         Assert.Null(UserManagement.GetUser("tech"))
     End Sub
 
@@ -190,10 +200,13 @@ Public Class ServiceTests
         Dim id As Integer = Service.WorkOrder_Add("admin", "pw-admin", NewWorkOrder("Old lamp"), WorkOrders, "client")
         Dim created As Object() = Service.Archive_Create("2025", "Last year", Soap.TheArchiveType.Archive_WorkOrder, Nothing)
         Assert.Equal(CInt(TheRequestResponse.[True]), created(5))
+        Dim locked As Object() = Service.Archive_Create("2024", "", Soap.TheArchiveType.Archive_WorkOrder, "hidden")
+        Assert.Contains("<Archive_Password>*</Archive_Password>", Service.Archive_Retrieve(locked(1)))
         Assert.True(Service.Archive_IsArchiveNameUsed("2025"))
         Assert.Equal(CInt(TheRequestResponse.[True]), Service.Archive_Archive("admin", "pw-admin", created(1), id))
         Assert.False(Service.WorkOrder_Exists("admin", "pw-admin", id))
         Assert.Contains("Old lamp", Service.Archive_RetrieveWorkOrder(created(1), id))
+        Assert.False(Service.Archive_DeleteWorkOrder("admin", "wrong", created(1), id))
         Service.Archive_ExtractWorkOrder("admin", "pw-admin", created(1), id, WorkOrders)
         Assert.True(HoldsWorkOrder(Service.Folders_RetrieveFolderItems("admin", "pw-admin", WorkOrders), id))
     End Sub

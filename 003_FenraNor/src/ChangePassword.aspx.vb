@@ -83,11 +83,11 @@ Public Class ChangePassword
             ' each refusal shows the same text.
             If (dtMain.CurrentServerProperties.Settings_WebClientUserChangePassword = True) Then
                 If (dtMain.CurrentUser.User_SecurityRestrictions.Allow_usersModifySelfAccount = True) Then
-                    ' The old password is checked against the User object held in the session, not
-                    ' against the service.
+                    ' The old password is checked against the User object held in the session, and
+                    ' the service checks it again.
                     If (txtOld.Text = System.Web.HttpContext.Current.Session("CurrentUser").User_Password) Then
                         If (txtNew.Text = txtNew2.Text) Then
-                            Dim Result As TheRequestResponse = dtMain.CurrentService.User_ChangePassword(dtMain.CurrentUser.User_Name, txtNew.Text, dtMain.AssemblyKey)
+                            Dim Result As TheRequestResponse = dtMain.CurrentService.User_ChangePassword(dtMain.CurrentUser.User_Name, txtNew.Text, txtOld.Text)
                             Select Case Result
                                 Case TheRequestResponse.[True]
                                     ' Keeps the cached user's password in step with the service

@@ -56,7 +56,7 @@ Public Class ctrlSettings
                 Changed.User_PhoneNumber = txtPhone.Text
                 Changed.User_Department = txtDepartment.Text
                 Changed.User_Location = txtLocation.Text
-                Select Case CType(dtMain.CurrentService.User_Edit(dtMain.CurrentUser.User_Name, dtFunctions.GetSerializedClass(Changed, GetType(User)), dtMain.AssemblyKey), TheRequestResponse)
+                Select Case CType(dtMain.CurrentService.User_Edit(dtMain.CurrentUser.User_Name, dtFunctions.GetSerializedClass(Changed, GetType(User)), dtMain.CurrentUser.User_Password), TheRequestResponse)
                     Case TheRequestResponse.[True]
                         dtMain.CurrentUser = Changed
                         Request = TheRequestType.SettingsSaved

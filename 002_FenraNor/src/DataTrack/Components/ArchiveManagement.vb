@@ -430,6 +430,9 @@ Public Class ArchiveManagement
         'This function is responsible for deleting a workorder
         'from its archive. easy.
         Try
+            'the user must be known and allowed to manage archives
+            Dim Restrictions As UserSecurityRestrictions
+            If UserManagement.UserAuthenticated(UserName, Password, Restrictions) <> TheRequestResponse.[True] OrElse Not Restrictions.Allow_manageArchives Then Return False
             Dim tempArchive As Archive = Archive_Retrieve(Archive_Name)
             If Not (tempArchive Is Nothing) Then
                 Try

@@ -33,7 +33,7 @@ Public Class ServerComponent
 
     Delegate Sub del_CreateLogEntry(ByVal Operation As String, ByVal User As String)
     Delegate Sub del_StandardDelegate()
-    Delegate Function del_User_Add(ByVal UserXML As String) As Integer
+    Delegate Function del_User_Add(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal UserXML As String) As Integer
     Delegate Function del_Server_CreateClient(ByVal UserName As String, ByVal ClientInformationXML As String) As Integer
     Delegate Function del_Server_DisconnectClient(ByVal GUID As String) As Boolean
     Delegate Function del_Server_EditClient(ByVal UserName As String, ByVal ClientPropertiesXML As String) As Boolean
@@ -465,6 +465,9 @@ Public Class ServerComponent
             Dim objWorkOrder As WorkOrder
             objWorkOrder = WorkOrderManagement.WorkOrder_Retrieve(UserName, Password, WoID, Collection.Folders.Folders)
             If Not objWorkOrder Is Nothing Then
+                'Approving changes the work order, so it takes the folder's modify permission
+                Dim objPermissions As FolderPermissionEntry
+                If UserManagement.UserAuthenticated(UserName, Password, objWorkOrder.WoParentFolder, objPermissions) <> TheRequestResponse.[True] OrElse Not objPermissions.Modify Then Return False
                 objWorkOrder.WoApproved = Approved
                 ChangeNotSaved()
                 Return True
@@ -928,7 +931,7 @@ Public Class ServerComponent
     End Function
 
     'This method will edit a user account
-    Public Function User_Edit1(ByVal OldUserName As String, ByVal UserXML As String, ByVal AssemblySecurityKey As String) As Integer
+    Public Function User_Edit1(ByVal OldUserName As String, ByVal UserXML As String, ByVal Password As String) As Integer
         Try
 
             'Declarations
@@ -936,8 +939,8 @@ Public Class ServerComponent
             Dim objOldUser As User
             Dim objNewUser As User
 
-            'Check if the security key matches
-            If AssemblySecurityKey = "YOUR_ASSEMBLY_SECURITY_KEY" Then
+            'Check the password of the account being edited
+            If UserManagement.UserAuthenticated(OldUserName, Password) = TheRequestResponse.[True] Then
 
                 'Deserialize in the wob
                 objModifiedUser = GetDeserializedClass(UserXML, GetType(User))
@@ -1013,9 +1016,14 @@ Public Class ServerComponent
     End Function
 
     'The User_Add instance will add a new user
-    Public Function User_Add(ByVal UserXML As String) As Integer
-        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New del_User_Add(AddressOf User_Add), UserXML)
+    Public Function User_Add(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal UserXML As String) As Integer
+        If modForms.frmMain.InvokeRequired Then Return modForms.frmMain.Invoke(New del_User_Add(AddressOf User_Add), AdministratorUsername, AdministratorPassword, UserXML)
         Try
+
+            'Check if the administrator may add users
+            Dim objAdministratorRestrictions As UserSecurityRestrictions
+            If UserManagement.UserAuthenticated(AdministratorUsername, AdministratorPassword, objAdministratorRestrictions) <> TheRequestResponse.[True] Then Return TheRequestResponse.User_ReadAccessDenied
+            If objAdministratorRestrictions.Allow_usersAdd = False Then Return TheRequestResponse.User_ModifyAccessDenied
 
             'Declaration
             Dim objNewUser As User
@@ -1047,8 +1055,11 @@ Public Class ServerComponent
     End Function
 
     'The User_Delete instance will delete a user
-    Public Function User_Delete(ByVal UserName As String) As Boolean
+    Public Function User_Delete(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal UserName As String) As Boolean
         Try
+            'Check if the administrator may delete users
+            Dim objAdministratorRestrictions As UserSecurityRestrictions
+            If UserManagement.UserAuthenticated(AdministratorUsername, AdministratorPassword, objAdministratorRestrictions) <> TheRequestResponse.[True] OrElse Not objAdministratorRestrictions.Allow_usersDelete Then Return False
             Return UserManagement.DeleteUser(UserName)
         Catch ex As Exception
             Return False
@@ -1143,11 +1154,11 @@ Public Class ServerComponent
         End Try
     End Function
 
-    'The User_ChangePassword Function will modify the user password from the webserver
-    Public Function User_ChangePassword(ByVal UserName As String, ByVal NewPassword As String, ByVal AssemblySecurityKey As String) As Integer
+    'The User_ChangePassword Function will modify the user password from the webserver, given the old one
+    Public Function User_ChangePassword(ByVal UserName As String, ByVal NewPassword As String, ByVal Password As String) As Integer
 
-        'Check if the security key matches
-        If AssemblySecurityKey = "YOUR_ASSEMBLY_SECURITY_KEY" Then
+        'Check the old password
+        If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.[True] Then
             Dim objUser As User
             objUser = UserManagement.GetUser(UserName)
             If Not objUser Is Nothing Then
@@ -1495,7 +1506,8 @@ Public Class ServerComponent
                     .Archive_Description = objArchive.Archive_Description
                     .Archive_DateModified = objArchive.Archive_DateModified
                     .Archive_DateCreated = objArchive.Archive_DateCreated
-                    .Archive_Password = objArchive.Archive_Password
+                    'Only whether a password is set is sent, never the password
+                    If objArchive.Archive_Password <> Nothing Then .Archive_Password = "*"
                     .Archive_Type = objArchive.Archive_Type
                 End With
                 Return GetSerializedClass(objArchiveProperties, objArchiveProperties.GetType)

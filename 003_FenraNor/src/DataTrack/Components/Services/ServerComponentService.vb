@@ -933,10 +933,10 @@ Namespace DataTrack.Components.Services
             "nt/FenraNor DataTrack Server 2003", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003", RequestElementName:="User_Edit1"),  _
          System.Web.Services.WebMethodAttribute(MessageName:="User_Edit1")>  _
-        Public Function User_Edit(ByVal OldUserName As String, ByVal UserXML As String, ByVal AssemblySecurityKey As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
+        Public Function User_Edit(ByVal OldUserName As String, ByVal UserXML As String, ByVal Password As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
             ' Must stay "User_Edit1". Passing "User_Edit" would serialize these three arguments
             ' against the five-parameter overload.
-            Dim results() As Object = Me.Invoke("User_Edit1", New Object() {OldUserName, UserXML, AssemblySecurityKey})
+            Dim results() As Object = Me.Invoke("User_Edit1", New Object() {OldUserName, UserXML, Password})
             Return CType(results(0),Integer)
         End Function
         
@@ -944,8 +944,8 @@ Namespace DataTrack.Components.Services
         ''' Suffixed to match MessageName "User_Edit1"; the three arguments go in the same order as
         ''' the synchronous overload.
         ''' </summary>
-        Public Function BeginUser_Edit1(ByVal OldUserName As String, ByVal UserXML As String, ByVal AssemblySecurityKey As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Return Me.BeginInvoke("User_Edit1", New Object() {OldUserName, UserXML, AssemblySecurityKey}, callback, asyncState)
+        Public Function BeginUser_Edit1(ByVal OldUserName As String, ByVal UserXML As String, ByVal Password As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
+            Return Me.BeginInvoke("User_Edit1", New Object() {OldUserName, UserXML, Password}, callback, asyncState)
         End Function
         
         Public Function EndUser_Edit1(ByVal asyncResult As System.IAsyncResult) As Integer
@@ -954,19 +954,19 @@ Namespace DataTrack.Components.Services
         End Function
         
         ''' <summary>
-        ''' The only argument is the user XML; no credentials are sent.
+        ''' The administrator's credentials, then the user XML.
         ''' </summary>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003#User_Add", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003")>  _
-        Public Function User_Add(ByVal UserXML As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
-            Dim results() As Object = Me.Invoke("User_Add", New Object() {UserXML})
+        Public Function User_Add(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal UserXML As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
+            Dim results() As Object = Me.Invoke("User_Add", New Object() {AdministratorUsername, AdministratorPassword, UserXML})
             Return CType(results(0),Integer)
         End Function
         
-        Public Function BeginUser_Add(ByVal UserXML As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Return Me.BeginInvoke("User_Add", New Object() {UserXML}, callback, asyncState)
+        Public Function BeginUser_Add(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal UserXML As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
+            Return Me.BeginInvoke("User_Add", New Object() {AdministratorUsername, AdministratorPassword, UserXML}, callback, asyncState)
         End Function
         
         Public Function EndUser_Add(ByVal asyncResult As System.IAsyncResult) As Integer
@@ -975,19 +975,19 @@ Namespace DataTrack.Components.Services
         End Function
         
         ''' <summary>
-        ''' Sends only the user name. A null reply converts to False.
+        ''' The administrator's credentials, then the user name. A null reply converts to False.
         ''' </summary>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003#User_Delete", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003")>  _
-        Public Function User_Delete(ByVal UserName As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Boolean
-            Dim results() As Object = Me.Invoke("User_Delete", New Object() {UserName})
+        Public Function User_Delete(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal UserName As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Boolean
+            Dim results() As Object = Me.Invoke("User_Delete", New Object() {AdministratorUsername, AdministratorPassword, UserName})
             Return CType(results(0),Boolean)
         End Function
         
-        Public Function BeginUser_Delete(ByVal UserName As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Return Me.BeginInvoke("User_Delete", New Object() {UserName}, callback, asyncState)
+        Public Function BeginUser_Delete(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal UserName As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
+            Return Me.BeginInvoke("User_Delete", New Object() {AdministratorUsername, AdministratorPassword, UserName}, callback, asyncState)
         End Function
         
         Public Function EndUser_Delete(ByVal asyncResult As System.IAsyncResult) As Boolean
@@ -1084,19 +1084,19 @@ Namespace DataTrack.Components.Services
         End Function
         
         ''' <summary>
-        ''' Three strings: UserName, NewPassword, AssemblySecurityKey. No current password is sent.
+        ''' Three strings: UserName, NewPassword and the current Password.
         ''' </summary>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003#User_ChangePassword", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FenraNor.DataTrack.Server.ServerCompone"& _ 
             "nt/FenraNor DataTrack Server 2003")>  _
-        Public Function User_ChangePassword(ByVal UserName As String, ByVal NewPassword As String, ByVal AssemblySecurityKey As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
-            Dim results() As Object = Me.Invoke("User_ChangePassword", New Object() {UserName, NewPassword, AssemblySecurityKey})
+        Public Function User_ChangePassword(ByVal UserName As String, ByVal NewPassword As String, ByVal Password As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
+            Dim results() As Object = Me.Invoke("User_ChangePassword", New Object() {UserName, NewPassword, Password})
             Return CType(results(0),Integer)
         End Function
         
-        Public Function BeginUser_ChangePassword(ByVal UserName As String, ByVal NewPassword As String, ByVal AssemblySecurityKey As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Return Me.BeginInvoke("User_ChangePassword", New Object() {UserName, NewPassword, AssemblySecurityKey}, callback, asyncState)
+        Public Function BeginUser_ChangePassword(ByVal UserName As String, ByVal NewPassword As String, ByVal Password As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
+            Return Me.BeginInvoke("User_ChangePassword", New Object() {UserName, NewPassword, Password}, callback, asyncState)
         End Function
         
         Public Function EndUser_ChangePassword(ByVal asyncResult As System.IAsyncResult) As Integer

@@ -576,8 +576,8 @@ Module modService
     Public Function User_GetUsers(ByVal Type As TheUserType) As Object
 
         Try
-            ' User_GetUsers, User_GetUserHistory, User_Add, User_GetUserIDByName and User_Delete
-            ' send no caller credentials.
+            ' User_GetUsers, User_GetUserHistory and User_GetUserIDByName send no caller
+            ' credentials.
             Return xService.User_GetUsers(Type)
         Catch ex As Exception
             Return Nothing
@@ -605,7 +605,7 @@ Module modService
     Public Function User_Add(ByVal User As Components.User) As TheRequestResponse
 
         Try
-            Return xService.User_Add(GetSerializedClass(User, User.GetType))
+            Return xService.User_Add(CurrentSession.modCurrentSession.CurrentUser.User_Name, CurrentSession.modCurrentSession.CurrentUser.User_Password, GetSerializedClass(User, User.GetType))
         Catch ex As Exception
             Return TheRequestResponse.[False]
         End Try
@@ -637,7 +637,7 @@ Module modService
     Public Function User_Delete(ByVal UserName As String) As Boolean
 
         Try
-            Return xService.User_Delete(UserName)
+            Return xService.User_Delete(CurrentSession.modCurrentSession.CurrentUser.User_Name, CurrentSession.modCurrentSession.CurrentUser.User_Password, UserName)
         Catch ex As Exception
             Return False
         End Try
