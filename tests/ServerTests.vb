@@ -47,6 +47,10 @@ Public Class ServerTests
         Assert.Equal("Acme Works", back.Organization_Name)
         Assert.Equal(4, back.Folders.Folders.Count)
         Assert.Equal("alice", DirectCast(back.Users(0), User).User_Name)
+        ' A file that is there but can't be read is not taken for a first start.
+        Using lock As New FileStream(file, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            Assert.ThrowsAny(Of IOException)(Function() modOrganization.Load(file))
+        End Using
         IO.File.Delete(file)
     End Sub
 

@@ -150,7 +150,14 @@ Module modMain
 				Application.DoEvents()
 				' This Load runs before setup and registration, so the organization is loaded even
 				' if startup is later cancelled.
-				modOrganization.Collection = modOrganization.Load(CommandLineCollectionFilePath)
+				Try
+					modOrganization.Collection = modOrganization.Load(CommandLineCollectionFilePath)
+				Catch ex As Exception
+					' The organization file is there but can't be read; the Server stops rather than save a new one over it.
+					modForms.frmSplash.Hide()
+					MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+					End
+				End Try
 				If Registration.GetFirstRun() = True Then
 					Dim Setup As New frmSetup
 					Application.DoEvents()

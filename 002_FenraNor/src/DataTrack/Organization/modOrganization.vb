@@ -120,8 +120,8 @@ Friend Module modOrganization
                     End Select
 
                     ' The same Encode call and key are used by Load to read the file back.
-                    ' Changing either makes existing files unreadable, and Load would then fall
-                    ' back to a new default organization.
+                    ' Changing either makes existing files unreadable, and Load would then refuse
+                    ' them.
                     objStreamWriter.Write(Encode(GetSerializedClass(Collection, Collection.GetType), _
                                                  "YOUR_ASSEMBLY_SECURITY_KEY"))
 
@@ -200,9 +200,8 @@ Friend Module modOrganization
 
         Dim objStreamReader As IO.StreamReader
 
-        ' Any failure here, whether a missing file, a failed decode or a failed deserialization,
-        ' returns a fresh default organization. The next Save then overwrites the file at that
-        ' path.
+        ' A missing file gives a fresh default organization. A file that is there but fails to
+        ' open, decode or deserialize is passed on as the error, so no Save overwrites it.
         Try
 
             Select Case Path
@@ -225,6 +224,7 @@ Friend Module modOrganization
             If Not objStreamReader Is Nothing Then
                 objStreamReader.Close()
             End If
+            If IO.File.Exists(If(Path = Nothing, Application.StartupPath & "\Collection.dt", Path)) Then Throw
 
             Dim objNewOrganization As New Components.Organization
             Dim objWorkOrderFolder_Root As New Components.Folder("Work Orders", TheFolderType.WorkOrders)
