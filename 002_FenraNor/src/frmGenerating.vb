@@ -225,7 +225,7 @@ Partial Public Class frmGenerating
         ' is dismissed, so the form closes only after the user clicks OK.
         Me.Invoke(xDelegate, New Object() {"Backup completed successfully!"})
 
-        Me.Close()
+        Me.Invoke(New MethodInvoker(AddressOf Close))
 
     End Sub
 

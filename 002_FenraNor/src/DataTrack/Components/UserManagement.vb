@@ -287,7 +287,7 @@ Public Class UserManagement
 
         Dim Collection As New ArrayList
         For Each ChildFolder As Folder In Folder.Folders
-            Dim ChildCollection As Object() = CType(GetJobHistory(User, ChildFolder), Object())
+            Dim ChildCollection As Object() = CType(GetJobHistory(User, Search, ChildFolder), Object())
             If Not ChildCollection Is Nothing Then
                 For X As Integer = 0 To ChildCollection.Length - 1
                     Collection.Add(ChildCollection(X))
@@ -297,7 +297,8 @@ Public Class UserManagement
         Next
 
         For Each WorkOrder As WorkOrder In Folder.FolderItems
-            If Not WorkOrder Is Nothing Then
+            ' Only the work orders that the search's criteria find, as in a folder search.
+            If Not WorkOrder Is Nothing AndAlso (Search.Search_Criteria.Trim.Length = 0 OrElse dtFunctions.IsCriteriaInString(Search.Search_Criteria, WorkOrder.GenerateCriteriaString) OrElse dtFunctions.CommandFilterIsTrue(Search.Search_Criteria, WorkOrder)) Then
                 Select Case User.User_Type
                     Case TheUserType.Technician
                         For Each Technician As String In WorkOrder.WoTechnician

@@ -84,6 +84,8 @@ Public Class TCPserver
                     Clients.Add(objClient.ID, objClient)
                     xSockets.Add(objClient.ID, objSocket)
                 End SyncLock
+                ' Reading starts only now, so the first data or a quick disconnect finds the handlers.
+                objClient.StartReading()
 
                 ' Client raises its own OnClientConnected inside its constructor, before any
                 ' handler is attached. The connection is announced here instead.
@@ -169,6 +171,11 @@ Public Class Client
 
         mobjClient = client
         RaiseEvent OnClientConnected(Me)
+
+    End Sub
+
+    Public Sub StartReading()
+
         ' Events after this point come from the asynchronous read callback, so handlers run on a
         ' pool thread, not on the UI thread.
         mobjClient.GetStream.BeginRead(marData, 0, 1024, AddressOf Me.DoStreamReceive, Nothing)
