@@ -345,13 +345,15 @@ Public Class ctrlWorkOrder
                 If Me.CurrentWorkOrder.WoPath = "\Recycle Bin" Or Me.CurrentWorkOrder.WoPath = "\Archives" Or Me.CurrentWorkOrder.WoPath = "\Users" Then
                     Me.Invoke(New del_RenderError(AddressOf RenderError), New Object() {TheRequestResponse.WorkOrder_NotFound})
                 Else
-                    Me.RenderWorkOrder()
+                    Me.Invoke(New MethodInvoker(AddressOf RenderWorkOrder))
                 End If
             End If
 
+        Catch Ex As InvalidOperationException When Not IsHandleCreated OrElse IsDisposed OrElse Disposing
+            ' The tab was closed while the work order loaded.
         Catch Ex As Exception
             ' Any exception during retrieval is reported as a missing item.
-            RenderError(TheRequestResponse.WorkOrder_NotFound)
+            Me.Invoke(New del_RenderError(AddressOf RenderError), New Object() {TheRequestResponse.WorkOrder_NotFound})
         End Try
 
     End Sub

@@ -104,6 +104,7 @@ Public Class frmLogin
                 End Select
             End If
         Catch ex As Exception
+            If Not threadConnection Is Nothing AndAlso IsHandleCreated AndAlso Not IsDisposed Then Me.Invoke(New del_RenderFrmLogin(AddressOf Me.RenderFrmLogin), New Object() {"The DataTrack was unable to connect to the remote server.  To rectify this, try changing your connection settings.", TheConnectionError.ConnectionError})
         End Try
         FirstStart = False
 

@@ -93,7 +93,9 @@ Namespace DataTrack.Forms
                 Registration.Registration.SetRegistrationDate()
             End If
 
-            ' Started before the arguments are read, so the loop runs in every startup mode.
+            ' Started before the arguments are read, so the loop runs in every startup mode. As a
+            ' background thread it does not keep the process alive once the windows are closed.
+            BackgroundProcess.IsBackground = True
             BackgroundProcess.Priority = ThreadPriority.Lowest
             BackgroundProcess.Start()
 
@@ -217,18 +219,24 @@ Namespace DataTrack.Forms
                     RefreshForms()
                 End If
 
-                If Not frmMain Is Nothing Then
-                    Select Case frmMain.CurrentManagementMode
-                        Case TheCurrentManagementMode.Mode_Standard
-                            frmMain.Text = Application.ProductName
-                        Case TheCurrentManagementMode.Mode_Search
-                            frmMain.Text = Application.ProductName & " - " & "Search"
-                        Case TheCurrentManagementMode.Mode_Folders
-                            frmMain.Text = Application.ProductName & " - " & "Folders"
-                    End Select
+                ' The window is updated on its own thread, once it has a handle.
+                If Not frmMain Is Nothing AndAlso frmMain.IsHandleCreated Then
+                    Try
+                        frmMain.Invoke(New MethodInvoker(Sub()
+                            Select Case frmMain.CurrentManagementMode
+                                Case TheCurrentManagementMode.Mode_Standard
+                                    frmMain.Text = Application.ProductName
+                                Case TheCurrentManagementMode.Mode_Search
+                                    frmMain.Text = Application.ProductName & " - " & "Search"
+                                Case TheCurrentManagementMode.Mode_Folders
+                                    frmMain.Text = Application.ProductName & " - " & "Folders"
+                            End Select
 
-                    frmMain.DetermineObjectCount()
-                    frmMain.ctrlMain.ctrlDirectory.SeparatorText = "Current Folder: " & frmMain.CurrentFolderHeader.Folder_Path
+                            frmMain.DetermineObjectCount()
+                            frmMain.ctrlMain.ctrlDirectory.SeparatorText = "Current Folder: " & frmMain.CurrentFolderHeader.Folder_Path
+                        End Sub))
+                    Catch ex As InvalidOperationException When Not frmMain.IsHandleCreated OrElse frmMain.IsDisposed OrElse frmMain.Disposing
+                    End Try
                 End If
 
                 BackGroundThreadCount += 1
