@@ -206,6 +206,26 @@ Public Class ClientJobsTests
     End Sub
 
     <Fact>
+    Public Sub SelectedWorkOrder_ShowsItsSummary()
+        OwnProcess.Run(GetType(ClientJobsTests), NameOf(SummaryOfTheSelection))
+    End Sub
+    Private Shared Sub SummaryOfTheSelection()
+        Client.Start()
+        Dim a As Integer = Client.AddOrder("Desk", "\Work Orders").CurrentWorkOrderID
+        Dim b As Integer = Client.AddOrder("Lamp", "\Work Orders").CurrentWorkOrderID
+        ServerOrder(a).WoLocation = "Hall" : ServerOrder(a).WoDepartment = "Sales"
+        ServerOrder(b).WoLocation = "Lab" : ServerOrder(b).WoDepartment = "Lab"
+        Client.Browse("\Work Orders")
+        Client.SelectOrders(a)
+        Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "txtViewDepartment").Text = "Sales")
+        ' Equal location and department: both fields show it.
+        Client.SelectOrders(b)
+        Client.WaitFor(Function() Client.P(Client.Main, "ctrlMain", "txtViewLocation").Text = "Lab")
+        Assert.Equal("Lab", Client.P(Client.Main, "ctrlMain", "txtViewDepartment").Text)
+        Client.Stop()
+    End Sub
+
+    <Fact>
     Public Sub OpenedWorkOrder_IsEditedAndSaved()
         OwnProcess.Run(GetType(ClientJobsTests), NameOf(EditAndSave))
     End Sub
@@ -413,6 +433,14 @@ Public Class ClientJobsTests
         Assert.True(Client.P(offline, "btnOK").Enabled, "the charge: " & Client.P(offline, "ctrlWorkOrderInformation", "txtCharge").Text)
         offline.Edit()
         Assert.True(offline.CurrentChangesSaved)
+        ' Closed with Yes (save) while the summary is blank: nothing is saved, and the window stays open (the
+        ' program does not end).
+        Dim ended As EventHandler = Sub() Environment.FailFast("the program ended")
+        AddHandler AppDomain.CurrentDomain.ProcessExit, ended
+        Client.P(offline, "txtSummary").Text = ""
+        offline.Close()
+        RemoveHandler AppDomain.CurrentDomain.ProcessExit, ended
+        Assert.True(offline.Visible)
         offline.Dispose()
 
         Dim import As Object = Activator.CreateInstance(Client.T("FenraNor.frmOperations"))

@@ -465,10 +465,11 @@ Partial Public Class frmMain
 
         Select Case objCollection(0)
             Case "Work Order"
-                For Each str In objCollection
+                For Position As Integer = 0 To objCollection.Length - 1
+                    str = objCollection(Position)
                     ' An element that is Nothing leaves its field showing the previous text.
                     If Not str Is Nothing Then
-                        Select Case Array.IndexOf(objCollection, str)
+                        Select Case Position
                             Case 1
                                 Me.ctrlMain.txtViewLocation.Text = CType(objCollection(1), String)
                             Case 2

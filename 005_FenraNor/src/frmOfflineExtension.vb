@@ -310,6 +310,12 @@ Public Class frmOfflineExtension
                     Cursor.Current = Cursors.WaitCursor
                     If Me.btnOK.Enabled = True Then Edit()
                     Cursor.Current = Cursors.Default
+                    ' Nothing was saved (a field is not valid, or the file could not be written):
+                    ' the window stays open with the edits.
+                    If CurrentChangesSaved = False Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                     End
 
                 Case DialogResult.No

@@ -105,6 +105,9 @@ Partial Public Class frmSaveChanges
 
                             Exit Sub
                     End Select
+                Else
+                    ' A filled-in new work order is added; Add reports its own errors.
+                    ctrlWorkOrder.Add()
                 End If
         End Select
     End Sub
