@@ -201,41 +201,33 @@ Public Class frmOperations
         pnlSep.BackColor = Color_SubColor
 
         ' Load reads OperationMode to choose the job, so it must be set before the form is shown.
-        ' A mode that matches no case starts no thread.
+        ' A mode that matches no case starts no job.
         Select Case Me.OperationMode
             Case TheOperationMode.Delete
-                tempThread = New Thread(AddressOf xWorkOrder_Delete)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_Delete))
             Case TheOperationMode.Copy
-                tempThread = New Thread(AddressOf xWorkOrder_Copy)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_Copy))
             Case TheOperationMode.Move
-                tempThread = New Thread(AddressOf xWorkOrder_Move)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_Move))
             Case TheOperationMode.RecycleBinRestore
-                tempThread = New Thread(AddressOf xWorkOrder_RecycleBinRestore)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_RecycleBinRestore))
             Case TheOperationMode.Archive
-                tempThread = New Thread(AddressOf xWorkOrder_Archive)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_Archive))
             Case TheOperationMode.Extract
-                tempThread = New Thread(AddressOf xWorkOrder_Extract)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_Extract))
             Case TheOperationMode.DeleteArchiveWorkOrder
-                tempThread = New Thread(AddressOf xWorkOrder_DeleteArchiveWorkOrder)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_DeleteArchiveWorkOrder))
             Case TheOperationMode.DeleteUser
-                tempThread = New Thread(AddressOf xWorkOrder_DeleteUser)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_DeleteUser))
             Case TheOperationMode.Import
-                tempThread = New Thread(AddressOf xWorkOrder_Import)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_Import))
             Case TheOperationMode.ChangeUserRestrictions
-                tempThread = New Thread(AddressOf xWorkOrder_ChangeUserPermissions)
-                tempThread.Start()
+                BeginInvoke(New MethodInvoker(AddressOf xWorkOrder_ChangeUserPermissions))
         End Select
 
-        ' Shows the window and pumps pending messages so it paints while the job thread runs.
+        ' Shows the window and pumps pending messages; the job then runs on the window's own thread
+        ' (it changes the main window's lists and tabs), and lets the window paint and take Cancel
+        ' before each item.
         Me.Show()
         Application.DoEvents()
     End Sub
@@ -275,6 +267,7 @@ Public Class frmOperations
         Me.progMain.Maximum = modForms.frmMain.ctrlMain.lstMain.SelectedItems.Count
         For Each ListViewItem As ListViewItem In modForms.frmMain.ctrlMain.lstMain.SelectedItems
 
+            Application.DoEvents()
             If btnCancel.Enabled = True Then
                 Try
                     ' The value is raised before the work, so the status line reads 1-based, e.g.
@@ -363,6 +356,7 @@ Public Class frmOperations
 
         Me.progMain.Maximum = modForms.frmMain.ClipBoard.WorkOrderItems.Count
         For Each Value() As Object In modForms.frmMain.ClipBoard.WorkOrderItems
+            Application.DoEvents()
             If btnCancel.Enabled = True Then
                 Try
                     ' The clone is added to the destination list while the original is removed
@@ -459,6 +453,7 @@ Public Class frmOperations
 
         Me.progMain.Maximum = modForms.frmMain.ClipBoard.WorkOrderItems.Count
         For Each Value() As Object In modForms.frmMain.ClipBoard.WorkOrderItems
+            Application.DoEvents()
             If btnCancel.Enabled = True Then
                 Try
                     Dim tempListViewItem As ListViewItem = CloneListViewItem(CType(Value(0), ListViewItem))
@@ -522,6 +517,7 @@ Public Class frmOperations
             Case 0
                 Me.progMain.Maximum = modForms.frmMain.ctrlMain.lstMain.Items.Count
                 For Each WorkOrderListViewItem As ListViewItem In modForms.frmMain.ctrlMain.lstMain.Items
+                    Application.DoEvents()
                     If btnCancel.Enabled = True Then
                         Try
                             progMain.Value += 1
@@ -541,6 +537,7 @@ Public Class frmOperations
             Case Else
                 Me.progMain.Maximum = modForms.frmMain.ctrlMain.lstMain.SelectedItems.Count
                 For Each WorkOrderListViewItem As ListViewItem In modForms.frmMain.ctrlMain.lstMain.SelectedItems
+                    Application.DoEvents()
                     If btnCancel.Enabled = True Then
                         Try
                             progMain.Value += 1
@@ -572,6 +569,7 @@ Public Class frmOperations
 
         Me.progMain.Maximum = modForms.frmMain.ctrlMain.lstMain.SelectedItems.Count
         For Each WorkOrderListViewItem As ListViewItem In modForms.frmMain.ctrlMain.lstMain.SelectedItems
+            Application.DoEvents()
             If btnCancel.Enabled = True Then
                 Try
                     progMain.Value += 1
@@ -604,6 +602,7 @@ Public Class frmOperations
 
         Me.progMain.Maximum = xArchive_ListView.SelectedItems.Count
         For Each Value As ListViewItem In xArchive_ListView.SelectedItems
+            Application.DoEvents()
             If btnCancel.Enabled = True Then
                 Try
                     progMain.Value += 1
@@ -650,6 +649,7 @@ Public Class frmOperations
 
         Me.progMain.Maximum = xArchive_ListView.SelectedItems.Count
         For Each Value As ListViewItem In xArchive_ListView.SelectedItems
+            Application.DoEvents()
             If btnCancel.Enabled = True Then
                 Try
                     progMain.Value += 1
@@ -693,6 +693,7 @@ Public Class frmOperations
 
         Me.progMain.Maximum = modForms.frmMain.ctrlMain.lstMain.SelectedItems.Count
         For Each ListViewItem As ListViewItem In modForms.frmMain.ctrlMain.lstMain.SelectedItems
+            Application.DoEvents()
             If btnCancel.Enabled = True Then
                 Try
                     progMain.Value += 1
@@ -736,6 +737,7 @@ Public Class frmOperations
 
         Try
             For Each Value As String In ImportedWorkOrders
+                Application.DoEvents()
                 Try
                     progMain.Value += 1
                     Me.lblheader.Text = "Importing: " & Math.Round((progMain.Value / progMain.Maximum) * 100).ToString & "% Complete"
@@ -787,6 +789,7 @@ Public Class frmOperations
 
         Me.progMain.Maximum = modForms.frmMain.ctrlMain.lstMain.SelectedItems.Count
         For Each Value As ListViewItem In modForms.frmMain.ctrlMain.lstMain.SelectedItems
+            Application.DoEvents()
             If btnCancel.Enabled = True Then
                 Try
                     progMain.Value += 1
