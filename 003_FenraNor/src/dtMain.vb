@@ -2,7 +2,6 @@ Imports System.Web
 
 Module dtMain
 
-    Friend Const AssemblyKey As String = "YOUR_ASSEMBLY_SECURITY_KEY"
     Friend CurrentService As New DataTrack.Components.Services.ServerComponentService
     Friend CurrentServerProperties As DataTrack.Components.ServerProperties
 

@@ -6,7 +6,7 @@ Imports FenraNor.DataTrack.RemoteAccess
 Imports System.IO
 
 ''' <summary>
-''' Progress window that runs one batch job on a background thread, chosen by OperationMode.
+''' Progress window that runs one batch job on its own thread, chosen by OperationMode.
 ''' Failures are collected in ErrorEncounters and shown when the form closes.
 ''' </summary>
 Public Class frmOperations
@@ -137,7 +137,6 @@ Public Class frmOperations
     ''' </summary>
     Private xUndoRedoItems As Boolean
     Private xOperationMode As TheOperationMode
-    Private tempThread As Thread
 #End Region
 
 #Region "Other Public Properties"

@@ -200,8 +200,8 @@ Friend Module modOrganization
 
         Dim objStreamReader As IO.StreamReader
 
-        ' A missing file gives a fresh default organization. A file that is there but fails to
-        ' open, decode or deserialize is passed on as the error, so no Save overwrites it.
+        ' A missing file gives a fresh default organization. A file that is there but can't be
+        ' read is passed on as the error, so no Save overwrites it.
         Try
 
             Select Case Path

@@ -117,7 +117,6 @@ Namespace DataTrack.Forms
                         End If
                     End If
                 End If
-                ' The background loop would keep the process running.
                 End
             Else
                 ' The background loop skips its title and caption updates until frmMain is
