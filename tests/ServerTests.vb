@@ -10,10 +10,8 @@ Imports Xunit
 Public Class ServerTests
 
     Private Shared Function NewOrganization() As Organization
-        ' No file at the path: Load gives the new default organization, as on a first start. Saves go to
-        ' that path too, not to a Collection.dt beside the programs (which the client jobs run from).
-        modOrganization.CollectionPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt")
-        modOrganization.Collection = modOrganization.Load(modOrganization.CollectionPath)
+        ' No file at the path: Load gives the new default organization, as on a first start.
+        modOrganization.Collection = modOrganization.Load(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".dt"))
         Return modOrganization.Collection
     End Function
 
