@@ -100,6 +100,8 @@ Public Class ClientAdminTests
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
+                               ' A tick inside a window's Load (its DoEvents) waits: the window's work starts after it.
+                               If New StackTrace().GetFrames().Select(Function(x) x.GetMethod.Name).FirstOrDefault(Function(n) n = "OnLoad" OrElse n = "RunLoop") = "OnLoad" Then Return
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
                                    If f.Modal Then
                                        seen.Add(f.GetType.Name)
