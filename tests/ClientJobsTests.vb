@@ -234,6 +234,7 @@ Public Class ClientJobsTests
         ' The tab of a new work order goes on as its editor once saved.
         Dim wo As Object = Client.AddOrder("Printer jams", "\Work Orders")
         Client.P(wo, "txtSummary").Text = "Printer jams again"
+        Assert.False(wo.CurrentChangesSaved, "an edit after the add counts as a change")
         Assert.Equal(TheRequestResponse.[True], wo.Edit())
         Assert.Equal("Printer jams again", ServerOrder(wo.CurrentWorkOrderID).WoSummary)
         Assert.Empty(Client.Shown.Where(Function(m) m.StartsWith("frmDialogLastWriteInfo")))
@@ -393,6 +394,8 @@ Public Class ClientJobsTests
                End Sub
         Dim yes As Action(Of Form) = Sub(f As Form)
                                          Client.P(f, "btnYes").PerformClick()
+                                         ' Escape (the No button) while it works leaves the dialog open, to close the Properties below.
+                                         Client.P(f, "btnNo").PerformClick()
                                          Client.Driver = Tuple.Create("frmRevertRestore", done)
                                      End Sub
         Client.Driver = Tuple.Create("frmRevertRestore", yes)

@@ -132,6 +132,11 @@ Public Class ServerTests
         Assert.Equal(2, lstLog.Items.Count)
         Assert.Equal("Add Work Order #51", lstLog.Items(0).SubItems(1).Text)
         Assert.Equal("alice", lstLog.Items(1).SubItems(2).Text)
+        ' Past the maximum, the oldest entries (at the bottom) go and the newest stay.
+        modOrganization.Collection.Settings_MaxLogEntries = 1
+        modOrganization.CollectionLastModified = Now.AddMinutes(-1)
+        DataTrack.Forms.modForms.frmMain.ManageLogs()
+        Assert.Equal("Add Work Order #51", lstLog.Items.Cast(Of ListViewItem).Single.SubItems(1).Text)
         DataTrack.Forms.modForms.frmMain = Nothing
         IO.File.Delete(logFile)
     End Sub

@@ -263,17 +263,19 @@ Public Class frmMain
 
     Public Sub ManageLogs()
         ' Only runs once 10 seconds have passed with no change to the collection. The recycle
-        ' bin is pruned only when this gate passes.
+        ' bin is pruned only when this gate passes. The background loop starts it on a thread of
+        ' its own; the log's rows are removed on the window's thread, where entries are added.
+        If InvokeRequired Then BeginInvoke(New MethodInvoker(AddressOf ManageLogs)) : Exit Sub
         If CollectionLastModified.AddSeconds(10) < Now Then
             Dim ItemCount As Integer = lstLog.Items.Count
             If ItemCount > Collection.Settings_MaxLogEntries Then
                 ' Example: 120 entries with a limit of 100 give RemoveCount 20, so the rows at
-                ' indices 0 to 19 are removed. With the load order in RetrieveLogEntries,
-                ' those are the entries read last from the file.
+                ' indices 100 to 119 are removed. New entries are inserted at the top, so
+                ' those are the oldest.
                 Dim RemoveCount As Integer = lstLog.Items.Count - Collection.Settings_MaxLogEntries
                 Dim LogList As New ArrayList
                 For i As Integer = lstLog.Items.Count - 1 To 0 Step -1
-                    If i < RemoveCount Then LogList.Add(lstLog.Items(i))
+                    If i >= ItemCount - RemoveCount Then LogList.Add(lstLog.Items(i))
                 Next
                 ' The rows are collected first and removed afterwards so the indices do not
                 ' shift during the loop.

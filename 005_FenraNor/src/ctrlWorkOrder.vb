@@ -153,8 +153,8 @@ Public Class ctrlWorkOrder
         Set(ByVal Value As Boolean)
             ' Writes are dropped while CurrentIsLoading is True. This stops the TextChanged and
             ' SelectedIndexChanged events raised by programmatic filling from marking the order as
-            ' changed. Only RenderWorkOrder clears the flag, so a control created for a new order
-            ' keeps the initial value of True.
+            ' changed. RenderWorkOrder and a successful Add clear the flag, so a control created
+            ' for a new order keeps the initial value of True until it is added.
             If Not Me.CurrentIsLoading Then
                 Me.xCurrentCurrentChangesSaved = Value
                 ' Buttons and menus are switched only in Edit mode, and only when summary is
@@ -535,6 +535,7 @@ Public Class ctrlWorkOrder
                 ' After the first successful add the control behaves as an editor: the button
                 ' reads Save, the server ID is adopted and the tab is renamed.
                 Me.CurrentMode = TheCurrentMode.Edit
+                Me.CurrentIsLoading = False
                 Me.CurrentChangesSaved = True
                 Me.CurrentWorkOrderID = Me.CurrentWorkOrder.WoId
                 Me.CurrentTabPage.Text = "Work Order #" & Me.CurrentWorkOrderID

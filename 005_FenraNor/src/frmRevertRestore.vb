@@ -57,8 +57,7 @@ Public Class frmRevertRestore
 
         'Create the revert thread:
         Dim aThread As System.Threading.Thread = New System.Threading.Thread(AddressOf xRevert)
-        ' This is a foreground thread, so it keeps running to the end even if the form is closed
-        ' first.
+        ' The form's Closing handler keeps the dialog open while the thread runs.
         aThread.Start()
 
     End Sub
@@ -280,6 +279,7 @@ Public Class frmRevertRestore
     ''' </summary>
     Public Sub ErrorOccurred(ByVal Message As String)
         MessageBox.Show(Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        progMain.Animated = False
         Me.Close()
     End Sub
 
@@ -331,6 +331,9 @@ Public Class frmRevertRestore
     End Sub
 
     Private Sub frmRevert_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' Escape or the close box while the revert or restore thread runs (the progress bar is
+        ' animated) leaves the dialog open: the thread still uses it, and sets Reverted below.
+        If progMain.Animated Then e.Cancel = True : Exit Sub
         If Reverted = True Then
             'Close any properties windows open for this file
             For Each aProperties As frmProperties In DataTrack.Forms.modForms.frmMain.WindowList_Properties
